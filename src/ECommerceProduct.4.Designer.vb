@@ -1,0 +1,57 @@
+Partial Class ECommerceProduct
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents TxtColorId As System.Windows.Forms.TextBox
+    Public WithEvents txtdecriptiobid As System.Windows.Forms.TextBox
+    Public WithEvents TxtAddOnProductId As System.Windows.Forms.TextBox
+    Public WithEvents prdid As System.Windows.Forms.TextBox
+    Public WithEvents LblMainProductShow As System.Windows.Forms.Label
+    Public WithEvents TextBox1 As System.Windows.Forms.TextBox
+    Public WithEvents CheckBox1 As System.Windows.Forms.CheckBox
+    Public WithEvents TxtRemoveFileName As System.Windows.Forms.TextBox
+    Public WithEvents txtImageId As System.Windows.Forms.TextBox
+    Public WithEvents txtPImagepathMain As System.Windows.Forms.TextBox
+    Public WithEvents txtPImagepath1 As System.Windows.Forms.TextBox
+    Public WithEvents txtPImagepath2 As System.Windows.Forms.TextBox
+    Public WithEvents txtPImagepath3 As System.Windows.Forms.TextBox
+    Public WithEvents txtPImagepath4 As System.Windows.Forms.TextBox
+    Public WithEvents Picture1 As System.Windows.Forms.PictureBox
+    Public WithEvents txtPImagepath4Rmv As System.Windows.Forms.TextBox
+    Public WithEvents txtPImagepath3Rmv As System.Windows.Forms.TextBox
+    Public WithEvents txtPImagepath2Rmv As System.Windows.Forms.TextBox
+    Public WithEvents txtPImagepath1Rmv As System.Windows.Forms.TextBox
+    Public WithEvents txtPImagepathMainRmv As System.Windows.Forms.TextBox
+    Public WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Public WithEvents PictureBox2 As System.Windows.Forms.PictureBox
+    Public WithEvents Picture4 As System.Windows.Forms.PictureBox
+    Public WithEvents PcBProductImageshow As System.Windows.Forms.PictureBox
+    Public WithEvents Label4 As System.Windows.Forms.Label
+    Public WithEvents txtrelatedproductID As System.Windows.Forms.TextBox
+    Public WithEvents txtsimilarproductID As System.Windows.Forms.TextBox
+    Public WithEvents BtnImageOne As System.Windows.Forms.Button
+    Public WithEvents BtnImageFour As System.Windows.Forms.Button
+    Public WithEvents BtnImageThree As System.Windows.Forms.Button
+    Public WithEvents BtnImageTwo As System.Windows.Forms.Button
+    Public WithEvents Image4 As System.Windows.Forms.PictureBox
+    Public WithEvents Image2 As System.Windows.Forms.PictureBox
+    Public WithEvents Image1 As System.Windows.Forms.PictureBox
+    Public WithEvents Image3 As System.Windows.Forms.PictureBox
+    Public WithEvents btnExit As System.Windows.Forms.Button
+    Public WithEvents txturl As System.Windows.Forms.TextBox
+    Public WithEvents BtnUrlLink As System.Windows.Forms.Button
+    Public WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Public WithEvents RdbtnFastImage As System.Windows.Forms.RadioButton
+    Public WithEvents RdbtnFourImage As System.Windows.Forms.RadioButton
+    Public WithEvents RdbtnThrdImage As System.Windows.Forms.RadioButton
+    Public WithEvents RdbtnScdImage As System.Windows.Forms.RadioButton
+    Public WithEvents RadioButton1 As System.Windows.Forms.RadioButton
+    Public WithEvents Button1 As System.Windows.Forms.Button
+    Public WithEvents chkshow As System.Windows.Forms.CheckBox
+    Public WithEvents LblPorductimageshow As System.Windows.Forms.Label
+    Public WithEvents lblFirst As System.Windows.Forms.Label
+    Public WithEvents lblSecond As System.Windows.Forms.Label
+    Public WithEvents lblThird As System.Windows.Forms.Label
+    Public WithEvents lblFourth As System.Windows.Forms.Label
+    Public WithEvents lblMain As System.Windows.Forms.Label
+    Public WithEvents txtPImagepath1_M As System.Windows.Forms.TextBox
+End Class
