@@ -44,9 +44,9 @@ Module common
         Return Con
     End Function
 
-    Public Sub WriteUserlog_Thread(ByVal StrRectype, ByVal StrRecno, Optional ByVal InvType As String = "",
-                                   Optional ByVal gross = "", Optional ByVal ProdWiseTax = "", Optional ByVal ProdWiseDiscount = "",
-                                   Optional ByVal Freight = "", Optional ByVal HSNCode = "", Optional ByVal ProductsUserLog As List(Of UserLogModel) = Nothing, Optional EntryMode As Integer = 1, Optional RemarksStyle As Integer = 0)
+    Public Sub WriteUserlog_Thread(ByVal StrRectype As Object, ByVal StrRecno As Object, Optional ByVal InvType As String = "",
+                                   Optional ByVal gross As Object = "", Optional ByVal ProdWiseTax As Object = "", Optional ByVal ProdWiseDiscount As Object = "",
+                                   Optional ByVal Freight As Object = "", Optional ByVal HSNCode As Object = "", Optional ByVal ProductsUserLog As List(Of UserLogModel) = Nothing, Optional EntryMode As Integer = 1, Optional RemarksStyle As Integer = 0)
 
         Dim UserThread As System.Threading.Thread
         ' A new Thread is a foreground thread by default, so the process stays open until the log

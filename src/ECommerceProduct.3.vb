@@ -362,7 +362,7 @@ Partial Public Class ECommerceProduct
                     ' ending in .JPG, this reads imgPrd000042.JPG.
                     pictureFilePath1 = WArea & "\ProductPhotograph\imgPrd" & Format(PnoId, "000000") & "." & Ext
                     PcBProductImageshow.Image = Nothing
-                    Dim fStream As FileStream = File.Open(pictureFilePath1, FileMode.Open)
+                    Dim fStream As FileStream = IO.File.Open(pictureFilePath1, FileMode.Open)
 
                     PcBProductImageshow.Image = System.Drawing.Image.FromStream(fStream)
                     fStream.Flush()

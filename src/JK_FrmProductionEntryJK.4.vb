@@ -290,7 +290,7 @@ Partial Public Class JK_FrmProductionEntryJK
         Select Case e.keyAscii
             ' Return, Tab and Escape are handled above and must not be appended to the search
             ' text.
-            Case vbKeyReturn, vbKeyTab, vbKeyEscape
+            Case Keys.Return, Keys.Tab, Keys.Escape
             Case Keys.Back
                 Dim Ln, LTxt, U As Integer
                 Ln = lblMSHSearch.Text.Trim.Length

@@ -1,6 +1,7 @@
 Option Compare Text
 
 Module JK_ModOperatorGroup
+    Private Const MF_BYPOSITION As Integer = &H400
     Public Function JK_AddMenuList(ByRef P_TreeView As System.Windows.Forms.TreeView, _
                                    ByRef P_Frm As System.Windows.Forms.Form)
         ' Any statement that throws is skipped and the next one runs. Every variable a failed step

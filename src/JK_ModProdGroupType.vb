@@ -479,7 +479,7 @@ L0:
 
             strname = "Select * from ProdGroupType Where Groupname = " + Str(Val(.txtDetailNo2.Text.Trim)) + ""
             rstCheck.Open(strname, G_Con, 3, -1)
-            tcount = rstCheck.RecordCoun
+            tcount = rstCheck.RecordCount
             If tcount > 0 Then
                 a = rstCheck.Fields(2).Value
                 If a = Val(.txtDetailNo2.Text) Then

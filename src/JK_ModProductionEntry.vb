@@ -69,17 +69,17 @@ Partial Module JK_ModProductionEntry
         Rs.Open(Str, G_Con, 3, 2)
 
         If Rs("Godown").Value Then
-            Obj.MSHFlexGrid1.TextMatrix(0, 5) = "Godown"
-            Obj.MSHFlexGrid1.ColWidth(5) = 1000
-            Obj.MSHFlexGrid1.ColAlignment(5) = 7
-            Obj.MSHFlexGrid1.ColAlignmentFixed(5) = 1
+            Obj.MSHFlexGrid2.TextMatrix(0, 5) = "Godown"
+            Obj.MSHFlexGrid2.ColWidth(5) = 1000
+            Obj.MSHFlexGrid2.ColAlignment(5) = 7
+            Obj.MSHFlexGrid2.ColAlignmentFixed(5) = 1
         Else
-            Obj.MSHFlexGrid1.TextMatrix(0, 5) = "Godown"
+            Obj.MSHFlexGrid2.TextMatrix(0, 5) = "Godown"
             ' A width of 1 twip hides the column but keeps index 5, which the row-removal routine
             ' reads.
-            Obj.MSHFlexGrid1.ColWidth(5) = 1
-            Obj.MSHFlexGrid1.ColAlignment(5) = 7
-            Obj.MSHFlexGrid1.ColAlignmentFixed(5) = 1
+            Obj.MSHFlexGrid2.ColWidth(5) = 1
+            Obj.MSHFlexGrid2.ColAlignment(5) = 7
+            Obj.MSHFlexGrid2.ColAlignmentFixed(5) = 1
         End If
 
         Obj.MSHFlexGrid2.FixedCols = 0

@@ -618,7 +618,7 @@ err_handler:
         On Error Resume Next
         Dim j As Integer
         JK_ExistsinList = False
-        For j = 0 To P_lst.Items.Count
+        For j = 0 To P_lst.Items.Count - 1
             If P_Txt.ToUpper = GetItemString(P_lst, j).ToUpper Then
                 JK_ExistsinList = True : Exit For
             End If

@@ -471,7 +471,7 @@ Err_pro:
 
                 If Krs.RecordCount > 0 Then
                     Krs.MoveFirst()
-                    K_Retsno = Krs.item(K_field)
+                    K_Retsno = Krs.Fields(K_field).Value
                 Else
                     K_Retsno = K_sno
                 End If
@@ -481,7 +481,7 @@ Err_pro:
 
                 If Krs.RecordCount > 0 Then
                     Krs.MoveFirst()
-                    K_Retsno = Krs.item(K_field)
+                    K_Retsno = Krs.Fields(K_field).Value
                 Else
                     K_Retsno = K_sno
                 End If

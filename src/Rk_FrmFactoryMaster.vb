@@ -7,6 +7,7 @@ Imports Microsoft.Win32
 Imports System.Drawing.Color
 
 Public Class Rk_FrmFactoryMaster
+    Private Const vbGreen As Integer = &HFF00
     Dim BkColor
 
     ''' <summary>

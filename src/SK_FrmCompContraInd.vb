@@ -3,6 +3,7 @@ Option Strict Off
 Option Explicit On
 Friend Class SK_FrmCompContraInd
 	Inherits System.Windows.Forms.Form
+	Private Const vbGreen As Integer = &HFF00
 
 	Private Sub Command2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command2.Click
 		

@@ -20,27 +20,6 @@ Partial Friend Class SK_FrmRqTable
 
     End Sub
 
-    Private Sub Text5_GotFocus() Handles Text5.GotFocus
-        Text5.SelectAll()
-        ' Lime marks the focused field, and the LostFocus handler sets it back.
-        Text5.BackColor = Color.Lime
-    End Sub
-
-    Private Sub Text5_KeyDown(ByRef KeyCode As Short, ByRef Shift As Short)
-
-    End Sub
-
-    Private Sub Text5_KeyPress(ByRef KeyAscii As Short)
-
-    End Sub
-
-    Private Sub Text5_LostFocus() Handles Text5.LostFocus
-        ' Val reads only the leading number, so "12.5kg" becomes 12.5 and "" becomes 0. The mask
-        ' shows two to four decimals: 12.5 shows as "12.50" and 1.23456 as "1.2346".
-        Text5.Text = Format(Val(Text5.Text), "########0.00##")
-        Text5.BackColor = Color.White
-    End Sub
-
     Private Sub Text6_Change()
         If Text6.Text = "" Then
             ' Clearing Text6 also clears Text23 and Text24, so no stale values are left beside an
@@ -59,39 +38,6 @@ Partial Friend Class SK_FrmRqTable
         Dim retvalue
     End Sub
 
-    Private Sub Text6_GotFocus() Handles Text6.GotFocus
-        Text6.SelectAll()
-        Text6.BackColor = Color.Lime
-    End Sub
-
-    Private Sub Text6_KeyDown(ByRef KeyCode As Short, ByRef Shift As Short)
-
-    End Sub
-
-    Private Sub Text6_KeyPress(ByRef KeyAscii As Short)
-        Dim retvalue
-        Dim cn As ADODB.Connection
-        cn = New ADODB.Connection
-        cn.Open(PmsConMfg)
-
-        ' Lowercase ASCII 97 to 122 minus 32 gives uppercase, for example "a" (97) becomes "A"
-        ' (65).
-        If KeyAscii >= 97 And KeyAscii <= 122 Then
-            KeyAscii = KeyAscii - 32
-        End If
-        ' Setting KeyAscii to 0 swallows the apostrophe, so it never reaches text that is later
-        ' used in SQL.
-        If KeyAscii = 39 Then KeyAscii = 0
-        If KeyAscii = 13 Then
-            Dim Cancel1 As Boolean
-            Cancel1 = VB.LTrim(VB.RTrim(Text6.Text)) = ""
-            If Cancel1 Or Sk_RqProdstartvalidate(Text6, cn) = False Then '25.10.2015
-            Else
-            End If
-        End If
-        cn.Close()
-    End Sub
-
     Private Sub Text3_Validate(ByRef Cancel As Boolean)
         Dim cn As ADODB.Connection
         cn = New ADODB.Connection
@@ -104,83 +50,10 @@ Partial Friend Class SK_FrmRqTable
         cn.Close()
     End Sub
 
-    Private Sub Text10_GotFocus()
-        Text10.SelectAll()
-        Text10.BackColor = System.Drawing.Color.Lime
-    End Sub
-
-    Private Sub Text10_KeyDown(ByRef KeyCode As Short, ByRef Shift As Short)
-
-    End Sub
-
-    Private Sub Text10_KeyPress(ByRef KeyAscii As Short)
-
-    End Sub
-
-    Private Sub Text6_LostFocus() Handles Text6.LostFocus
-        Text6.BackColor = System.Drawing.Color.White
-    End Sub
-
-    Private Sub Text7_GotFocus() Handles Text7.GotFocus
-        Text7.SelectAll()
-        Text7.BackColor = System.Drawing.Color.Lime
-    End Sub
-
-    Private Sub Text7_KeyDown(ByRef KeyCode As Short, ByRef Shift As Short)
-
-    End Sub
-
-    Private Sub Text7_KeyPress(ByRef KeyAscii As Short)
-
-    End Sub
-
-    Private Sub Text7_LostFocus() Handles Text7.LostFocus
-        Text7.BackColor = System.Drawing.Color.White
-    End Sub
-
-    Private Sub Text8_GotFocus() Handles Text8.GotFocus
-        Text8.SelectAll()
-        Text8.BackColor = System.Drawing.Color.Lime
-    End Sub
-
-    Private Sub Text8_KeyDown(ByRef KeyCode As Short, ByRef Shift As Short)
-
-    End Sub
-
-    Private Sub Text8_KeyPress(ByRef KeyAscii As Short)
-        If KeyAscii >= 97 And KeyAscii <= 122 Then
-            ' UCase on Chr gives the same result as subtracting 32 for a to z.
-            KeyAscii = Asc(VB.UCase(VB.Chr(KeyAscii)))
-        End If
-    End Sub
-
-    Private Sub Text8_LostFocus() Handles Text8.LostFocus
-        Text8.BackColor = System.Drawing.Color.White
-    End Sub
-
     Private Sub Text9_Change()
 
     End Sub
 
-    Private Sub Text9_GotFocus() Handles Text9.GotFocus
-        Text9.SelectAll()
-        Text9.BackColor = System.Drawing.Color.Lime
-    End Sub
-
-    Private Sub Text9_KeyDown(ByRef KeyCode As Short, ByRef Shift As Short)
-
-    End Sub
-
-    Private Sub Text9_KeyPress(ByRef KeyAscii As Short)
-
-    End Sub
-
-    Private Sub Text9_LostFocus() Handles Text9.LostFocus
-        ' This mask allows only two decimals, so 3.456 is stored back as "3.46" and the value in
-        ' Text9 is rounded.
-        Text9.Text = Format(Val(Text9.Text), "########0.00")
-        Text9.BackColor = System.Drawing.Color.White
-    End Sub
     Private Sub JK_ReLoadForm()
         Dim Frame1Width As Integer
         Dim Frame3Width As Integer
@@ -483,7 +356,7 @@ Partial Friend Class SK_FrmRqTable
         cn.Open(PmsConMfg)
         ' This is called on every key release, with the key code passed through. F2 is handled
         ' separately below.
-        Call JK_PrevMultiStrSno(e.KeyCode, Text1, Text14.Text, "Sno", "Prodno", "Rqtable", cn, MaskEdBox1.Text, "Sdate", 0, 0, 0)
+        Call JK_PrevMultiStrSno(e.KeyCode, Text1, Text14.Text, "Sno", "Prodno", "Rqtable", cn, MaskEdBox1.Text, "Sdate", Val(Text13.Text), 0, 0)
         If e.KeyCode = Keys.F2 Then   '  
             Dim MultiColTitle As String, MultiColWidth As String, MultiColMask As String
             Dim MultiColFieldname As String

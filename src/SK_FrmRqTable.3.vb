@@ -213,11 +213,11 @@ errfil:
 errfil:
     End Sub
 
-    Private Sub Text28_Validated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Text28.Validated
+    Private Sub Text28_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles Text28.Validating
         On Error GoTo errfil
         Dim Cancel As Boolean
         Cancel = SK_ModGlobal.SK_Strvalidate(Text28, Text29, "GodownNo", "GodownName", "Godown", G_Con, "")
-        If Cancel = False Then Cancel = True
+        If Cancel = False Then eventArgs.Cancel = True
 errfil:
     End Sub
 #End Region
@@ -302,9 +302,9 @@ errfil:
         Text4.BackColor = System.Drawing.ColorTranslator.FromOle(&HC0FFFF)
     End Sub
 
-    Private Sub Text4_Validated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Text4.Validated
+    Private Sub Text4_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles Text4.Validating
         Dim Cancel As Boolean = SK_ModGlobal.SK_Strvalidate(Text4, Text11, "Pno1", "Pname", "Product", G_Con, "")
-        If Cancel = False Then Cancel = True
+        If Cancel = False Then eventArgs.Cancel = True
     End Sub
 
 #End Region
@@ -410,12 +410,12 @@ errfil:
     Private Sub Text3_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Text3.TextChanged
     End Sub
 
-    Private Sub Text3_Validated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Text3.Validated
+    Private Sub Text3_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles Text3.Validating
         Dim SkCon As New ADODB.Connection
         Dim Cancel As Boolean
         SkCon.Open(PmsConMfg)
         Cancel = Sk_ModRqTable.SK_RqProdstartvalidate(Text6, SkCon)
-        If Cancel = False Then Cancel = True
+        If Cancel = False Then eventArgs.Cancel = True
         SkCon.Close()
     End Sub
 

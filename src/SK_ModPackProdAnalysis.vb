@@ -128,9 +128,9 @@ Module SK_ModPackProdAnalysis
 
             ' The purchase line must match the Islip's Psno, product and batch. The LEFT JOINs
             ' keep the line when the party or product row is missing.
-            sSqlStr = "Select Pd.qtybilled ,pd.Mfgdate ,pd.Expdate ,pd.Mfgby ,Party.Pname ,Product.MFG From ((([Purchasedetail] As Pd INNER JOIN." _
-                    & "[Purchase] As P On Pd.Sno=P.Sno) LEFT JOIN." _
-                    & "[PARTY] ON P.PCODE=Party.PCODE) LEFT JOIN." _
+            sSqlStr = "Select Pd.qtybilled ,pd.Mfgdate ,pd.Expdate ,pd.Mfgby ,Party.Pname ,Product.MFG From ((([Purchasedetail] As Pd INNER JOIN " _
+                    & "[Purchase] As P On Pd.Sno=P.Sno) LEFT JOIN " _
+                    & "[PARTY] ON P.PCODE=Party.PCODE) LEFT JOIN " _
                     & "[Product] on pd.pno1=product.pno1) " _
                     & " Where Pd.Sno = ? And Val(Pd.Pno1) = ? And Pd.Batchno = ?"
 

@@ -272,7 +272,7 @@ Module SK_ModStepmaster
         Dim strSql As String
         strSql = "Select COUNT(*) From BMRdetail Where Val(Stepno) = ?"
 
-        cmd = New OleDb.OleDbCommand(strSql, scon)
+        cmd = New OleDb.OleDbCommand(strSql, con44)
         ' OleDb binds "?" parameters by position, so the "@Stepno" name has no effect on matching.
         cmd.Parameters.AddWithValue("@Stepno", CStr(P_Sno))
         rs = cmd.ExecuteScalar()

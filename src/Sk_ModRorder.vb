@@ -239,8 +239,6 @@ Module Sk_ModRorder
                     frm.Text20.Text = dt.Rows(0).Item("Sname").ToString
                 End If
                 Call Sk_GetRorderTypedetail(frm)
-            Else
-                frm.Text12.Text = ""
             End If
             If Not IsDBNull(dt.Rows(0).Item("Refno")) Then
                 frm.Text10.Text = dt.Rows(0).Item("Refno").ToString
@@ -285,7 +283,6 @@ Module Sk_ModRorder
         Dim SSQL2 As String
         Dim Ptrno, pno, i As Integer
         Dim PNAME As String
-        Dim sSql1 As String
         Dim pcot As New OleDbCommand
         Dim sdad As New OleDbDataAdapter
         Dim scon As New OleDbConnection
@@ -366,7 +363,7 @@ Module Sk_ModRorder
         Dim SSQL1 As String
         Dim SSQL2 As String
         Dim Ptrno, i As Integer
-        Dim PNAME, sSql1 As String
+        Dim PNAME As String
         Dim pno As Integer
         Dim pcot As New OleDbCommand
         Dim sdad As New OleDbDataAdapter
@@ -625,7 +622,7 @@ Module Sk_ModRorder
         Dim scon As New OleDbConnection
         Dim dt As New DataTable
         Dim i As Integer
-        Dim Rorder As CheckBox
+        Dim Rorder As New CheckBox
         scon.ConnectionString = PmsConMfg
         scon.Open()
         pArno = ""
@@ -647,7 +644,7 @@ Module Sk_ModRorder
                 pArno = P_Arno
             End If
             ssql = "update  ISlip " & _
-                    "set Rorder = '" & Rorder.ToString & "' ,Rorderno = ?" & _
+                    "set Rorder = " & CInt(Rorder.Checked) & " ,Rorderno = ?" & _
                     "   Where Sno = ?"
             pcot = New OleDbCommand(ssql, scon)
             pcot.Parameters.AddWithValue("?", pArno)
@@ -661,7 +658,7 @@ Module Sk_ModRorder
     ''' Returns SQL text listing the slips offered for a new release order, with product names in
     ''' column P.
     ''' </summary>
-    Public Function SK_ISlipRSourceForRorder(ByVal frm As Object, ByRef P_Type) As Object
+    Public Function SK_ISlipRSourceForRorder(ByVal frm As Object, ByRef P_Type As Object) As Object
         Dim sSQL1 As String
         Dim sSQL2 As String
         Dim pno As Integer

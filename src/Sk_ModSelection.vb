@@ -84,7 +84,7 @@ Module Sk_ModSelection
     ''' the top, made current and painted yellow. If no row matches, the grid keeps its position and
     ''' no cell is highlighted. A blank TX returns to row 1.
     ''' </summary>
-    Public Function SK_Resetgridtext(ByVal Tgt As AxMSHierarchicalFlexGridLib.AxMSHFlexGrid, ByRef TX) As Object
+    Public Function SK_Resetgridtext(ByVal Tgt As AxMSHierarchicalFlexGridLib.AxMSHFlexGrid, ByRef TX As Object) As Object
         On Error Resume Next
         Dim i As Integer
         Dim J As Integer
@@ -569,7 +569,7 @@ EL:     MsgBox(Err.Description)
     ''' selected flag, and the caller's headings, widths and alignments apply from column 2 on.
     ''' P_FocusCol is an absolute grid column, not offset.
     ''' </summary>
-    Public Function Sk_MultiColMultiSelectionWindow(ByVal P_Nbox As Control, ByVal P_Sql, ByVal P_Con As ADODB.Connection, ByVal P_Sbox As Control, Optional ByVal P_Colheading As String = "", Optional ByVal P_ColWidth As String = "", Optional ByVal P_ColAlignment As String = "", Optional ByVal P_FocusCol As Integer = 0, Optional ByVal P_ReturnCol As Integer = 0, Optional ByVal P_MSQL As String = "", Optional ByVal IsOrd As Boolean = False)
+    Public Function Sk_MultiColMultiSelectionWindow(ByVal P_Nbox As Control, ByVal P_Sql As Object, ByVal P_Con As ADODB.Connection, ByVal P_Sbox As Control, Optional ByVal P_Colheading As String = "", Optional ByVal P_ColWidth As String = "", Optional ByVal P_ColAlignment As String = "", Optional ByVal P_FocusCol As Integer = 0, Optional ByVal P_ReturnCol As Integer = 0, Optional ByVal P_MSQL As String = "", Optional ByVal IsOrd As Boolean = False)
         On Error Resume Next
         SK_FrmMulticolMultiSelection = New SK_FrmMulticolMultiSelectionjk
         Dim Colalign As String()
@@ -927,6 +927,7 @@ EL:     MsgBox(Err.Description)
         Dim fnstr As String
         Dim arr As Object
         Dim n1 As Object
+        Sk_Frmcreteria = New Sk_FrmcreteriaJK
         With Sk_Frmcreteria
             .Text1.Text = P_CellText
             .ShowDialog()
@@ -970,6 +971,7 @@ EL:     MsgBox(Err.Description)
         Dim len1 As Integer
         Dim len2 As Integer
         Dim sepstr As String
+        Sk_Frmcreteria = New Sk_FrmcreteriaJK
         With Sk_Frmcreteria
             .ShowDialog()
             Str1 = .Text1.Text.Trim
@@ -1039,6 +1041,7 @@ EL:     MsgBox(Err.Description)
     ''' </summary>
     Public Function Sk_GetSelectionCreteria(ByRef P_Fd, ByRef P_CellText) As Object
         On Error Resume Next
+        Sk_Frmcreteria = New Sk_FrmcreteriaJK
         Sk_Frmcreteria.Text1.Text = P_CellText
         Sk_Frmcreteria.ShowDialog()
         Dim n1 As Object
@@ -1544,7 +1547,7 @@ EL:     MsgBox(Err.Description, vbInformation)
     ''' Multi-select pick list from a comma-separated string. Column 0 holds the tick picture,
     ''' column 1 the 0/1 flag, and column 2 the item. Items are split as in Sk_SelectionwindowTx.
     ''' </summary>
-    Public Function jk_SelectionwindowTx_multi(ByRef P_Nbox As Control, ByRef P_STx, ByRef P_Title, ByRef P_Sbox As Control) As Object
+    Public Function jk_SelectionwindowTx_multi(ByRef P_Nbox As Control, ByRef P_STx As Object, ByRef P_Title As Object, ByRef P_Sbox As Control) As Object
         On Error Resume Next
         SK_FrmMultiSelection = New SK_FrmMultiSelectionjk
         Dim i As Integer
@@ -1683,7 +1686,7 @@ EL:     MsgBox(Err.Description, vbInformation)
     ''' Key handler for a tick-list grid. P_Frm must expose Image1 (unticked picture), Image2
     ''' (ticked picture) and Text1. Space toggles the current row. F3 ticks or unticks every row.
     ''' </summary>
-    Public Function SK_MultiSelection(ByRef P_Frm, ByRef KeyCode, ByRef P_Tgt As AxMSHierarchicalFlexGridLib.AxMSHFlexGrid) As Object
+    Public Function SK_MultiSelection(ByRef P_Frm As Object, ByRef KeyCode As Object, ByRef P_Tgt As AxMSHierarchicalFlexGridLib.AxMSHFlexGrid) As Object
         On Error Resume Next
 
         Dim P_Row As Integer = P_Tgt.Row
@@ -1794,7 +1797,7 @@ EL:     MsgBox(Err.Description, vbInformation)
     ''' and rebuilds the tick columns with every row unticked, so earlier ticks are lost. Plain F2
     ''' does nothing here.
     ''' </summary>
-    Public Function Sk_ResetMultiColMultiSelectionWnd(ByRef Shift, ByRef KeyCode, ByRef P_Tgt As AxMSHierarchicalFlexGridLib.AxMSHFlexGrid, ByRef P_Sql, ByRef P_IMG As PictureBox) As Object
+    Public Function Sk_ResetMultiColMultiSelectionWnd(ByRef Shift As Object, ByRef KeyCode As Object, ByRef P_Tgt As AxMSHierarchicalFlexGridLib.AxMSHFlexGrid, ByRef P_Sql As Object, ByRef P_IMG As PictureBox) As Object
         On Error Resume Next
         Dim Lc As Integer
         Dim cnt As Integer
@@ -1888,7 +1891,7 @@ EL:     MsgBox(Err.Description, vbInformation)
     ''' <summary>
     ''' Same as Sk_MultiSelStr, but the text is taken from column P_Col.
     ''' </summary>
-    Public Function Sk_MultiColSelStr(ByRef P_Tgt As AxMSHierarchicalFlexGridLib.AxMSHFlexGrid, ByRef P_Col) As Object
+    Public Function Sk_MultiColSelStr(ByRef P_Tgt As AxMSHierarchicalFlexGridLib.AxMSHFlexGrid, ByRef P_Col As Object) As Object
         On Error Resume Next
         'Call all selected value in no of row
         Dim i As Integer
@@ -1914,7 +1917,7 @@ EL:     MsgBox(Err.Description, vbInformation)
     ''' no 120 marker. Otherwise it is the criteria followed by "::120" after a composition filter,
     ''' or by "::0" after any other filter.
     ''' </summary>
-    Public Function Sk_ResetSelectionWndUnv_MultiSel(ByRef Shift, ByRef KeyCode, ByRef P_Tgt As AxMSHierarchicalFlexGridLib.AxMSHFlexGrid) As Object
+    Public Function Sk_ResetSelectionWndUnv_MultiSel(ByRef Shift As Object, ByRef KeyCode As Object, ByRef P_Tgt As AxMSHierarchicalFlexGridLib.AxMSHFlexGrid) As Object
         On Error Resume Next
         Dim PSQL_Comp As String
         Dim CritCompStr As String

@@ -653,6 +653,7 @@ Module SK_ModWaterProdAnalysis
     ''' first so nothing from the previous record stays on screen.
     ''' </summary>
     Public Sub Sk_GetWaterProdARno(ByVal frm As Sk_FrmWaterProdAnalysis)
+        On Error Resume Next
         Dim i, cnt As Integer
         Dim cmd As New System.Data.OleDb.OleDbCommand
         Dim da As New System.Data.OleDb.OleDbDataAdapter

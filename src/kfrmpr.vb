@@ -268,7 +268,7 @@ Public Class kfrmpr
         If R_Edit IsNot Nothing Then R_Edit.Close()
         ''''''''''''''''''User Log Entry
         Dim K_UserLogMode As Integer = IIf((BankReconciliationEditMode = True Or K_RecordCount > 0), 2, 1)
-        WriteUserlog_Thread(IIf(K_UserLogMode = 1, "Bank Reconciliation Entry", "Bank Reconciliation Edit"), Text1.Text.Trim, "ACCOUNTS", "", "", "", "", "", vbNullString, K_UserLogMode, 0)
+        WriteUserlog_Thread(IIf(K_UserLogMode = 1, "Bank Reconciliation Entry", "Bank Reconciliation Edit"), Text1.Text.Trim, "ACCOUNTS", "", "", "", "", "", Nothing, K_UserLogMode, 0)
         ' The flag is cleared so the next new entry is logged as an entry.
         BankReconciliationEditMode = False
         R_Edit = Nothing
@@ -630,7 +630,7 @@ Public Class kfrmpr
         If K_CountRej > 0 Then
             K_Rej.Delete()
             ' The log is written with mode 3 only when a row was actually deleted.
-            WriteUserlog_Thread("Bank Reconciliation Delete", K_Valu, "ACCOUNTS", "", "", "", "", "", vbNullString, 3, 0)
+            WriteUserlog_Thread("Bank Reconciliation Delete", K_Valu, "ACCOUNTS", "", "", "", "", "", Nothing, 3, 0)
         End If
         If K_Rej IsNot Nothing Then K_Rej.Close()
         S_Select = Nothing

@@ -1,7 +1,6 @@
 Option Compare Text
 Imports System.Data.OleDb
 Imports Microsoft.VisualBasic
-Imports Microsoft.VisualBasic.DateInterval
 Imports ADODB
 Imports System.Runtime.InteropServices.Marshal
 Imports VB = Microsoft.VisualBasic

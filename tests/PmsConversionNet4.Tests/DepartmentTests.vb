@@ -1,0 +1,32 @@
+Imports PmsConversionNet4
+
+' The department master (manufacturing database, through OleDb): enter, save, read back, rename, delete.
+Public Class DepartmentTests
+
+    <Fact>
+    Public Sub DepartmentIsSavedReadBackRenamedAndDeleted()
+        Dim dir As String = NewDatabases()
+        Dim f As New kfrmdept
+        f.Show()
+        f.Text1.Text = "1" : f.Text2.Text = "Stores"
+        f.Command1.PerformClick()
+        Settle()
+        Assert.Equal("Stores", CStr(Rows(dir, "pmsM1.Accdb", "select sname from Department where sno = 1").Rows(0)(0)))
+
+        f.Text1.Text = "1" : f.Text2.Text = ""
+        K_Read_Department(f, 1)
+        Assert.Equal("Stores", f.Text2.Text)
+
+        f.Text2.Text = "Main Stores"
+        f.Command1.PerformClick()
+        Settle()
+        Assert.Equal("Main Stores", CStr(Rows(dir, "pmsM1.Accdb", "select sname from Department where sno = 1").Rows(0)(0)))
+
+        f.Text1.Text = "1"
+        f.Command3.PerformClick()
+        Settle()
+        Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select * from Department").Rows.Count)
+        f.Close()
+    End Sub
+
+End Class

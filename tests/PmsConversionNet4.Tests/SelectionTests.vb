@@ -1,0 +1,118 @@
+Imports AxMSHierarchicalFlexGridLib
+Imports PmsConversionNet4
+
+' The pick lists that nearly every screen opens with F2 or a double-click, through Sk_ModSelection's entry
+' points as the screens call them: type to narrow, Enter to take the row, Escape to leave the field as it was.
+Public Class SelectionTests
+
+    Private Function Screen(ParamArray boxes As Control()) As Form
+        Dim f As New Form
+        f.Controls.AddRange(boxes)
+        f.Show()
+        Return f
+    End Function
+
+    Private Function Grid(Of T As Form)() As AxMSHFlexGrid
+        Return OpenForm(Of T)().Controls.Find("MSHFlexGrid1", True).OfType(Of AxMSHFlexGrid)().First()
+    End Function
+
+    <Fact>
+    Public Sub SingleColumnListPutsTheTypedChoiceInTheFieldAndEscapeKeepsIt()
+        NewDatabases()
+        G_Con.Execute("insert into dosage (dosageno, dosagename) values (1, 'Tablet'), (2, 'Syrup'), (3, 'Drops')")
+        Dim box As New TextBox With {.Text = "Old"}, nextBox As New TextBox
+        Screen(box, nextBox)
+
+        Sk_FrmSelection = New Sk_FrmSelectionJK
+        WhenIdle(Sub() Type(Grid(Of Sk_FrmSelectionJK)(), "sy"), Sub() Press(Grid(Of Sk_FrmSelectionJK)(), Keys.Enter))
+        Sk_Selectionwindow(box, "Select dosagename From dosage", "DOSAGE", G_Con, nextBox)
+        Assert.Equal("Syrup", box.Text)
+
+        Sk_FrmSelection = New Sk_FrmSelectionJK
+        WhenIdle(Sub() Type(Grid(Of Sk_FrmSelectionJK)(), "dr"), Sub() Press(Grid(Of Sk_FrmSelectionJK)(), Keys.Escape))
+        Sk_Selectionwindow(box, "Select dosagename From dosage", "DOSAGE", G_Con, nextBox)
+        Assert.Equal("Syrup", box.Text)
+    End Sub
+
+    <Fact>
+    Public Sub MultiColumnListSearchesTheFocusColumnAndReturnsTheReturnColumn()
+        NewDatabases()
+        G_Con.Execute("insert into dosage (dosageno, dosagename) values (1, 'Tablet'), (2, 'Syrup'), (3, 'Drops')")
+        Dim box As New TextBox With {.Tag = ""}, nextBox As New TextBox
+        Screen(box, nextBox)
+
+        WhenIdle(Sub() Type(Grid(Of SK_FrmMulticolSelectionJK)(), "ta"), Sub() Press(Grid(Of SK_FrmMulticolSelectionJK)(), Keys.Enter))
+        Dim code As Long = Sk_MultiColSelectionWindow(box, "Select dosageno, dosagename From dosage", G_Con, nextBox, "NO,NAME", "600,2000", "1,1", 1, 0)
+        Assert.Equal(0, code)
+        Assert.Equal("1", box.Text)
+
+        WhenIdle(Sub() Press(Grid(Of SK_FrmMulticolSelectionJK)(), Keys.Escape))
+        code = Sk_MultiColSelectionWindow(box, "Select dosageno, dosagename From dosage", G_Con, nextBox, "NO,NAME", "600,2000", "1,1", 1, 0)
+        Assert.Equal(5, code)
+        Assert.Equal("1", box.Text)
+    End Sub
+
+    <Fact>
+    Public Sub CriteriaBoxNarrowsTheMultiColumnListAndTheFieldKeepsTheCriteria()
+        NewDatabases()
+        G_Con.Execute("insert into dosage (dosageno, dosagename) values (1, 'Tablet'), (2, 'Syrup'), (3, 'Syringe'), (4, 'Drops')")
+        Dim box As New TextBox With {.Tag = ""}, nextBox As New TextBox
+        Screen(box, nextBox)
+        Dim rows As Integer
+
+        WhenIdle(Sub() Press(Grid(Of SK_FrmMulticolSelectionJK)(), Keys.F2),
+                 Sub()
+                     Dim criteria As Sk_FrmcreteriaJK = OpenForm(Of Sk_FrmcreteriaJK)()
+                     criteria.Text1.Text = "SYR"
+                     Press(criteria.Text1, Keys.Enter)
+                 End Sub,
+                 Sub()
+                     rows = Grid(Of SK_FrmMulticolSelectionJK)().Rows
+                     Press(Grid(Of SK_FrmMulticolSelectionJK)(), Keys.Enter)
+                 End Sub)
+        Sk_MultiColSelectionWindow(box, "Select dosageno, dosagename From dosage", G_Con, nextBox, "NO,NAME", "600,2000", "1,1", 1, 0)
+        Assert.Equal(3, rows)
+        Assert.Contains(box.Text, {"2", "3"})
+        Assert.Contains("SYR", CStr(box.Tag).ToUpper())
+    End Sub
+
+    <Fact>
+    Public Sub TickListReturnsTheTickedItemsAndEscapeKeepsTheField()
+        Dim box As New TextBox With {.Text = "Old"}, nextBox As New TextBox
+        Screen(box, nextBox)
+
+        WhenIdle(Sub()
+                     Dim g As AxMSHFlexGrid = Grid(Of SK_FrmMultiSelectionjk)()
+                     g.Row = 1 : Press(g, Keys.Space)
+                     g.Row = 3 : Press(g, Keys.Space)
+                     Press(g, Keys.Enter)
+                 End Sub)
+        jk_SelectionwindowTx_multi(box, "KG,NOS,LTR,", "UNITS", nextBox)
+        Assert.Equal(2, box.Text.Split(","c).Length)
+
+        WhenIdle(Sub() Press(Grid(Of SK_FrmMultiSelectionjk)(), Keys.Escape))
+        Dim before As String = box.Text
+        jk_SelectionwindowTx_multi(box, "KG,NOS,LTR,", "UNITS", nextBox)
+        Assert.Equal(before, box.Text)
+    End Sub
+
+    <Fact>
+    Public Sub NarrationMasterFromTheMenuEditsAPhrase()
+        Dim dir As String = NewDatabases()
+        G_Con.Execute("insert into NMaster (Sno, FName, LName, Ndetail) values (1, '', '', 'RECIEVED'), (2, '', '', 'PAID')")
+        Dim f As New Sk_FrmNmasterJK
+        f.Show()
+        Settle()
+        Dim g As AxMSHFlexGrid = f.MSHFlexGrid1
+        Dim r As Integer = Enumerable.Range(1, g.Rows - 1).First(Function(i) g.get_TextMatrix(i, 0) = "RECIEVED")
+        g.Row = r
+        Press(g, Keys.F2)
+        Assert.True(f.Text2.Visible)
+        f.Text2.Text = "RECEIVED"
+        Press(f.Text2, Keys.Enter)
+
+        Assert.Equal({"PAID", "RECEIVED"}, Rows(dir, "PMS10.accdb", "select Ndetail from NMaster order by Ndetail").Rows.Cast(Of DataRow).Select(Function(x) CStr(x(0))).ToArray())
+        f.Close()
+    End Sub
+
+End Class

@@ -1,0 +1,53 @@
+Imports PmsConversionNet4
+
+' The shared modules the screens rest on: the user log written on its own thread into the user-log
+' database, the main file worked out from the manufacturing connection, and list item data.
+Public Class SharedModuleTests
+
+    <Fact>
+    Public Sub UserLogIsWrittenOnItsThreadWithTheNextLogNumber()
+        Dim dir As String = NewDatabases()
+        LoginOperator = "tester"
+        Dim log As DataTable = Nothing
+        For Each recno As String In {"3", "4"}
+            WriteUserlog_Thread("Dosage", recno, "", "", "", "", "", "", Nothing, 1, 0)
+            For i As Integer = 1 To 100
+                log = Rows(dir, "pmsur10.accdb", "select UserLogNumber, UserName, Rtype, Recno, EntryMode from Userlog order by UserLogNumber")
+                If log.Rows.Count = CInt(recno) - 2 Then Exit For
+                Threading.Thread.Sleep(50)
+            Next
+        Next
+        Assert.Equal(2, log.Rows.Count)
+        Assert.Equal({1, 2}, log.Rows.Cast(Of DataRow).Select(Function(r) CInt(r("UserLogNumber"))).ToArray())
+        Assert.Equal("tester", CStr(log.Rows(0)("UserName")))
+        Assert.Equal("4", CStr(log.Rows(1)("Recno")))
+        Assert.Equal("2", CStr(Rows(dir, "pmsur10.accdb", "select Sno from invmaxno where IType = 'USERLOG'").Rows(0)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub MainFileIsNamedFromTheManufacturingConnection()
+        NewDatabases()
+        scon.ConnectionString = PmsConMfg
+        Dim names As Dictionary(Of String, String) = makeMainFile(scon)
+        Assert.Equal("pms1.accdb", names("File"))
+        Assert.Equal("DB_PASSWORD", names("PWD"))
+    End Sub
+
+    <Fact>
+    Public Sub AccountListKeepsEachItemsNumberAndRefusesADuplicate()
+        Dim list As New ListBox, name As New TextBox, no As New TextBox
+        name.Text = "Cash" : no.Text = "12" : JK_AddAccountItems(list, name, no)
+        name.Text = "Bank" : no.Text = "56" : JK_AddAccountItems(list, name, no)
+        Messages.Clear()
+        name.Text = "CASH" : no.Text = "99" : JK_AddAccountItems(list, name, no)
+        Settle()
+        Assert.Equal(2, list.Items.Count)
+
+        list.SelectedIndex = 1
+        JK_RemoveListItem(list, name, no)
+        Assert.Equal("Bank", name.Text)
+        Assert.Equal("56", no.Text)
+        Assert.Equal(1, list.Items.Count)
+    End Sub
+
+End Class

@@ -1,0 +1,46 @@
+Imports Mono.Data.Sqlite
+
+' A fresh database set for each test: the three files made from src/Database/*.sql in a new temp folder,
+' and the program's globals pointed at them as MDIParent1.Dbopen does.
+Public Module TestDb
+
+    Public Function NewDatabases() As String
+        Messages.Clear()
+        Dim dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "pms" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(dir)
+        Make(dir, "PMS10.sql", "PMS10.accdb")
+        Make(dir, "pmsM1.sql", "pmsM1.Accdb")
+        Make(dir, "pmsur10.sql", "pmsur10.accdb")
+        PmsConversionNet4.common.WArea = dir
+        PmsConversionNet4.common.File = dir & "\PMS10"
+        PmsConversionNet4.common.ADOStrcnn4 = ""
+        PmsConversionNet4.JK_RModFunctions.ADOStrcnn = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & dir & "\PMS10.accdb;Persist Security Info=False;Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
+        PmsConversionNet4.common.PmsConMfg = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & dir & "\pmsM1.Accdb;Persist Security Info=False;Jet OLEDB:Database Password=DB_PASSWORD"
+        PmsConversionNet4.common.G_Con = New ADODB.Connection
+        PmsConversionNet4.common.G_Con.Open(PmsConversionNet4.JK_RModFunctions.ADOStrcnn)
+        Return dir
+    End Function
+
+    Private Sub Make(dir As String, script As String, file As String)
+        Dim sql As String = IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Database", script))
+        Using cn As New SqliteConnection("Data Source=" & IO.Path.Combine(dir, file))
+            cn.Open()
+            Using cmd As New SqliteCommand(sql, cn)
+                cmd.ExecuteNonQuery()
+            End Using
+        End Using
+    End Sub
+
+    ' The rows a statement returns on a database file of the set, read past the program's code.
+    Public Function Rows(dir As String, file As String, sql As String) As DataTable
+        Using cn As New SqliteConnection("Data Source=" & IO.Path.Combine(dir, file))
+            cn.Open()
+            Dim dt As New DataTable
+            Using da As New SqliteDataAdapter(sql, cn)
+                da.Fill(dt)
+            End Using
+            Return dt
+        End Using
+    End Function
+
+End Module

@@ -1,0 +1,75 @@
+Imports System.Reflection
+
+' Drives the forms as a user would: keys go through a control's own key handling, and a window opened
+' modally is worked on once it shows. Message boxes that come up are answered and their text kept.
+Public Module Ui
+
+    Public Messages As New List(Of String)
+    ' The button a message box is answered with, where it has one; else it is closed.
+    Public Answer As String = "Yes"
+    Private Steps As New Queue(Of Action)
+
+    Public Sub Press(target As Control, key As Keys)
+        Dim e As New KeyEventArgs(key)
+        Invoke(target, "OnKeyDown", e)
+        If Not e.SuppressKeyPress Then
+            Select Case key
+                Case Keys.Enter : Invoke(target, "OnKeyPress", New KeyPressEventArgs(ChrW(13)))
+                Case Keys.Escape : Invoke(target, "OnKeyPress", New KeyPressEventArgs(ChrW(27)))
+            End Select
+        End If
+        Invoke(target, "OnKeyUp", New KeyEventArgs(key))
+    End Sub
+
+    Public Sub Type(target As Control, text As String)
+        For Each c As Char In text
+            Invoke(target, "OnKeyPress", New KeyPressEventArgs(c))
+            If TypeOf target Is TextBoxBase AndAlso Not target.GetType().Name.StartsWith("Ax") Then
+                CType(target, TextBoxBase).AppendText(c)
+            End If
+        Next
+    End Sub
+
+    Private Sub Invoke(target As Control, name As String, e As EventArgs)
+        target.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, {e.GetType()}, Nothing).Invoke(target, {e})
+    End Sub
+
+    ' Runs each step, in turn, on the first idle moment after the one before: a step may open a modal window,
+    ' and the next runs inside that window's loop.
+    Public Sub WhenIdle(ParamArray actions As Action())
+        For Each a In actions
+            Steps.Enqueue(a)
+        Next
+    End Sub
+
+    Public Function OpenForm(Of T As Form)() As T
+        Return Application.OpenForms.OfType(Of T)().LastOrDefault(Function(f) f.Visible)
+    End Function
+
+    Sub New()
+        AddHandler Application.Idle, AddressOf OnIdle
+    End Sub
+
+    Private Sub OnIdle(sender As Object, e As EventArgs)
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then
+                Messages.Add(String.Join(" ", f.Controls.Cast(Of Control)().Select(Function(c) c.Text)) & " " & f.Text)
+                Dim b As Button = f.Controls.OfType(Of Button)().FirstOrDefault(Function(x) x.Text.Replace("&", "") = Answer)
+                If b IsNot Nothing Then b.PerformClick() Else f.Close()
+                Return
+            End If
+        Next
+        If Steps.Count > 0 Then Steps.Dequeue().Invoke()
+    End Sub
+
+    ' Lets the message loop run until the queued steps are done.
+    Public Sub Settle()
+        Dim n As Integer = 0
+        Do
+            Application.DoEvents()
+            OnIdle(Nothing, EventArgs.Empty)
+            n += 1
+        Loop While Steps.Count > 0 AndAlso n < 500
+    End Sub
+
+End Module
