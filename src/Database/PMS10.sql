@@ -1020,3 +1020,7 @@ CREATE TABLE MoneyReceipt (
   Remarks TEXT COLLATE NOCASE,
   PRIMARY KEY (Sno)
 );
+-- Purchase header dates and invoice, listed by the intimation slip (Sk_ModISlip).
+ALTER TABLE Purchase ADD COLUMN Sdate DATETIME;
+ALTER TABLE Purchase ADD COLUMN Invno TEXT COLLATE NOCASE;
+ALTER TABLE Purchase ADD COLUMN Invdate DATETIME;

@@ -784,3 +784,9 @@ CREATE TABLE RawProdAnalysisdetail (
 );
 -- D.M. water analysis lines (kfrmwateranalysis, kmdlwateranalysis): the value of each analysis.
 ALTER TABLE DmWaterAnalysisdetail ADD COLUMN protocolvalue TEXT COLLATE NOCASE;
+-- Intimation slip (Sk_ModISlip): sample stage, production run, and the result analysis frame.
+ALTER TABLE ISlip ADD COLUMN Stage NUMERIC;
+ALTER TABLE ISlip ADD COLUMN Prodno NUMERIC;
+ALTER TABLE ISlip ADD COLUMN Ardate DATETIME;
+ALTER TABLE ISlip ADD COLUMN Analyzedby TEXT COLLATE NOCASE;
+ALTER TABLE ISlip ADD COLUMN Result TEXT COLLATE NOCASE;

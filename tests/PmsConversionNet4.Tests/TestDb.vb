@@ -4,10 +4,14 @@ Imports Mono.Data.Sqlite
 ' and the program's globals pointed at them as MDIParent1.Dbopen does.
 Public Module TestDb
 
-    Public Function NewDatabases() As String
+    ' In a new temp folder, or anew in the folder given (the program's own, for its main window).
+    Public Function NewDatabases(Optional dir As String = Nothing) As String
         Messages.Clear()
-        Dim dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "pms" & Guid.NewGuid().ToString("N"))
+        If dir Is Nothing Then dir = IO.Path.Combine(IO.Path.GetTempPath(), "pms" & Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(dir)
+        For Each f As String In {"PMS10.accdb", "pmsM1.Accdb", "pmsur10.accdb"}
+            IO.File.Delete(IO.Path.Combine(dir, f))
+        Next
         Make(dir, "PMS10.sql", "PMS10.accdb")
         Make(dir, "pmsM1.sql", "pmsM1.Accdb")
         Make(dir, "pmsur10.sql", "pmsur10.accdb")
