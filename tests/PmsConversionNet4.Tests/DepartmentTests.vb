@@ -6,8 +6,8 @@ Public Class DepartmentTests
     <Fact>
     Public Sub DepartmentIsSavedReadBackRenamedAndDeleted()
         Dim dir As String = NewDatabases()
-        Dim f As New kfrmdept
-        f.Show()
+        Call New Main().pmsShowpmsFrmkfrmdept(G_Con)
+        Dim f As kfrmdept = OpenForm(Of kfrmdept)()
         f.Text1.Text = "1" : f.Text2.Text = "Stores"
         f.Command1.PerformClick()
         Settle()
