@@ -50,7 +50,7 @@ Namespace AccessSqlite
             Dim s = Mask(accessSql, strings, names)
             If Regex.IsMatch(s, "\bjoin\b|\bgroup\s+by\b|\bunion\b|\bdistinct\b|\bhaving\b", Opts) Then Return Nothing
             Dim nm = "(?:" & Nam & "\d+" & Nam & "|\w+)"
-            Dim m = Regex.Match(s, "^\s*select\s+(?<cols>.*?)\s+from\s+(?<tbl>(?:" & nm & "\.)?" & nm & ")" &
+            Dim m = Regex.Match(s, "^\s*select(?:\s+|(?=\*))(?<cols>.*?)\s+from\s+(?<tbl>(?:" & nm & "\.)?" & nm & ")" &
                                    "(?:\s+(?:as\s+)?(?!where\b|order\b)(?<alias>\w+))?\s*(?:(?:where|order\s+by)\b.*)?;?\s*$", Opts Or RegexOptions.Singleline)
             If Not m.Success OrElse Regex.IsMatch(m.Groups("cols").Value, "\b(count|sum|max|min|avg|first|last)\s*\(", Opts) Then Return Nothing
             table = Unmask(m.Groups("tbl").Value, strings, names)
