@@ -70,4 +70,58 @@ Public Class AccountScreenTests
         f.Dispose()
     End Sub
 
+    <Fact>
+    Public Sub ChequeIssuedToAPartyIsSavedReadBackAndDeleted()
+        Dim dir As String = NewDatabases()
+        G_Con.Execute("insert into party (pcode, pname, accounttype) values (5, 'RAM TRADERS', 1), (9, 'STATE BANK', 17)")
+        Call New Main().pmsShowFrmchequeIssuedetail(G_Con)
+        Dim f As as_FrmChequeIssueDetail_091011 = OpenForm(Of as_FrmChequeIssueDetail_091011)()
+        Assert.Equal("1", f.txtNo.Text)
+        f.txtDate.Text = "02/04/2024"
+        Type(f.txtPartyName, "RAM TRADERS") : Press(f.txtPartyName, Keys.Enter)
+        Type(f.txtBankName, "STATE BANK") : Press(f.txtBankName, Keys.Enter)
+        Type(f.txtChNo, "123456")
+        f.txtChDate.Text = "05/04/2024"
+        Type(f.txtAmount, "2500")
+        f.cmdAccept.PerformClick()
+        Settle()
+        Dim r As DataRow = Rows(dir, "PMS10.accdb", "select * from chequeissue where sno = 1").Rows(0)
+        Assert.Equal({5.0, 9.0, 2500.0}, {CDbl(r("pcode")), CDbl(r("bcode")), CDbl(r("amount"))})
+        Assert.Equal("123456", CStr(r("chno")))
+        Assert.Equal(New Date(2024, 4, 5), CDate(r("chdate")))
+
+        f.txtNo.Text = "1"
+        Assert.Equal({"RAM TRADERS", "STATE BANK", "05/04/2024", "2500.00"}, {f.txtPartyName.Text, f.txtBankName.Text, f.txtChDate.Text, f.txtAmount.Text})
+        f.cmdDelete.PerformClick()
+        Settle()
+        Assert.Equal(0, Rows(dir, "PMS10.accdb", "select * from chequeissue").Rows.Count)
+        f.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub ChequeBookReceivedFromTheBankIsSavedReadBackAndDeleted()
+        Dim dir As String = NewDatabases()
+        G_Con.Execute("insert into party (pcode, pname, accounttype) values (9, 'STATE BANK', 17)")
+        Call New Main().pmsShowFrmChequeRevieveFromBank(G_Con)
+        Dim f As AS_frmChequeRevieveFromBank_091011 = OpenForm(Of AS_frmChequeRevieveFromBank_091011)()
+        Assert.Equal("1", f.txtNo.Text)
+        f.txtDate.Text = "01/04/2024"
+        Type(f.txtBankName, "STATE BANK") : Press(f.txtBankName, Keys.Enter)
+        Type(f.txtFromNo, "1001")
+        Type(f.txtToNo, "1025")
+        Assert.Equal("25", f.lblPage.Text)
+        f.cmdAccept.PerformClick()
+        Settle()
+        Dim r As DataRow = Rows(dir, "PMS10.accdb", "select * from bankcheque where sno = 1").Rows(0)
+        Assert.Equal({9.0, 1001.0, 1025.0}, {CDbl(r("pcode")), CDbl(r("fromno")), CDbl(r("tono"))})
+        Assert.Equal(New Date(2024, 4, 1), CDate(r("sdate")))
+
+        f.txtNo.Text = "1"
+        Assert.Equal({"01/04/2024", "STATE BANK", "1001", "1025", "&Modify"}, {f.txtDate.Text, f.txtBankName.Text, f.txtFromNo.Text, f.txtToNo.Text, f.cmdAccept.Text})
+        f.cmdDelete.PerformClick()
+        Settle()
+        Assert.Equal(0, Rows(dir, "PMS10.accdb", "select * from bankcheque").Rows.Count)
+        f.Dispose()
+    End Sub
+
 End Class
