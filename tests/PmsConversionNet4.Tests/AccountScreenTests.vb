@@ -124,4 +124,34 @@ Public Class AccountScreenTests
         f.Dispose()
     End Sub
 
+    <Fact>
+    Public Sub BankCopyListsASaleInvoiceAndIsSavedReadBackAndDeleted()
+        Dim dir As String = NewDatabases()
+        G_Con.Execute("insert into party (pcode, pname, accounttype, city) values (5, 'RAM TRADERS', 1, 'PATNA'), (9, 'STATE BANK', 17, '')")
+        G_Con.Execute("insert into sale (invno, invdate, pcode, lrno, gross, cases) values ('S1', #04/02/2024#, 5, 'LR7', 1200, 3)")
+        G_Con.Execute("insert into saledetail (invno) values ('S1'), ('S1')")
+        Call New Main().pmsShowpmsFrmBankcopyMaster(G_Con)
+        Dim f As as_frmbankcopy = OpenForm(Of as_frmbankcopy)()
+        Assert.Equal("1", f.txtNo.Text)
+        f.txtBankName.Focus() : Type(f.txtBankName, "STATE BANK")
+        f.txtPartyName.Focus() : Type(f.txtPartyName, "RAM TRADERS")
+        f.txtInvNo.Focus()
+        Assert.Equal({"9", "5", "PATNA"}, {f.txtBankTag.Text, f.txtPartyTag.Text, f.txtAdd3.Text})
+        Type(f.txtInvNo, "S1")
+        Assert.Equal({"02/04/2024", "RAM TRADERS", "1200.00", "2"}, {f.txtInvDate.Text, f.txtInvPartyName.Text, f.txtGross.Text, f.txtItems.Text})
+        f.Command1.PerformClick()
+        f.cmdAccept.PerformClick()
+        Settle()
+        Dim r As DataRow = Rows(dir, "PMS10.accdb", "select * from bankcopy where sno = 1").Rows(0)
+        Assert.Equal({9.0, 5.0}, {CDbl(r("bcode")), CDbl(r("pcode"))})
+        Assert.Equal("S1 LR7 1200", String.Join(" ", Rows(dir, "PMS10.accdb", "select invno, lrno, gross from bankcopydetail where sno = 1").Rows(0).ItemArray))
+
+        f.txtNo.Text = "1"
+        Assert.Equal({"STATE BANK", "RAM TRADERS", "1", "1200.00", "&Modify"}, {f.txtBankName.Text, f.txtPartyName.Text, f.lbltotalbills.Text, f.txtTotalGross.Text, f.cmdAccept.Text})
+        f.cmdDelete.PerformClick()
+        Settle()
+        Assert.Equal(0, Rows(dir, "PMS10.accdb", "select * from bankcopy").Rows.Count + Rows(dir, "PMS10.accdb", "select * from bankcopydetail").Rows.Count)
+        f.Dispose()
+    End Sub
+
 End Class
