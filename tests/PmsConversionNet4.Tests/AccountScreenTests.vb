@@ -154,4 +154,34 @@ Public Class AccountScreenTests
         f.Dispose()
     End Sub
 
+    <Fact>
+    Public Sub BankReconciliationIsSavedListedTakenBackAndDeletedFromTheList()
+        Dim dir As String = NewDatabases()
+        G_Con.Execute("insert into party (pcode, pname, accounttype) values (9, 'STATE BANK', 17)")
+        Call New Main().pmsShowpmsFrmBankReconcilationMaster(G_Con)
+        Dim f As kfrmpr = OpenForm(Of kfrmpr)()
+        Assert.Equal("1", f.Text1.Text)
+        Type(f.Combo1, "STATE BANK") : Press(f.Combo1, Keys.Enter)
+        f.txtDate.Text = "03/04/2024"
+        Type(f.Text2, "5000")
+        f.Command1.PerformClick()
+        Settle()
+        Dim r As DataRow = Rows(dir, "PMS10.accdb", "select * from bankrec where sno = 1").Rows(0)
+        Assert.Equal({9.0, 5000.0}, {CDbl(r("pcode")), CDbl(r("amount"))})
+        Assert.Equal(New Date(2024, 4, 3), CDate(r("bankmdate")))
+        Assert.Equal({"2", "STATE BANK", "5000.00"}, {f.Text1.Text, CStr(f.DataGridView1.Item(1, 0).Value), CStr(f.DataGridView1.Item(3, 0).Value)})
+
+        f.DataGridView1.CurrentCell = f.DataGridView1.Item(0, 0)
+        Press(f.DataGridView1, Keys.Enter)
+        Assert.Equal({"1", "STATE BANK", "03/04/2024", "5000.00"}, {f.Text1.Text, f.Combo1.Text, f.txtDate.Text, f.Text2.Text})
+        f.Command1.PerformClick()
+        Settle()
+        Assert.Equal(1, Rows(dir, "PMS10.accdb", "select * from bankrec where sno = 1").Rows.Count)
+        f.DataGridView1.CurrentCell = f.DataGridView1.Item(0, 0)
+        Press(f.DataGridView1, Keys.Delete)
+        Settle()
+        Assert.Equal(0, Rows(dir, "PMS10.accdb", "select * from bankrec").Rows.Count)
+        f.Dispose()
+    End Sub
+
 End Class
