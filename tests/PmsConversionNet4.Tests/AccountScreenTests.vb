@@ -184,4 +184,34 @@ Public Class AccountScreenTests
         f.Dispose()
     End Sub
 
+    <Fact>
+    Public Sub PartyInterestRateIsSavedListedOnReopeningAndDeletedFromTheList()
+        Dim dir As String = NewDatabases()
+        G_Con.Execute("insert into party (pcode, pname, accounttype) values (9, 'STATE BANK', 17)")
+        Call New Main().pmsShowpmsFrmBankInterestrateMaster(G_Con)
+        Dim f As SKP_FrmPartyIntrate = OpenForm(Of SKP_FrmPartyIntrate)()
+        Assert.Equal("1", f.Text1.Text)
+        Type(f.Combo1, "STATE BANK") : Press(f.Combo1, Keys.Enter)
+        f.MaskEdBox1.Text = "01/04/2024" : f.MaskEdBox2.Text = "31/03/2025"
+        Type(f.Text2, "12.5")
+        f.Command1.PerformClick()
+        Settle()
+        Dim r As DataRow = Rows(dir, "PMS10.accdb", "select * from interestrate where sno = 1").Rows(0)
+        Assert.Equal({9.0, 12.5}, {CDbl(r("pcode")), CDbl(r("rate"))})
+        Assert.Equal({New Date(2024, 4, 1), New Date(2025, 3, 31)}, {CDate(r("fdate")), CDate(r("tdate"))})
+        Assert.Equal("2", f.Text1.Text)
+        f.Dispose()
+
+        Call New Main().pmsShowpmsFrmBankInterestrateMaster(G_Con)
+        f = OpenForm(Of SKP_FrmPartyIntrate)()
+        Dim g As DataGridView = f.DataGridView1
+        Assert.Equal({"1", "STATE BANK", "01/04/2024 ", "31/03/2025 ", "12.50"}, Enumerable.Range(0, 5).Select(Function(c) CStr(g.Item(c, 0).Value)).ToArray())
+        g.CurrentCell = g.Item(0, 0)
+        Press(g, Keys.Delete)
+        Settle()
+        Assert.Equal(0, Rows(dir, "PMS10.accdb", "select * from interestrate").Rows.Count)
+        Assert.Equal(0, g.RowCount)
+        f.Dispose()
+    End Sub
+
 End Class
