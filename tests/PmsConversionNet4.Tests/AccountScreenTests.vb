@@ -214,4 +214,30 @@ Public Class AccountScreenTests
         f.Dispose()
     End Sub
 
+    <Fact>
+    Public Sub MultiLedgerGroupsChildPartiesUnderAParentAndIsReadBackAndDeleted()
+        Dim dir As String = NewDatabases()
+        G_Con.Execute("insert into party (pcode, pname, accounttype) values (5, 'RAM TRADERS', 1), (6, 'SHYAM STORES', 1), (7, 'MOHAN AGENCY', 1)")
+        Call New Main().pmsShowpmsFrmMuliLedgerMaster(G_Con)
+        Dim f As Sk_FrmMledger = OpenForm(Of Sk_FrmMledger)()
+        Assert.Equal("1", f.Text1.Text)
+        Type(f.Text2, "RAM TRADERS") : Press(f.Text2, Keys.Enter)
+        For Each child In {"SHYAM STORES", "MOHAN AGENCY"}
+            Type(f.Text3, child) : Press(f.Text3, Keys.Enter)
+            f.Command1.PerformClick()
+        Next
+        f.Command2.PerformClick()
+        Settle()
+        Assert.Equal(5.0, CDbl(Rows(dir, "PMS10.accdb", "select pcode from Mledger where sno = 1").Rows(0)(0)))
+        Assert.Equal({6.0, 7.0}, Rows(dir, "PMS10.accdb", "select pcode from Mledgerdetail where sno = 1 order by pcode").Rows.Cast(Of DataRow).Select(Function(x) CDbl(x(0))).ToArray())
+        Assert.Equal("2", f.Text1.Text)
+
+        f.Text1.Text = "1"
+        Assert.Equal({"RAM TRADERS", "&Modify", "SHYAM STORES", "MOHAN AGENCY"}, {f.Text2.Text, f.Command2.Text, CStr(f.DataGridView1.Item(0, 0).Value), CStr(f.DataGridView1.Item(0, 1).Value)})
+        f.Command3.PerformClick()
+        Settle()
+        Assert.Equal(0, Rows(dir, "PMS10.accdb", "select * from Mledger").Rows.Count + Rows(dir, "PMS10.accdb", "select * from Mledgerdetail").Rows.Count)
+        f.Dispose()
+    End Sub
+
 End Class
