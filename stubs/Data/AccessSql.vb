@@ -38,9 +38,35 @@ Namespace AccessSqlite
             s = TextPlus(s)
             s = TopToLimit(s)
             s = ValComparisons(s, strings)
+            InsertedDates(conn, s, strings, names)
 
             Return Unmask(s, strings, names)
         End Function
+
+        ' INSERT INTO t (cols) VALUES ('text', ..): text going into a date column is read as a date (day first, as the
+        ' screens write it) and stored in the one date form, as Jet turns text into a Date/Time value.
+        Private Sub InsertedDates(conn As SqliteConnection, s As String, strings As List(Of String), names As List(Of String))
+            Dim m = Regex.Match(s, "^\s*insert\s+into\s+(\w+|" & Nam & "\d+" & Nam & ")\s*\(([^()]*)\)\s*values\s*\(([^()]*)\)\s*;?\s*$", Opts)
+            If Not m.Success Then Return
+            Dim cols = Unmask(m.Groups(2).Value, strings, names).Split(","c).Select(Function(c) c.Trim().Trim("["c, "]"c)).ToList()
+            Dim vals = m.Groups(3).Value.Split(","c).Select(Function(v) v.Trim()).ToList()
+            If cols.Count <> vals.Count Then Return
+            Dim dateCols As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
+            Using cmd As New SqliteCommand("PRAGMA table_info(" & Unmask(m.Groups(1).Value, strings, names) & ")", conn)
+                Using r = cmd.ExecuteReader()
+                    While r.Read()
+                        If CStr(r("type")).ToUpperInvariant().Contains("DATE") Then dateCols.Add(CStr(r("name")))
+                    End While
+                End Using
+            End Using
+            Dim d As Date
+            For i = 0 To cols.Count - 1
+                Dim lm = Regex.Match(vals(i), "^" & Lit & "(\d+)" & Lit & "$")
+                If lm.Success AndAlso dateCols.Contains(cols(i)) AndAlso ParseDate(strings(CInt(lm.Groups(1).Value)), d, True) Then
+                    strings(CInt(lm.Groups(1).Value)) = d.ToString(AccessStore.DateStorageFormat, CultureInfo.InvariantCulture)
+                End If
+            Next
+        End Sub
 
         ' A SELECT of one table (no join, grouping, distinct or union) with ", <table or alias>.rowid AS [__rowid]" added to
         ' its columns, and the table as written; Nothing when the statement is not such a SELECT.

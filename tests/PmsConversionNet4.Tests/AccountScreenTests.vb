@@ -240,4 +240,35 @@ Public Class AccountScreenTests
         f.Dispose()
     End Sub
 
+    <Fact>
+    Public Sub TargetPlanSavesMonthAndProductShares()
+        Dim dir As String = NewDatabases()
+        G_Con.Execute("update Company set yearfrom = #04/01/2024#, yearto = #03/31/2025#")
+        G_Con.Execute("insert into product (pno1, pname) values (5, 'ASPIRIN'), (6, 'BALM')")
+        Call New Main().pmsShowFrmTargetPlan(G_Con)
+        Dim f As Target_Plan = OpenForm(Of Target_Plan)()
+        Assert.Equal({12, 2}, {f.DataGridView1.RowCount, f.DataGridView2.RowCount})
+        Assert.Equal("APR 24", CStr(f.DataGridView1.Item(0, 0).Value))
+        f.DataGridView1.Item(1, 0).Value = "10"
+        Dim balm As Integer = If(CStr(f.DataGridView2.Item(0, 0).Value) = "BALM", 0, 1)
+        f.DataGridView2.Item(1, balm).Value = "25"
+        f.Acceptbtn.PerformClick()
+        Settle()
+        Dim m As DataTable = Rows(dir, "PMS10.accdb", "select * from MonthtargetPer")
+        Assert.Equal(1, m.Rows.Count)
+        Assert.Equal(New Date(2024, 4, 1), CDate(m.Rows(0)("Targetmonth")))
+        Assert.Equal(10.0, CDbl(m.Rows(0)("Percent")))
+        Assert.Equal("6 25", String.Join(" ", Rows(dir, "PMS10.accdb", "select * from ProductTargetPer").Rows.Cast(Of DataRow).Select(Function(x) CDbl(x(0)) & " " & CDbl(x(1)))))
+        f.Dispose()
+
+        Call New Main().pmsShowFrmTargetPlan(G_Con)
+        f = OpenForm(Of Target_Plan)()
+        Assert.Equal({"10.00", "25.00", "10.00", "25.00"}, {CStr(f.DataGridView1.Item(1, 0).Value), CStr(f.DataGridView2.Item(1, balm).Value), f.Label2.Text, f.Label4.Text})
+        f.Deletebtn.PerformClick()
+        Settle()
+        Assert.Equal(0, Rows(dir, "PMS10.accdb", "select * from MonthtargetPer").Rows.Count + Rows(dir, "PMS10.accdb", "select * from ProductTargetPer").Rows.Count)
+        Assert.Equal("0.00", f.Label4.Text)
+        f.Dispose()
+    End Sub
+
 End Class
