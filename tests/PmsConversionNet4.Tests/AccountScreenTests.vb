@@ -271,4 +271,35 @@ Public Class AccountScreenTests
         f.Dispose()
     End Sub
 
+    Private Sub Click(c As Control)
+        c.GetType().GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
+    End Sub
+
+    <Fact>
+    Public Sub PackPlanTabOrderIsCustomisedSavedReadBackAndResetToDefault()
+        Dim dir As String = NewDatabases()
+        Call New Main().pmsShowpmsFrmPackPLanMaster(G_Con)
+        Dim f As Packplan = OpenForm(Of Packplan)()
+        f.btncustomisetabsetting1.PerformClick()
+        Settle()
+        Click(f.lblquantity1) : Click(f.lblmrp1) : Click(f.lblsalerate1)
+        f.btnaccept1.PerformClick()
+        Settle()
+        Dim sql As String = "select FIELDVALUE3, FiledUsedName from Parameter2 where FieldName1 = 'PACKSETTAB' and FieldValue1 = 1"
+        Assert.Equal("1,2,0,,,,,,, 36,37,35,35,35,35,35,35,35,35", String.Join(" ", Rows(dir, "PMS10.accdb", sql).Rows(0).ItemArray))
+        f.Dispose()
+
+        Call New Main().pmsShowpmsFrmPackPLanMaster(G_Con)
+        f = OpenForm(Of Packplan)()
+        Assert.Equal({"1", "2", "0", ""}, {f.lblmrp1.Text, f.lblsalerate1.Text, f.lblquantity1.Text, f.lblgodown1.Text})
+        f.btnsettab1.PerformClick()
+        Settle()
+        f.btnaccept1.PerformClick()
+        Settle()
+        Dim saved As DataTable = Rows(dir, "PMS10.accdb", sql)
+        Assert.Equal(1, saved.Rows.Count)
+        Assert.Equal("1,2,3,4,5,6,7,8,9,10", CStr(saved.Rows(0)(0)))
+        f.Dispose()
+    End Sub
+
 End Class
