@@ -302,4 +302,34 @@ Public Class AccountScreenTests
         f.Dispose()
     End Sub
 
+    <Fact>
+    Public Sub RegularCustomerDosesAreSavedReadBackAndDeleted()
+        Dim dir As String = NewDatabases()
+        G_Con.Execute("insert into party (pcode, pname, accounttype) values (5, 'RAM TRADERS', 1)")
+        G_Con.Execute("insert into product (pno1, pno, pname) values (7, 'P7', 'ASPIRIN')")
+        Call New Main().pmsShowFrmRegularCustomer(G_Con)
+        Dim f As Sk_FrmRegularCust = OpenForm(Of Sk_FrmRegularCust)()
+        Assert.Equal("1", f.Text1.Text)
+        Type(f.Text2, "RAM TRADERS") : Press(f.Text2, Keys.Enter)
+        f.MaskEdBox2.Text = "01/05/2024" : f.MaskEdBox3.Text = "31/05/2024"
+        Type(f.Text4, "ASPIRIN") : Press(f.Text4, Keys.Enter)
+        Type(f.Text5, "2") : Type(f.Text7, "30")
+        f.Command4.PerformClick()
+        Type(f.Text8, "MONTHLY")
+        f.Command2.PerformClick()
+        Settle()
+        Dim r As DataRow = Rows(dir, "PMS10.accdb", "select * from RegularCust where sno = 1").Rows(0)
+        Assert.Equal({5.0, 1.0}, {CDbl(r("pcode")), CDbl(r("noitem"))})
+        Assert.Equal({New Date(2024, 5, 1), New Date(2024, 5, 31)}, {CDate(r("fromdate")), CDate(r("todate"))})
+        Assert.Equal("7 2 30", String.Join(" ", Rows(dir, "PMS10.accdb", "select pno1, quantity, fordays from RegularCustdetail where sno = 1").Rows(0).ItemArray))
+        Assert.Equal("2", f.Text1.Text)
+
+        f.Text1.Text = "1"
+        Assert.Equal({"RAM TRADERS", "01/05/2024", "MONTHLY", "ASPIRIN", "&Modify"}, {f.Text2.Text, f.MaskEdBox2.Text, f.Text8.Text, f.MSHFlexGrid1.get_TextMatrix(1, 0), f.Command2.Text})
+        f.Command3.PerformClick()
+        Settle()
+        Assert.Equal(0, Rows(dir, "PMS10.accdb", "select * from RegularCust").Rows.Count + Rows(dir, "PMS10.accdb", "select * from RegularCustdetail").Rows.Count)
+        f.Dispose()
+    End Sub
+
 End Class
