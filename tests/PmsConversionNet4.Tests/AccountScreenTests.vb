@@ -332,4 +332,36 @@ Public Class AccountScreenTests
         f.Dispose()
     End Sub
 
+    <Fact>
+    Public Sub TargetEntryForAnMsrIsSavedReadBackAndDeleted()
+        Dim dir As String = NewDatabases()
+        G_Con.Execute("insert into district (districtno, districtname) values (3, 'PATNA')")
+        G_Con.Execute("insert into msr (msrno, msrname) values (4, 'AMIT')")
+        G_Con.Execute("insert into product (pno1, pname) values (7, 'ASPIRIN')")
+        Call New Main().pmsShowpmsFrmTargetEntryMaster(G_Con)
+        Dim f As pmsFrmTargetEntry = OpenForm(Of pmsFrmTargetEntry)()
+        Assert.Equal("1", f.txtno.Text)
+        f.Maskedtxttargetmonth.Text = "04/2024" : f.MaskTargetDate.Text = "02/04/2024"
+        f.txtheadqtr.Focus()
+        Type(f.txtheadqtr, "PATNA") : Press(f.txtheadqtr, Keys.Enter)
+        Type(f.txtmsrname, "AMIT") : Press(f.txtmsrname, Keys.Enter)
+        Type(f.txtparticulars, "ASPIRIN") : Press(f.txtparticulars, Keys.Enter)
+        Type(f.txtquantity, "100") : Type(f.txtrate, "2.5")
+        f.btnok.PerformClick()
+        Assert.Equal({"ASPIRIN", "250.00", "250.00"}, {CStr(f.dgproduct.Item(1, 0).Value), CStr(f.dgproduct.Item(4, 0).Value), f.Label15.Text})
+        f.btnaccept.PerformClick()
+        Settle()
+        Dim r As DataRow = Rows(dir, "PMS10.accdb", "select * from Target where targetno = 1").Rows(0)
+        Assert.Equal({4.0, 3.0, 1.0, 100.0, 250.0}, {CDbl(r("msrno")), CDbl(r("districtno")), CDbl(r("noofitem")), CDbl(r("quantity")), CDbl(r("amount"))})
+        Assert.Equal(New Date(2024, 4, 1), CDate(r("targetmonth")))
+        Assert.Equal("7 100 2.5", String.Join(" ", Rows(dir, "PMS10.accdb", "select pno, quantity, rate from targetdetail where targetno = 1").Rows(0).ItemArray))
+
+        f.txtno.Text = "1"
+        Assert.Equal({"04/2024", "AMIT", "PATNA", "ASPIRIN", "&Modify"}, {f.Maskedtxttargetmonth.Text, f.txtmsrname.Text, f.txtheadqtr.Text, CStr(f.dgproduct.Item(1, 0).Value), f.btnaccept.Text})
+        f.btndelete.PerformClick()
+        Settle()
+        Assert.Equal(0, Rows(dir, "PMS10.accdb", "select * from Target").Rows.Count + Rows(dir, "PMS10.accdb", "select * from targetdetail").Rows.Count)
+        f.Dispose()
+    End Sub
+
 End Class
