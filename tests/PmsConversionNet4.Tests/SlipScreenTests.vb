@@ -1,0 +1,46 @@
+Imports AxMSHierarchicalFlexGridLib
+Imports PmsConversionNet4
+
+' The manufacturing slips and batch records: intimation slip (+ sample stages), requisition slip and return, release
+' order, mfg stock, the analyses, production start and its BMR screens, step master and product composition.
+Public Class SlipScreenTests
+
+    Private Function Grid(Of T As Form)() As AxMSHFlexGrid
+        Return OpenForm(Of T)().Controls.Find("MSHFlexGrid1", True).OfType(Of AxMSHFlexGrid)().First()
+    End Function
+
+    <Fact>
+    Public Sub IntimationSlipTakesAPurchasedBatchIsReadBackAndDeleted()
+        Dim dir As String = NewDatabases()
+        G_Con.Execute("insert into product (pno1, pname, groupname) values (5, 'ASPIRIN', 'CHEMICALS')")
+        G_Con.Execute("insert into purchase (sno, sdate, invno, pcode) values ('P1', '2024-03-01', 'INV9', 0)")
+        G_Con.Execute("insert into purchasedetail (sno, pno1, batchno, qtybilled) values ('P1', 5, 'B77', 40)")
+        Dim mfg As New ADODB.Connection
+        mfg.Open(PmsConMfg)
+        mfg.Execute("insert into ISliptype (Sno, Sname, [Type], Startno, Prefix) values (1, 'RAW SLIP', 'RAW', 1, 'IS')")
+        mfg.Execute("insert into SampleStage (Sno, Sname) values (1, 'INITIAL')")
+        mfg.Execute("insert into ProdGroupType (Gno, Groupname, [Type]) values (1, 'CHEMICALS', 'R')")
+        mfg.Close()
+        Call New MDIParent1().JK_CreateLinkTableForMFG()
+        Call New Main().pmsShowFrmISlip(G_Con)
+        Dim f As SK_FrmISlip = OpenForm(Of SK_FrmISlip)()
+
+        Type(f.Text20, "RAW SLIP") : Press(f.Text20, Keys.Escape)
+        Assert.Equal("IS1", f.Text1.Text)
+        Type(f.Text9, "INITIAL") : Press(f.Text9, Keys.Enter)
+        WhenIdle(Sub() Press(Grid(Of SK_FrmMulticolSelectionJK)(), Keys.Enter))
+        Type(f.Text6, "ASPIRIN") : Press(f.Text6, Keys.Enter)
+        Assert.Equal("B77", f.Label8.Text)
+        Type(f.Text10, "2") : Type(f.Text11, "ASSAY")
+        f.Command2.PerformClick()
+        Dim row As DataRow = Rows(dir, "pmsM1.Accdb", "select * from ISlip where Sno = 'IS1'").Rows(0)
+        Assert.Equal({"5", "B77", "P1", "1", "2"}, {row("Pno1"), row("Batchno"), row("psno"), row("Stage"), row("SampleQty")}.Select(Function(x) CStr(x)).ToArray())
+
+        f.Text1.Text = "IS1"
+        Assert.Equal({"ASPIRIN", "INITIAL", "ASSAY", "&Modify"}, {f.Text6.Text, f.Text9.Text, f.Text11.Text, f.Command2.Text})
+        f.Command1.PerformClick()
+        Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select * from ISlip").Rows.Count)
+        f.Close()
+    End Sub
+
+End Class
