@@ -949,7 +949,7 @@ Module Sk_ModRqTable
 
         m_RecordSet.Fields("Stype").Value = Val(frm.Text12.Text)
         m_RecordSet.Fields("Prodno").Value = Val(frm.Text6.Text)
-        m_RecordSet.Fields("nitems").Value = frm.dg.RowCount - 1
+        m_RecordSet.Fields("nitems").Value = frm.dg.RowCount
         ' Blank remarks leave the stored remarks as they were.
         If frm.Text17.Text.Trim <> "" Then
             m_RecordSet.Fields("remarks").Value = frm.Text17.Text.Trim

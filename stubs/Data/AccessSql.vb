@@ -34,13 +34,40 @@ Namespace AccessSqlite
             s = Regex.Replace(s, "\bisnull(\s*\()", "JETISNULL$1", Opts)     ' ISNULL is an SQLite operator
             s = Regex.Replace(s, "\btrue\b", "-1", Opts)
             s = Regex.Replace(s, "\bfalse\b", "0", Opts)
+            UpdatedDates(conn, s, strings, names)
             s = s.Replace("&", "||")
             s = TextPlus(s)
             s = TopToLimit(s)
             s = ValComparisons(s, strings)
+            InsertedDates(conn, s, strings, names)
 
             Return Unmask(s, strings, names)
         End Function
+
+        ' INSERT INTO t (cols) VALUES ('text', ..): text going into a date column is read as a date (day first, as the
+        ' screens write it) and stored in the one date form, as Jet turns text into a Date/Time value.
+        Private Sub InsertedDates(conn As SqliteConnection, s As String, strings As List(Of String), names As List(Of String))
+            Dim m = Regex.Match(s, "^\s*insert\s+into\s+(\w+|" & Nam & "\d+" & Nam & ")\s*\(([^()]*)\)\s*values\s*\(([^()]*)\)\s*;?\s*$", Opts)
+            If Not m.Success Then Return
+            Dim cols = Unmask(m.Groups(2).Value, strings, names).Split(","c).Select(Function(c) c.Trim().Trim("["c, "]"c)).ToList()
+            Dim vals = m.Groups(3).Value.Split(","c).Select(Function(v) v.Trim()).ToList()
+            If cols.Count <> vals.Count Then Return
+            Dim dateCols As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
+            Using cmd As New SqliteCommand("PRAGMA table_info(" & Unmask(m.Groups(1).Value, strings, names) & ")", conn)
+                Using r = cmd.ExecuteReader()
+                    While r.Read()
+                        If CStr(r("type")).ToUpperInvariant().Contains("DATE") Then dateCols.Add(CStr(r("name")))
+                    End While
+                End Using
+            End Using
+            Dim d As Date
+            For i = 0 To cols.Count - 1
+                Dim lm = Regex.Match(vals(i), "^" & Lit & "(\d+)" & Lit & "$")
+                If lm.Success AndAlso dateCols.Contains(cols(i)) AndAlso ParseDate(strings(CInt(lm.Groups(1).Value)), d, True) Then
+                    strings(CInt(lm.Groups(1).Value)) = d.ToString(AccessStore.DateStorageFormat, CultureInfo.InvariantCulture)
+                End If
+            Next
+        End Sub
 
         ' A SELECT of one table (no join, grouping, distinct or union) with ", <table or alias>.rowid AS [__rowid]" added to
         ' its columns, and the table as written; Nothing when the statement is not such a SELECT.
@@ -227,6 +254,27 @@ Namespace AccessSqlite
             If d = Math.Floor(d) AndAlso Math.Abs(d) < 9.0E+18 Then Return CLng(d)
             Return d
         End Function
+
+        ' UPDATE t SET col = 'text', ..: the same for text set into a date column.
+        Private Sub UpdatedDates(conn As SqliteConnection, s As String, strings As List(Of String), names As List(Of String))
+            Dim m = Regex.Match(s, "^\s*update\s+(\w+|" & Nam & "\d+" & Nam & ")\s+set\s+(.*?)(\s+where\s|$)", Opts Or RegexOptions.Singleline)
+            If Not m.Success Then Return
+            Dim dateCols As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
+            Using cmd As New SqliteCommand("PRAGMA table_info(" & Unmask(m.Groups(1).Value, strings, names) & ")", conn)
+                Using r = cmd.ExecuteReader()
+                    While r.Read()
+                        If CStr(r("type")).ToUpperInvariant().Contains("DATE") Then dateCols.Add(CStr(r("name")))
+                    End While
+                End Using
+            End Using
+            Dim d As Date
+            For Each a As Match In Regex.Matches(m.Groups(2).Value, "(\w+|" & Nam & "\d+" & Nam & ")\s*=\s*" & Lit & "(\d+)" & Lit)
+                Dim i = CInt(a.Groups(2).Value)
+                If dateCols.Contains(Unmask(a.Groups(1).Value, strings, names).Trim("["c, "]"c)) AndAlso ParseDate(strings(i), d, True) Then
+                    strings(i) = d.ToString(AccessStore.DateStorageFormat, CultureInfo.InvariantCulture)
+                End If
+            Next
+        End Sub
 
         ' A date written as Jet reads it: M/d/yyyy (#..# literals), the storage form, d/M/yyyy, a time alone (on 1899-12-30).
         ' dayFirst: text typed into a date field (d/M/yyyy before M/d/yyyy).

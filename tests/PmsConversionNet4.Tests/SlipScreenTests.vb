@@ -43,4 +43,41 @@ Public Class SlipScreenTests
         f.Close()
     End Sub
 
+    <Fact>
+    Public Sub RequisitionSlipKeepsItsLineCountIsReadBackAndDeleted()
+        Dim dir As String = NewDatabases()
+        G_Con.Execute("insert into product (pno1, pname) values (5, 'ASPIRIN')")
+        G_Con.Execute("insert into stock (pno1, batchno, quantity) values (5, 'B77', 100)")
+        Dim mfg As New ADODB.Connection
+        mfg.Open(PmsConMfg)
+        mfg.Execute("insert into Rqtabletype (Sno, Sname, [Type], Startno, Prefix) values (1, 'RAW REQ', 'RAW', 1, 'RQ')")
+        mfg.Execute("insert into ProdStart (Sno, Sdate, ProtocolName, Batchno) values (1, '2024-03-01', 'SYRUP', 'S1')")
+        mfg.Close()
+        Call New MDIParent1().JK_CreateLinkTableForMFG()
+        Call New Main().pmsShowpmsSKFrmRqTable(G_Con)
+        Dim f As SK_FrmRqTable = OpenForm(Of SK_FrmRqTable)()
+
+        Type(f.Text21, "RAW REQ") : Press(f.Text21, Keys.Escape)
+        Assert.Equal("RQ1", f.Text1.Text)
+        f.MaskEdBox1.Text = "15/03/2024"
+        Type(f.Text6, "1") : Press(f.Text6, Keys.Enter)
+        Type(f.Text4, "ASPIRIN") : Press(f.Text4, Keys.Escape)
+        Type(f.Text20, "B77") : Type(f.Text5, "10") : Type(f.Text7, "BAG")
+        f.Command5.PerformClick()
+        Assert.Equal("1", CStr(Rows(dir, "pmsM1.Accdb", "select nitems from RqTable where Sno = 'RQ1'").Rows(0)(0)))
+        f.Command2.PerformClick()
+        Assert.Equal("RQ2", f.Text1.Text)
+        f.Close()
+        Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from RqTable where Sno = 'RQ1' and nitems = 1 and Prodno = 1").Rows.Count)
+        Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from RqTabledetail where Sno = 'RQ1' and Pno1 = 5 and Batchno = 'B77'").Rows.Count)
+
+        Call New Main().pmsShowpmsSKFrmRqTable(G_Con)
+        f = OpenForm(Of SK_FrmRqTable)()
+        f.Text1.Text = "RQ1"
+        Assert.Equal({"ASPIRIN", "B77", "15/03/2024", "&Modify"}, {CStr(f.dg(0, 0).Value), CStr(f.dg(1, 0).Value), f.MaskEdBox1.Text, f.Command2.Text})
+        f.Command1.PerformClick()
+        Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select Sno from RqTable where Sno = 'RQ1' union all select Sno from RqTabledetail").Rows.Count)
+        f.Close()
+    End Sub
+
 End Class
