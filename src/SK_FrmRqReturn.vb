@@ -21,6 +21,7 @@ Partial Friend Class SK_FrmRqReturn
         On Error GoTo errFil
         Dim SkCon As New ADODB.Connection
         SkCon.Open(PmsConMfg)
+        Sk_FrmSelection = New Sk_FrmSelectionJK
         Sk_ModSelection.Sk_Selectionwindow(Text21, "Select Sname As B From RqReturnType Where Sname is not null Order By Sname", "RETURN TYPE LIST", SkCon, Text6, Nothing, Nothing)
         ' The chosen Sname gives its Sno in Text12, which loads the type and starts a new number.
         If SK_Strvalidate(Text21, Text12, "Sno", "Sname", "RqReturnType", SkCon, "") Then
@@ -70,6 +71,7 @@ errFil:
     Private Sub Text6_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Text6.DoubleClick
         Dim SkCon As New ADODB.Connection
         SkCon.Open(PmsConMfg)
+        Sk_FrmSelection = New Sk_FrmSelectionJK
         Sk_ModSelection.Sk_Selectionwindow(Text6, "Select Sno As B From Prodstart Where CompleteDate Is Null Order By Sno", "PROD START LIST", SkCon, Text4, Nothing, Nothing)
         SkCon.Close()
     End Sub
@@ -85,6 +87,7 @@ errFil:
         Dim SkCon As New ADODB.Connection
         SkCon.Open(PmsConMfg)
         scon = New OleDb.OleDbConnection(PmsConMfg)
+        Sk_FrmSelection = New Sk_FrmSelectionJK
         Sk_ModSelection.Sk_Selectionwindow(Text4, Sk_RqReturnProductListSql(Me, scon), "PRODUCT LIST", SkCon, Text20, Nothing, Nothing)
         Call SK_Strvalidate(Text4, Text11, "Pno1", "Pname", "Product", SkCon, "")
         SkCon.Close()

@@ -684,7 +684,7 @@ Module Sk_ModRqReturn
         End If
         Rs.Fields("Stype").Value = Val(frm.Text12.Text)
         Rs.Fields("Prodno").Value = Val(frm.Text6.Text)
-        Rs.Fields("nitems").Value = frm.dg.Rows.Count - 1
+        Rs.Fields("nitems").Value = frm.dg.Rows.Count
         If frm.Text17.Text.Trim.ToString <> "" Then
             Rs.Fields("remarks").Value = frm.Text17.Text.Trim
         End If
@@ -737,7 +737,7 @@ Module Sk_ModRqReturn
             End If
             Rs.Fields("Stype").Value = Val(frm.Text12.Text)
             Rs.Fields("Prodno").Value = Val(frm.Text6.Text)
-            Rs.Fields("nitems").Value = frm.dg.Rows.Count - 1
+            Rs.Fields("nitems").Value = frm.dg.Rows.Count
             If LTrim(RTrim(frm.Text17.Text)) <> "" Then
                 Rs.Fields("remarks").Value = LTrim(RTrim(frm.Text17.Text))
             Else

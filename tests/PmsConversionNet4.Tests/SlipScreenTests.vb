@@ -80,4 +80,38 @@ Public Class SlipScreenTests
         f.Close()
     End Sub
 
+    <Fact>
+    Public Sub RequisitionReturnOfOneLineKeepsItsHeaderWhenClosedAndIsDeleted()
+        Dim dir As String = NewDatabases()
+        G_Con.Execute("insert into product (pno1, pname) values (5, 'ASPIRIN')")
+        Dim mfg As New ADODB.Connection
+        mfg.Open(PmsConMfg)
+        mfg.Execute("insert into RqReturntype (Sno, Sname, [Type], Startno, Prefix) values (1, 'RAW RETURN', 'RAW', 1, 'RR')")
+        mfg.Execute("insert into ProdStart (Sno, Sdate, ProtocolName, Batchno) values (1, '2024-03-01', 'SYRUP', 'S1')")
+        mfg.Close()
+        Call New MDIParent1().JK_CreateLinkTableForMFG()
+        Call New Main().pmsShowsSK_FrmRqReturn(G_Con)
+        Dim f As SK_FrmRqReturn = OpenForm(Of SK_FrmRqReturn)()
+
+        WhenIdle(Sub() Type(OpenForm(Of Sk_FrmSelectionJK)().Controls.Find("MSHFlexGrid1", True).First(), "RAW"),
+                 Sub() Press(OpenForm(Of Sk_FrmSelectionJK)().Controls.Find("MSHFlexGrid1", True).First(), Keys.Enter))
+        f.Text21.GetType().GetMethod("OnDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f.Text21, {EventArgs.Empty})
+        Assert.Equal("RR1", f.Text1.Text)
+        f.Text6.Text = "1"
+        f.Text4.Text = "ASPIRIN" : f.Text11.Text = "5"
+        Type(f.Text20, "B77") : Type(f.Text7, "3") : Type(f.Text5, "3")
+        f.Command5.PerformClick()
+        f.Command2.PerformClick()
+        f.Close()
+        Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from RqReturn where Sno = 'RR1' and nitems = 1 and Prodno = 1").Rows.Count)
+
+        Call New Main().pmsShowsSK_FrmRqReturn(G_Con)
+        f = OpenForm(Of SK_FrmRqReturn)()
+        f.Text1.Text = "RR1"
+        Assert.Equal({"ASPIRIN", "B77", "&Modify"}, {CStr(f.dg(1, 0).Value), CStr(f.dg(2, 0).Value), f.Command2.Text})
+        f.Command1.PerformClick()
+        Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select Sno from RqReturn union all select Sno from RqReturndetail").Rows.Count)
+        f.Close()
+    End Sub
+
 End Class
