@@ -114,4 +114,31 @@ Public Class SlipScreenTests
         f.Close()
     End Sub
 
+    <Fact>
+    Public Sub ReleaseOrderReleasesAnIntimationSlipIsReadBackAndDeleted()
+        Dim dir As String = NewDatabases()
+        Dim mfg As New ADODB.Connection
+        mfg.Open(PmsConMfg)
+        mfg.Execute("insert into Rordertype (Sno, Sname, [Type], Startno, Prefix) values (1, 'RAW RELEASE', 'RAW', 1, 'RO')")
+        mfg.Execute("insert into ISlip (Sno, Sdate, [Type], Pno1, Batchno, SampleQty) values ('IS1', '2024-03-01', 1, 5, 'B77', 2)")
+        mfg.Close()
+        Call New Main().SK_FrmRorder(G_Con)
+        Dim f As SK_FrmRorder = OpenForm(Of SK_FrmRorder)()
+
+        Type(f.Text20, "RAW RELEASE") : Press(f.Text20, Keys.Enter)
+        Assert.Equal("RO1", f.Text1.Text)
+        Type(f.Text6, "IS1")
+        Assert.Equal("B77", f.Label8.Text)
+        Type(f.Text4, "IP") : Type(f.Text9, "2")
+        f.Command2.PerformClick()
+        Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from Rorder where Sno = 'RO1' and ISlip = 'IS1' and RStandard = 'IP' and ReleaseQty = 2").Rows.Count)
+        Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from ISlip where Sno = 'IS1' and Rorder <> 0 and Rorderno = 'RO1'").Rows.Count)
+
+        f.Text1.Text = "RO1"
+        Assert.Equal({"IS1", "IP", "&Modify"}, {f.Text6.Text, f.Text4.Text, f.Command2.Text})
+        f.Command1.PerformClick()
+        Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select * from Rorder").Rows.Count)
+        f.Close()
+    End Sub
+
 End Class
