@@ -1,0 +1,144 @@
+Imports AxMSHierarchicalFlexGridLib
+Imports PmsConversionNet4
+
+' The manufacturing slips and batch records: intimation slip (+ sample stages), requisition slip and return, release
+' order, mfg stock, the analyses, production start and its BMR screens, step master and product composition.
+Public Class SlipScreenTests
+
+    Private Function Grid(Of T As Form)() As AxMSHFlexGrid
+        Return OpenForm(Of T)().Controls.Find("MSHFlexGrid1", True).OfType(Of AxMSHFlexGrid)().First()
+    End Function
+
+    <Fact>
+    Public Sub IntimationSlipTakesAPurchasedBatchIsReadBackAndDeleted()
+        Dim dir As String = NewDatabases()
+        G_Con.Execute("insert into product (pno1, pname, groupname) values (5, 'ASPIRIN', 'CHEMICALS')")
+        G_Con.Execute("insert into purchase (sno, sdate, invno, pcode) values ('P1', '2024-03-01', 'INV9', 0)")
+        G_Con.Execute("insert into purchasedetail (sno, pno1, batchno, qtybilled) values ('P1', 5, 'B77', 40)")
+        Dim mfg As New ADODB.Connection
+        mfg.Open(PmsConMfg)
+        mfg.Execute("insert into ISliptype (Sno, Sname, [Type], Startno, Prefix) values (1, 'RAW SLIP', 'RAW', 1, 'IS')")
+        mfg.Execute("insert into SampleStage (Sno, Sname) values (1, 'INITIAL')")
+        mfg.Execute("insert into ProdGroupType (Gno, Groupname, [Type]) values (1, 'CHEMICALS', 'R')")
+        mfg.Close()
+        Call New MDIParent1().JK_CreateLinkTableForMFG()
+        Call New Main().pmsShowFrmISlip(G_Con)
+        Dim f As SK_FrmISlip = OpenForm(Of SK_FrmISlip)()
+
+        Type(f.Text20, "RAW SLIP") : Press(f.Text20, Keys.Escape)
+        Assert.Equal("IS1", f.Text1.Text)
+        Type(f.Text9, "INITIAL") : Press(f.Text9, Keys.Enter)
+        WhenIdle(Sub() Press(Grid(Of SK_FrmMulticolSelectionJK)(), Keys.Enter))
+        Type(f.Text6, "ASPIRIN") : Press(f.Text6, Keys.Enter)
+        Assert.Equal("B77", f.Label8.Text)
+        Type(f.Text10, "2") : Type(f.Text11, "ASSAY")
+        f.Command2.PerformClick()
+        Dim row As DataRow = Rows(dir, "pmsM1.Accdb", "select * from ISlip where Sno = 'IS1'").Rows(0)
+        Assert.Equal({"5", "B77", "P1", "1", "2"}, {row("Pno1"), row("Batchno"), row("psno"), row("Stage"), row("SampleQty")}.Select(Function(x) CStr(x)).ToArray())
+
+        f.Text1.Text = "IS1"
+        Assert.Equal({"ASPIRIN", "INITIAL", "ASSAY", "&Modify"}, {f.Text6.Text, f.Text9.Text, f.Text11.Text, f.Command2.Text})
+        f.Command1.PerformClick()
+        Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select * from ISlip").Rows.Count)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub RequisitionSlipKeepsItsLineCountIsReadBackAndDeleted()
+        Dim dir As String = NewDatabases()
+        G_Con.Execute("insert into product (pno1, pname) values (5, 'ASPIRIN')")
+        G_Con.Execute("insert into stock (pno1, batchno, quantity) values (5, 'B77', 100)")
+        Dim mfg As New ADODB.Connection
+        mfg.Open(PmsConMfg)
+        mfg.Execute("insert into Rqtabletype (Sno, Sname, [Type], Startno, Prefix) values (1, 'RAW REQ', 'RAW', 1, 'RQ')")
+        mfg.Execute("insert into ProdStart (Sno, Sdate, ProtocolName, Batchno) values (1, '2024-03-01', 'SYRUP', 'S1')")
+        mfg.Close()
+        Call New MDIParent1().JK_CreateLinkTableForMFG()
+        Call New Main().pmsShowpmsSKFrmRqTable(G_Con)
+        Dim f As SK_FrmRqTable = OpenForm(Of SK_FrmRqTable)()
+
+        Type(f.Text21, "RAW REQ") : Press(f.Text21, Keys.Escape)
+        Assert.Equal("RQ1", f.Text1.Text)
+        f.MaskEdBox1.Text = "15/03/2024"
+        Type(f.Text6, "1") : Press(f.Text6, Keys.Enter)
+        Type(f.Text4, "ASPIRIN") : Press(f.Text4, Keys.Escape)
+        Type(f.Text20, "B77") : Type(f.Text5, "10") : Type(f.Text7, "BAG")
+        f.Command5.PerformClick()
+        Assert.Equal("1", CStr(Rows(dir, "pmsM1.Accdb", "select nitems from RqTable where Sno = 'RQ1'").Rows(0)(0)))
+        f.Command2.PerformClick()
+        Assert.Equal("RQ2", f.Text1.Text)
+        f.Close()
+        Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from RqTable where Sno = 'RQ1' and nitems = 1 and Prodno = 1").Rows.Count)
+        Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from RqTabledetail where Sno = 'RQ1' and Pno1 = 5 and Batchno = 'B77'").Rows.Count)
+
+        Call New Main().pmsShowpmsSKFrmRqTable(G_Con)
+        f = OpenForm(Of SK_FrmRqTable)()
+        f.Text1.Text = "RQ1"
+        Assert.Equal({"ASPIRIN", "B77", "15/03/2024", "&Modify"}, {CStr(f.dg(0, 0).Value), CStr(f.dg(1, 0).Value), f.MaskEdBox1.Text, f.Command2.Text})
+        f.Command1.PerformClick()
+        Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select Sno from RqTable where Sno = 'RQ1' union all select Sno from RqTabledetail").Rows.Count)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub RequisitionReturnOfOneLineKeepsItsHeaderWhenClosedAndIsDeleted()
+        Dim dir As String = NewDatabases()
+        G_Con.Execute("insert into product (pno1, pname) values (5, 'ASPIRIN')")
+        Dim mfg As New ADODB.Connection
+        mfg.Open(PmsConMfg)
+        mfg.Execute("insert into RqReturntype (Sno, Sname, [Type], Startno, Prefix) values (1, 'RAW RETURN', 'RAW', 1, 'RR')")
+        mfg.Execute("insert into ProdStart (Sno, Sdate, ProtocolName, Batchno) values (1, '2024-03-01', 'SYRUP', 'S1')")
+        mfg.Close()
+        Call New MDIParent1().JK_CreateLinkTableForMFG()
+        Call New Main().pmsShowsSK_FrmRqReturn(G_Con)
+        Dim f As SK_FrmRqReturn = OpenForm(Of SK_FrmRqReturn)()
+
+        WhenIdle(Sub() Type(OpenForm(Of Sk_FrmSelectionJK)().Controls.Find("MSHFlexGrid1", True).First(), "RAW"),
+                 Sub() Press(OpenForm(Of Sk_FrmSelectionJK)().Controls.Find("MSHFlexGrid1", True).First(), Keys.Enter))
+        f.Text21.GetType().GetMethod("OnDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f.Text21, {EventArgs.Empty})
+        Assert.Equal("RR1", f.Text1.Text)
+        f.Text6.Text = "1"
+        f.Text4.Text = "ASPIRIN" : f.Text11.Text = "5"
+        Type(f.Text20, "B77") : Type(f.Text7, "3") : Type(f.Text5, "3")
+        f.Command5.PerformClick()
+        f.Command2.PerformClick()
+        f.Close()
+        Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from RqReturn where Sno = 'RR1' and nitems = 1 and Prodno = 1").Rows.Count)
+
+        Call New Main().pmsShowsSK_FrmRqReturn(G_Con)
+        f = OpenForm(Of SK_FrmRqReturn)()
+        f.Text1.Text = "RR1"
+        Assert.Equal({"ASPIRIN", "B77", "&Modify"}, {CStr(f.dg(1, 0).Value), CStr(f.dg(2, 0).Value), f.Command2.Text})
+        f.Command1.PerformClick()
+        Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select Sno from RqReturn union all select Sno from RqReturndetail").Rows.Count)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ReleaseOrderReleasesAnIntimationSlipIsReadBackAndDeleted()
+        Dim dir As String = NewDatabases()
+        Dim mfg As New ADODB.Connection
+        mfg.Open(PmsConMfg)
+        mfg.Execute("insert into Rordertype (Sno, Sname, [Type], Startno, Prefix) values (1, 'RAW RELEASE', 'RAW', 1, 'RO')")
+        mfg.Execute("insert into ISlip (Sno, Sdate, [Type], Pno1, Batchno, SampleQty) values ('IS1', '2024-03-01', 1, 5, 'B77', 2)")
+        mfg.Close()
+        Call New Main().SK_FrmRorder(G_Con)
+        Dim f As SK_FrmRorder = OpenForm(Of SK_FrmRorder)()
+
+        Type(f.Text20, "RAW RELEASE") : Press(f.Text20, Keys.Enter)
+        Assert.Equal("RO1", f.Text1.Text)
+        Type(f.Text6, "IS1")
+        Assert.Equal("B77", f.Label8.Text)
+        Type(f.Text4, "IP") : Type(f.Text9, "2")
+        f.Command2.PerformClick()
+        Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from Rorder where Sno = 'RO1' and ISlip = 'IS1' and RStandard = 'IP' and ReleaseQty = 2").Rows.Count)
+        Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from ISlip where Sno = 'IS1' and Rorder <> 0 and Rorderno = 'RO1'").Rows.Count)
+
+        f.Text1.Text = "RO1"
+        Assert.Equal({"IS1", "IP", "&Modify"}, {f.Text6.Text, f.Text4.Text, f.Command2.Text})
+        f.Command1.PerformClick()
+        Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select * from Rorder").Rows.Count)
+        f.Close()
+    End Sub
+
+End Class
