@@ -21,7 +21,7 @@ Partial Class SK_FrmMultiSelectionjk
         On Error Resume Next
         If eventArgs.keyCode = 27 Then
             Text2.Text = "5"
-            Hide()
+            Close()
         Else
             Call SK_MultiSelection(Me, eventArgs.keyCode, MSHFlexGrid1)
         End If
@@ -35,7 +35,7 @@ Partial Class SK_FrmMultiSelectionjk
         On Error Resume Next
         If eventArgs.keyAscii = 13 Then
             Text1.Text = Sk_MultiSelStr(MSHFlexGrid1)
-            Hide()
+            Close()
         ElseIf eventArgs.keyAscii <> 27 And eventArgs.keyAscii <> 32 Then
             Call Sk_Setsearchtext(MSHFlexGrid1, Text1, Label1, eventArgs.keyAscii, Frame1)
         End If
@@ -59,7 +59,7 @@ Partial Class SK_FrmMultiSelectionjk
         On Error Resume Next
         If MSHFlexGrid1.MouseCol > 0 Then
             Text1.Text = Sk_MultiSelStr(MSHFlexGrid1)
-            Hide()
+            Close()
         End If
     End Sub
 End Class

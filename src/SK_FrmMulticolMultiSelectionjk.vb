@@ -30,7 +30,7 @@ Partial Class SK_FrmMulticolMultiSelectionjk
         ' A double-click on a data column takes the cell as if Enter (13) had been typed.
         If Me.MSHFlexGrid1.MouseCol > 0 Then
             Call Sk_Setsearchtext(Me.MSHFlexGrid1, Me.Text1, Me.Label1, Asc(vbCr), Me.Frame1)
-            Me.Hide()
+            Me.Close()
         End If
     End Sub
 
@@ -43,9 +43,9 @@ Partial Class SK_FrmMulticolMultiSelectionjk
     Private Sub MSHFlexGrid1_KeyDownEvent(ByVal eventSender As System.Object, ByVal eventArgs As AxMSHierarchicalFlexGridLib.DMSHFlexGridEvents_KeyDownEvent) Handles MSHFlexGrid1.KeyDownEvent
         On Error Resume Next
 
-        ' Escape hides the form but still reaches the selection call below.
+        ' Escape closes the form but still reaches the selection call below.
         If eventArgs.keyCode = 27 Then
-            Hide()
+            Close()
             Text2.Text = "5"
         End If
         Call Sk_ModSelection.SK_MultiSelection(Me, eventArgs.keyCode, Me.MSHFlexGrid1)
@@ -71,7 +71,7 @@ Partial Class SK_FrmMulticolMultiSelectionjk
         Dim I As Object
 
         ' On the purchase order form, Enter on column 4 opens the quantity editor and returns
-        ' before the code that would hide the picker. Enter on any other column first gathers the
+        ' before the code that would close the picker. Enter on any other column first gathers the
         ' column-4 values of the ticked rows into txtQty.
         If Me.lblFrmName.Text = "PMS_PurOrderForm" Then
             If Me.MSHFlexGrid1.Col = 4 Then
@@ -98,10 +98,10 @@ Partial Class SK_FrmMulticolMultiSelectionjk
             Me.Text1.Text = Sk_MultiColSelStr(Me.MSHFlexGrid1, I)
         End If
 
-        ' Text1 is filled above before the form hides, so it holds the result once the picker is
+        ' Text1 is filled above before the form closes, so it holds the result once the picker is
         ' gone.
         If eventArgs.keyAscii = 13 Then
-            Me.Hide()
+            Me.Close()
         End If
 
         I = Nothing

@@ -23,7 +23,7 @@ Partial Class SK_FrmMulticolSelectionJK
         On Error Resume Next
         If eventArgs.keyAscii = 13 Then
             Text1.Text = MSHFlexGrid1.get_TextMatrix(MSHFlexGrid1.Row, Val(Label9.Text))
-            Hide()
+            Close()
         ElseIf eventArgs.keyAscii <> 27 Then
             Call Sk_Setsearchtext(MSHFlexGrid1, Text1, Label1, eventArgs.keyAscii, Frame1)
         End If
@@ -39,7 +39,7 @@ Partial Class SK_FrmMulticolSelectionJK
         Select Case eventArgs.keyCode
             Case 27
                 Text2.Text = "5"
-                Hide()
+                Close()
             Case 113
                 Call JK_ResetSelectionWnd(eventArgs.shift, eventArgs.keyCode, MSHFlexGrid1, Label11, 1, Label11.Tag)
                 Label8.Text = MSHFlexGrid1.Rows - 1
@@ -51,6 +51,6 @@ Partial Class SK_FrmMulticolSelectionJK
     Private Sub MSHFlexGrid1_DblClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MSHFlexGrid1.DblClick
         On Error Resume Next
         Text1.Text = MSHFlexGrid1.get_TextMatrix(MSHFlexGrid1.Row, Val(Label9.Text))
-        Hide()
+        Close()
     End Sub
 End Class

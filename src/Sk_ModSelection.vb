@@ -1532,7 +1532,7 @@ EL:     MsgBox(Err.Description, vbInformation)
                 Dim selectionForm As Sk_FrmSelectionJK = TryCast(P_Tgt.FindForm(), Sk_FrmSelectionJK)
                 If selectionForm IsNot Nothing Then
                     selectionForm.Text2.Text = "5"
-                    selectionForm.Hide()
+                    selectionForm.Close()
                 End If
 
             End If
