@@ -30,7 +30,14 @@ Module JK_RModFunctions
     Declare Function GetMenu Lib "user32" (ByVal hwnd As Integer) As Integer
     Declare Function GetSubMenu Lib "user32" (ByVal hMenu As Integer, ByVal nPos As Integer) As Integer
     Declare Function DeleteMenu Lib "user32" (ByVal hMenu As Integer, ByVal nPosition As Integer, ByVal wFlags As Integer) As Integer
-    Declare Function GetWindowRect Lib "user32" (ByVal hwnd As Integer, ByRef lpRect As RECT) As Integer
+    ' user32 is not there under Mono: the window's screen rectangle comes from WinForms instead.
+    Function GetWindowRect(ByVal hwnd As Integer, ByRef lpRect As RECT) As Integer
+        Dim c As Control = Control.FromHandle(New IntPtr(hwnd))
+        If c Is Nothing Then Return 0
+        Dim r As Rectangle = If(c.Parent Is Nothing, c.Bounds, c.Parent.RectangleToScreen(c.Bounds))
+        lpRect.Left_Renamed = r.Left : lpRect.Top = r.Top : lpRect.Right_Renamed = r.Right : lpRect.Bottom = r.Bottom
+        Return 1
+    End Function
 
     Public Function JK_PrevMultiIntSno_OLD(ByRef KeyCode As Short, _
                 P_Nbox As TextBox, _

@@ -141,6 +141,7 @@
 		Me.MSHFlexGrid1.Name = "MSHFlexGrid1"
 		Me.MSHFlexGrid1.Size = New System.Drawing.Size(440, 220)
 		Me.MSHFlexGrid1.TabIndex = 3
+		Me.MSHFlexGrid1.FixedCols = 0
 		Me.ToolTip1.SetToolTip(Me.MSHFlexGrid1, "Double Click Or Delete: Remove The Composition.")
 		'
 		'SK_frmProdComposition

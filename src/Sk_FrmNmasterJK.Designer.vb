@@ -59,6 +59,7 @@ Partial Class Sk_FrmNmasterJK
 		Me.MSHFlexGrid1.Name = "MSHFlexGrid1"
 		Me.MSHFlexGrid1.Size = New System.Drawing.Size(640, 300)
 		Me.MSHFlexGrid1.TabIndex = 0
+		Me.MSHFlexGrid1.FixedCols = 0
 		'
 		'Label1
 		'

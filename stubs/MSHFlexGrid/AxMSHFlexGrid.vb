@@ -516,7 +516,7 @@ Namespace AxMSHierarchicalFlexGridLib
 
         ''' <summary>
         ''' Binding copies the recordset: row 0 the field names, then one row per record from the first,
-        ''' one column per field; the recordset is left on its first record.
+        ''' one column per field after the fixed columns; the recordset is left on its first record.
         ''' </summary>
         Public WriteOnly Property Recordset As Object
             Set(ByVal value As Object)
@@ -543,15 +543,15 @@ Namespace AxMSHierarchicalFlexGridLib
                 End If
                 fieldNames = names
                 gridRows.Clear()
-                SetSize(Math.Max(records.Count + 1, 2), n)
+                SetSize(Math.Max(records.Count + 1, 2), mFixedCols + n)
                 For i = 0 To n - 1
-                    gridRows(0).Cells(i).Text = names(i)
+                    gridRows(0).Cells(mFixedCols + i).Text = names(i)
                     For r = 0 To records.Count - 1
-                        gridRows(r + 1).Cells(i).Text = records(r)(i)
+                        gridRows(r + 1).Cells(mFixedCols + i).Text = records(r)(i)
                     Next
                 Next
                 mRow = Math.Min(mFixedRows, gridRows.Count - 1) : mRowSel = mRow : mTopRow = mFixedRows
-                mCol = Math.Min(mFixedCols, Math.Max(n - 1, 0)) : mColSel = mCol : mLeftCol = mFixedCols
+                mCol = Math.Min(mFixedCols, Math.Max(mFixedCols + n - 1, 0)) : mColSel = mCol : mLeftCol = mFixedCols
                 Changed()
             End Set
         End Property

@@ -57,4 +57,63 @@ Public Class JkProductTests
         f.Close()
     End Sub
 
+    <Fact>
+    Public Sub ProductLevel3IsFoundAgainThroughItsF2List()
+        Dim dir As String = NewDatabases()
+        G_Con.Execute("insert into ProdLevel2 (Sno, Sname, Level1no) values (1, 'HAIR OIL', 1)")
+        Call New Main().ShowProdLevel3(G_Con)
+        Dim f As JK_FrmProductlevel3JK = OpenForm(Of JK_FrmProductlevel3JK)()
+        Type(f.txtSname, "COCONUT") : Type(f.txtlevel2, "HAIR OIL")
+        Press(f.txtlevel2, Keys.Enter)
+        Assert.Equal("1", f.txtlevel2No.Text)
+        f.Command1.PerformClick()
+        Settle()
+        Dim row As DataRow = Rows(dir, "PMS10.accdb", "select Sname, Level2no from ProdLevel3 where Sno = 1").Rows(0)
+        Assert.Equal("COCONUT", CStr(row(0)))
+        Assert.Equal(1, CInt(row(1)))
+
+        WhenIdle(Sub() Type(Grid(Of SK_FrmMulticolSelectionJK)(), "CO"), Sub() Press(Grid(Of SK_FrmMulticolSelectionJK)(), Keys.Enter))
+        Press(f.Txtno, Keys.F2)
+        Assert.Equal("1", f.Txtno.Text)
+        Assert.Equal("COCONUT", f.txtSname.Text)
+        Assert.Equal("HAIR OIL", f.txtlevel2.Text)
+        f.Command2.PerformClick()
+        Settle()
+        Assert.Equal(0, Rows(dir, "PMS10.accdb", "select * from ProdLevel3").Rows.Count)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ProductLevel4KeepsTheProductsTickedForIt()
+        Dim dir As String = NewDatabases()
+        G_Con.Execute("insert into ProdLevel3 (Sno, Sname, Level2no) values (1, 'COCONUT', 1)")
+        G_Con.Execute("insert into product (Pno1, Pno, Pname, Pack1, Pack2) values (5, 'P5', 'PURE COCONUT OIL', 1, 100), (6, 'P6', 'ALMOND OIL', 1, 50)")
+        Call New Main().ShowProdLevel4(G_Con)
+        Dim f As JK_FrmProductlevel4JK = OpenForm(Of JK_FrmProductlevel4JK)()
+        Type(f.txtSname, "100 ML") : Type(f.txtlevel3, "COCONUT")
+        Press(f.txtlevel3, Keys.Enter)
+        WhenIdle(Sub()
+                     Dim g As AxMSHFlexGrid = OpenForm(Of SK_FrmMulticolMultiSelectionjk)().MSHFlexGrid1
+                     g.Row = Enumerable.Range(1, g.Rows - 1).First(Function(i) g.get_TextMatrix(i, 3) = "PURE COCONUT OIL")
+                     Press(g, Keys.Space)
+                     Press(g, Keys.Enter)
+                 End Sub)
+        f.Command12.PerformClick()
+        Assert.Equal("PURE COCONUT OIL", f.MSHFlexGrid1.get_TextMatrix(1, 0))
+        f.Command1.PerformClick()
+        Settle()
+        Assert.Equal("100 ML", CStr(Rows(dir, "PMS10.accdb", "select Sname from ProdLevel4 where Sno = 1 and Level3no = 1").Rows(0)(0)))
+        Assert.Equal(1, CInt(Rows(dir, "PMS10.accdb", "select Level4no from product where Pno1 = 5").Rows(0)(0)))
+
+        f.Txtno.Text = "1"
+        Assert.Equal("COCONUT", f.txtlevel3.Text)
+        Assert.Equal(2, f.MSHFlexGrid1.Rows)
+        f.Command2.PerformClick()
+        Settle()
+        Assert.Equal(0, Rows(dir, "PMS10.accdb", "select * from ProdLevel4").Rows.Count)
+        Assert.Equal(0, Rows(dir, "PMS10.accdb", "select * from LevelProducts").Rows.Count)
+        Assert.Equal(0, CInt(Rows(dir, "PMS10.accdb", "select Level4no from product where Pno1 = 5").Rows(0)(0)))
+        f.Close()
+    End Sub
+
 End Class
