@@ -116,4 +116,33 @@ Public Class JkProductTests
         f.Close()
     End Sub
 
+    <Fact>
+    Public Sub ProductGroupTypeSortsGroupsIntoRawAndPackMaterials()
+        Dim dir As String = NewDatabases()
+        G_Con.Execute("insert into [Group] (Gno, Groupname) values (1, 'CHEMICALS'), (2, 'BOTTLES'), (3, 'CAPS')")
+        Call New Main().ShowProdGroupType(G_Con)
+        Dim f As JK_FrmProdGroupTypeJK = OpenForm(Of JK_FrmProdGroupTypeJK)()
+        Type(f.txtDetailName1, "CH")
+        WhenIdle(Sub() Press(Grid(Of SK_FrmMulticolSelectionJK)(), Keys.Enter))
+        Press(f.txtDetailName1, Keys.Enter)
+        Assert.Equal("CHEMICALS", f.txtDetailName1.Text)
+        f.Command1.PerformClick()
+        Type(f.txtDetailName2, "BOTTLES")
+        Press(f.txtDetailName2, Keys.Enter)
+        f.Command2.PerformClick()
+        f.BtnAccept.PerformClick()
+        Settle()
+        Assert.Equal({"1 CHEMICALS R", "2 BOTTLES P"}, Rows(dir, "PMS10.accdb", "select Gno, Groupname, [Type] from ProdGroupType order by Gno").Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0)) & " " & CStr(r(1)) & " " & CStr(r(2))).ToArray())
+        f.Close()
+
+        Call New Main().ShowProdGroupType(G_Con)
+        f = OpenForm(Of JK_FrmProdGroupTypeJK)()
+        Assert.Equal("CHEMICALS", f.MSHFlexGrid1.get_TextMatrix(1, 1))
+        Assert.Equal("BOTTLES", f.AxMSHFlexGrid1.get_TextMatrix(1, 1))
+        f.BtnDelete.PerformClick()
+        Settle()
+        Assert.Equal(0, Rows(dir, "PMS10.accdb", "select * from ProdGroupType").Rows.Count)
+        f.Close()
+    End Sub
+
 End Class
