@@ -449,28 +449,28 @@ Partial Class JK_FrmRecipeMasterJK
     Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
     Friend WithEvents BtnInProd As System.Windows.Forms.Button
     Friend WithEvents BtnOk As System.Windows.Forms.Button
-    Friend WithEvents TxtInQty As System.Windows.Forms.TextBox
+    Public WithEvents TxtInQty As System.Windows.Forms.TextBox
     Friend WithEvents Label5 As System.Windows.Forms.Label
-    Friend WithEvents TxtInProd As System.Windows.Forms.TextBox
+    Public WithEvents TxtInProd As System.Windows.Forms.TextBox
     Friend WithEvents Label3 As System.Windows.Forms.Label
-    Friend WithEvents MSHFlexGrid1 As AxMSHierarchicalFlexGridLib.AxMSHFlexGrid
+    Public WithEvents MSHFlexGrid1 As AxMSHierarchicalFlexGridLib.AxMSHFlexGrid
     Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
     Friend WithEvents BtnReject As System.Windows.Forms.Button
     Friend WithEvents BtnDelete As System.Windows.Forms.Button
-    Friend WithEvents BtnAccept As System.Windows.Forms.Button
+    Public WithEvents BtnAccept As System.Windows.Forms.Button
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
-    Friend WithEvents TxtSNo As System.Windows.Forms.TextBox
+    Public WithEvents TxtSNo As System.Windows.Forms.TextBox
     Friend WithEvents Label1 As System.Windows.Forms.Label
-    Friend WithEvents TxtOutPNo1 As System.Windows.Forms.TextBox
+    Public WithEvents TxtOutPNo1 As System.Windows.Forms.TextBox
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents BtnoutProd As System.Windows.Forms.Button
-    Friend WithEvents TxtOutProd As System.Windows.Forms.TextBox
+    Public WithEvents TxtOutProd As System.Windows.Forms.TextBox
     Friend WithEvents Label7 As System.Windows.Forms.Label
-    Friend WithEvents TxtOutQty As System.Windows.Forms.TextBox
+    Public WithEvents TxtOutQty As System.Windows.Forms.TextBox
     Friend WithEvents LabUnit As System.Windows.Forms.Label
-    Friend WithEvents TxtUnit As System.Windows.Forms.TextBox
+    Public WithEvents TxtUnit As System.Windows.Forms.TextBox
     Friend WithEvents Labkg As System.Windows.Forms.Label
-    Friend WithEvents TxtInPNo1 As System.Windows.Forms.TextBox
+    Public WithEvents TxtInPNo1 As System.Windows.Forms.TextBox
     Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
     Friend WithEvents CheckBox1 As System.Windows.Forms.CheckBox
     Friend WithEvents CheckBox2 As System.Windows.Forms.CheckBox

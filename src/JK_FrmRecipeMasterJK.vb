@@ -83,13 +83,13 @@ ErrHandler:
             Err.Description.Contains("Could not update")) Then
             ' WriteAllText is called with append False, so each logged error replaces the file and
             ' it only ever holds the most recent one.
-            My.Computer.FileSystem.WriteAllText(Application.StartupPath + "\operation\errorlog\RecipeMasterSaveErr.txt", "  LN: -" + Err_Line + _
+            My.Computer.FileSystem.WriteAllText(Application.StartupPath + "\Operation\ErrorLog\RecipeMasterSaveErr.txt", "  LN: -" + Err_Line + _
                                                                 Err.Number.ToString + " -Run Time Ex:(" + Err.Description + _
                                                                 ") Fun:" + func_name + vbNewLine, False)
             System.Threading.Thread.Sleep(2000)
             Resume 'Try again
         End If
-        My.Computer.FileSystem.WriteAllText(Application.StartupPath + "\operation\errorlog\RecipeMasterSaveErr.txt", "  LN: -" + Err_Line + _
+        My.Computer.FileSystem.WriteAllText(Application.StartupPath + "\Operation\ErrorLog\RecipeMasterSaveErr.txt", "  LN: -" + Err_Line + _
                                                                                     Err.Number.ToString + " -Run Time Ex:(" + Err.Description + _
                                                                                     ") Fun:" + func_name + vbNewLine, False)
 
@@ -177,13 +177,13 @@ ErrHandler:
 
         If (Err.Description.Contains("currently locked") Or _
             Err.Description.Contains("Could not update")) Then
-            My.Computer.FileSystem.WriteAllText(Application.StartupPath + "\operation\errorlog\RecipeMasterSaveErr.txt", "  LN: -" + Err_Line + _
+            My.Computer.FileSystem.WriteAllText(Application.StartupPath + "\Operation\ErrorLog\RecipeMasterSaveErr.txt", "  LN: -" + Err_Line + _
                                                                 Err.Number.ToString + " -Run Time Ex:(" + Err.Description + _
                                                                 ") Fun:" + func_name + vbNewLine, False)
             System.Threading.Thread.Sleep(2000)
             Resume 'Try again
         End If
-        My.Computer.FileSystem.WriteAllText(Application.StartupPath + "\operation\errorlog\RecipeMasterSaveErr.txt", "  LN: -" + Err_Line + _
+        My.Computer.FileSystem.WriteAllText(Application.StartupPath + "\Operation\ErrorLog\RecipeMasterSaveErr.txt", "  LN: -" + Err_Line + _
                                                                                     Err.Number.ToString + " -Run Time Ex:(" + Err.Description + _
                                                                                     ") Fun:" + func_name + vbNewLine, False)
 

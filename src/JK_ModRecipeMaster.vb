@@ -108,11 +108,11 @@ Err_Handler:
         ' statement again. It keeps retrying for as long as the conflict lasts. Any other error
         ' skips the failing statement and execution continues.
         If (Err.Description.Contains("currently locked")) Or (Err.Description.Contains("Could not update")) Then
-            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\operation\errorlog\RecipeMasterSaveErr.txt", "  LN: -" & mline & Err.Number.ToString & " -Run Time Ex:(" & Err.Description & ")" & " Fun:" & mfunction & vbCrLf, False)
+            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\Operation\ErrorLog\RecipeMasterSaveErr.txt", "  LN: -" & mline & Err.Number.ToString & " -Run Time Ex:(" & Err.Description & ")" & " Fun:" & mfunction & vbCrLf, False)
             Threading.Thread.Sleep(2000)
             Resume
         Else
-            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\operation\errorlog\RecipeMasterSaveErr.txt", "  LN: -" & mline & Err.Number.ToString & " -Run Time Ex:(" & Err.Description & ")" & " Fun:" & mfunction & vbCrLf, False)
+            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\Operation\ErrorLog\RecipeMasterSaveErr.txt", "  LN: -" & mline & Err.Number.ToString & " -Run Time Ex:(" & Err.Description & ")" & " Fun:" & mfunction & vbCrLf, False)
             Resume Next
         End If
     End Sub
@@ -255,11 +255,11 @@ Err_Handler:
         createErrorLogDir()
 
         If (Err.Description.Contains("currently locked")) Or (Err.Description.Contains("Could not update")) Then
-            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\operation\errorlog\RecipeMasterSaveErr.txt", "  LN: -" & mline & Err.Number.ToString & " -Run Time Ex:(" & Err.Description & ")" & " Fun:" & mfunction & vbCrLf, False)
+            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\Operation\ErrorLog\RecipeMasterSaveErr.txt", "  LN: -" & mline & Err.Number.ToString & " -Run Time Ex:(" & Err.Description & ")" & " Fun:" & mfunction & vbCrLf, False)
             Threading.Thread.Sleep(2000)
             Resume
         Else
-            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\operation\errorlog\RecipeMasterSaveErr.txt", "  LN: -" & mline & Err.Number.ToString & " -Run Time Ex:(" & Err.Description & ")" & " Fun:" & mfunction & vbCrLf, False)
+            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\Operation\ErrorLog\RecipeMasterSaveErr.txt", "  LN: -" & mline & Err.Number.ToString & " -Run Time Ex:(" & Err.Description & ")" & " Fun:" & mfunction & vbCrLf, False)
             Resume Next
         End If
     End Sub
@@ -328,11 +328,11 @@ Err_Handler:
         createErrorLogDir()
 
         If (Err.Description.Contains("currently locked")) Or (Err.Description.Contains("Could not update")) Then
-            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\operation\errorlog\RecipeMasterSaveErr.txt", "  LN: -" & mline & Err.Number.ToString & " -Run Time Ex:(" & Err.Description & ")" & " Fun:" & mfunction & vbCrLf, False)
+            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\Operation\ErrorLog\RecipeMasterSaveErr.txt", "  LN: -" & mline & Err.Number.ToString & " -Run Time Ex:(" & Err.Description & ")" & " Fun:" & mfunction & vbCrLf, False)
             Threading.Thread.Sleep(2000)
             Resume
         Else
-            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\operation\errorlog\RecipeMasterSaveErr.txt", "  LN: -" & mline & Err.Number.ToString & " -Run Time Ex:(" & Err.Description & ")" & " Fun:" & mfunction & vbCrLf, False)
+            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\Operation\ErrorLog\RecipeMasterSaveErr.txt", "  LN: -" & mline & Err.Number.ToString & " -Run Time Ex:(" & Err.Description & ")" & " Fun:" & mfunction & vbCrLf, False)
             Resume Next
         End If
     End Sub
@@ -390,7 +390,7 @@ Err_Handler:
         I = 0
     End Sub
     ''' <summary>
-    ''' Opens the shared multi-column picker next to P_Nbox, then writes the choice back to P_Nbox
+    ''' Opens the shared multi-column picker, new each call, next to P_Nbox, then writes the choice back to P_Nbox
     ''' and optionally a second column to P_Rbox.
     ''' </summary>
     Function Jk_AdittionalItemSelectionWindow(ByVal P_Nbox As Windows.Forms.Control, ByVal P_Sql As String, ByVal P_Con As ADODB.Connection, _
@@ -403,6 +403,7 @@ Err_Handler:
                              Optional ByVal P_CRCOL As Long = 0, Optional ByVal P_Rbox As Windows.Forms.Control = Nothing, Optional ByVal P_RetCol As Long = 0) As Long
         '-----------------------------------------------------------------------------------------------------------------------------------------------------------------------------
         On Error GoTo Err_Handler
+        common.SK_FrmMulticolSelection = New SK_FrmMulticolSelectionJK
         Dim RpoS As SK_FrmMulticolSelectionJK = common.SK_FrmMulticolSelection
         Dim T_Splitstr As String
         Dim T_Stor1 As String
@@ -630,11 +631,11 @@ Err_Handler:
         createErrorLogDir()
 
         If (Err.Description.Contains("currently locked")) Or (Err.Description.Contains("Could not update")) Then
-            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\operation\errorlog\RecipeMasterSaveErr.txt", "  LN: -" & mline & Err.Number.ToString & " -Run Time Ex:(" & Err.Description & ")" & " Fun:" & mfunction & vbCrLf, False)
+            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\Operation\ErrorLog\RecipeMasterSaveErr.txt", "  LN: -" & mline & Err.Number.ToString & " -Run Time Ex:(" & Err.Description & ")" & " Fun:" & mfunction & vbCrLf, False)
             Threading.Thread.Sleep(2000)
             Resume
         Else
-            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\operation\errorlog\RecipeMasterSaveErr.txt", "  LN: -" & mline & Err.Number.ToString & " -Run Time Ex:(" & Err.Description & ")" & " Fun:" & mfunction & vbCrLf, False)
+            My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\Operation\ErrorLog\RecipeMasterSaveErr.txt", "  LN: -" & mline & Err.Number.ToString & " -Run Time Ex:(" & Err.Description & ")" & " Fun:" & mfunction & vbCrLf, False)
             Resume Next
         End If
     End Function

@@ -29,7 +29,7 @@ L0:
         Dim ThisLineNumber As String = st.ToString()
         ' This handler writes with append set to False, so each error replaces the log file. The
         ' other handlers in this class append to the same file.
-        My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\operation\errorlog\ProdLevel2SaveErr.txt", " LN: -" & ThisLineNumber & Err.Number.ToString, False)
+        My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\Operation\ErrorLog\ProdLevel2SaveErr.txt", " LN: -" & ThisLineNumber & Err.Number.ToString, False)
         Exit Sub
 
     End Sub

@@ -47,7 +47,7 @@ CREATE TABLE batchtabledetail2 (
   Pno NUMERIC,
   Pno1 NUMERIC,
   Quantity NUMERIC,
-  Unit NUMERIC
+  Unit TEXT COLLATE NOCASE
 );
 CREATE TABLE BillSeries (
   serialno NUMERIC,

@@ -145,4 +145,36 @@ Public Class JkProductTests
         f.Close()
     End Sub
 
+    <Fact>
+    Public Sub RecipeMasterSavesTheOutProductAndItsInputs()
+        Dim dir As String = NewDatabases()
+        G_Con.Execute("insert into ProdGroupType (Gno, Groupname, [Type]) values (1, 'SOAPS', 'F'), (2, 'OILS', 'R')")
+        G_Con.Execute("insert into product (Pno1, Pname, Groupname) values (5, 'BATH SOAP', 'SOAPS'), (6, 'PALM OIL', 'OILS')")
+        G_Con.Execute("insert into unit (unitno, unitname) values (1, 'KG')")
+        Call New Main().ShowConversionMaster(G_Con)
+        Dim f As JK_FrmRecipeMasterJK = OpenForm(Of JK_FrmRecipeMasterJK)()
+        Dim pick As Action = Sub() Press(Grid(Of SK_FrmMulticolSelectionJK)(), Keys.Enter)
+        Type(f.TxtOutProd, "BA") : WhenIdle(pick) : Press(f.TxtOutProd, Keys.Enter)
+        Type(f.TxtOutQty, "10") : Type(f.TxtUnit, "KG") : Press(f.TxtUnit, Keys.Enter)
+        Type(f.TxtInProd, "PA") : WhenIdle(pick) : Press(f.TxtInProd, Keys.Enter)
+        Type(f.TxtInQty, "2.5")
+        f.BtnOk.PerformClick()
+        f.BtnAccept.PerformClick()
+        Settle()
+        Dim row As DataRow = Rows(dir, "PMS10.accdb", "select b.BatchTableName, b.ProductNo, d.Quantity, d.Unit from batchtable b join batchtabledetail2 d on d.Sno = b.Sno where b.Sno = 1").Rows(0)
+        Assert.Equal("BATH SOAP 5 10 KG", String.Join(" ", row.ItemArray))
+        row = Rows(dir, "PMS10.accdb", "select Pno, Quantity from batchtabledetail1 where Sno = 1").Rows(0)
+        Assert.Equal("6 2.5", String.Join(" ", row.ItemArray))
+
+        f.TxtSNo.Text = "1"
+        Assert.Equal("BATH SOAP", f.TxtOutProd.Text)
+        Assert.Equal("PALM OIL", f.MSHFlexGrid1.get_TextMatrix(1, 1))
+        f.BtnDelete.PerformClick()
+        Settle()
+        For Each t As String In {"batchtable", "batchtabledetail1", "batchtabledetail2"}
+            Assert.Equal(0, Rows(dir, "PMS10.accdb", "select * from " & t).Rows.Count)
+        Next
+        f.Close()
+    End Sub
+
 End Class
