@@ -7,8 +7,8 @@ Imports PmsConversionNet4.common.clsFillCombo
 ''' </summary>
 Module DM_ModProblem
     ''' <summary>
-    ''' Fills Text2 with the stored name for the Sno in Text1. If Text1 and Text3 differ apart from
-    ''' case and outer spaces, it only returns focus to Text1.
+    ''' Fills Text2 with the stored name for the Sno in Text1, or blanks it when there is none. If
+    ''' Text1 and Text3 differ apart from case and outer spaces, it only returns focus to Text1.
     ''' </summary>
     Public Sub GetProblem(ByVal frm As Dm_FrmProblemMaster)
         On Error GoTo LastLevelCls
@@ -23,6 +23,7 @@ Module DM_ModProblem
                 .Text1.Focus()
                 Exit Sub
             End If
+            .Text2.Text = ""
             ' Single quotes are doubled so a quote stays inside the SQL literal. For example, O'1
             ' becomes O''1.
             rs = cmnFunctions.GetRecordset("SELECT * from ProblemMaster WHERE Sno='" + Replace(Trim(.Text1.Text), "'", "''") & "'")
@@ -39,7 +40,8 @@ LastLevelCls:
     End Sub
     ''' <summary>
     ''' Saves the entry. It inserts a row when no row has this Sno and otherwise updates the name.
-    ''' It exits without saving when Text1 differs from Text3 or either box is empty.
+    ''' It exits without saving when Text1 differs from Text3 or either box is empty. After saving,
+    ''' Text1 moves on to the next free number.
     ''' </summary>
     Public Sub AcceptProblemMaster(ByVal frm As Dm_FrmProblemMaster)
         Dim rs As Recordset
@@ -64,7 +66,7 @@ LastLevelCls:
             ' The grid is refreshed before SK_NewMultiIntSNo is called, so it already shows the
             ' saved row.
             ShowProblemInGrid(frm)
-            SK_NewMultiIntSNo("Sno", "ProblemMaster", common.G_Con, .Text1.Text, .Text2.Text)
+            .Text1.Text = SK_NewMultiIntSNo("Sno", "ProblemMaster", common.G_Con, .Text1.Text, .Text2.Text)
         End With
         Exit Sub
     End Sub

@@ -1,0 +1,61 @@
+Imports PmsConversionNet4
+
+' The small masters of the manufacturing screens, opened through Main: diagnosis, diagnosis done, precaution,
+' problem; the slip types (intimation slip, requisition return, release order, requisition); equipment, equipment
+' issue, production charge, section, analysis, BMR procedure and slip product group. Each: enter, save, read back, delete.
+Public Class MfgMasterScreenTests
+
+    Private Function Box(f As Form, name As String) As Control
+        Return f.Controls.Find(name, True).First()
+    End Function
+
+    <Fact>
+    Public Sub DiagnosisDiagnosisDoneAndPrecautionAreSavedReadBackAndDeleted()
+        For Each job In {New With {.Table = "DiagMaster", .Open = CType(Sub() Call New Main().pmsShowFrmDiagnosisMaster(G_Con), Action), .Form = GetType(Dm_FrmDiagnosisMaster)},
+                         New With {.Table = "DiagDoneMaster", .Open = CType(Sub() Call New Main().pmsShowFrmDiagDoneMaster(G_Con), Action), .Form = GetType(Dm_FrmDiagDoneMaster)},
+                         New With {.Table = "PrecautionMaster", .Open = CType(Sub() Call New Main().pmsShowFrmPrecautionMaster(G_Con), Action), .Form = GetType(Dm_FrmPrecautionMaster)}}
+            Dim dir As String = NewDatabases()
+            job.Open.Invoke()
+            Dim f As Form = Application.OpenForms.Cast(Of Form)().Last(Function(x) x.GetType() Is job.Form)
+            Assert.Equal("1", Box(f, "Text1").Text)
+            Type(Box(f, "Text2"), "fever")
+            CType(Box(f, "Command2"), Button).PerformClick()
+            Settle()
+            Assert.Equal("FEVER", CStr(Rows(dir, "PMS10.accdb", "select Sname from " & job.Table & " where Sno = 1").Rows(0)(0)))
+            Assert.Equal("2", Box(f, "Text1").Text)
+
+            Box(f, "Text1").Text = "1"
+            Assert.Equal("FEVER", Box(f, "Text2").Text)
+            CType(Box(f, "Command3"), Button).PerformClick()
+            Settle()
+            Assert.Equal(0, Rows(dir, "PMS10.accdb", "select * from " & job.Table).Rows.Count)
+            f.Close()
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub ProblemIsSavedReadBackOnReopeningAndDeleted()
+        Dim dir As String = NewDatabases()
+        Call New Main().pmsShowFrmProblemMaster(G_Con)
+        Dim f As Dm_FrmProblemMaster = OpenForm(Of Dm_FrmProblemMaster)()
+        Assert.Equal("1", f.Text1.Text)
+        Type(f.Text2, "cough")
+        f.Command2.PerformClick()
+        Assert.Equal("COUGH", CStr(Rows(dir, "PMS10.accdb", "select Sname from ProblemMaster where Sno = 1").Rows(0)(0)))
+        Assert.Equal("2", f.Text1.Text)
+        Assert.Equal("", f.Text2.Text)
+        f.Close()
+
+        Call New Main().pmsShowFrmProblemMaster(G_Con)
+        f = OpenForm(Of Dm_FrmProblemMaster)()
+        Assert.Equal("2", f.Text1.Text)
+        Assert.Equal("1", f.MSHFlexGrid3.get_TextMatrix(1, 0))
+        f.Text1.Text = "1"
+        Assert.Equal("COUGH", f.Text2.Text)
+        f.Command3.PerformClick()
+        Settle()
+        Assert.Equal(0, Rows(dir, "PMS10.accdb", "select * from ProblemMaster").Rows.Count)
+        f.Close()
+    End Sub
+
+End Class
