@@ -60,6 +60,8 @@ Friend Class SK_frmRorderType
         cmd.ExecuteNonQuery()
         cn.Close()
         Text1.Text = SK_NewMultiIntSNo("Sno", "Rordertype", CnSK, "", "")
+        ' The new number may be the one just deleted, which raises no TextChanged, so the boxes are read again.
+        GetRorderTypeno()
         Text1.Focus()
     End Sub
 

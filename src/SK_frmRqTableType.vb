@@ -60,6 +60,8 @@ Friend Class SK_frmRqTableType
         cmd.ExecuteNonQuery()
         cn.Close()
         Text1.Text = SK_NewMultiIntSNo("Sno", "Rqtabletype", CnSK, "", "")
+        ' The new number may be the one just deleted, which raises no TextChanged, so the boxes are read again.
+        GetRqTableTypeno()
         Text1.Focus()
     End Sub
 

@@ -58,4 +58,53 @@ Public Class MfgMasterScreenTests
         f.Close()
     End Sub
 
+    ' Enters a slip type on the screen the launcher opens (name, type option, start number, prefix), saves it, reads it
+    ' back by its number and deletes it; returns the row saved as the file held it.
+    Private Function EnterSlipType(dir As String, open As Action, form As Type, table As String, typeOption As String) As DataRow
+        open()
+        Dim f As Form = Application.OpenForms.Cast(Of Form)().Last(Function(x) x.GetType() Is form)
+        Assert.Equal("1", Box(f, "Text1").Text)
+        Type(Box(f, "Text6"), "GRANULES")
+        CType(Box(f, typeOption), RadioButton).PerformClick()
+        Box(f, "Text2").Text = "" : Type(Box(f, "Text2"), "101")
+        Box(f, "Text4").Text = "" : Type(Box(f, "Text4"), "GR-")
+        CType(Box(f, "Command2"), Button).PerformClick()
+        Settle()
+        Dim saved As DataTable = Rows(dir, "pmsM1.Accdb", "select * from " & table)
+        Assert.Equal("2", Box(f, "Text1").Text)
+
+        Box(f, "Text1").Text = "1"
+        Assert.Equal("GRANULES", Box(f, "Text6").Text)
+        Assert.True(CType(Box(f, typeOption), RadioButton).Checked)
+        Assert.Equal("101", Box(f, "Text2").Text)
+        Assert.Equal("GR-", Box(f, "Text4").Text)
+        Assert.Equal("&Modify", Box(f, "Command2").Text)
+        CType(Box(f, "Command1"), Button).PerformClick()
+        Settle()
+        Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select * from " & table).Rows.Count)
+        Assert.Equal("", Box(f, "Text6").Text)
+        f.Close()
+        Assert.Equal(1, saved.Rows.Count)
+        Return saved.Rows(0)
+    End Function
+
+    <Fact>
+    Public Sub IntimationSlipAndRequisitionReturnTypesAreConfirmedSavedReadBackAndDeleted()
+        Dim dir As String = NewDatabases()
+        Dim row As DataRow = EnterSlipType(dir, Sub() Call New Main().pmsShowsFrmSK_frmISlipType(G_Con), GetType(SK_frmISlipType), "ISliptype", "Option3")
+        Assert.Equal({"1", "GRANULES", "FINISHED", "101", "GR-"}, {CStr(row("Sno")), CStr(row("Sname")), CStr(row("Type")), CStr(row("Startno")), CStr(row("Prefix"))})
+        row = EnterSlipType(dir, Sub() Call New Main().pmsShowfrmRqReturnType(G_Con), GetType(SK_frmRqReturnType), "RqReturntype", "Option2")
+        Assert.Equal({"1", "GRANULES", "PACK MATERIAL", "101", "GR-"}, {CStr(row("Sno")), CStr(row("Sname")), CStr(row("Type")), CStr(row("Startno")), CStr(row("Prefix"))})
+        Assert.Equal(4, Messages.Count)
+    End Sub
+
+    <Fact>
+    Public Sub ReleaseOrderAndRequisitionTypesAreSavedReadBackAndDeleted()
+        Dim dir As String = NewDatabases()
+        Dim row As DataRow = EnterSlipType(dir, Sub() Call New Main().pmsShowfrmRorderType(G_Con), GetType(SK_frmRorderType), "Rordertype", "Option2")
+        Assert.Equal({"1", "GRANULES", "FINISHED", "101", "GR-"}, {CStr(row("Sno")), CStr(row("Sname")), CStr(row("Type")), CStr(row("Startno")), CStr(row("Prefix"))})
+        row = EnterSlipType(dir, Sub() Call New Main().pmsShowpmspmskfrmSK_frmRqTableType(G_Con), GetType(SK_frmRqTableType), "Rqtabletype", "Option2")
+        Assert.Equal({"1", "GRANULES", "PACK MATERIAL", "101", "GR-"}, {CStr(row("Sno")), CStr(row("Sname")), CStr(row("Type")), CStr(row("Startno")), CStr(row("Prefix"))})
+    End Sub
+
 End Class
