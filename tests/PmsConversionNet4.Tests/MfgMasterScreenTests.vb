@@ -107,4 +107,67 @@ Public Class MfgMasterScreenTests
         Assert.Equal({"1", "GRANULES", "PACK MATERIAL", "101", "GR-"}, {CStr(row("Sno")), CStr(row("Sname")), CStr(row("Type")), CStr(row("Startno")), CStr(row("Prefix"))})
     End Sub
 
+    <Fact>
+    Public Sub EquipmentIsSavedReadBackRenamedAndDeleted()
+        Dim dir As String = NewDatabases()
+        Call New Main().pmsShowfrmEqmaster(G_Con)
+        Dim f As SK_frmEqmaster = OpenForm(Of SK_frmEqmaster)()
+        Assert.Equal("1", f.Text1.Text)
+        Type(f.Text2, "MIXER")
+        Type(f.Text4, "PLANETARY 50 L")
+        f.Command2.PerformClick()
+        Settle()
+        Assert.Equal("2", f.Text1.Text)
+
+        f.Text1.Text = "1"
+        Assert.Equal({"MIXER", "PLANETARY 50 L", "&Modify"}, {f.Text2.Text, f.Text4.Text, f.Command2.Text})
+        f.Text2.Text = "" : Type(f.Text2, "MIXER 2")
+        f.Command2.PerformClick()
+        Settle()
+        Dim row As DataRow = Rows(dir, "pmsM1.Accdb", "select * from Eqmaster").Rows.Cast(Of DataRow).Single()
+        Assert.Equal({"1", "MIXER 2", "PLANETARY 50 L"}, {CStr(row("Sno")), CStr(row("Name")), CStr(row("Description"))})
+
+        f.Command1.PerformClick()
+        Settle()
+        Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select * from Eqmaster").Rows.Count)
+        Assert.Equal("", f.Text2.Text)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub EquipmentIssueTakesDepartmentAndItemsThenIsReadBackAndDeleted()
+        Dim dir As String = NewDatabases()
+        Dim cn As New ADODB.Connection
+        cn.Open(PmsConMfg)
+        cn.Execute("insert into Department (Sno, Sname) values (1, 'STORES'), (2, 'PACKING')")
+        cn.Execute("insert into Eqmaster (Sno, Name) values (7, 'MIXER')")
+        cn.Close()
+        Call New Main().SK_frmEqIssue(G_Con)
+        Dim f As SK_frmEqIssue = OpenForm(Of SK_frmEqIssue)()
+        Assert.Equal("1", f.Text1.Text)
+        Dim pick As Func(Of Control) = Function() OpenForm(Of Sk_FrmSelectionJK)().Controls.Find("MSHFlexGrid1", True).First()
+        WhenIdle(Sub() Type(pick(), "PA"), Sub() Press(pick(), Keys.Enter))
+        Press(f.Text4, Keys.Enter)
+        Assert.Equal({"PACKING", "2"}, {f.Text4.Text, f.Text8.Text})
+        Type(f.Text2, "MIXER")
+        Press(f.Text2, Keys.Enter)
+        Type(f.Text9, "3")
+        f.Command5.PerformClick()
+        Assert.Equal(1, f.dg.Rows.Count)
+        f.Command2.PerformClick()
+        Settle()
+        Assert.Equal("2", f.Text1.Text)
+        Dim head As DataRow = Rows(dir, "pmsM1.Accdb", "select * from Eqissue").Rows.Cast(Of DataRow).Single()
+        Assert.Equal({"1", "2", "1"}, {CStr(head("Sno")), CStr(head("Department")), CStr(head("noofitems"))})
+        Dim item As DataRow = Rows(dir, "pmsM1.Accdb", "select * from Eqissuedetail").Rows.Cast(Of DataRow).Single()
+        Assert.Equal({"1", "1", "7", "3"}, {CStr(item("Sno")), CStr(item("Slno")), CStr(item("Equipment")), CStr(item("Qty"))})
+
+        f.Text1.Text = "1"
+        Assert.Equal({"PACKING", "MIXER", "3", "&Modify"}, {f.Text4.Text, CStr(f.dg.Item(0, 0).Value), CStr(f.dg.Item(1, 0).Value), f.Command2.Text})
+        f.Command1.PerformClick()
+        Settle()
+        Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select * from Eqissue").Rows.Count + Rows(dir, "pmsM1.Accdb", "select * from Eqissuedetail").Rows.Count)
+        f.Close()
+    End Sub
+
 End Class
