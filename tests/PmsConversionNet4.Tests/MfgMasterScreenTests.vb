@@ -170,4 +170,31 @@ Public Class MfgMasterScreenTests
         f.Close()
     End Sub
 
+    <Fact>
+    Public Sub ProductionChargeAndSectionAreSavedPickedFromTheListAndDeleted()
+        For Each job In {New With {.Table = "ProdCharge", .No = "Sno", .Name = "Sname", .Open = CType(Sub() Call New Main().pmsShowfrmProdChargeMaster(G_Con), Action), .Form = GetType(SK_frmProdChargeMaster)},
+                         New With {.Table = "ProdSection", .No = "Prodsno", .Name = "Prodsname", .Open = CType(Sub() Call New Main().pmsShowfrmProdSectionmaster(G_Con), Action), .Form = GetType(SK_frmProdSectionmaster)}}
+            Dim dir As String = NewDatabases()
+            job.Open.Invoke()
+            Dim f As Form = Application.OpenForms.Cast(Of Form)().Last(Function(x) x.GetType() Is job.Form)
+            For Each name In {"COATING", "GRANULATION"}
+                Type(Box(f, "Text2"), name)
+                CType(Box(f, "Command2"), Button).PerformClick()
+                Settle()
+            Next
+            Assert.Equal({"1 COATING", "2 GRANULATION"}, Rows(dir, "pmsM1.Accdb", "select " & job.No & " || ' ' || " & job.Name & " from " & job.Table & " order by 1").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
+            Assert.Equal("3", Box(f, "Text1").Text)
+
+            Dim pick As Func(Of Control) = Function() OpenForm(Of SK_FrmMulticolSelectionJK)().Controls.Find("MSHFlexGrid1", True).First()
+            WhenIdle(Sub() Type(pick(), "1"), Sub() Press(pick(), Keys.Enter))
+            Press(Box(f, "Text1"), Keys.F2)
+            Assert.Equal({"1", "COATING", "&Modify"}, {Box(f, "Text1").Text, Box(f, "Text2").Text, Box(f, "Command2").Text})
+            CType(Box(f, "Command1"), Button).PerformClick()
+            Settle()
+            Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from " & job.Table).Rows.Count)
+            Assert.Equal("", Box(f, "Text2").Text)
+            f.Close()
+        Next
+    End Sub
+
 End Class
