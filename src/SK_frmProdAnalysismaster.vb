@@ -384,8 +384,8 @@ EventExitSub:
         If SK_REQFOR = "Raw Material" Then Check1.CheckState = System.Windows.Forms.CheckState.Checked
         If SK_REQFOR = "Finished" Then Check2.CheckState = System.Windows.Forms.CheckState.Checked
         If SK_REQFOR = "Pack Material" Then Check3.CheckState = System.Windows.Forms.CheckState.Checked
-        If SK_REQFOR = "D.M. Water" Then Check4.CheckState = System.Windows.Forms.CheckState.Checked
-        If SK_REQFOR = "Other Materials" Then Check5.CheckState = System.Windows.Forms.CheckState.Checked
+        If SK_REQFOR = "D.M. Water" Then Check7.CheckState = System.Windows.Forms.CheckState.Checked
+        If SK_REQFOR = "Other Materials" Then Check4.CheckState = System.Windows.Forms.CheckState.Checked
         Text1.Focus()
         i_jk = 0
     End Sub

@@ -197,4 +197,28 @@ Public Class MfgMasterScreenTests
         Next
     End Sub
 
+    <Fact>
+    Public Sub AnalysisIsSavedForWaterPickedFromItsListAndDeleted()
+        Dim dir As String = NewDatabases()
+        Call New Main().pmsShowpmskfrmProdAnalysismaster(G_Con)
+        Dim f As SK_frmProdAnalysismaster = OpenForm(Of SK_frmProdAnalysismaster)()
+        Type(f.Text2, "CONDUCTIVITY")
+        f.Check7.Checked = True
+        f.Command2.PerformClick()
+        Settle()
+        Dim row As DataRow = Rows(dir, "pmsM1.Accdb", "select * from ProdAnalysismaster").Rows.Cast(Of DataRow).Single()
+        Assert.Equal({"1", "CONDUCTIVITY", "True", "False", "True", "1"}, {CStr(row("Sno")), CStr(row("Sname")), CStr(CBool(row("ForDMWater"))), CStr(CBool(row("forother"))), CStr(CBool(row("ActiveWater"))), CStr(row("WaterPos"))})
+        Assert.Equal("2", f.Text1.Text)
+
+        Press(f.Text1, Keys.F2)
+        Assert.Equal("D.M. Water", CStr(f.dg.Item(2, 0).Value))
+        Press(f.dg, Keys.Enter)
+        Assert.Equal({"1", "CONDUCTIVITY", "&Modify"}, {f.Text1.Text, f.Text2.Text, f.Command2.Text})
+        Assert.Equal({True, False, False}, {f.Check7.Checked, f.Check4.Checked, f.Check5.Checked})
+        f.Command1.PerformClick()
+        Settle()
+        Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select * from ProdAnalysismaster").Rows.Count)
+        f.Close()
+    End Sub
+
 End Class
