@@ -221,4 +221,31 @@ Public Class MfgMasterScreenTests
         f.Close()
     End Sub
 
+    <Fact>
+    Public Sub BmrProcedureRefusesADuplicateNameAndIsRenamedAndDeleted()
+        Dim dir As String = NewDatabases()
+        Call New Main().pmsShowFrmBMRProcedure(G_Con)
+        Dim f As SK_FrmBMRProcedure = OpenForm(Of SK_FrmBMRProcedure)()
+        Type(f.Text2, "MIXING")
+        f.Command2.PerformClick()
+        Assert.Equal("2", f.Text1.Text)
+        Type(f.Text2, "MIXING")
+        f.Command2.PerformClick()
+        Settle()
+        Assert.Equal(1, Messages.Count)
+        Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from BMRProcedure").Rows.Count)
+
+        f.Text1.Text = "1"
+        Assert.Equal({"MIXING", "&Modify"}, {f.Text2.Text, f.Command2.Text})
+        f.Text2.Text = "" : Type(f.Text2, "DRY MIXING")
+        f.Command2.PerformClick()
+        Assert.Equal("DRY MIXING", CStr(Rows(dir, "pmsM1.Accdb", "select Sname from BMRProcedure where Sno = 1").Rows(0)(0)))
+        Assert.Equal("1", f.Text1.Text)
+        f.Command3.PerformClick()
+        Settle()
+        Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select * from BMRProcedure").Rows.Count)
+        Assert.Equal({"", "&Accept"}, {f.Text2.Text, f.Command2.Text})
+        f.Close()
+    End Sub
+
 End Class
