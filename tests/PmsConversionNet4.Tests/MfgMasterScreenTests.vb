@@ -248,4 +248,30 @@ Public Class MfgMasterScreenTests
         f.Close()
     End Sub
 
+    <Fact>
+    Public Sub SlipProductGroupsAreAddedPerKindShownOnReopeningAndPulledBack()
+        Dim dir As String = NewDatabases()
+        G_Con.Execute("insert into [Group] (Gno, Groupname) values (3, 'TABLETS'), (4, 'LABELS')")
+        Call New Main().pmsShowFrmISlipProdGroup(G_Con)
+        Dim f As Sk_FrmISlipProdGroup = OpenForm(Of Sk_FrmISlipProdGroup)()
+        Dim pick As Func(Of Control) = Function() OpenForm(Of Sk_FrmSelectionJK)().Controls.Find("MSHFlexGrid1", True).First()
+        WhenIdle(Sub() Type(pick(), "TA"), Sub() Press(pick(), Keys.Enter))
+        Press(f.Text1, Keys.Enter)
+        Assert.Equal({"TABLETS", "3"}, {f.Text1.Text, f.Text4.Text})
+        f.Command1.PerformClick()
+        Type(f.Text2, "LABELS")
+        f.CommandAccept.PerformClick()
+        Settle()
+        Assert.False(f.Visible)
+        Assert.Equal({"3 TABLETS R", "4 LABELS P"}, Rows(dir, "pmsM1.Accdb", "select Gno || ' ' || Groupname || ' ' || Type from ProdGroupType order by Gno").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
+
+        Call New Main().pmsShowFrmISlipProdGroup(G_Con)
+        f = OpenForm(Of Sk_FrmISlipProdGroup)()
+        Assert.Equal({"TABLETS", "LABELS", "0"}, {CStr(f.dg1.Item(1, 0).Value), CStr(f.dg2.Item(1, 0).Value), CStr(f.dg3.Rows.Count)})
+        Press(f.dg2, Keys.Enter)
+        Assert.Equal({"LABELS", "4"}, {f.Text2.Text, f.Text5.Text})
+        Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from ProdGroupType").Rows.Count)
+        f.Close()
+    End Sub
+
 End Class
