@@ -383,6 +383,7 @@ EventExitSub:
         Dim Mconn As New ADODB.Connection
         Mconn.Open(PmsConMfg)
 
+        Sk_FrmSelection = New Sk_FrmSelectionJK
         Dim Query As String = "Select Sname As B From Department Order By Sname"
         Call Sk_Selectionwindow(Text4, Query, "DEPARTMENT LIST", Mconn, Text2, Nothing, Nothing)
         SK_Strvalidate(Text4, Text8, "Sno", "Sname", "Department", Mconn, "")
