@@ -5,6 +5,8 @@ Option Explicit On
 ''' Multi-column pick list driven by Sk_MultiColSelectionWindow (and the JK copies of it), which
 ''' fill MSHFlexGrid1 and park their options in the labels. A pick leaves the value of the return
 ''' column (Label9) in Text1 with Text2 empty; Escape leaves Text2 = "5", so the box keeps its text.
+''' It ends with Close, not Hide: on Mono a modal window ended by Hide leaves the windows it disabled
+''' disabled.
 ''' </summary>
 Partial Class SK_FrmMulticolSelectionJK
     Inherits System.Windows.Forms.Form

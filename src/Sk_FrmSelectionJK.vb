@@ -4,7 +4,8 @@ Option Explicit On
 ''' <summary>
 ''' Single-column pick list driven by Sk_Selectionwindow (query) and Sk_SelectionwindowTx (comma
 ''' list). A pick leaves column 0 of the current row in Text1 with Text2 empty; Escape and Create
-''' New leave Text2 = "5".
+''' New leave Text2 = "5". It ends with Close, not Hide: on Mono a modal window ended by Hide leaves
+''' the windows it disabled disabled.
 ''' </summary>
 Partial Class Sk_FrmSelectionJK
     Inherits System.Windows.Forms.Form
