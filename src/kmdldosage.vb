@@ -11,7 +11,7 @@ Module kmdldosage
         End If
         ' Drop any number reserved earlier before taking a new one, so abandoned reservations do
         ' not pile up as empty rows.
-        G_Con.Execute("delete from dosage where dosageno=" & frm.kfrmdosage.K_RejNo)
+        G_Con.Execute("delete from dosage where dosageno=" & frm.K_RejNo)
         S = "select max(dosageno) from dosage"
         RsTemp.Open(S, G_Con, 3, -1)
         ' Next number is max + 1, e.g. max 41 gives 42; an empty table or a max of 0 starts at 1.
@@ -55,7 +55,7 @@ Module kmdldosage
             RsTemp.Fields("dosagename").Value = frm.Text2.Text
             RsTemp.Fields("dosagePrintname").Value = frm.TxtPrintName.Text
             RsTemp.Update()
-            WriteUserlog(frm.kfrmdosage.Text, Curno, "", "", "", "", "", "", Nothing, 1, 0)
+            WriteUserlog(frm.Text, Curno, "", "", "", "", "", "", Nothing, 1, 0)
 
             ' The reserved number is now in use as the edited row and must not be deleted below.
             frm.K_RejNo = 0
@@ -67,7 +67,7 @@ Module kmdldosage
             RsTemp.Fields("dosagename").Value = frm.Text2.Text
             RsTemp.Fields("dosagePrintname").Value = frm.TxtPrintName.Text
             RsTemp.Update()
-            WriteUserlog(frm.kfrmdosage.Text, Curno, "", "", "", "", "", "", Nothing, 1, 0)
+            WriteUserlog(frm.Text, Curno, "", "", "", "", "", "", Nothing, 1, 0)
         End If
 
         ' Remove the unused placeholder once the real row is saved.
