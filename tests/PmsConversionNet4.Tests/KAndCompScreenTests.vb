@@ -90,4 +90,174 @@ Public Class KAndCompScreenTests
         f.Close()
     End Sub
 
+    <Fact>
+    Public Sub WashingIsSavedAndPickedBackFromTheF2List()
+        Dim dir As String = NewDatabases()
+        Call New Main().pmsShowFrmkfrmwasting(G_Con)
+        Dim f As kfrmwasting = OpenForm(Of kfrmwasting)()
+        For Each name In {"BOTTLES", "VESSELS"}
+            Type(f.Text2, name)
+            f.Command1.PerformClick()
+            Settle()
+        Next
+        Assert.Equal({"1:BOTTLES", "2:VESSELS"}, Rows(dir, "pmsM1.Accdb", "select Sno || ':' || Washingname from Washing order by Sno").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
+        Assert.Equal("3", f.Text1.Text)
+
+        Press(f.Text1, Keys.F2)
+        Assert.True(f.dg.Visible)
+        f.dg.CurrentCell = f.dg(0, 1)
+        Press(f.dg, Keys.Enter)
+        Assert.Equal("1", f.Text1.Text)
+        Assert.Equal("BOTTLES", f.Text2.Text)
+        f.Command3.PerformClick()
+        Settle()
+        Assert.Equal({"VESSELS"}, Rows(dir, "pmsM1.Accdb", "select Washingname from Washing").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub PlanTakesTheProtocolsBatchSizeAndIsSavedPickedFromTheListAndDeleted()
+        Dim dir As String = NewDatabases()
+        Mfg("insert into batchtable (Sno, BatchTableName, BatchSizeUnit) values (1, 'SYRUP 100L', 100), (2, 'TABLET 5000', 5000)")
+        Call New Main().pmsShowpmskfrmplanning(G_Con)
+        Dim f As kfrmplanning = OpenForm(Of kfrmplanning)()
+        Assert.Equal("1", f.Text1.Text)
+        f.MaskEdBox1.Text = "04/03/2024" : f.MaskEdBox2.Text = "11/03/2024"
+        f.Combo1.SelectedIndex = f.Combo1.FindStringExact("TABLET 5000")
+        Press(f.Combo1, Keys.Enter)
+        Assert.Equal("5000", f.Text2.Text)
+        f.Check1.Checked = True
+        f.Command1.PerformClick()
+        Settle()
+        Dim saved As DataRow = Rows(dir, "pmsM1.Accdb", "select ProtocolName, BatchSize, completed <> 0, date(Sdate), date(pdate) from prplanning where Sno = 1").Rows(0)
+        Assert.Equal({"TABLET 5000", "5000", "1", "2024-03-04", "2024-03-11"}, saved.ItemArray.Select(Function(x) CStr(x)).ToArray())
+
+        f.Text1.Text = ""
+        Press(f.Text1, Keys.F2)
+        Press(f.dg, Keys.Enter)
+        Assert.Equal("1", f.Text1.Text)
+        Assert.Equal("TABLET 5000", f.Combo1.Text)
+        Assert.Equal("11/03/2024", f.MaskEdBox2.Text)
+        Assert.True(f.Check1.Checked)
+        f.Command3.PerformClick()
+        Settle()
+        Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select * from prplanning").Rows.Count)
+        Assert.Equal("1", f.Text1.Text)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub DailyDmWaterIsSavedReadBackAndDeleted()
+        Dim dir As String = NewDatabases()
+        Call New Main().kfrmdailymgfwater(G_Con)
+        Dim f As kfrmdailymgfwater = OpenForm(Of kfrmdailymgfwater)()
+        Assert.Equal("1", f.Text1.Text)
+        f.MaskEdBox1.Text = "06/03/2024"
+        Type(f.Text2, "500") : Type(f.Text3, "DM06")
+        f.Command1.PerformClick()
+        Settle()
+        Dim saved As DataRow = Rows(dir, "pmsM1.Accdb", "select date(dateofmfg), quantityproduced, Batchno from Dailymfgdmwater where Sno = 1").Rows(0)
+        Assert.Equal({"2024-03-06", "500", "DM06"}, saved.ItemArray.Select(Function(x) CStr(x)).ToArray())
+
+        f.Text1.Text = ""
+        Type(f.Text1, "1")
+        Assert.Equal("06/03/2024", f.MaskEdBox1.Text)
+        Assert.Equal("500", f.Text2.Text)
+        Assert.Equal("DM06", f.Text3.Text)
+        f.Command3.PerformClick()
+        Settle()
+        Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select * from Dailymfgdmwater").Rows.Count)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub DmWaterAnalysisIsSavedStampsTheMfgRowAndIsReadBackAndDeleted()
+        Dim dir As String = NewDatabases()
+        Mfg("insert into Dailymfgdmwater (Sno, Batchno, quantityproduced, testreportno) values (3, 'DM03', 400, '')")
+        Call New Main().pmsShowpmskfrmwateranalysis(G_Con)
+        Dim f As kfrmwateranalysis = OpenForm(Of kfrmwateranalysis)()
+        Assert.Equal("1", f.Text1.Text)
+        Assert.Equal("3", f.Combo1.Text)
+        f.MaskEdBox1.Text = "07/03/2024" : f.MaskEdBox2.Text = "08/03/2024"
+        Type(f.Text2, "DM03") : Type(f.Text3, "AR7") : Type(f.Text5, "12") : Type(f.Text10, "ABSENT")
+        f.Command1.PerformClick()
+        Settle()
+        Dim saved As DataRow = Rows(dir, "pmsM1.Accdb", "select dmmfgsno, date(dateofreceipt), Batchno, analyticalreportno, date(dateofreport), totalarabicSpc, salmonella from DmWaterAnalysis where Sno = 1").Rows(0)
+        Assert.Equal({"3", "2024-03-07", "DM03", "AR7", "2024-03-08", "12", "ABSENT"}, saved.ItemArray.Select(Function(x) CStr(x)).ToArray())
+        Assert.Equal("AR7", CStr(Rows(dir, "pmsM1.Accdb", "select testreportno from Dailymfgdmwater where Sno = 3").Rows(0)(0)))
+
+        f.Text1.Text = "1"
+        Assert.Equal("AR7", f.Text3.Text)
+        Assert.Equal("ABSENT", f.Text10.Text)
+        Assert.Equal("08/03/2024", f.MaskEdBox2.Text)
+        f.Command3.PerformClick()
+        Settle()
+        Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select * from DmWaterAnalysis").Rows.Count)
+        f.Close()
+    End Sub
+
+    ' The Comp masters over an ADODB command on the main database: the number typed in reads the entry back.
+    <Fact>
+    Public Sub CompMastersSaveReadBackByNumberAndDelete()
+        For Each c In {(New Action(Sub() Call New Main().pmsShowCompDiagnosisMaster(G_Con)), "CompDiagnosis", "Diagnosisname"),
+                       (New Action(Sub() Call New Main().pmsShowFrmCompIndication(G_Con)), "CompIndication", "Sname"),
+                       (New Action(Sub() Call New Main().pmsShowFrmCompContraInd(G_Con)), "CompContraInd", "Sname"),
+                       (New Action(Sub() Call New Main().pmsShowFrmCompSideEffect(G_Con)), "CompSideeffect", "Sname")}
+            Dim dir As String = NewDatabases()
+            c.Item1.Invoke()
+            Dim f As Object = OpenForm(Of Form)()
+            Assert.Equal("1", f.Text1.Text)
+            Type(f.Text2, "FEVER")
+            f.Command2.PerformClick()
+            Settle()
+            Assert.Equal("FEVER", CStr(Rows(dir, "PMS10.accdb", "select " & c.Item3 & " from " & c.Item2 & " where Sno = 1").Rows(0)(0)))
+            Assert.Equal("2", f.Text1.Text)
+
+            f.Text1.Text = "1"
+            Assert.Equal("FEVER", f.Text2.Text)
+            Assert.Equal("&Modify", f.Command2.Text)
+            f.Command3.PerformClick()
+            Settle()
+            Assert.Equal(0, Rows(dir, "PMS10.accdb", "select * from " & c.Item2 & " where " & c.Item3 & " <> ''").Rows.Count)
+            f.Close()
+            Settle()
+            Assert.Equal(0, Rows(dir, "PMS10.accdb", "select * from " & c.Item2).Rows.Count)
+        Next
+    End Sub
+
+    ' The Comp masters over OleDb, and the patient master on the manufacturing database: an entry is picked back from the grid.
+    <Fact>
+    Public Sub CompAndPatientMastersSaveAndArePickedBackFromTheGrid()
+        For Each c In {(New Action(Sub() Call New Main().pmsShowFrmCompChemical(G_Con)), "PMS10.accdb", "CompChemical", "Chemicalname"),
+                       (New Action(Sub() Call New Main().pmsShowFrmCompDrugGroup(G_Con)), "PMS10.accdb", "CompDrugGroup", "Sname"),
+                       (New Action(Sub() Call New Main().pmsShowFrmCompDosage(G_Con)), "PMS10.accdb", "CompDosage", "Sname"),
+                       (New Action(Sub() Call New Main().pmsShowkfrmpatient(G_Con)), "pmsM1.Accdb", "Patient", "Sname")}
+            Dim dir As String = NewDatabases()
+            c.Item1.Invoke()
+            Dim f As Object = OpenForm(Of Form)()
+            For Each name In {"ASPIRIN", "PARACETAMOL"}
+                Type(f.Text2, name.ToLower())
+                f.Command2.PerformClick()
+                Settle()
+            Next
+            Assert.Equal({"1:ASPIRIN", "2:PARACETAMOL"}, Rows(dir, c.Item2, "select Sno || ':' || " & c.Item4 & " from " & c.Item3 & " where " & c.Item4 & " <> '' order by Sno").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
+            Assert.Equal("3", f.Text1.Text)
+
+            Dim g As AxMSHierarchicalFlexGridLib.AxMSHFlexGrid = f.MSHFlexGrid3
+            g.Row = Enumerable.Range(1, g.Rows - 1).First(Function(i) g.get_TextMatrix(i, 1) = "ASPIRIN")
+            DoubleClick(g)
+            Assert.Equal("1", f.Text1.Text)
+            Assert.Equal("ASPIRIN", f.Text2.Text)
+            f.Command3.PerformClick()
+            Settle()
+            f.Close()
+            Settle()
+            Assert.Equal({"PARACETAMOL"}, Rows(dir, c.Item2, "select " & c.Item4 & " from " & c.Item3).Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
+        Next
+    End Sub
+
+    Private Sub DoubleClick(target As Control)
+        GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(target, {EventArgs.Empty})
+    End Sub
+
 End Class
