@@ -43,7 +43,7 @@ Public Class ColorProductMaster
         End If
         If RdShortable.Checked = True Then
 
-            sk_selection = "Suitable"
+            sk_selection = "Shortable"
             Label4.Text = "Suitable Name"
             Label4.Enabled = True
         End If
