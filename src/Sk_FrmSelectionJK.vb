@@ -25,7 +25,8 @@ Partial Class Sk_FrmSelectionJK
         On Error Resume Next
         If eventArgs.keyAscii = 13 Then
             Text1.Text = MSHFlexGrid1.get_TextMatrix(MSHFlexGrid1.Row, 0)
-            Hide()
+            ' Close, not Hide: on Mono a hidden dialog leaves the opener's window disabled.
+            Close()
         ElseIf eventArgs.keyAscii <> 27 Then
             Call Sk_Setsearchtext(MSHFlexGrid1, Text1, Label1, eventArgs.keyAscii, Frame1)
         End If
@@ -39,7 +40,7 @@ Partial Class Sk_FrmSelectionJK
         On Error Resume Next
         If eventArgs.keyCode = 27 Then
             Text2.Text = "5"
-            Hide()
+            Close()
         ElseIf eventArgs.keyCode = 113 Then
             Call Sk_ResetSelectionWnd(eventArgs.shift, eventArgs.keyCode, MSHFlexGrid1)
         End If
@@ -48,7 +49,7 @@ Partial Class Sk_FrmSelectionJK
     Private Sub MSHFlexGrid1_DblClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MSHFlexGrid1.DblClick
         On Error Resume Next
         Text1.Text = MSHFlexGrid1.get_TextMatrix(MSHFlexGrid1.Row, 0)
-        Hide()
+        Close()
     End Sub
 
     ''' <summary>
@@ -61,7 +62,7 @@ Partial Class Sk_FrmSelectionJK
         If P_SelWndCreateNewAction IsNot Nothing Then
             P_SelWndCreateNewAction.Invoke(Me)
             Text2.Text = "5"
-            Hide()
+            Close()
         Else
             Call Sk_SelWndMasterCreation(MSHFlexGrid1)
         End If

@@ -256,6 +256,62 @@ Public Class KAndCompScreenTests
         Next
     End Sub
 
+    <Fact>
+    Public Sub ECommerceMasterEntriesOfEachGroupAreSavedReadBackAndDeleted()
+        Dim dir As String = NewDatabases()
+        Call New Main().EComProductMasterShow(G_Con)
+        Dim f As ColorProductMaster = OpenForm(Of ColorProductMaster)()
+        Assert.Equal("1", f.txtsno.Text)
+        Type(f.TxtColorName, "RED")
+        f.BtnAccept.PerformClick()
+        f.RdShortable.Checked = True
+        Type(f.TxtColorName, "WEDDING")
+        f.BtnAccept.PerformClick()
+        Settle()
+        Assert.Equal({"1:RED:Color", "2:WEDDING:Shortable"}, Rows(dir, "PMS10.accdb", "select Sno || ':' || MText || ':' || [Group] from EProductMaster where MText <> '' order by Sno").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
+
+        f.txtsno.Text = "2"
+        Assert.Equal("WEDDING", f.TxtColorName.Text)
+        Assert.Equal("&Modify", f.BtnAccept.Text)
+        f.BtnDelete.PerformClick()
+        Settle()
+        f.RdColorName.Checked = True
+        f.txtsno.Text = "1"
+        Assert.Equal("RED", f.TxtColorName.Text)
+        f.Close()
+        Assert.Equal({"RED"}, Rows(dir, "PMS10.accdb", "select MText from EProductMaster").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub ECommerceProductTakesAColourFromItsPickerAndIsSavedReadBackAndDeleted()
+        Dim dir As String = NewDatabases()
+        G_Con.Execute("insert into product (pno1, pname) values (5, 'SAREE')")
+        G_Con.Execute("insert into EProductMaster (Sno, MText, [Group]) values (1, 'RED', 'Color'), (2, 'BLUE', 'Color')")
+        Call New Main().EComProductEntryShow(G_Con)
+        Dim f As ECommerceProduct = OpenForm(Of ECommerceProduct)()
+        Type(f.prdid, "5")
+        Assert.Equal("SAREE", f.LblMainProductShow.Text)
+        Type(f.txtnewArivalsName, "SUMMER") : Type(f.txtsubgroupname, "SILK") : Type(f.txtworktag, "HANDLOOM")
+        Dim pick As Func(Of Control) = Function() OpenForm(Of Sk_FrmSelectionJK)().Controls.Find("MSHFlexGrid1", True).First()
+        WhenIdle(Sub() Type(pick(), "bl"), Sub() Press(pick(), Keys.Enter))
+        Press(f.txtcolor, Keys.Enter)
+        Assert.Equal("BLUE", f.txtcolor.Text)
+        f.BtnAccept.PerformClick()
+        Settle()
+        Dim saved As DataRow = Rows(dir, "PMS10.accdb", "select New_Arivals, Sub_Name, Work_Tag, ColorId from EProduct where Sno = 5").Rows(0)
+        Assert.Equal({"SUMMER", "SILK", "HANDLOOM", "2"}, saved.ItemArray.Select(Function(x) CStr(x)).ToArray())
+        Assert.Equal("", f.prdid.Text)
+
+        Type(f.prdid, "5")
+        Assert.Equal("SILK", f.txtsubgroupname.Text)
+        Assert.Equal("BLUE", f.txtcolor.Text)
+        Assert.Equal("&Modify", f.BtnAccept.Text)
+        f.BtnDelete.PerformClick()
+        Settle()
+        Assert.Equal(0, Rows(dir, "PMS10.accdb", "select * from EProduct where Sub_Name <> ''").Rows.Count)
+        f.Close()
+    End Sub
+
     Private Sub DoubleClick(target As Control)
         GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(target, {EventArgs.Empty})
     End Sub
