@@ -5,11 +5,6 @@ Imports PmsConversionNet4
 ' product screens: each opened from its Main launcher, a record entered, saved, read back and deleted.
 Public Class KAndCompScreenTests
 
-    ' Several screens leave the program's shared OleDb connection (scon) open on the database of the test before.
-    Sub New()
-        scon.Close()
-    End Sub
-
     ' Seeds rows in the manufacturing database.
     Private Sub Mfg(sql As String)
         Dim cn As New ADODB.Connection

@@ -18,6 +18,8 @@ Public Module TestDb
         PmsConversionNet4.common.WArea = dir
         PmsConversionNet4.common.File = dir & "\PMS10"
         PmsConversionNet4.common.ADOStrcnn4 = ""
+        ' Several screens leave the program's shared OleDb connection open on the set of the test before.
+        PmsConversionNet4.common.scon.Close()
         PmsConversionNet4.JK_RModFunctions.ADOStrcnn = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & dir & "\PMS10.accdb;Persist Security Info=False;Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
         PmsConversionNet4.common.PmsConMfg = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & dir & "\pmsM1.Accdb;Persist Security Info=False;Jet OLEDB:Database Password=DB_PASSWORD"
         PmsConversionNet4.common.G_Con = New ADODB.Connection
