@@ -5,6 +5,7 @@ Option Explicit On
 ''' Multi-column pick list driven by Sk_MultiColSelectionWindow (and the JK copies of it), which
 ''' fill MSHFlexGrid1 and park their options in the labels. A pick leaves the value of the return
 ''' column (Label9) in Text1 with Text2 empty; Escape leaves Text2 = "5", so the box keeps its text.
+''' It closes by setting DialogResult: on Mono a modal form that is only hidden leaves its opener disabled.
 ''' </summary>
 Partial Class SK_FrmMulticolSelectionJK
     Inherits System.Windows.Forms.Form
@@ -23,7 +24,7 @@ Partial Class SK_FrmMulticolSelectionJK
         On Error Resume Next
         If eventArgs.keyAscii = 13 Then
             Text1.Text = MSHFlexGrid1.get_TextMatrix(MSHFlexGrid1.Row, Val(Label9.Text))
-            Hide()
+            DialogResult = DialogResult.OK
         ElseIf eventArgs.keyAscii <> 27 Then
             Call Sk_Setsearchtext(MSHFlexGrid1, Text1, Label1, eventArgs.keyAscii, Frame1)
         End If
@@ -39,7 +40,7 @@ Partial Class SK_FrmMulticolSelectionJK
         Select Case eventArgs.keyCode
             Case 27
                 Text2.Text = "5"
-                Hide()
+                DialogResult = DialogResult.Cancel
             Case 113
                 Call JK_ResetSelectionWnd(eventArgs.shift, eventArgs.keyCode, MSHFlexGrid1, Label11, 1, Label11.Tag)
                 Label8.Text = MSHFlexGrid1.Rows - 1
@@ -51,6 +52,6 @@ Partial Class SK_FrmMulticolSelectionJK
     Private Sub MSHFlexGrid1_DblClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MSHFlexGrid1.DblClick
         On Error Resume Next
         Text1.Text = MSHFlexGrid1.get_TextMatrix(MSHFlexGrid1.Row, Val(Label9.Text))
-        Hide()
+        DialogResult = DialogResult.OK
     End Sub
 End Class

@@ -1,0 +1,44 @@
+Imports AxMSHierarchicalFlexGridLib
+Imports PmsConversionNet4
+
+' The small masters a host opens through Main: factory, vehicle, composition, unit (and its variety), godown, godown
+' structure, product serve, product detail, product MSR rate and shift: enter, save, read back, delete.
+Public Class MasterScreenTests
+
+    ' Picks the row the typed text finds in the multi-column pick list that the next step opens.
+    Private Sub Pick(text As String)
+        Dim grid = Function() OpenForm(Of SK_FrmMulticolSelectionJK)().Controls.Find("MSHFlexGrid1", True).OfType(Of AxMSHFlexGrid)().First()
+        WhenIdle(Sub() Type(grid(), text), Sub() Press(grid(), Keys.Enter))
+    End Sub
+
+    <Fact>
+    Public Sub FactoryWithItsProductAndVehicleIsSavedReadBackAndDeleted()
+        Dim dir As String = NewDatabases()
+        G_Con.Execute("insert into product (pno1, pname) values (5, 'ASPIRIN')")
+        G_Con.Execute("insert into VehicleMaster (sno, vehiclename) values (3, 'TRUCK')")
+        Call New Main().pmsShowFactoryMaster(G_Con)
+        Dim f As Rk_FrmFactoryMaster = OpenForm(Of Rk_FrmFactoryMaster)()
+        Assert.Equal("1", f.txtSno.Text)
+        Type(f.txtSname, "ACE WORKS")
+        Pick("ASP") : Press(f.txtproductname, Keys.Enter)
+        f.Btnproduct.PerformClick()
+        Pick("TR") : Press(f.txtVehiclename, Keys.Enter)
+        f.Btnvehicle.PerformClick()
+        f.BtnAccept.PerformClick()
+        Settle()
+        Assert.Equal("ACE WORKS", CStr(Rows(dir, "PMS10.accdb", "select sname from Factorymaster where sno = 1").Rows(0)(0)))
+        Assert.Equal(5, CInt(Rows(dir, "PMS10.accdb", "select pno1 from FactoryProductDetails where sno = 1").Rows(0)(0)))
+        Assert.Equal("TRUCK", CStr(Rows(dir, "PMS10.accdb", "select vehiclename from factoryvehicledetail where sno = 1 and vehicleno = 3").Rows(0)(0)))
+
+        f.txtSno.Text = "1"
+        Assert.Equal("ACE WORKS", f.txtSname.Text)
+        Assert.Equal("ASPIRIN", CStr(f.Dgproduct(1, 0).Value))
+        Assert.Equal("TRUCK", CStr(f.dgvehicle(1, 0).Value))
+        f.BtnDelete.PerformClick()
+        Settle()
+        Assert.Equal(0, Rows(dir, "PMS10.accdb", "select * from Factorymaster").Rows.Count)
+        Assert.Equal(0, Rows(dir, "PMS10.accdb", "select * from FactoryProductDetails").Rows.Count)
+        f.Close()
+    End Sub
+
+End Class
