@@ -41,4 +41,33 @@ Public Class MasterScreenTests
         f.Close()
     End Sub
 
+    <Fact>
+    Public Sub VehicleWithItsPartyIsSavedReadBackAndDeleted()
+        Dim dir As String = NewDatabases()
+        G_Con.Execute("insert into party (pcode, pname, accounttype) values (7, 'RAM TRANSPORT', 1)")
+        Call New Main().pmsShowVehicleMaster(G_Con)
+        Dim f As pmsvehiclemaster = OpenForm(Of pmsvehiclemaster)()
+        Assert.Equal("1", f.txtSno.Text)
+        Type(f.txtvehiclename, "WB 01 1234")
+        Type(f.txtVehicleOwnername, "SHYAM")
+        Type(f.txtlorrycapicity, "12")
+        Pick("RAM") : Press(f.txtpartyname, Keys.Enter)
+        f.BtnParty.PerformClick()
+        f.BtnAccept.PerformClick()
+        Settle()
+        Dim row As DataRow = Rows(dir, "PMS10.accdb", "select vehiclename, ownername, lorrycapacity from VehicleMaster where sno = 1").Rows(0)
+        Assert.Equal({"WB 01 1234", "SHYAM", "12"}, row.ItemArray.Select(Function(v) CStr(v)).ToArray())
+        Assert.Equal(7, CInt(Rows(dir, "PMS10.accdb", "select pcode from VehiclePartyDetails where sno = 1").Rows(0)(0)))
+        Assert.Equal("2", f.txtSno.Text)
+
+        f.txtSno.Text = "1"
+        Assert.Equal("SHYAM", f.txtVehicleOwnername.Text)
+        Assert.Equal("RAM TRANSPORT", CStr(f.dgparty(1, 0).Value))
+        f.BtnDelete.PerformClick()
+        Settle()
+        Assert.Equal(0, Rows(dir, "PMS10.accdb", "select * from VehicleMaster").Rows.Count)
+        Assert.Equal(0, Rows(dir, "PMS10.accdb", "select * from VehiclePartyDetails").Rows.Count)
+        f.Close()
+    End Sub
+
 End Class
