@@ -4,7 +4,8 @@ Option Explicit On
 ''' <summary>
 ''' Single-column pick list driven by Sk_Selectionwindow (query) and Sk_SelectionwindowTx (comma
 ''' list). A pick leaves column 0 of the current row in Text1 with Text2 empty; Escape and Create
-''' New leave Text2 = "5".
+''' New leave Text2 = "5". It closes by setting DialogResult: on Mono a modal form that is only hidden
+''' leaves its opener disabled.
 ''' </summary>
 Partial Class Sk_FrmSelectionJK
     Inherits System.Windows.Forms.Form
@@ -25,7 +26,7 @@ Partial Class Sk_FrmSelectionJK
         On Error Resume Next
         If eventArgs.keyAscii = 13 Then
             Text1.Text = MSHFlexGrid1.get_TextMatrix(MSHFlexGrid1.Row, 0)
-            Hide()
+            DialogResult = DialogResult.OK
         ElseIf eventArgs.keyAscii <> 27 Then
             Call Sk_Setsearchtext(MSHFlexGrid1, Text1, Label1, eventArgs.keyAscii, Frame1)
         End If
@@ -39,7 +40,7 @@ Partial Class Sk_FrmSelectionJK
         On Error Resume Next
         If eventArgs.keyCode = 27 Then
             Text2.Text = "5"
-            Hide()
+            DialogResult = DialogResult.Cancel
         ElseIf eventArgs.keyCode = 113 Then
             Call Sk_ResetSelectionWnd(eventArgs.shift, eventArgs.keyCode, MSHFlexGrid1)
         End If
@@ -48,7 +49,7 @@ Partial Class Sk_FrmSelectionJK
     Private Sub MSHFlexGrid1_DblClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MSHFlexGrid1.DblClick
         On Error Resume Next
         Text1.Text = MSHFlexGrid1.get_TextMatrix(MSHFlexGrid1.Row, 0)
-        Hide()
+        DialogResult = DialogResult.OK
     End Sub
 
     ''' <summary>

@@ -629,7 +629,7 @@ Public Class pmscompositionmaster
                 Sk_FrmSelection = New Sk_FrmSelectionJK
                 Dim Qrystr As String = "Select Chemicalname As B From CompChemical Order By Chemicalname"
                 Sk_Selectionwindow(TxtChemiclname, Qrystr, "COMP CHEMICALS LIST", G_Con, BtnAccept, Nothing, Nothing)
-                SK_Strvalidate(TxtChemiclname, txtno, "Sno", "Chemicalname", "CompChemical", G_Con, "")
+                SK_Strvalidate(TxtChemiclname, Textbox1, "Sno", "Chemicalname", "CompChemical", G_Con, "")
             Else
                 KeyF(e)
             End If

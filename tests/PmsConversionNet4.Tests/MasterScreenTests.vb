@@ -11,6 +11,12 @@ Public Class MasterScreenTests
         WhenIdle(Sub() Type(grid(), text), Sub() Press(grid(), Keys.Enter))
     End Sub
 
+    ' The same in the single-column pick list.
+    Private Sub PickOne(text As String)
+        Dim grid = Function() OpenForm(Of Sk_FrmSelectionJK)().Controls.Find("MSHFlexGrid1", True).OfType(Of AxMSHFlexGrid)().First()
+        WhenIdle(Sub() Type(grid(), text), Sub() Press(grid(), Keys.Enter))
+    End Sub
+
     <Fact>
     Public Sub FactoryWithItsProductAndVehicleIsSavedReadBackAndDeleted()
         Dim dir As String = NewDatabases()
@@ -67,6 +73,33 @@ Public Class MasterScreenTests
         Settle()
         Assert.Equal(0, Rows(dir, "PMS10.accdb", "select * from VehicleMaster").Rows.Count)
         Assert.Equal(0, Rows(dir, "PMS10.accdb", "select * from VehiclePartyDetails").Rows.Count)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub CompositionWithItsChemicalIsSavedListedReadBackAndDeleted()
+        Dim dir As String = NewDatabases()
+        G_Con.Execute("insert into CompChemical (sno, chemicalname) values (4, 'PARACETAMOL')")
+        Call New Main().pmsShowCompositonMaster(G_Con)
+        Dim f As pmscompositionmaster = OpenForm(Of pmscompositionmaster)()
+        Assert.Equal("1", f.txtSno.Text)
+        Type(f.txtcopositionname, "PARA 500")
+        PickOne("PARA") : Press(f.TxtChemiclname, Keys.Enter)
+        Assert.Equal("PARACETAMOL", f.TxtChemiclname.Text)
+        f.BtnAccept.PerformClick()
+        Settle()
+        Dim row As DataRow = Rows(dir, "PMS10.accdb", "select compname, compchno from Comp where compno = 1").Rows(0)
+        Assert.Equal("PARA 500", CStr(row(0)))
+        Assert.Equal(4, CInt(row(1)))
+        Assert.Equal("PARACETAMOL", CStr(f.dg(2, 0).Value))
+
+        f.txtSno.Text = "1"
+        Assert.Equal("PARA 500", f.txtcopositionname.Text)
+        Assert.Equal("PARACETAMOL", f.TxtChemiclname.Text)
+        f.BtnDelete.PerformClick()
+        Settle()
+        Assert.Equal(0, Rows(dir, "PMS10.accdb", "select * from Comp").Rows.Count)
+        Assert.Equal(0, f.dg.Rows.Count)
         f.Close()
     End Sub
 
