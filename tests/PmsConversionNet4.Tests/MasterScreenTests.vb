@@ -103,4 +103,37 @@ Public Class MasterScreenTests
         f.Close()
     End Sub
 
+    <Fact>
+    Public Sub UnitWithAVarietyMadeFromItIsSavedReadBackAndDeleted()
+        Dim dir As String = NewDatabases()
+        Call New Main().pmsShowUnitMaster(G_Con)
+        Dim f As PmsUnitMaster = OpenForm(Of PmsUnitMaster)()
+        Assert.Equal("1", f.txtSno.Text)
+        WhenIdle(Sub()
+                     Dim v As pmsUnitVariety = OpenForm(Of pmsUnitVariety)()
+                     Type(v.txtSname, "BOX")
+                     v.BtnAccept.PerformClick()
+                 End Sub,
+                 Sub() OpenForm(Of pmsUnitVariety)().BtnReject.PerformClick())
+        f.CheckBox2.Checked = True
+        f.btnCrtSubUnit.PerformClick()
+        Assert.Equal("BOX", CStr(Rows(dir, "PMS10.accdb", "select unitname from UnitName where sno = 1").Rows(0)(0)))
+
+        Type(f.txtSname, "STRIP")
+        Type(f.txtSubheading1, "10 X 10")
+        f.BtnAccept.PerformClick()
+        Settle()
+        Dim row As DataRow = Rows(dir, "PMS10.accdb", "select unitname, subhead1 from Unit where unitno = 1").Rows(0)
+        Assert.Equal("STRIP", CStr(row(0)))
+        Assert.Equal("10 X 10", CStr(row(1)))
+
+        f.txtSno.Text = "1"
+        Assert.Equal("STRIP", f.txtSname.Text)
+        Assert.Equal("10 X 10", f.txtSubheading1.Text)
+        f.BtnDelete.PerformClick()
+        Settle()
+        Assert.Equal(0, Rows(dir, "PMS10.accdb", "select * from Unit").Rows.Count)
+        f.Close()
+    End Sub
+
 End Class
