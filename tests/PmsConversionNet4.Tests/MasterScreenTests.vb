@@ -136,4 +136,29 @@ Public Class MasterScreenTests
         f.Close()
     End Sub
 
+    <Fact>
+    Public Sub GodownIsSavedListedReadBackAndDeleted()
+        Dim dir As String = NewDatabases()
+        Call New Main().pmsShowGodownMaster(G_Con)
+        Dim f As pmsgodownmaster = OpenForm(Of pmsgodownmaster)()
+        Assert.Equal("1", f.txtSno.Text)
+        Type(f.txtGodownname, "MAIN STORE")
+        f.Check3.Checked = True
+        f.BtnAccept.PerformClick()
+        Settle()
+        Dim row As DataRow = Rows(dir, "PMS10.accdb", "select godownname, shop from Godown where godownno = 1").Rows(0)
+        Assert.Equal("MAIN STORE", CStr(row(0)))
+        Assert.True(CBool(row(1)))
+        Assert.Equal("2", f.txtSno.Text)
+        Assert.Equal("MAIN STORE", CStr(f.dg(1, 0).Value))
+
+        f.txtSno.Text = "1"
+        Assert.Equal("MAIN STORE", f.txtGodownname.Text)
+        Assert.True(f.Check3.Checked)
+        f.BtnDelete.PerformClick()
+        Settle()
+        Assert.Equal(0, Rows(dir, "PMS10.accdb", "select * from Godown").Rows.Count)
+        f.Close()
+    End Sub
+
 End Class
