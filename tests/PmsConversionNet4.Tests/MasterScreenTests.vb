@@ -161,4 +161,31 @@ Public Class MasterScreenTests
         f.Close()
     End Sub
 
+    <Fact>
+    Public Sub GodownStructureWithTwoGodownsIsSavedFoundByF2AndDeleted()
+        Dim dir As String = NewDatabases()
+        G_Con.Execute("insert into Godown (godownno, godownname) values (1, 'MAIN STORE'), (2, 'SHOP')")
+        Call New Main().pmsShowGodownStructureMaster(G_Con)
+        Dim f As PmsGodownStructure = OpenForm(Of PmsGodownStructure)()
+        Type(f.txtSturctureName, "NORTH")
+        Pick("MAIN") : Press(f.txtGodownName, Keys.Enter)
+        f.BtnGodown.PerformClick()
+        Pick("SH") : Press(f.txtGodownName, Keys.Enter)
+        f.BtnGodown.PerformClick()
+        f.BtnAccept.PerformClick()
+        Settle()
+        Dim saved As DataTable = Rows(dir, "PMS10.accdb", "select godownno, godownname from godownstructure where structurename = 'NORTH' order by godownno")
+        Assert.Equal({"MAIN STORE", "SHOP"}, saved.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(1))).ToArray())
+        Assert.Equal("", f.txtSturctureName.Text)
+
+        PickOne("NO") : Press(f.txtSturctureName, Keys.F2)
+        Assert.Equal("NORTH", f.txtSturctureName.Text)
+        Assert.Equal(2, f.dgGodown.Rows.Count)
+        Assert.Equal("SHOP", CStr(f.dgGodown(1, 1).Value))
+        f.BtnDelete.PerformClick()
+        Settle()
+        Assert.Equal(0, Rows(dir, "PMS10.accdb", "select * from godownstructure").Rows.Count)
+        f.Close()
+    End Sub
+
 End Class
