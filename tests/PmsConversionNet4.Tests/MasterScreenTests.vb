@@ -188,4 +188,34 @@ Public Class MasterScreenTests
         f.Close()
     End Sub
 
+    <Fact>
+    Public Sub ProductServeWithItsTaxChoicesIsSavedReadBackAndDeleted()
+        Dim dir As String = NewDatabases()
+        Call New Main().pmsShowProductServeMaster(G_Con)
+        Dim f As PmsproductserveMaster = OpenForm(Of PmsproductserveMaster)()
+        Assert.Equal("1", f.txtSno.Text)
+        Type(f.txtSname, "DELIVERY")
+        Type(f.txtRate, "25.5")
+        Type(f.txtHsnNo, "9965")
+        PickOne("ITC N") : Press(f.txtItc, Keys.Enter)
+        PickOne("NIL") : Press(f.txtpcat, Keys.Enter)
+        f.BtnAccept.PerformClick()
+        Settle()
+        Dim row As DataRow = Rows(dir, "PMS10.accdb", "select itemname, rate, prodpack, itc, gstprodcategory from ProductServe where itemno = 1").Rows(0)
+        Assert.Equal({"DELIVERY", "25.5", "9965", "2", "2"}, row.ItemArray.Select(Function(v) CStr(v)).ToArray())
+        Assert.Equal("2", f.txtSno.Text)
+
+        f.txtSno.Text = "1"
+        Assert.Equal("DELIVERY", f.txtSname.Text)
+        Assert.Equal("25.50", f.txtRate.Text)
+        Assert.Equal("ITC NOT ELIGIBLE", f.txtItc.Text)
+        Assert.Equal("NIL RATED", f.txtpcat.Text)
+        f.BtnDelete.PerformClick()
+        Settle()
+        Assert.Equal(0, Rows(dir, "PMS10.accdb", "select * from ProductServe").Rows.Count)
+        ' Closing validates every box (Mono); the emptied ITC box opens its list, which is left with Escape.
+        WhenIdle(Sub() Press(OpenForm(Of Sk_FrmSelectionJK)().Controls.Find("MSHFlexGrid1", True).OfType(Of AxMSHFlexGrid)().First(), Keys.Escape))
+        f.Close()
+    End Sub
+
 End Class
