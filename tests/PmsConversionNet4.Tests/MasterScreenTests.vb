@@ -218,4 +218,33 @@ Public Class MasterScreenTests
         f.Close()
     End Sub
 
+    ' The screen has no delete: a detail row is only written and read back.
+    <Fact>
+    Public Sub ProductDetailOfAPickedProductIsSavedAndReadBackByPickingItAgain()
+        Dim dir As String = NewDatabases()
+        G_Con.Execute("insert into [Group] (gno, groupname) values (1, 'TABLETS')")
+        G_Con.Execute("insert into product (pno1, pname, groupname) values (5, 'ASPIRIN', 'TABLETS')")
+        Call New Main().pmsShowpmsFrmProductDetailMaster(G_Con)
+        Dim f As Product_detail = OpenForm(Of Product_detail)()
+        PickOne("TAB") : Press(f.txtproductgroup, Keys.Enter)
+        PickOne("ASP") : Press(f.txtproduct, Keys.Enter)
+        Assert.Equal("5", f.txtpno.Text)
+        Type(f.txtgenericname, "ACETYLSALICYLIC ACID")
+        Type(f.txtmfglicno, "ML-77")
+        f.dg(1, 0).Value = "TAKE AFTER FOOD"
+        f.btnaccept.PerformClick()
+        Settle()
+        Dim row As DataRow = Rows(dir, "PMS10.accdb", "select genericname, mfglicno, line1 from ProductDetail where pno1 = 5").Rows(0)
+        Assert.Equal({"ACETYLSALICYLIC ACID", "ML-77", "TAKE AFTER FOOD"}, row.ItemArray.Select(Function(v) CStr(v)).ToArray())
+        Assert.Equal("", f.txtgenericname.Text)
+
+        PickOne("TAB") : Press(f.txtproductgroup, Keys.Enter)
+        PickOne("ASP") : Press(f.txtproduct, Keys.Enter)
+        Assert.Equal("ACETYLSALICYLIC ACID", f.txtgenericname.Text)
+        Assert.Equal("ML-77", f.txtmfglicno.Text)
+        Assert.Equal("TAKE AFTER FOOD", CStr(f.dg(1, 0).Value))
+        f.btnreject.PerformClick()
+        Settle()
+    End Sub
+
 End Class
