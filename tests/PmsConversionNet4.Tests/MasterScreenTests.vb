@@ -247,4 +247,27 @@ Public Class MasterScreenTests
         Settle()
     End Sub
 
+    ' One grid of every product's MSR rate, written back over the products; nothing to delete.
+    <Fact>
+    Public Sub ProductMsrRatesTypedInTheGridAreWrittenToTheProductsAndShownOnReopening()
+        Dim dir As String = NewDatabases()
+        G_Con.Execute("insert into product (pno1, pname, msrrate) values (5, 'Aspirin', 1), (6, 'Brufen', 2)")
+        Call New Main().pmsShowpmsFrmProductMSRRate(G_Con)
+        Dim f As ProductMSRRate = OpenForm(Of ProductMSRRate)()
+        Assert.Equal({"ASPIRIN", "BRUFEN"}, f.dg.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(0).Value)).ToArray())
+        f.dg(1, 0).Value = "12.5"
+        f.dg(1, 1).Value = "7"
+        f.btnAccept.PerformClick()
+        Settle()
+        Dim rates As DataTable = Rows(dir, "PMS10.accdb", "select msrrate from product order by pno1")
+        Assert.Equal({12.5, 7.0}, rates.Rows.Cast(Of DataRow)().Select(Function(r) CDbl(r(0))).ToArray())
+        f.Close()
+
+        Call New Main().pmsShowpmsFrmProductMSRRate(G_Con)
+        f = OpenForm(Of ProductMSRRate)()
+        Assert.Equal("12.50", CStr(f.dg(1, 0).Value))
+        Assert.Equal("7.00", CStr(f.dg(1, 1).Value))
+        f.Close()
+    End Sub
+
 End Class
