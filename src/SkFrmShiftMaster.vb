@@ -69,6 +69,8 @@ Public Class SkFrmShiftMaster
 
     Private Sub SkFrmShiftMaster_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         On Error Resume Next
+        ' The form's OleDb reads and writes go to the database G_Con is open on.
+        ADOStrcnn1 = G_Con.ConnectionString
         ' This assignment fires txtno_TextChanged, which loads any row stored under the proposed
         ' number.
         txtno.Text = SK_NewMultiIntSNo("Sno", "ShiftMaster", G_Con, "", "")

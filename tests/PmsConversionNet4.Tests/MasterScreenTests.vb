@@ -270,4 +270,30 @@ Public Class MasterScreenTests
         f.Close()
     End Sub
 
+    ' The hours are checked as stored: Mono's time picker takes back only text in its own time format, and the
+    ' screen hands it the stored date and time, so the pickers do not show them on reading back.
+    <Fact>
+    Public Sub ShiftWithItsHoursIsSavedReadBackAndDeleted()
+        Dim dir As String = NewDatabases()
+        Call New Main().PmsShiftMaster(G_Con)
+        Dim f As SkFrmShiftMaster = OpenForm(Of SkFrmShiftMaster)()
+        Assert.Equal("1", f.txtno.Text)
+        Type(f.txtshiftname, "MORNING")
+        f.dtpfromtime.Value = Today.AddHours(6)
+        f.dtpTotime.Value = Today.AddHours(14).AddMinutes(30)
+        f.BtnAccept.PerformClick()
+        Settle()
+        Dim row As DataRow = Rows(dir, "PMS10.accdb", "select shiftname, fromtime, totime from ShiftMaster where sno = 1").Rows(0)
+        Assert.Equal("MORNING", CStr(row(0)))
+        Assert.Equal({"06:00", "14:30"}, {CDate(row(1)).ToString("HH:mm"), CDate(row(2)).ToString("HH:mm")})
+        Assert.Equal("2", f.txtno.Text)
+
+        f.txtno.Text = "1"
+        Assert.Equal("MORNING", f.txtshiftname.Text)
+        f.btndelete.PerformClick()
+        Settle()
+        Assert.Equal(0, Rows(dir, "PMS10.accdb", "select * from ShiftMaster").Rows.Count)
+        f.Close()
+    End Sub
+
 End Class
