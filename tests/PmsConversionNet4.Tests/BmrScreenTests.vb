@@ -1,0 +1,36 @@
+Imports AxMSHierarchicalFlexGridLib
+Imports PmsConversionNet4
+
+' Production start and its batch records: the start itself, its BMR detail, the protocol BMR, BMR equipment and the
+' BMR manufacturing record.
+Public Class BmrScreenTests
+
+    <Fact>
+    Public Sub ProductionStartOfAProtocolIsSavedReadBackAndDeleted()
+        Dim dir As String = NewDatabases()
+        G_Con.Execute("insert into product (pno1, pname) values (5, 'ASPIRIN')")
+        Dim mfg As New ADODB.Connection
+        mfg.Open(PmsConMfg)
+        mfg.Execute("insert into batchtable (Sno, BatchTableName) values (1, 'SYRUP')")
+        mfg.Execute("insert into batchtabledetail2 (Sno, BatchTableName, Pno) values (1, 'SYRUP', 5)")
+        mfg.Close()
+        Call New Main().pmsShowFRMFrmProdStart(G_Con)
+        Dim f As Sk_FrmProdStart = OpenForm(Of Sk_FrmProdStart)()
+
+        Assert.Equal("1", f.Text1.Text)
+        Type(f.Text2, "syrup") : Press(f.Text2, Keys.Enter)
+        Assert.Equal({"1", "ASPIRIN"}, {f.Text7.Text, CStr(f.dglist1(1, 0).Value)})
+        f.MaskEdBox2.Text = "01/03/2024" : f.MaskEdBox4.Text = "03/2024" : f.MaskEdBox5.Text = "02/2026"
+        Type(f.Text3, "BMR7") : Type(f.Text4, "S1") : Type(f.Text5, "500")
+        f.Command2.PerformClick()
+        Assert.Equal("2", f.Text1.Text)
+        Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from ProdStart where Sno = 1 and ProtocolName = 'SYRUP' and BMRNo = 'BMR7' and Batchno = 'S1' and BatchSize = 500 and CompleteDate is null").Rows.Count)
+
+        f.Text1.Clear() : Type(f.Text1, "1") : Press(f.Text1, Keys.Escape)
+        Assert.Equal({"SYRUP", "01/03/2024", "03/2024", "02/2026", "500", "&Modify"}, {f.Text2.Text, f.MaskEdBox2.Text, f.MaskEdBox4.Text, f.MaskEdBox5.Text, f.Text5.Text, f.Command2.Text})
+        f.Command1.PerformClick()
+        Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select * from ProdStart").Rows.Count)
+        f.Close()
+    End Sub
+
+End Class
