@@ -162,59 +162,59 @@ Partial Module SK_ModProdStartBMRdetail
                 If ptp <> Ptype Then
                     If Ptype <> "" Then
                         frm.dg1.Rows.Add()
-                        frm.dg1.Item(0, k).Value = ""
-                        frm.dg1.Item(1, k).Value = ""
-                        frm.dg1.Item(2, k).Value = ""
-                        frm.dg1.Item(3, k).Value = ""
-                        frm.dg1.Item(4, k).Value = ""
-                        frm.dg1.Item(5, k).Value = ""
+                        frm.dg1.Item(0, frm.dg1.RowCount - 1).Value = ""
+                        frm.dg1.Item(1, frm.dg1.RowCount - 1).Value = ""
+                        frm.dg1.Item(2, frm.dg1.RowCount - 1).Value = ""
+                        frm.dg1.Item(3, frm.dg1.RowCount - 1).Value = ""
+                        frm.dg1.Item(4, frm.dg1.RowCount - 1).Value = ""
+                        frm.dg1.Item(5, frm.dg1.RowCount - 1).Value = ""
                     End If
                 End If
                 Ptype = dt.Rows(k)("Type").ToString
                 If dt.Rows(k)("Type").ToString = "EQN" Then
                     frm.dg1.Rows.Add()
                     If dt.Rows(k)("Slno").ToString <> "" Then
-                        frm.dg1.Item(0, k).Value = dt.Rows(k)("Slno").ToString ' Equipment  name code
+                        frm.dg1.Item(0, frm.dg1.RowCount - 1).Value = dt.Rows(k)("Slno").ToString ' Equipment  name code
                     End If
                     If dt.Rows(k)("Sname").ToString <> "" Then
-                        frm.dg1.Item(1, k).Value = dt.Rows(k)("Sname").ToString ' Equipment  name code
+                        frm.dg1.Item(1, frm.dg1.RowCount - 1).Value = dt.Rows(k)("Sname").ToString ' Equipment  name code
                     End If
                     If dt.Rows(k)("A").ToString <> "" Then
-                        frm.dg1.Item(2, k).Value = dt.Rows(k)("A").ToString ' Req
+                        frm.dg1.Item(2, frm.dg1.RowCount - 1).Value = dt.Rows(k)("A").ToString ' Req
                     End If
                     If dt.Rows(k)("B").ToString <> "" Then
-                        frm.dg1.Item(3, k).Value = dt.Rows(k)("B").ToString ' Req
+                        frm.dg1.Item(3, frm.dg1.RowCount - 1).Value = dt.Rows(k)("B").ToString ' Req
                     End If
                     If dt.Rows(k)("C").ToString <> "" Then
-                        frm.dg1.Item(4, k).Value = dt.Rows(k)("C").ToString ' Req
+                        frm.dg1.Item(4, frm.dg1.RowCount - 1).Value = dt.Rows(k)("C").ToString ' Req
                     End If
                     If dt.Rows(k)("D").ToString <> "" Then
-                        frm.dg1.Item(5, k).Value = dt.Rows(k)("D").ToString ' Req
+                        frm.dg1.Item(5, frm.dg1.RowCount - 1).Value = dt.Rows(k)("D").ToString ' Req
                     End If
                     If dt.Rows(k)("Sno").ToString <> "" Then
-                        frm.dg1.Item(6, k).Value = dt.Rows(k)("Sno").ToString 'slno grid
+                        frm.dg1.Item(6, frm.dg1.RowCount - 1).Value = dt.Rows(k)("Sno").ToString 'slno grid
                     End If
 
                 End If
                 If dt.Rows(k)("Type").ToString = "REM" Then
                     frm.dg1.Rows.Add()
                     If dt.Rows(k)("Slno").ToString <> "" Then
-                        frm.dg1.Item(0, k).Value = dt.Rows(k)("Slno").ToString '  equipment  name code
+                        frm.dg1.Item(0, frm.dg1.RowCount - 1).Value = dt.Rows(k)("Slno").ToString '  equipment  name code
                     End If
                     If dt.Rows(k)("Sname").ToString <> "" Then
-                        frm.dg1.Item(1, k).Value = dt.Rows(k)("Sname").ToString '  equipment  name code
+                        frm.dg1.Item(1, frm.dg1.RowCount - 1).Value = dt.Rows(k)("Sname").ToString '  equipment  name code
                     End If
                     If dt.Rows(k)("Sname").ToString <> "" Then
-                        frm.dg1.Item(2, k).Value = dt.Rows(k)("Sname").ToString ' Req
+                        frm.dg1.Item(2, frm.dg1.RowCount - 1).Value = dt.Rows(k)("Sname").ToString ' Req
                     End If
                     If dt.Rows(k)("Sname").ToString <> "" Then
-                        frm.dg1.Item(3, k).Value = dt.Rows(k)("Sno").ToString ' Req
+                        frm.dg1.Item(3, frm.dg1.RowCount - 1).Value = dt.Rows(k)("Sno").ToString ' Req
                     End If
                     If dt.Rows(k)("Sname").ToString <> "" Then
-                        frm.dg1.Item(4, k).Value = dt.Rows(k)("Sname").ToString ' Req
+                        frm.dg1.Item(4, frm.dg1.RowCount - 1).Value = dt.Rows(k)("Sname").ToString ' Req
                     End If
                     If dt.Rows(k)("Sname").ToString <> "" Then
-                        frm.dg1.Item(5, k).Value = dt.Rows(k)("Sname").ToString ' Req
+                        frm.dg1.Item(5, frm.dg1.RowCount - 1).Value = dt.Rows(k)("Sname").ToString ' Req
                     End If
                 End If
 

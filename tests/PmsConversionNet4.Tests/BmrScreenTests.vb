@@ -33,4 +33,41 @@ Public Class BmrScreenTests
         f.Close()
     End Sub
 
+    Private Function Grid(Of T As Form)() As AxMSHFlexGrid
+        Return OpenForm(Of T)().Controls.Find("MSHFlexGrid1", True).OfType(Of AxMSHFlexGrid)().First()
+    End Function
+
+    <Fact>
+    Public Sub BmrDetailOfAProductionStartTakesItsEquipmentIsReadBackAndDeleted()
+        Dim dir As String = NewDatabases()
+        G_Con.Execute("insert into product (pno1, pname) values (5, 'ASPIRIN')")
+        Dim mfg As New ADODB.Connection
+        mfg.Open(PmsConMfg)
+        mfg.Execute("insert into batchtabledetail2 (Sno, BatchTableName, Pno) values (1, 'SYRUP', 5)")
+        mfg.Execute("insert into ProdStart (Sno, Sdate, ProtocolName, Batchno, BatchSize) values (1, '2024-03-01', 'SYRUP', 'S1', 500)")
+        mfg.Execute("insert into Eqmaster (Sno, Name) values (3, 'MIXER')")
+        mfg.Execute("insert into BMREq (Sno, ProtocolName, Remarks) values (1, 'SYRUP', 'CLEAN FIRST')")
+        mfg.Execute("insert into BMREqdetail (Sno, Slno, Equipment) values (1, 1, 3)")
+        mfg.Close()
+        Call New Main().pmsShowFrmProdStartBMRdetail(G_Con)
+        Dim f As Sk_FrmProdStartBMRdetail = OpenForm(Of Sk_FrmProdStartBMRdetail)()
+
+        Assert.Equal("1", f.Text1.Text)
+        WhenIdle(Sub() Press(Grid(Of SK_FrmMulticolSelectionJK)(), Keys.Enter))
+        Press(f.Text3, Keys.Enter)
+        Assert.Equal({"ASPIRIN", "1", "SYRUP", "S1", "MIXER"}, {f.Text3.Text, f.Text14.Text, f.Text6.Text, f.Text15.Text, CStr(f.dg1(1, 1).Value)})
+        f.dg1(2, 1).Value = "RAVI"
+        Type(f.Text7, "MOHAN") : Type(f.Text8, "GITA")
+        f.Command2.PerformClick()
+        Assert.Equal("2", f.Text1.Text)
+        Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from ProdBMR where Sno = 1 and Prodno = 1 and Pno1 = 5 and Supervisor = 'MOHAN' and Workmanager = 'GITA'").Rows.Count)
+        Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from ProdBMREqdetail where Sno = 1 and Slno = 1 and Equipment = 3 and Operator = 'RAVI'").Rows.Count)
+
+        f.Text1.Text = "1"
+        Assert.Equal({"ASPIRIN", "SYRUP", "MOHAN", "RAVI", "&Modify"}, {f.Text3.Text, f.Text6.Text, f.Text7.Text, CStr(f.dg1(2, 1).Value), f.Command2.Text})
+        f.Command1.PerformClick()
+        Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select Sno from ProdBMR union all select Sno from ProdBMREqdetail").Rows.Count)
+        f.Close()
+    End Sub
+
 End Class
