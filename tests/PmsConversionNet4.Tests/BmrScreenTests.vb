@@ -70,4 +70,36 @@ Public Class BmrScreenTests
         f.Close()
     End Sub
 
+    <Fact>
+    Public Sub ProtocolBmrStepsAreSavedReadBackAndDeleted()
+        Dim dir As String = NewDatabases()
+        Dim mfg As New ADODB.Connection
+        mfg.Open(PmsConMfg)
+        mfg.Execute("insert into batchtable (Sno, BatchTableName) values (1, 'SYRUP')")
+        mfg.Execute("insert into BMRSteps (Sno, Sname) values (4, 'MIXING')")
+        mfg.Close()
+        Call New Main().FrmProtocolBMRdetail(G_Con)
+        Dim f As Sk_FrmProtocolBMRdetail = OpenForm(Of Sk_FrmProtocolBMRdetail)()
+
+        Assert.Equal("1", f.Text1.Text)
+        Type(f.Text2, "syrup") : Press(f.Text2, Keys.Enter)
+        Type(f.Text3, "mixing") : Press(f.Text3, Keys.Enter)
+        Type(f.Text4, "equ") : Press(f.Text4, Keys.Enter)
+        Type(f.Text10, "new") : Press(f.Text10, Keys.Enter)
+        f.Command5.PerformClick()
+        Assert.Equal({"MIXING", "EQUIPMENTS", "NEW PAGE", "4"}, Enumerable.Range(0, 4).Select(Function(c) CStr(f.dg(c, 0).Value)).ToArray())
+        f.Option2.Checked = True
+        f.Command2.PerformClick()
+        Assert.Equal("2", f.Text1.Text)
+        Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from BMR where Sno = 1 and ProtocolName = 'SYRUP' and Rqtype = 'R' and noofsteps = 1").Rows.Count)
+        Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from BMRdetail where Sno = 1 and Stepno = 4 and [Type] = 'E' and PrintPos = 'N'").Rows.Count)
+
+        f.Text1.Text = "1"
+        Assert.Equal({"SYRUP", "MIXING", "NEW PAGE", "&Modify"}, {f.Text2.Text, CStr(f.dg(0, 0).Value), CStr(f.dg(2, 0).Value), f.Command2.Text})
+        Assert.True(f.Option2.Checked)
+        f.Command1.PerformClick()
+        Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select Sno from BMR union all select Sno from BMRdetail").Rows.Count)
+        f.Close()
+    End Sub
+
 End Class
