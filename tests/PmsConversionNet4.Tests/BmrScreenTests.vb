@@ -102,4 +102,33 @@ Public Class BmrScreenTests
         f.Close()
     End Sub
 
+    <Fact>
+    Public Sub BmrEquipmentOfAProtocolIsSavedReadBackAndDeleted()
+        Dim dir As String = NewDatabases()
+        Dim mfg As New ADODB.Connection
+        mfg.Open(PmsConMfg)
+        mfg.Execute("insert into batchtable (Sno, BatchTableName) values (1, 'SYRUP')")
+        mfg.Execute("insert into Eqmaster (Sno, Name) values (3, 'MIXER')")
+        mfg.Close()
+        Call New Main().pmsShowFrmBMREqdetail(G_Con)
+        Dim f As Sk_FrmBMREqdetail = OpenForm(Of Sk_FrmBMREqdetail)()
+
+        Assert.Equal("1", f.Text1.Text)
+        Type(f.Text2, "syrup") : Press(f.Text2, Keys.Enter)
+        Type(f.Text3, "1") : Type(f.Text4, "mixer") : Press(f.Text4, Keys.Enter)
+        f.Command5.PerformClick()
+        Assert.Equal({"1", "MIXER", "3"}, Enumerable.Range(0, 3).Select(Function(c) CStr(f.dg(c, 0).Value)).ToArray())
+        Type(f.Text5, "CLEAN FIRST") : Type(f.Text37, "DRY")
+        f.Command2.PerformClick()
+        Assert.Equal("2", f.Text1.Text)
+        Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from BMREq where Sno = 1 and ProtocolName = 'SYRUP' and nitems = 1 and Remarks = 'CLEAN FIRST' and Remarks1 = 'DRY'").Rows.Count)
+        Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from BMREqdetail where Sno = 1 and Slno = 1 and Equipment = 3").Rows.Count)
+
+        f.Text1.Text = "1"
+        Assert.Equal({"SYRUP", "CLEAN FIRST", "DRY", "MIXER", "&Modify"}, {f.Text2.Text, f.Text5.Text, f.Text37.Text, CStr(f.dg(1, 0).Value), f.Command2.Text})
+        f.Command1.PerformClick()
+        Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select Sno from BMREq union all select Sno from BMREqdetail").Rows.Count)
+        f.Close()
+    End Sub
+
 End Class
