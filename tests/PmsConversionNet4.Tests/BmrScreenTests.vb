@@ -131,4 +131,35 @@ Public Class BmrScreenTests
         f.Close()
     End Sub
 
+    <Fact>
+    Public Sub BmrManufacturingRecordOfAStepIsSavedReadBackAndDeleted()
+        Dim dir As String = NewDatabases()
+        Dim mfg As New ADODB.Connection
+        mfg.Open(PmsConMfg)
+        mfg.Execute("insert into BMR (Sno, ProtocolName) values (1, 'SYRUP')")
+        mfg.Execute("insert into BMRSteps (Sno, Sname) values (4, 'MIXING')")
+        mfg.Execute("insert into BMRProcedure (Sno, Sname) values (2, 'STIR')")
+        mfg.Close()
+        Call New Main().pmsShowFrmBMRMFGRecord(G_Con)
+        Dim f As Sk_FrmBMRMFGRecord = OpenForm(Of Sk_FrmBMRMFGRecord)()
+
+        Assert.Equal("1", f.Text1.Text)
+        WhenIdle(Sub() Press(Grid(Of SK_FrmMulticolSelectionJK)(), Keys.Enter))
+        Press(f.Text2, Keys.F2)
+        Assert.Equal("SYRUP", f.Text2.Text)
+        f.Combo1.SelectedIndex = 0 : f.Combo2.SelectedIndex = 0
+        Type(f.Text4, "ADD WATER") : Type(f.Text5, "2")
+        f.Command5.PerformClick()
+        f.Command2.PerformClick()
+        Assert.Equal("2", f.Text1.Text)
+        Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from BatchMfgrecord where Sno = 1 and ProtocolName = 'SYRUP' and Stepno = 4").Rows.Count)
+        Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from BatchMfgrecorddetail where Sno = 1 and Slno = 1 and [Procedure] = 2 and Particulars = 'ADD WATER' and Qty = 2").Rows.Count)
+
+        f.Text1.Text = "1"
+        Assert.Equal({"SYRUP", "MIXING", "STIR", "ADD WATER", "&Modify"}, {f.Text2.Text, f.Combo1.Text, CStr(f.dg(1, 0).Value), CStr(f.dg(2, 0).Value), f.Command2.Text})
+        f.Command1.PerformClick()
+        Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select Sno from BatchMfgrecord union all select Sno from BatchMfgrecorddetail").Rows.Count)
+        f.Close()
+    End Sub
+
 End Class
