@@ -1,0 +1,165 @@
+Imports AxMSHierarchicalFlexGridLib
+Imports PmsConversionNet4
+
+' Production start and its batch records: the start itself, its BMR detail, the protocol BMR, BMR equipment and the
+' BMR manufacturing record.
+Public Class BmrScreenTests
+
+    <Fact>
+    Public Sub ProductionStartOfAProtocolIsSavedReadBackAndDeleted()
+        Dim dir As String = NewDatabases()
+        G_Con.Execute("insert into product (pno1, pname) values (5, 'ASPIRIN')")
+        Dim mfg As New ADODB.Connection
+        mfg.Open(PmsConMfg)
+        mfg.Execute("insert into batchtable (Sno, BatchTableName) values (1, 'SYRUP')")
+        mfg.Execute("insert into batchtabledetail2 (Sno, BatchTableName, Pno) values (1, 'SYRUP', 5)")
+        mfg.Close()
+        Call New Main().pmsShowFRMFrmProdStart(G_Con)
+        Dim f As Sk_FrmProdStart = OpenForm(Of Sk_FrmProdStart)()
+
+        Assert.Equal("1", f.Text1.Text)
+        Type(f.Text2, "syrup") : Press(f.Text2, Keys.Enter)
+        Assert.Equal({"1", "ASPIRIN"}, {f.Text7.Text, CStr(f.dglist1(1, 0).Value)})
+        f.MaskEdBox2.Text = "01/03/2024" : f.MaskEdBox4.Text = "03/2024" : f.MaskEdBox5.Text = "02/2026"
+        Type(f.Text3, "BMR7") : Type(f.Text4, "S1") : Type(f.Text5, "500")
+        f.Command2.PerformClick()
+        Assert.Equal("2", f.Text1.Text)
+        Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from ProdStart where Sno = 1 and ProtocolName = 'SYRUP' and BMRNo = 'BMR7' and Batchno = 'S1' and BatchSize = 500 and CompleteDate is null").Rows.Count)
+
+        f.Text1.Clear() : Type(f.Text1, "1") : Press(f.Text1, Keys.Escape)
+        Assert.Equal({"SYRUP", "01/03/2024", "03/2024", "02/2026", "500", "&Modify"}, {f.Text2.Text, f.MaskEdBox2.Text, f.MaskEdBox4.Text, f.MaskEdBox5.Text, f.Text5.Text, f.Command2.Text})
+        f.Command1.PerformClick()
+        Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select * from ProdStart").Rows.Count)
+        f.Close()
+    End Sub
+
+    Private Function Grid(Of T As Form)() As AxMSHFlexGrid
+        Return OpenForm(Of T)().Controls.Find("MSHFlexGrid1", True).OfType(Of AxMSHFlexGrid)().First()
+    End Function
+
+    <Fact>
+    Public Sub BmrDetailOfAProductionStartTakesItsEquipmentIsReadBackAndDeleted()
+        Dim dir As String = NewDatabases()
+        G_Con.Execute("insert into product (pno1, pname) values (5, 'ASPIRIN')")
+        Dim mfg As New ADODB.Connection
+        mfg.Open(PmsConMfg)
+        mfg.Execute("insert into batchtabledetail2 (Sno, BatchTableName, Pno) values (1, 'SYRUP', 5)")
+        mfg.Execute("insert into ProdStart (Sno, Sdate, ProtocolName, Batchno, BatchSize) values (1, '2024-03-01', 'SYRUP', 'S1', 500)")
+        mfg.Execute("insert into Eqmaster (Sno, Name) values (3, 'MIXER')")
+        mfg.Execute("insert into BMREq (Sno, ProtocolName, Remarks) values (1, 'SYRUP', 'CLEAN FIRST')")
+        mfg.Execute("insert into BMREqdetail (Sno, Slno, Equipment) values (1, 1, 3)")
+        mfg.Close()
+        Call New Main().pmsShowFrmProdStartBMRdetail(G_Con)
+        Dim f As Sk_FrmProdStartBMRdetail = OpenForm(Of Sk_FrmProdStartBMRdetail)()
+
+        Assert.Equal("1", f.Text1.Text)
+        WhenIdle(Sub() Press(Grid(Of SK_FrmMulticolSelectionJK)(), Keys.Enter))
+        Press(f.Text3, Keys.Enter)
+        Assert.Equal({"ASPIRIN", "1", "SYRUP", "S1", "MIXER"}, {f.Text3.Text, f.Text14.Text, f.Text6.Text, f.Text15.Text, CStr(f.dg1(1, 1).Value)})
+        f.dg1(2, 1).Value = "RAVI"
+        Type(f.Text7, "MOHAN") : Type(f.Text8, "GITA")
+        f.Command2.PerformClick()
+        Assert.Equal("2", f.Text1.Text)
+        Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from ProdBMR where Sno = 1 and Prodno = 1 and Pno1 = 5 and Supervisor = 'MOHAN' and Workmanager = 'GITA'").Rows.Count)
+        Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from ProdBMREqdetail where Sno = 1 and Slno = 1 and Equipment = 3 and Operator = 'RAVI'").Rows.Count)
+
+        f.Text1.Text = "1"
+        Assert.Equal({"ASPIRIN", "SYRUP", "MOHAN", "RAVI", "&Modify"}, {f.Text3.Text, f.Text6.Text, f.Text7.Text, CStr(f.dg1(2, 1).Value), f.Command2.Text})
+        f.Command1.PerformClick()
+        Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select Sno from ProdBMR union all select Sno from ProdBMREqdetail").Rows.Count)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ProtocolBmrStepsAreSavedReadBackAndDeleted()
+        Dim dir As String = NewDatabases()
+        Dim mfg As New ADODB.Connection
+        mfg.Open(PmsConMfg)
+        mfg.Execute("insert into batchtable (Sno, BatchTableName) values (1, 'SYRUP')")
+        mfg.Execute("insert into BMRSteps (Sno, Sname) values (4, 'MIXING')")
+        mfg.Close()
+        Call New Main().FrmProtocolBMRdetail(G_Con)
+        Dim f As Sk_FrmProtocolBMRdetail = OpenForm(Of Sk_FrmProtocolBMRdetail)()
+
+        Assert.Equal("1", f.Text1.Text)
+        Type(f.Text2, "syrup") : Press(f.Text2, Keys.Enter)
+        Type(f.Text3, "mixing") : Press(f.Text3, Keys.Enter)
+        Type(f.Text4, "equ") : Press(f.Text4, Keys.Enter)
+        Type(f.Text10, "new") : Press(f.Text10, Keys.Enter)
+        f.Command5.PerformClick()
+        Assert.Equal({"MIXING", "EQUIPMENTS", "NEW PAGE", "4"}, Enumerable.Range(0, 4).Select(Function(c) CStr(f.dg(c, 0).Value)).ToArray())
+        f.Option2.Checked = True
+        f.Command2.PerformClick()
+        Assert.Equal("2", f.Text1.Text)
+        Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from BMR where Sno = 1 and ProtocolName = 'SYRUP' and Rqtype = 'R' and noofsteps = 1").Rows.Count)
+        Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from BMRdetail where Sno = 1 and Stepno = 4 and [Type] = 'E' and PrintPos = 'N'").Rows.Count)
+
+        f.Text1.Text = "1"
+        Assert.Equal({"SYRUP", "MIXING", "NEW PAGE", "&Modify"}, {f.Text2.Text, CStr(f.dg(0, 0).Value), CStr(f.dg(2, 0).Value), f.Command2.Text})
+        Assert.True(f.Option2.Checked)
+        f.Command1.PerformClick()
+        Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select Sno from BMR union all select Sno from BMRdetail").Rows.Count)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub BmrEquipmentOfAProtocolIsSavedReadBackAndDeleted()
+        Dim dir As String = NewDatabases()
+        Dim mfg As New ADODB.Connection
+        mfg.Open(PmsConMfg)
+        mfg.Execute("insert into batchtable (Sno, BatchTableName) values (1, 'SYRUP')")
+        mfg.Execute("insert into Eqmaster (Sno, Name) values (3, 'MIXER')")
+        mfg.Close()
+        Call New Main().pmsShowFrmBMREqdetail(G_Con)
+        Dim f As Sk_FrmBMREqdetail = OpenForm(Of Sk_FrmBMREqdetail)()
+
+        Assert.Equal("1", f.Text1.Text)
+        Type(f.Text2, "syrup") : Press(f.Text2, Keys.Enter)
+        Type(f.Text3, "1") : Type(f.Text4, "mixer") : Press(f.Text4, Keys.Enter)
+        f.Command5.PerformClick()
+        Assert.Equal({"1", "MIXER", "3"}, Enumerable.Range(0, 3).Select(Function(c) CStr(f.dg(c, 0).Value)).ToArray())
+        Type(f.Text5, "CLEAN FIRST") : Type(f.Text37, "DRY")
+        f.Command2.PerformClick()
+        Assert.Equal("2", f.Text1.Text)
+        Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from BMREq where Sno = 1 and ProtocolName = 'SYRUP' and nitems = 1 and Remarks = 'CLEAN FIRST' and Remarks1 = 'DRY'").Rows.Count)
+        Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from BMREqdetail where Sno = 1 and Slno = 1 and Equipment = 3").Rows.Count)
+
+        f.Text1.Text = "1"
+        Assert.Equal({"SYRUP", "CLEAN FIRST", "DRY", "MIXER", "&Modify"}, {f.Text2.Text, f.Text5.Text, f.Text37.Text, CStr(f.dg(1, 0).Value), f.Command2.Text})
+        f.Command1.PerformClick()
+        Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select Sno from BMREq union all select Sno from BMREqdetail").Rows.Count)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub BmrManufacturingRecordOfAStepIsSavedReadBackAndDeleted()
+        Dim dir As String = NewDatabases()
+        Dim mfg As New ADODB.Connection
+        mfg.Open(PmsConMfg)
+        mfg.Execute("insert into BMR (Sno, ProtocolName) values (1, 'SYRUP')")
+        mfg.Execute("insert into BMRSteps (Sno, Sname) values (4, 'MIXING')")
+        mfg.Execute("insert into BMRProcedure (Sno, Sname) values (2, 'STIR')")
+        mfg.Close()
+        Call New Main().pmsShowFrmBMRMFGRecord(G_Con)
+        Dim f As Sk_FrmBMRMFGRecord = OpenForm(Of Sk_FrmBMRMFGRecord)()
+
+        Assert.Equal("1", f.Text1.Text)
+        WhenIdle(Sub() Press(Grid(Of SK_FrmMulticolSelectionJK)(), Keys.Enter))
+        Press(f.Text2, Keys.F2)
+        Assert.Equal("SYRUP", f.Text2.Text)
+        f.Combo1.SelectedIndex = 0 : f.Combo2.SelectedIndex = 0
+        Type(f.Text4, "ADD WATER") : Type(f.Text5, "2")
+        f.Command5.PerformClick()
+        f.Command2.PerformClick()
+        Assert.Equal("2", f.Text1.Text)
+        Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from BatchMfgrecord where Sno = 1 and ProtocolName = 'SYRUP' and Stepno = 4").Rows.Count)
+        Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from BatchMfgrecorddetail where Sno = 1 and Slno = 1 and [Procedure] = 2 and Particulars = 'ADD WATER' and Qty = 2").Rows.Count)
+
+        f.Text1.Text = "1"
+        Assert.Equal({"SYRUP", "MIXING", "STIR", "ADD WATER", "&Modify"}, {f.Text2.Text, f.Combo1.Text, CStr(f.dg(1, 0).Value), CStr(f.dg(2, 0).Value), f.Command2.Text})
+        f.Command1.PerformClick()
+        Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select Sno from BatchMfgrecord union all select Sno from BatchMfgrecorddetail").Rows.Count)
+        f.Close()
+    End Sub
+
+End Class
