@@ -25,7 +25,7 @@ Partial Class Sk_FrmNmasterJK
                 Call PickOrEdit()
             Case 27
                 TextBox1.Text = "0"
-                If Modal Then Hide() Else Close()
+                Close()
             Case 8
                 Call SetnmastersearchText()
                 Call SK_Resetgridtext(MSHFlexGrid1, Label1.Text)
@@ -63,7 +63,7 @@ Partial Class Sk_FrmNmasterJK
     Private Sub PickOrEdit()
         If Modal Then
             TextBox1.Text = "1"
-            Hide()
+            Close()
         ElseIf Not Check1.Checked Then
             Call EditNmasterNDetail()
         End If
