@@ -655,8 +655,7 @@ CREATE TABLE Rqtabletype (
 );
 CREATE TABLE SampleStage (
   Sno NUMERIC,
-  Sname TEXT COLLATE NOCASE,
-  PRIMARY KEY (Sno)
+  Sname TEXT COLLATE NOCASE
 );
 CREATE TABLE TabBatchComp (
   Sno NUMERIC,
