@@ -1,0 +1,193 @@
+Imports PmsConversionNet4
+
+' The analyses of an intimation slip (pack, D.M. water, finished, raw material), the mfg stock ledger, the BMR step
+' master, the product compositions and the slip's sample stages.
+Public Class AnalysisScreenTests
+
+    Private Function C(f As Form, name As String) As Control
+        Return f.Controls.Find(name, True).First()
+    End Function
+
+    ' One untested slip of each kind for product 5, batch B77, and one analysis for every kind.
+    Private Function SlipsToTest() As String
+        Dim dir As String = NewDatabases()
+        G_Con.Execute("insert into product (pno1, pname) values (5, 'ASPIRIN')")
+        Dim mfg As New ADODB.Connection
+        mfg.Open(PmsConMfg)
+        mfg.Execute("insert into ISliptype (Sno, Sname, [Type]) values (1, 'PACK SLIP', 'PACK MATERIAL'), (2, 'WATER SLIP', 'RAW MATERIAL'), (3, 'FIN SLIP', 'FINISHED')")
+        mfg.Execute("insert into ISlip (Sno, Sdate, [Type], Pno1, Batchno, SampleQty, Tested) values ('IS1', '2024-03-01', 1, 5, 'B77', 2, False), ('IS2', '2024-03-01', 2, 5, 'B77', 2, False), ('IS3', '2024-03-01', 3, 5, 'B77', 2, False)")
+        mfg.Execute("insert into ProdAnalysismaster (Sno, Sname, ForRaw, ForPack, ForDMWater, ActivePack, ActiveWater, PackPos, WaterPos) values (1, 'PH', True, True, True, True, True, 1, 1)")
+        mfg.Close()
+        Call New MDIParent1().JK_CreateLinkTableForMFG()
+        Return dir
+    End Function
+
+    <Fact>
+    Public Sub PackWaterAndFinishedAnalysesTakeTheirSlipFromTheListAreReadBackAndDeleted()
+        Dim dir As String = SlipsToTest()
+        G_Con.Execute("insert into Comp (Compno, Compname) values (1, 'PARACETAMOL')")
+        For Each job In {Tuple.Create("pmsShowpmsSkFrmPackProdAnalysis", "PackProdAnalysis", "IS1"),
+                         Tuple.Create("pmsShowpmsSkFrmWaterProdAnalysis", "WaterProdAnalysis", "IS2"),
+                         Tuple.Create("FrmFinProdAnalysis", "FinProdAnalysis", "IS3")}
+            CallByName(New Main(), job.Item1, CallType.Method, G_Con, Nothing)
+            Dim f As Form = Application.OpenForms.Cast(Of Form)().Last(Function(x) x.Visible AndAlso x.Name.EndsWith(job.Item2))
+            Dim dg As DataGridView = C(f, "dg")
+            WhenIdle(Sub() Press(OpenForm(Of SK_FrmMulticolSelectionJK)().Controls.Find("MSHFlexGrid1", True).First(), Keys.Enter))
+            Press(C(f, "Text3"), Keys.Enter)
+            Assert.Equal({job.Item3, "ASPIRIN", "B77", "PH"}, {C(f, "Text3").Text, C(f, "Label6").Text, C(f, "Label8").Text, CStr(dg(0, 0).Value)})
+            Type(C(f, "Text4"), "AR7") : Type(C(f, "Text5"), "PASSES")
+            C(f, "MaskEdBox2").Text = "20/03/2024"
+            dg(1, 0).Value = "6.8"
+            If job.Item2 = "FinProdAnalysis" Then
+                Type(C(f, "Text11"), "PARACETAMOL") : Press(C(f, "Text11"), Keys.Enter)
+                Type(C(f, "Text9"), "500MG") : Type(C(f, "Text8"), "498MG") : Type(C(f, "Text10"), "IP")
+                CType(C(f, "Command5"), Button).PerformClick()
+            End If
+            CType(C(f, "Command2"), Button).PerformClick()
+            Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from " & job.Item2 & " where Sno = 1 and Refno = '" & job.Item3 & "' and ARno = 'AR7' and Ardate like '2024-03-20%' and Result = 'PASSES'").Rows.Count)
+            Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from " & job.Item2 & "detail where Sno = 1 and Analysis = 1 and ItemPos = 1 and Result = '6.8'").Rows.Count)
+            Assert.Equal("2", C(f, "Text1").Text)
+            If job.Item2 = "FinProdAnalysis" Then Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from FinProdCompositiondetail where Sno = 1 and Compno = 1 and claim = '500MG' and found = '498MG' and ref = 'IP'").Rows.Count)
+
+            C(f, "Text1").Text = "1"
+            Assert.Equal({job.Item3, "AR7", "20/03/2024", "6.8", "&Modify"}, {C(f, "Text3").Text, C(f, "Text4").Text, C(f, "MaskEdBox2").Text, CStr(dg(1, 0).Value), C(f, "Command2").Text})
+            If job.Item2 = "FinProdAnalysis" Then Assert.Equal("PARACETAMOL", CStr(CType(C(f, "dg1"), DataGridView)(1, 0).Value))
+            CType(C(f, "Command1"), Button).PerformClick()
+            Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select Sno from " & job.Item2 & " union all select Sno from " & job.Item2 & "detail union all select Sno from FinProdCompositiondetail").Rows.Count)
+            f.Close()
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub RawMaterialAnalysisListsTheRawTestsIsReadBackAndDeleted()
+        Dim dir As String = SlipsToTest()
+        Call New Main().pmsShowpmsSkFrmRawProdAnalysis(G_Con)
+        Dim f As Sk_FrmRawProdAnalysis = OpenForm(Of Sk_FrmRawProdAnalysis)()
+        Assert.Equal({"1", "PH"}, {f.Text1.Text, CStr(f.dg(0, 0).Value)})
+        Type(f.Text3, "IS2") : Type(f.Text4, "AR9") : Type(f.Text2, "COMPLIES")
+        f.DTPicker2.Value = New Date(2024, 3, 20)
+        f.dg(1, 0).Value = "98.5"
+        f.Command2.PerformClick()
+        Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from RawProdAnalysis where Sno = 1 and Refno = 'IS2' and ARno = 'AR9' and Ardate like '2024-03-20%' and Result = 'COMPLIES'").Rows.Count)
+        Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from RawProdAnalysisdetail where Sno = 1 and ItemPos = 1 and Analysis = 1 and Result = '98.5'").Rows.Count)
+        Assert.Equal("2", f.Text1.Text)
+
+        f.Text1.Text = "1"
+        Assert.Equal({"IS2", "AR9", "COMPLIES", "98.5", "20/03/2024", "&Modify"}, {f.Text3.Text, f.Text4.Text, f.Text2.Text, CStr(f.dg(1, 0).Value), f.DTPicker2.Value.ToString("dd/MM/yyyy"), f.Command2.Text})
+        f.Command1.PerformClick()
+        Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select Sno from RawProdAnalysis union all select Sno from RawProdAnalysisdetail").Rows.Count)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub MfgStockTakesAnInLineIsReadBackAndDeleted()
+        Dim dir As String = NewDatabases()
+        G_Con.Execute("insert into product (pno1, pname, groupname) values (5, 'ASPIRIN', 'CHEMICALS')")
+        Dim mfg As New ADODB.Connection
+        mfg.Open(PmsConMfg)
+        mfg.Execute("insert into ProdGroupType (Gno, Groupname, [Type]) values (1, 'CHEMICALS', 'R')")
+        mfg.Execute("insert into batchtable (Sno, BatchTableName) values (1, 'SYRUP')")
+        mfg.Close()
+        Call New MDIParent1().JK_CreateLinkTableForMFG()
+        Call New Main().FrmMfgStock(G_Con)
+        Dim f As Sk_FrmMfgStock = OpenForm(Of Sk_FrmMfgStock)()
+
+        f.MaskEdBox1.Text = "15/03/2024"
+        Type(f.Text8, "I") : Press(f.Text8, Keys.Enter)
+        Type(f.Text5, "ASPIRIN") : Press(f.Text5, Keys.Enter)
+        f.MaskEdBox2.Text = "15/03/2024"
+        Type(f.Text2, "SYRUP") : Press(f.Text2, Keys.Enter)
+        Type(f.Text9, "10") : Type(f.Text7, "B77") : Type(f.Text11, "2.5")
+        f.Command4.PerformClick()
+        Assert.Equal({"IN", "ASPIRIN", "25.00"}, {CStr(f.dg(0, 0).Value), CStr(f.dg(1, 0).Value), CStr(f.dg(8, 0).Value)})
+        f.Command2.PerformClick()
+        Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from MfgStock where Sno = 1 and Sdate like '2024-03-15%' and noofitem = 1").Rows.Count)
+        Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from MfgStockdetail where Sno = 1 and Pno1 = 5 and [Type] = 'I' and [Date] like '2024-03-15%' and Protocol = 'SYRUP' and ProtocolSno = 1 and Qty = 10 and Batchno = 'B77' and Rate = 2.5 and Amount = 25").Rows.Count)
+
+        f.Text1.Text = "1"
+        Assert.Equal({"IN", "ASPIRIN", "SYRUP", "B77", "15/03/2024", "&Modify"}, {CStr(f.dg(0, 0).Value), CStr(f.dg(1, 0).Value), CStr(f.dg(3, 0).Value), CStr(f.dg(5, 0).Value), f.MaskEdBox1.Text, f.Command2.Text})
+        f.Command1.PerformClick()
+        Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select Sno from MfgStock union all select Sno from MfgStockdetail").Rows.Count)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub StepIsSavedPickedFromItsListAndDeleted()
+        Dim dir As String = NewDatabases()
+        Call New Main().pmsShowFrmStepmaster(G_Con)
+        Dim f As SK_FrmStepmaster = OpenForm(Of SK_FrmStepmaster)()
+
+        Assert.Equal("1", f.Text1.Text)
+        Type(f.Text2, "GRANULATION")
+        f.Command2.PerformClick()
+        Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from BMRSteps where Sno = 1 and Sname = 'GRANULATION'").Rows.Count)
+        Assert.Equal({"2", "", "GRANULATION"}, {f.Text1.Text, f.Text2.Text, CStr(f.dgF2(1, 0).Value)})
+
+        f.dgF2.CurrentCell = f.dgF2(0, 0)
+        Press(f.dgF2, Keys.Enter)
+        Assert.Equal({"1", "GRANULATION", "&Modify"}, {f.Text1.Text, f.Text2.Text, f.Command2.Text})
+        f.Command3.PerformClick()
+        Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select * from BMRSteps").Rows.Count)
+        Assert.Equal(0, f.dgF2.Rows.Count)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ProductCompositionIsAddedShownOnReopeningAndRemoved()
+        Dim dir As String = NewDatabases()
+        G_Con.Execute("insert into product (pno1, pname) values (5, 'ASPIRIN')")
+        G_Con.Execute("insert into Comp (Compno, Compname) values (1, 'PARACETAMOL')")
+        Call New MDIParent1().JK_CreateLinkTableForMFG()
+        Call New Main().ProdComposition(G_Con)
+        Dim f As SK_frmProdComposition = OpenForm(Of SK_frmProdComposition)()
+
+        Type(f.Text1, "5") : Press(f.Text1, Keys.Enter)
+        Assert.Equal("ASPIRIN", f.Text2.Text)
+        Type(f.Text4, "PARACETAMOL") : Press(f.Text4, Keys.Enter)
+        Assert.Equal(1, Rows(dir, "PMS10.accdb", "select * from ProdCompdetail where Pno = 5 and Compno = 1").Rows.Count)
+        Assert.Equal({"PARACETAMOL", ""}, {f.MSHFlexGrid1.get_TextMatrix(1, 0), f.Text4.Text})
+        f.Close()
+
+        Call New Main().ProdComposition(G_Con)
+        f = OpenForm(Of SK_frmProdComposition)()
+        Type(f.Text1, "5") : Press(f.Text1, Keys.Enter)
+        Assert.Equal({"2", "PARACETAMOL"}, {CStr(f.MSHFlexGrid1.Rows), f.MSHFlexGrid1.get_TextMatrix(1, 0)})
+        f.MSHFlexGrid1.Row = 1
+        Press(f.MSHFlexGrid1, Keys.Delete)
+        Assert.Equal(0, Rows(dir, "PMS10.accdb", "select * from ProdCompdetail").Rows.Count)
+        Assert.Equal({"1", "PARACETAMOL"}, {CStr(f.MSHFlexGrid1.Rows), f.Text4.Text})
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub IntimationSlipOpensTheSampleStagesWhichAreSavedReadBackAndDeleted()
+        Dim dir As String = NewDatabases()
+        Call New Main().pmsShowFrmISlip(G_Con)
+        Dim f As SK_FrmISlip = OpenForm(Of SK_FrmISlip)()
+        Dim saved, shown, left As DataTable
+        Dim caption As String = ""
+        WhenIdle(Sub()
+                     Dim s As Sk_FrmSample = OpenForm(Of Sk_FrmSample)()
+                     Type(s.Txtsamplename, "INITIAL") : s.btnok.PerformClick()
+                     Type(s.Txtsamplename, "FINAL") : s.btnok.PerformClick()
+                     s.BtnAccept.PerformClick()
+                     saved = Rows(dir, "pmsM1.Accdb", "select Sno, Sname from SampleStage order by Sname")
+                     s.TxtSamNO.Text = "1"
+                     shown = New DataTable : shown.Columns.Add("n")
+                     For Each r As DataGridViewRow In s.dg.Rows
+                         shown.Rows.Add(r.Cells(0).Value)
+                     Next
+                     caption = s.BtnAccept.Text
+                     s.Cmddelete.PerformClick()
+                     left = Rows(dir, "pmsM1.Accdb", "select * from SampleStage")
+                     s.Cmdclose.PerformClick()
+                 End Sub)
+        f.Command5.PerformClick()
+        Assert.Equal({"1 FINAL", "1 INITIAL"}, saved.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString & " " & r(1).ToString).ToArray())
+        Assert.Equal({"INITIAL", "FINAL"}, shown.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString).ToArray())
+        Assert.Equal("&Modify", caption)
+        Assert.Equal(0, left.Rows.Count)
+        f.Close()
+    End Sub
+
+End Class
