@@ -60,15 +60,17 @@ Public Class SelectionTests
         Screen(box, nextBox)
         Dim rows As Integer
 
-        WhenIdle(Sub() Press(Grid(Of SK_FrmMulticolSelectionJK)(), Keys.F2),
-                 Sub()
-                     Dim criteria As Sk_FrmcreteriaJK = OpenForm(Of Sk_FrmcreteriaJK)()
-                     criteria.Text1.Text = "SYR"
-                     Press(criteria.Text1, Keys.Enter)
-                 End Sub,
-                 Sub()
-                     rows = Grid(Of SK_FrmMulticolSelectionJK)().Rows
-                     Press(Grid(Of SK_FrmMulticolSelectionJK)(), Keys.Enter)
+        ' The criteria box is answered inside F2's own modal loop; the list is read once F2 is done.
+        WhenIdle(Sub()
+                     Dim g As AxMSHFlexGrid = Grid(Of SK_FrmMulticolSelectionJK)()
+                     WhenIdle(Sub()
+                                  Dim criteria As Sk_FrmcreteriaJK = OpenForm(Of Sk_FrmcreteriaJK)()
+                                  criteria.Text1.Text = "SYR"
+                                  Press(criteria.Text1, Keys.Enter)
+                              End Sub)
+                     Press(g, Keys.F2)
+                     rows = g.Rows
+                     Press(g, Keys.Enter)
                  End Sub)
         Sk_MultiColSelectionWindow(box, "Select dosageno, dosagename From dosage", G_Con, nextBox, "NO,NAME", "600,2000", "1,1", 1, 0)
         Assert.Equal(3, rows)

@@ -7,6 +7,10 @@ Public Module TestDb
     ' In a new temp folder, or anew in the folder given (the program's own, for its main window).
     Public Function NewDatabases(Optional dir As String = Nothing) As String
         Messages.Clear()
+        ' The windows a test before left open go first, so none outlives the run.
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            f.Dispose()
+        Next
         If dir Is Nothing Then dir = IO.Path.Combine(IO.Path.GetTempPath(), "pms" & Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(dir)
         For Each f As String In {"PMS10.accdb", "pmsM1.Accdb", "pmsur10.accdb"}

@@ -7,7 +7,7 @@ Public Module Ui
     Public Messages As New List(Of String)
     ' The button a message box is answered with, where it has one; else it is closed.
     Public Answer As String = "Yes"
-    Private Steps As New Queue(Of Action)
+    Private Steps As New List(Of Action)
 
     Public Sub Press(target As Control, key As Keys)
         Dim e As New KeyEventArgs(key)
@@ -38,7 +38,7 @@ Public Module Ui
     ' and the next runs inside that window's loop.
     Public Sub WhenIdle(ParamArray actions As Action())
         For Each a In actions
-            Steps.Enqueue(a)
+            Steps.Add(a)
         Next
     End Sub
 
@@ -50,8 +50,12 @@ Public Module Ui
         AddHandler Application.Idle, AddressOf OnIdle
     End Sub
 
+    Private Retries As Integer
+
     Private Sub OnIdle(sender As Object, e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            ' Mono's finalizer of a form that had an owner fails when the run ends; the tests dispose the windows instead.
+            GC.SuppressFinalize(f)
             If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then
                 Messages.Add(String.Join(" ", f.Controls.Cast(Of Control)().Select(Function(c) c.Text)) & " " & f.Text)
                 Dim b As Button = f.Controls.OfType(Of Button)().FirstOrDefault(Function(x) x.Text.Replace("&", "") = Answer)
@@ -59,7 +63,17 @@ Public Module Ui
                 Return
             End If
         Next
-        If Steps.Count > 0 Then Steps.Dequeue().Invoke()
+        If Steps.Count = 0 Then Return
+        Dim [step] As Action = Steps(0)
+        Steps.RemoveAt(0)
+        ' A step whose window is not open yet (its lookup gives Nothing) is tried again on a later idle moment.
+        Try
+            [step].Invoke()
+            Retries = 0
+        Catch ex As NullReferenceException When Retries < 50
+            Retries += 1
+            Steps.Insert(0, [step])
+        End Try
     End Sub
 
     ' Lets the message loop run until the queued steps are done.
