@@ -14,7 +14,7 @@ Partial Class JK_FrmProductionEntryJK
     Friend WithEvents Label17 As System.Windows.Forms.Label
     Friend WithEvents MTxtmfgdate As System.Windows.Forms.MaskedTextBox
     Friend WithEvents Label18 As System.Windows.Forms.Label
-    Friend WithEvents RadPurRate As System.Windows.Forms.RadioButton
+    Public WithEvents RadPurRate As System.Windows.Forms.RadioButton
     Friend WithEvents GroupBox7 As System.Windows.Forms.Panel
     Friend WithEvents GroupBox8 As System.Windows.Forms.Panel
     Friend WithEvents Label5 As System.Windows.Forms.Label

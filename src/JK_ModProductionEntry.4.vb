@@ -129,6 +129,8 @@ Partial Module JK_ModProductionEntry
         Dim asStrGdnArrCount As Integer
         Dim asGodownQty As Double
 
+        ' A new list window: the product list that opens just before this batch list closes the shared one.
+        SK_FrmMulticolSelection = New SK_FrmMulticolSelectionJK
         With SK_FrmMulticolSelection
             If P_SeriesNoCol <> "" Then
                 .Label13.Text = P_SeriesNoCol

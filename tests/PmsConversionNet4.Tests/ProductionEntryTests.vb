@@ -1,6 +1,7 @@
 Imports PmsConversionNet4
 
-' The production entry screen's rules that rest on the host's settings row (DAO) and its print preview (report viewer).
+' The production entry screen: its rules that rest on the host's settings row (DAO), its print preview (report viewer),
+' and an entry entered, saved with its stock, godown stock and journal rows, read back by its number and deleted.
 Public Class ProductionEntryTests
 
     <Fact>
@@ -31,6 +32,67 @@ Public Class ProductionEntryTests
         RG_ProductConversionPreview("7")
         Assert.Contains("prodconversion.rpt", shown)
         Assert.Contains("B7", shown)
+    End Sub
+
+    <Fact>
+    Public Sub EntryPostsItsStockAndJournalIsReadBackByNumberAndDeleted()
+        Dim dir As String = NewDatabases()
+        G_Con.Execute("update parameter set Godown = True")
+        G_Con.Execute("insert into ProdGroupType (Gno, Groupname, [Type]) values (1, 'SOAPS', 'F'), (2, 'OILS', 'R')")
+        G_Con.Execute("insert into unit (unitno, unitname) values (1, 'KG')")
+        G_Con.Execute("insert into product (Pno1, Pname, Groupname, Unit) values (5, 'BATH SOAP', 'SOAPS', 1), (6, 'PALM OIL', 'OILS', 1)")
+        G_Con.Execute("insert into stock (Pno1, Batchno, Quantity, Purchaserate, netrate) values (6, 'P1', 20, 40, 50)")
+        G_Con.Execute("insert into godown (GodownNo, Godownname) values (1, 'MAIN')")
+        G_Con.Execute("insert into stockGodown (Pno1, Batchno, Godownname, Quantity) values (6, 'P1', 'MAIN', 20)")
+        G_Con.Execute("insert into party (Pcode, Pname, accounttype, status) values (101, 'RAMU', 30, 'Continue'), (201, 'CONVERSION CHARGES', 10, 'Continue')")
+        G_Con.Execute("insert into parameter2 (FieldName1, FieldValue1) values ('PRODCONVWMJRLACNO', 201)")
+        Mytable328 = New Microsoft.Office.Interop.Access.Dao.DBEngine().Workspaces(0).OpenDatabase(dir & "\PMS10.accdb").OpenRecordset("parameter")
+        Dim table As Func(Of String, String) = Function(sql) String.Join("; ", Rows(dir, "PMS10.accdb", sql).Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray)))
+        Dim pick As Action(Of SK_FrmMulticolSelectionJK) = Sub(w) Press(w.MSHFlexGrid1, Keys.Enter)
+        Call New Main().ShowConversionEntry(G_Con)
+        Dim f As JK_FrmProductionEntryJK = OpenForm(Of JK_FrmProductionEntryJK)()
+        Type(f.TxtWmanager, "RAMU") : Press(f.TxtWmanager, Keys.Enter)
+        Type(f.Txtproduct, "BA") : WhenShown(pick) : Press(f.Txtproduct, Keys.Enter)
+        Type(f.TextBox8, "MAIN") : Press(f.TextBox8, Keys.Enter)
+        Type(f.TxtQty, "10")
+        Type(f.TxtInProduct, "PA") : WhenShown(pick) : WhenShown(pick) : Press(f.TxtInProduct, Keys.Enter)
+        Type(f.TxtInQty, "2.5") : Type(f.TxtIngodown, "MAIN") : Press(f.TxtIngodown, Keys.Enter)
+        f.BtnINProcOk.PerformClick()
+        Type(f.TxtOutgodown, "MAIN") : Press(f.TxtOutgodown, Keys.Enter)
+        f.Btnok.PerformClick()
+        ' The conversion charge box is shut to the user and nothing on the screen fills it for a new entry.
+        f.TxtOtherCost.Text = "250"
+        WhenShown(Of JK_FrmReport)(Sub(r) r.Close())
+        f.BtnAccept.PerformClick()
+        Settle()
+        Assert.Equal("5 BATH SOAP 125 10 125 101 250 1", table("select Prodno, planforprocessing, batchno, BatchSizeUnit, MfgCost, WorkMan, ConvTotCost, WMJRLNo from processing where Sno = 1"))
+        Assert.Equal("6 P1 2.5 MAIN", table("select inpno1, batchno, inpno1qty, Godownname from processingindetail where Sno = 1"))
+        Assert.Equal("5 125 10 12.5 MAIN", table("select OutPno1, batchno, outpno1qty, Rate, Godownname from processingoutdetail where Sno = 1"))
+        Assert.Equal("6 P1 17.5; 5 125 10", table("select Pno1, Batchno, Quantity from stock order by Pno1 desc"))
+        Assert.Equal("6 P1 17.5; 5 125 10", table("select Pno1, Batchno, Quantity from stockGodown where Godownname = 'MAIN' order by Pno1 desc"))
+        Assert.Equal("1 Dr 201 250 0; 1 Cr 101 0 250", table("select Mno, ACCTYPE, Pcode, DRAMOUNT, CRAMOUNT from journaldetail order by MNO2"))
+        Assert.Equal("2", f.Txtsno.Text)
+
+        f.Txtsno.Text = "1"
+        Assert.Equal({"BATH SOAP", "RAMU", "250.00", "1", "&Modify"}, {f.Txtproduct.Text, f.TxtWmanager.Text, f.TxtOtherCost.Text, f.lblJRLNo.Text, f.BtnAccept.Text})
+        Assert.Equal("PALM OIL", f.MSHFlexGrid1.get_TextMatrix(1, 1))
+        Assert.Equal("BATH SOAP", f.MSHFlexGrid2.get_TextMatrix(1, 1))
+        f.BtnDelete.PerformClick()
+        Settle()
+        For Each t As String In {"processing", "processingindetail", "processingoutdetail", "journal", "journaldetail"}
+            Assert.Equal("", table("select * from " & t))
+        Next
+        Assert.Equal("6 P1 20", table("select Pno1, Batchno, Quantity from stock"))
+        Assert.Equal("6 P1 20; 5 125 0", table("select Pno1, Batchno, Quantity from stockGodown order by Pno1 desc"))
+        f.Close()
+    End Sub
+
+    ' Works on the window of that kind once it shows: one key may open one window after another.
+    Private Sub WhenShown(Of T As Form)(work As Action(Of T))
+        WhenIdle(Sub()
+                     Dim w As T = OpenForm(Of T)()
+                     If w Is Nothing Then WhenShown(work) Else work(w)
+                 End Sub)
     End Sub
 
 End Class
