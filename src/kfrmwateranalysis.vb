@@ -111,6 +111,8 @@ Friend Class kfrmwateranalysis
 		' K_Read_DmWaterAnalysis appends the record's analysis lines, so the grid is emptied first.
 		dg.Rows.Clear()
 		K_Read_DmWaterAnalysis(Me, Val(Text1.Text))
+		' A number without lines is offered the analyses for other use, each value to be typed in the grid.
+		If dg.Rows.Count = 0 Then K_Read_Protocol(Me)
 	End Sub
 
 	Private Sub Text1_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Text1.Enter

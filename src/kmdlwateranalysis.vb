@@ -116,30 +116,24 @@ Module kmdlwateranalysis
             PmsCommand.Parameters.AddWithValue("@S_ml", frm.Text12.Text.Trim)
             PmsCommand.ExecuteNonQuery()
             PmsCommand.Dispose()
-
-            Lextquery = "delete from DmWaterAnalysisdetail where sno=" & vmaxsno
-            PmsCommand = New OleDbCommand(Lextquery, PmsConn)
-            PmsCommand.ExecuteNonQuery()
-            PmsCommand.Dispose()
-
-            For i = 0 To frm.dg.Rows.Count - 1
-                PmsRecordSet.Rows.Add()
-                PmsRecordSet.Rows(0)("sno").Value = vmaxsno
-                PmsRecordSet.Rows(0)("protocolvalue").Value = frm.dg(i, 1)
-                PmsRecordSet.Rows(0)("porder").Value = i + 1
-            Next
-            Lextquery = "delete from DmWaterAnalysisdetail where sno=" & vmaxsno
-            PmsCommand = New OleDbCommand(Lextquery, PmsConn)
-            PmsCommand.ExecuteNonQuery()
-            PmsCommand.Dispose()
-
-            For i = 0 To frm.dg.RowCount - 1
-                PmsRecordSet.Rows.Add()
-                PmsRecordSet.Rows(0)(0)("sno").Value = vmaxsno
-                PmsRecordSet.Rows(0)(0)("quantity").Value = frm.dg(i, 1)
-                PmsRecordSet.Rows(0)(0)("porder").Value = i + 1
-            Next
         End If
+
+        ' Either way the record's lines are replaced by the grid's.
+        vmaxsno = Val(frm.Text1.Text.Trim)
+        Lextquery = "delete from DmWaterAnalysisdetail where sno=" & vmaxsno
+        PmsCommand = New OleDbCommand(Lextquery, PmsConn)
+        PmsCommand.ExecuteNonQuery()
+        PmsCommand.Dispose()
+
+        For i = 0 To frm.dg.Rows.Count - 1
+            PmsCommand = New OleDbCommand("insert into DmWaterAnalysisdetail(sno, protocol, protocolvalue, porder) values(?,?,?,?)", PmsConn)
+            PmsCommand.Parameters.AddWithValue("@sno", vmaxsno)
+            PmsCommand.Parameters.AddWithValue("@protocol", frm.dg(1, i).Value)
+            PmsCommand.Parameters.AddWithValue("@protocolvalue", frm.dg(2, i).Value & "")
+            PmsCommand.Parameters.AddWithValue("@porder", i + 1)
+            PmsCommand.ExecuteNonQuery()
+            PmsCommand.Dispose()
+        Next
         ' Under the error handler this Close is reached even when a statement above failed.
         PmsConn.Close()
     End Sub
@@ -210,7 +204,7 @@ Module kmdlwateranalysis
 
         PmsConn.ConnectionString = PmsConMfg
         PmsConn.Open()
-        commanstr = "select * from Dailymfgdmwater where testreportno='' or testreportno is not null order by sno desc"
+        commanstr = "select * from Dailymfgdmwater where testreportno='' or testreportno is null order by sno desc"
         adapter = New OleDbDataAdapter(commanstr, PmsConn)
         adapter.Fill(PmsRecordSet)
         ' Items cannot be cleared while a DataSource is bound, so the binding is dropped first.
@@ -477,8 +471,8 @@ Module kmdlwateranalysis
         frm.Text2.Text = frm.dgf2(3, i).Value
         frm.Text3.Text = frm.dgf2(4, i).Value
         frm.MaskEdBox2.Text = frm.dgf2(5, i).Value
-        frm.Text5.Text = frm.dgf2(6, i).Value
-        frm.Text7.Text = frm.dgf2(7, i).Value
+        frm.Text6.Text = frm.dgf2(6, i).Value
+        frm.Text8.Text = frm.dgf2(7, i).Value
         frm.Text9.Text = frm.dgf2(8, i).Value
         frm.Text10.Text = frm.dgf2(9, i).Value
         frm.Text11.Text = frm.dgf2(10, i).Value
@@ -596,13 +590,13 @@ Module kmdlwateranalysis
 
         rows = PmsRecordSet.Rows.Count
         With kfrmwateranalysis
-            If Val(rows) > 0 Then
+            For Each drow As DataRow In PmsRecordSet.Rows
                 .dg.rows.add()
                 i = .dg.rowcount - 1
-                .dg(0, i) = PmsRecordSet.Rows(0)("sname").Value
-
-                PmsConn.Close()
-            End If
+                .dg(0, i).Value = drow.Item("sname")
+                .dg(1, i).Value = drow.Item(Ksrno)
+            Next
+            PmsConn.Close()
         End With
 
     End Sub

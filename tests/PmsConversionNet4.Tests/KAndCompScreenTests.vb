@@ -166,28 +166,58 @@ Public Class KAndCompScreenTests
     End Sub
 
     <Fact>
-    Public Sub DmWaterAnalysisIsSavedStampsTheMfgRowAndIsReadBackAndDeleted()
+    Public Sub DmWaterAnalysisIsSavedWithItsLinesStampsTheMfgRowAndIsReadBackModifiedAndDeleted()
         Dim dir As String = NewDatabases()
-        Mfg("insert into Dailymfgdmwater (Sno, Batchno, quantityproduced, testreportno) values (3, 'DM03', 400, '')")
+        Mfg("insert into Dailymfgdmwater (Sno, Batchno, quantityproduced) values (3, 'DM03', 400)")
+        Mfg("insert into ProdAnalysismaster (Sno, Sname, forother) values (4, 'PH', -1)")
+        Mfg("insert into ProdAnalysismaster (Sno, Sname, forother) values (6, 'CONDUCTIVITY', -1)")
         Call New Main().pmsShowpmskfrmwateranalysis(G_Con)
         Dim f As kfrmwateranalysis = OpenForm(Of kfrmwateranalysis)()
+        ' The value typed in a line's VALUE cell, as the grid takes it.
+        Dim cell = Sub(row As Integer, text As String)
+                       f.dg.CurrentCell = f.dg(2, row)
+                       f.dg.BeginEdit(True)
+                       f.dg.EditingControl.Text = ""
+                       Type(f.dg.EditingControl, text)
+                       f.dg.EndEdit()
+                   End Sub
         Assert.Equal("1", f.Text1.Text)
         Assert.Equal("3", f.Combo1.Text)
+        Assert.Equal({"PH", "CONDUCTIVITY"}, f.dg.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(0).Value)).ToArray())
         f.MaskEdBox1.Text = "07/03/2024" : f.MaskEdBox2.Text = "08/03/2024"
-        Type(f.Text2, "DM03") : Type(f.Text3, "AR7") : Type(f.Text5, "12") : Type(f.Text10, "ABSENT")
+        Type(f.Text2, "DM03") : Type(f.Text3, "AR7") : Type(f.Text5, "12") : Type(f.Text6, "10") : Type(f.Text10, "ABSENT")
+        cell(0, "7.1") : cell(1, "2.5")
         f.Command1.PerformClick()
         Settle()
         Dim saved As DataRow = Rows(dir, "pmsM1.Accdb", "select dmmfgsno, date(dateofreceipt), Batchno, analyticalreportno, date(dateofreport), totalarabicSpc, salmonella from DmWaterAnalysis where Sno = 1").Rows(0)
         Assert.Equal({"3", "2024-03-07", "DM03", "AR7", "2024-03-08", "12", "ABSENT"}, saved.ItemArray.Select(Function(x) CStr(x)).ToArray())
         Assert.Equal("AR7", CStr(Rows(dir, "pmsM1.Accdb", "select testreportno from Dailymfgdmwater where Sno = 3").Rows(0)(0)))
+        Dim lines = Function() Rows(dir, "pmsM1.Accdb", "select Sno, Protocol, protocolvalue, porder from DmWaterAnalysisdetail order by porder").Rows.Cast(Of DataRow)().Select(Function(r) String.Join(" ", r.ItemArray)).ToArray()
+        Assert.Equal({"1 4 7.1 1", "1 6 2.5 2"}, lines())
 
         f.Text1.Text = "1"
         Assert.Equal("AR7", f.Text3.Text)
         Assert.Equal("ABSENT", f.Text10.Text)
         Assert.Equal("08/03/2024", f.MaskEdBox2.Text)
+        Assert.Equal("2.5", CStr(f.dg(2, 1).Value))
+
+        ' Picked from the F2 list on a new number: the results go to the result boxes, the specification stays.
+        f.Text1.Text = "2"
+        Press(f.Text1, Keys.F2)
+        Press(f.dgf2, Keys.Enter)
+        Assert.Equal("12", f.Text5.Text)
+        Assert.Equal("10", f.Text6.Text)
+        Type(f.Text6, "5") : cell(0, "6.9")
+        f.Command1.PerformClick()
+        Settle()
+        Assert.Equal({"12", "105"}, Rows(dir, "pmsM1.Accdb", "select totalarabicSpc, totalarabicres from DmWaterAnalysis where Sno = 1").Rows(0).ItemArray.Select(Function(x) CStr(x)).ToArray())
+        Assert.Equal({"1 4 6.9 1", "1 6 2.5 2"}, lines())
+
+        f.Text1.Text = "1"
         f.Command3.PerformClick()
         Settle()
         Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select * from DmWaterAnalysis").Rows.Count)
+        Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select * from DmWaterAnalysisdetail").Rows.Count)
         f.Close()
     End Sub
 
