@@ -45,35 +45,35 @@ Partial Module SK_ModProdStartBMRdetail
                 GoTo sp0
             End If
             frm.dg3.Rows.Add()
-            frm.dg3(0, i).Value = dt.Rows(i).Item("Type").ToString
-            frm.dg3(1, i).Value = dt.Rows(i).Item("Type").ToString
-            frm.dg3(2, i).Value = dt.Rows(i).Item("Type").ToString
-            frm.dg3(3, i).Value = dt.Rows(i).Item("Type").ToString
-            frm.dg3(4, i).Value = dt.Rows(i).Item("Type").ToString
-            frm.dg3(5, i).Value = dt.Rows(i).Item("Type").ToString
+            frm.dg3(0, frm.dg3.RowCount - 1).Value = dt.Rows(i).Item("Type").ToString
+            frm.dg3(1, frm.dg3.RowCount - 1).Value = dt.Rows(i).Item("Type").ToString
+            frm.dg3(2, frm.dg3.RowCount - 1).Value = dt.Rows(i).Item("Type").ToString
+            frm.dg3(3, frm.dg3.RowCount - 1).Value = dt.Rows(i).Item("Type").ToString
+            frm.dg3(4, frm.dg3.RowCount - 1).Value = dt.Rows(i).Item("Type").ToString
+            frm.dg3(5, frm.dg3.RowCount - 1).Value = dt.Rows(i).Item("Type").ToString
             ' A 10000 in column 6 marks a step header row. Item rows get 0 and procedure rows get
             ' the procedure number.
-            frm.dg3(6, i).Value = 10000
+            frm.dg3(6, frm.dg3.RowCount - 1).Value = 10000
 sp0:
             If dt.Rows(i).Item("Prcd").ToString = "" Then GoTo sp1
             frm.dg3.Rows.Add()
-            frm.dg3(0, i).Value = dt.Rows(i).Item("Prcd").ToString
-            frm.dg3(1, i).Value = dt.Rows(i).Item("Prcd").ToString
-            frm.dg3(2, i).Value = dt.Rows(i).Item("Prcd").ToString
-            frm.dg3(3, i).Value = dt.Rows(i).Item("Prcd").ToString
-            frm.dg3(4, i).Value = dt.Rows(i).Item("Prcd").ToString
-            frm.dg3(5, i).Value = dt.Rows(i).Item("Prcd").ToString
-            frm.dg3(6, i).Value = dt.Rows(i).Item("Prcdno").ToString
-            frm.dg3(7, i).Value = dt.Rows(i).Item("Stepno").ToString
-            frm.dg3(8, i).Value = dt.Rows(i).Item("Slno").ToString
+            frm.dg3(0, frm.dg3.RowCount - 1).Value = dt.Rows(i).Item("Prcd").ToString
+            frm.dg3(1, frm.dg3.RowCount - 1).Value = dt.Rows(i).Item("Prcd").ToString
+            frm.dg3(2, frm.dg3.RowCount - 1).Value = dt.Rows(i).Item("Prcd").ToString
+            frm.dg3(3, frm.dg3.RowCount - 1).Value = dt.Rows(i).Item("Prcd").ToString
+            frm.dg3(4, frm.dg3.RowCount - 1).Value = dt.Rows(i).Item("Prcd").ToString
+            frm.dg3(5, frm.dg3.RowCount - 1).Value = dt.Rows(i).Item("Prcd").ToString
+            frm.dg3(6, frm.dg3.RowCount - 1).Value = dt.Rows(i).Item("Prcdno").ToString
+            frm.dg3(7, frm.dg3.RowCount - 1).Value = dt.Rows(i).Item("Stepno").ToString
+            frm.dg3(8, frm.dg3.RowCount - 1).Value = dt.Rows(i).Item("Slno").ToString
 sp1:
             If dt.Rows(i).Item("Particulars").ToString = "" Then GoTo sp2
             frm.dg3.Rows.Add()
-            frm.dg3(0, i).Value = dt.Rows(i).Item("Particulars").ToString
-            If dt.Rows(i).Item("Qty") <> "" Then frm.dg3(1, i).Value = dt.Rows(i).Item("Qty").ToString
-            frm.dg3(6, i).Value = 0
-            frm.dg3(7, i).Value = dt.Rows(i).Item("Stepno").ToString
-            frm.dg3(8, i).Value = dt.Rows(i).Item("Slno").ToString
+            frm.dg3(0, frm.dg3.RowCount - 1).Value = dt.Rows(i).Item("Particulars").ToString
+            If dt.Rows(i).Item("Qty").ToString <> "" Then frm.dg3(1, frm.dg3.RowCount - 1).Value = dt.Rows(i).Item("Qty").ToString
+            frm.dg3(6, frm.dg3.RowCount - 1).Value = 0
+            frm.dg3(7, frm.dg3.RowCount - 1).Value = dt.Rows(i).Item("Stepno").ToString
+            frm.dg3(8, frm.dg3.RowCount - 1).Value = dt.Rows(i).Item("Slno").ToString
 sp2:
             qq = dt.Rows(i).Item("Type").ToString
             Next

@@ -55,6 +55,7 @@ Friend Class Sk_FrmBMRMFGRecord
         Next
         cn.Close()
         Text1.Text = SK_NewMultiIntSNo("Sno", "BatchMfgrecord", CnSK, "", "")
+        GetBMRMFGRecordno()
         Text2.Focus()
     End Sub
 
@@ -70,6 +71,8 @@ Friend Class Sk_FrmBMRMFGRecord
         cmd.ExecuteNonQuery()
         cn.Close()
         Text1.Text = SK_NewMultiIntSNo("Sno", "BatchMfgrecord", CnSK, "", "")
+        ' Deleting the last number gives the same number back, which TextChanged does not see.
+        GetBMRMFGRecordno()
         Text1.Focus()
     End Sub
 
@@ -169,6 +172,7 @@ Friend Class Sk_FrmBMRMFGRecord
             Command2.Text = "&Modify"
         Else
             Text2.Text = ""
+            Combo1.SelectedIndex = -1
             Command2.Text = "&Accept"
         End If
     End Sub

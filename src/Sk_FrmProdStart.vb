@@ -16,7 +16,7 @@ Partial Friend Class Sk_FrmProdStart
     ''' All three grids are emptied first so a blank or changed protocol never shows the old
     ''' product, composition or report rows. They are reloaded only when Text2 holds non-blank text.
     ''' </summary>
-    Private Sub RefreshProtocolDetails()
+    Public Sub RefreshProtocolDetails()
         On Error Resume Next
         dglist1.Rows.Clear()
         dglist2.Rows.Clear()

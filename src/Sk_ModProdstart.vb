@@ -574,11 +574,12 @@ Module Sk_ModProdstart
                 M_Command.Dispose()
 
                 ' Text1 is put back after the SK_NewMultiIntSNo call, so the box ends showing the
-                ' number that was just deleted.
+                ' number that was just deleted, read again so the form is in its new-entry state.
                 P_SNo = FRM.Text1.Text
                 FRM.Text1.Text = ""
                 FRM.Text1.Text = SK_NewMultiIntSNo("Sno", "Prodstart", Con, FRM.MaskEdBox1.Text, "Sdate")
                 FRM.Text1.Text = P_SNo
+                SK_GetPrevProdStartSno(FRM)
                 FRM.Text1.Focus()
 
             End If
@@ -701,6 +702,7 @@ Module Sk_ModProdstart
         End If
         DT.Dispose()
         scon.Close()
+        frm.RefreshProtocolDetails()
     End Sub
 
     Public Function SK_ProdStartPrintPreview(ByRef P_Frm As Object, ByRef P_Sno As Object, Optional ByRef P_Prodno As Short = 0, Optional ByRef P_Filename As String = "", Optional ByRef P_Rtype As Integer = 0, Optional ByRef P_PageType As Integer = 0)

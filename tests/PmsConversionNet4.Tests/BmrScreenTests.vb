@@ -13,7 +13,10 @@ Public Class BmrScreenTests
         mfg.Open(PmsConMfg)
         mfg.Execute("insert into batchtable (Sno, BatchTableName) values (1, 'SYRUP')")
         mfg.Execute("insert into batchtabledetail2 (Sno, BatchTableName, Pno) values (1, 'SYRUP', 5)")
+        mfg.Execute("insert into batchtable (Sno, BatchTableName) values (2, 'TABLET')")
+        mfg.Execute("insert into batchtabledetail2 (Sno, BatchTableName, Pno) values (2, 'TABLET', 6)")
         mfg.Close()
+        G_Con.Execute("insert into product (pno1, pname) values (6, 'PARACETAMOL')")
         Call New Main().pmsShowFRMFrmProdStart(G_Con)
         Dim f As Sk_FrmProdStart = OpenForm(Of Sk_FrmProdStart)()
 
@@ -26,10 +29,20 @@ Public Class BmrScreenTests
         Assert.Equal("2", f.Text1.Text)
         Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from ProdStart where Sno = 1 and ProtocolName = 'SYRUP' and BMRNo = 'BMR7' and Batchno = 'S1' and BatchSize = 500 and CompleteDate is null").Rows.Count)
 
-        f.Text1.Clear() : Type(f.Text1, "1") : Press(f.Text1, Keys.Escape)
-        Assert.Equal({"SYRUP", "01/03/2024", "03/2024", "02/2026", "500", "&Modify"}, {f.Text2.Text, f.MaskEdBox2.Text, f.MaskEdBox4.Text, f.MaskEdBox5.Text, f.Text5.Text, f.Command2.Text})
+        ' The next entry is of another protocol; reading 1 back shows its own protocol's product again.
+        f.Text2.Clear() : Type(f.Text2, "tablet") : Press(f.Text2, Keys.Enter)
+        Assert.Equal("PARACETAMOL", CStr(f.dglist1(1, 0).Value))
+        f.Text1.Focus() : f.Text1.Clear() : Type(f.Text1, "1") : Press(f.Text1, Keys.Escape)
+        Assert.Equal({"SYRUP", "01/03/2024", "03/2024", "02/2026", "500", "&Modify", "ASPIRIN"}, {f.Text2.Text, f.MaskEdBox2.Text, f.MaskEdBox4.Text, f.MaskEdBox5.Text, f.Text5.Text, f.Command2.Text, CStr(f.dglist1(1, 0).Value)})
         f.Command1.PerformClick()
         Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select * from ProdStart").Rows.Count)
+
+        ' After the delete a new entry under the same number is saved.
+        Assert.Equal({"1", "", "&Accept"}, {f.Text1.Text, f.Text2.Text, f.Command2.Text})
+        Type(f.Text2, "syrup") : Press(f.Text2, Keys.Enter)
+        Type(f.Text3, "BMR8") : Type(f.Text4, "S2") : Type(f.Text5, "250")
+        f.Command2.PerformClick()
+        Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from ProdStart where Sno = 1 and BMRNo = 'BMR8' and BatchSize = 250").Rows.Count)
         f.Close()
     End Sub
 
@@ -48,6 +61,12 @@ Public Class BmrScreenTests
         mfg.Execute("insert into Eqmaster (Sno, Name) values (3, 'MIXER')")
         mfg.Execute("insert into BMREq (Sno, ProtocolName, Remarks) values (1, 'SYRUP', 'CLEAN FIRST')")
         mfg.Execute("insert into BMREqdetail (Sno, Slno, Equipment) values (1, 1, 3)")
+        mfg.Execute("insert into BMRSteps (Sno, Sname) values (4, 'MIXING')")
+        mfg.Execute("insert into BMRProcedure (Sno, Sname) values (2, 'STIR')")
+        mfg.Execute("insert into BMRProcedure (Sno, Sname) values (3, 'HEAT')")
+        mfg.Execute("insert into BatchMfgrecord (Sno, ProtocolName, Stepno) values (1, 'SYRUP', 4)")
+        mfg.Execute("insert into BatchMfgrecorddetail (Sno, Slno, [Procedure], Particulars, Qty) values (1, 1, 2, 'add water', 2)")
+        mfg.Execute("insert into BatchMfgrecorddetail (Sno, Slno, [Procedure], Particulars, Qty) values (1, 2, 3, 'warm to 40', 1)")
         mfg.Close()
         Call New Main().pmsShowFrmProdStartBMRdetail(G_Con)
         Dim f As Sk_FrmProdStartBMRdetail = OpenForm(Of Sk_FrmProdStartBMRdetail)()
@@ -56,17 +75,22 @@ Public Class BmrScreenTests
         WhenIdle(Sub() Press(Grid(Of SK_FrmMulticolSelectionJK)(), Keys.Enter))
         Press(f.Text3, Keys.Enter)
         Assert.Equal({"ASPIRIN", "1", "SYRUP", "S1", "MIXER"}, {f.Text3.Text, f.Text14.Text, f.Text6.Text, f.Text15.Text, CStr(f.dg1(1, 1).Value)})
+        ' The manufacturing procedure: the step, then each procedure with its particulars and quantity.
+        Assert.Equal({"MIXING", "STIR", "add water", "HEAT", "warm to 40"}, Enumerable.Range(0, f.dg3.RowCount).Select(Function(r) CStr(f.dg3(0, r).Value)).ToArray())
+        Assert.Equal({"2", "1"}, {CStr(f.dg3(1, 2).Value), CStr(f.dg3(1, 4).Value)})
         f.dg1(2, 1).Value = "RAVI"
         Type(f.Text7, "MOHAN") : Type(f.Text8, "GITA")
         f.Command2.PerformClick()
         Assert.Equal("2", f.Text1.Text)
         Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from ProdBMR where Sno = 1 and Prodno = 1 and Pno1 = 5 and Supervisor = 'MOHAN' and Workmanager = 'GITA'").Rows.Count)
         Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from ProdBMREqdetail where Sno = 1 and Slno = 1 and Equipment = 3 and Operator = 'RAVI'").Rows.Count)
+        Assert.Equal(4, Rows(dir, "pmsM1.Accdb", "select * from ProdBMRMfgdetail where Sno = 1 and Stepno = 4").Rows.Count)
+        Assert.Equal(3, Rows(dir, "pmsM1.Accdb", "select * from ProdBMRMfgdetail where [Procedure] in (2, 3) or Particulars = 'add water' and Qty = '2'").Rows.Count)
 
         f.Text1.Text = "1"
         Assert.Equal({"ASPIRIN", "SYRUP", "MOHAN", "RAVI", "&Modify"}, {f.Text3.Text, f.Text6.Text, f.Text7.Text, CStr(f.dg1(2, 1).Value), f.Command2.Text})
         f.Command1.PerformClick()
-        Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select Sno from ProdBMR union all select Sno from ProdBMREqdetail").Rows.Count)
+        Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select Sno from ProdBMR union all select Sno from ProdBMREqdetail union all select Sno from ProdBMRMfgdetail").Rows.Count)
         f.Close()
     End Sub
 
@@ -159,6 +183,15 @@ Public Class BmrScreenTests
         Assert.Equal({"SYRUP", "MIXING", "STIR", "ADD WATER", "&Modify"}, {f.Text2.Text, f.Combo1.Text, CStr(f.dg(1, 0).Value), CStr(f.dg(2, 0).Value), f.Command2.Text})
         f.Command1.PerformClick()
         Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select Sno from BatchMfgrecord union all select Sno from BatchMfgrecorddetail").Rows.Count)
+
+        ' The deleted number comes back blank, and a save stores only the line typed for it.
+        Assert.Equal({"1", "", "-1", "0", "&Accept"}, {f.Text1.Text, f.Text2.Text, CStr(f.Combo1.SelectedIndex), CStr(f.dg.Rows.Count), f.Command2.Text})
+        Type(f.Text2, "SYRUP") : f.Combo1.SelectedIndex = 0 : f.Combo2.SelectedIndex = 0
+        Type(f.Text4, "ADD SALT") : Type(f.Text5, "1")
+        f.Command5.PerformClick()
+        f.Command2.PerformClick()
+        Dim lines As DataTable = Rows(dir, "pmsM1.Accdb", "select Particulars from BatchMfgrecorddetail")
+        Assert.Equal({"1", "ADD SALT"}, {CStr(lines.Rows.Count), CStr(lines.Rows(0)(0))})
         f.Close()
     End Sub
 
