@@ -52,6 +52,7 @@ Partial Friend Class SK_FrmCompChemical
         cn.Close()
         ShowCompChemicalgrid()
         Text1.Text = SK_NewMultiIntSNo("Sno", "CompChemical", G_Con, "", "")
+        GetCompChemicalno()
         Text1.Focus()
     End Sub
 

@@ -52,6 +52,7 @@ Partial Friend Class SK_FrmCompDosage
         cn.Close()
         ShowCompDosagegrid()
         Text1.Text = SK_NewMultiIntSNo("Sno", "CompDosage", G_Con, "", "")
+        GetCompDosageno()
         Text1.Focus()
     End Sub
 

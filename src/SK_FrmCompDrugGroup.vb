@@ -52,6 +52,7 @@ Partial Friend Class SK_FrmCompDrugGroup
         cn.Close()
         ShowCompDrugGroupgrid()
         Text1.Text = SK_NewMultiIntSNo("Sno", "CompDrugGroup", G_Con, "", "")
+        GetCompDrugGroupno()
         Text1.Focus()
     End Sub
 

@@ -70,6 +70,7 @@ Friend Class Sk_FrmRawProdAnalysis
         cmd.ExecuteNonQuery()
         cn.Close()
         Text1.Text = SK_NewMultiIntSNo("Sno", "RawProdAnalysis", CnSK, "", "")
+        GetRawProdARno()
         Text1.Focus()
     End Sub
 

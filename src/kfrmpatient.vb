@@ -54,6 +54,7 @@ Partial Friend Class kfrmpatient
         cn.Close()
         ShowPatientgrid()
         Text1.Text = SK_NewMultiIntSNo("Sno", "Patient", CnSK, "", "")
+        GetPatientno()
         Text1.Focus()
     End Sub
 

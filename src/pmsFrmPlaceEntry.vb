@@ -52,6 +52,7 @@ Partial Friend Class pmsFrmPlaceEntry
         cn.Close()
         ShowPlacegrid()
         Text1.Text = SK_NewMultiIntSNo("Sno", "Place", G_Con, "", "")
+        GetPlaceno()
         Text1.Focus()
     End Sub
 

@@ -56,6 +56,7 @@ Friend Class pmsFrmmoneyReceipt
         cmd.ExecuteNonQuery()
         cn.Close()
         Text1.Text = SK_NewMultiIntSNo("Sno", "MoneyReceipt", G_Con, "", "")
+        GetMoneyReceiptno()
         Text1.Focus()
     End Sub
 

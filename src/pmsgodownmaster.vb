@@ -678,7 +678,7 @@ M_Err:
         Dim RsTemp As Recordset
         RsTemp = New ADODB.Recordset
         ' LEFT JOIN keeps godowns that have no responsible party; their person column shows blank.
-        STR = "Select Godownno ,Godownname,Shop,UnderGodown,PARTY.PNAME from [Godown] LEFT JOIN PARTY ON GODOWN.LBPcode = PARTY.pcode order By Godownname"
+        STR = "Select Godownno ,Godownname,Shop,UnderGodown,PARTY.PNAME,BillSeries.SeriesName from ([Godown] LEFT JOIN PARTY ON GODOWN.LBPcode = PARTY.pcode) LEFT JOIN BillSeries ON Godown.billseriesno = BillSeries.serialno order By Godownname"
         RsTemp.Open(STR, G_Con, 3, 2)
         nor = RsTemp.RecordCount
         Dim cnt As Integer

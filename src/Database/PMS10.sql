@@ -587,7 +587,7 @@ CREATE TABLE ProductDetail (
   mfglicno TEXT COLLATE NOCASE,
   shelflife TEXT COLLATE NOCASE,
   storecond TEXT COLLATE NOCASE,
-  validupto TEXT COLLATE NOCASE,
+  validupto DATETIME,
   dwarning TEXT COLLATE NOCASE,
   line1 TEXT COLLATE NOCASE,
   line2 TEXT COLLATE NOCASE,

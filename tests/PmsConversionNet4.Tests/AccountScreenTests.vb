@@ -42,6 +42,7 @@ Public Class AccountScreenTests
         f.Command3.PerformClick()
         Settle()
         Assert.Equal(0, Rows(dir, "PMS10.accdb", "select * from Place").Rows.Count)
+        Assert.Equal({"1", "", "&Accept"}, {f.Text1.Text, f.Text2.Text, f.Command2.Text})
         f.Dispose()
     End Sub
 

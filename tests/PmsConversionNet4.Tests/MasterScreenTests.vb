@@ -139,25 +139,32 @@ Public Class MasterScreenTests
     <Fact>
     Public Sub GodownIsSavedListedReadBackAndDeleted()
         Dim dir As String = NewDatabases()
+        Dim log As New IO.FileInfo(IO.Path.Combine(Application.StartupPath, "Operation", "ErrorLog", "pmsGodownMasterSaveErr.txt"))
+        Dim logged As Long = If(log.Exists, log.Length, 0)
+        G_Con.Execute("insert into BillSeries (serialno, SeriesName) values (1, 'SERIES A')")
+        G_Con.Execute("insert into Godown (godownno, godownname, billseriesno) values (1, 'TOWN STORE', 1)")
         Call New Main().pmsShowGodownMaster(G_Con)
         Dim f As pmsgodownmaster = OpenForm(Of pmsgodownmaster)()
-        Assert.Equal("1", f.txtSno.Text)
+        Assert.Equal("2", f.txtSno.Text)
         Type(f.txtGodownname, "MAIN STORE")
         f.Check3.Checked = True
         f.BtnAccept.PerformClick()
         Settle()
-        Dim row As DataRow = Rows(dir, "PMS10.accdb", "select godownname, shop from Godown where godownno = 1").Rows(0)
+        Dim row As DataRow = Rows(dir, "PMS10.accdb", "select godownname, shop from Godown where godownno = 2").Rows(0)
         Assert.Equal("MAIN STORE", CStr(row(0)))
         Assert.True(CBool(row(1)))
-        Assert.Equal("2", f.txtSno.Text)
+        Assert.Equal("3", f.txtSno.Text)
         Assert.Equal("MAIN STORE", CStr(f.dg(1, 0).Value))
+        Assert.Equal({"TOWN STORE", "SERIES A"}, {CStr(f.dg(1, 1).Value), CStr(f.dg(5, 1).Value)})
 
-        f.txtSno.Text = "1"
+        f.txtSno.Text = "2"
         Assert.Equal("MAIN STORE", f.txtGodownname.Text)
         Assert.True(f.Check3.Checked)
         f.BtnDelete.PerformClick()
         Settle()
-        Assert.Equal(0, Rows(dir, "PMS10.accdb", "select * from Godown").Rows.Count)
+        Assert.Equal(0, Rows(dir, "PMS10.accdb", "select * from Godown where godownno = 2").Rows.Count)
+        log.Refresh()
+        Assert.Equal(logged, If(log.Exists, log.Length, 0))
         f.Close()
     End Sub
 
@@ -231,6 +238,7 @@ Public Class MasterScreenTests
         Assert.Equal("5", f.txtpno.Text)
         Type(f.txtgenericname, "ACETYLSALICYLIC ACID")
         Type(f.txtmfglicno, "ML-77")
+        Type(f.txtvalidupto, "31/12/2027")
         f.dg(1, 0).Value = "TAKE AFTER FOOD"
         f.btnaccept.PerformClick()
         Settle()
@@ -242,6 +250,7 @@ Public Class MasterScreenTests
         PickOne("ASP") : Press(f.txtproduct, Keys.Enter)
         Assert.Equal("ACETYLSALICYLIC ACID", f.txtgenericname.Text)
         Assert.Equal("ML-77", f.txtmfglicno.Text)
+        Assert.Equal("31/12/2027", f.txtvalidupto.Text)
         Assert.Equal("TAKE AFTER FOOD", CStr(f.dg(1, 0).Value))
         f.btnreject.PerformClick()
         Settle()
