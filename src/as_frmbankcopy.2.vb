@@ -71,4 +71,10 @@ Partial Public Class as_frmbankcopy
         KeyValidate(e)
     End Sub
 
+    Private Sub txtNo_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtNo.KeyUp
+        On Error Resume Next
+        ' Up and PageUp go to the bank copies before this number, Down and PageDown to those after.
+        JK_PrevMultiIntSno(e.KeyCode, txtNo, "sno", "", "bankcopy", G_Con)
+    End Sub
+
 End Class

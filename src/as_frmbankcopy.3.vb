@@ -36,7 +36,9 @@ Partial Public Class as_frmbankcopy
         ' Text fields turn lime while focused and white when focus leaves.
         txtInvLRNo.BackColor = Color.Lime
     End Sub
-    Private Sub txtInvLRNo_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtInvLRNo.KeyDown
+    Private Sub txtInvLRNo_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtInvLRNo.KeyDown,
+        txtBankName.KeyDown, txtPartyName.KeyDown, txtAdd1.KeyDown, txtAdd2.KeyDown, txtAdd3.KeyDown, txtPartyBank.KeyDown, txtTransport.KeyDown,
+        txtLRNo.KeyDown, txtLRDate.KeyDown, txtDate.KeyDown, txtInvNo.KeyDown, txtInvDate.KeyDown
         On Error Resume Next
         If e.KeyCode = Keys.Down Then
             SendKeys.Send(Chr(Keys.Tab))
@@ -44,7 +46,9 @@ Partial Public Class as_frmbankcopy
         Keyb(e)
 
     End Sub
-    Private Sub txtInvLRNo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtInvLRNo.KeyPress
+    Private Sub txtInvLRNo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtInvLRNo.KeyPress,
+        txtBankName.KeyPress, txtPartyName.KeyPress, txtAdd1.KeyPress, txtAdd2.KeyPress, txtAdd3.KeyPress, txtPartyBank.KeyPress, txtTransport.KeyPress,
+        txtLRNo.KeyPress, txtLRDate.KeyPress, txtDate.KeyPress, txtInvNo.KeyPress, txtInvDate.KeyPress
         On Error Resume Next
         If Asc(e.KeyChar) >= 97 And Asc(e.KeyChar) <= 122 Then e.KeyChar = UCase(e.KeyChar)
         KeyF(e)
@@ -52,6 +56,19 @@ Partial Public Class as_frmbankcopy
     Private Sub txtInvLRNo_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtInvLRNo.LostFocus
         On Error Resume Next
         txtInvLRNo.BackColor = Color.White
+    End Sub
+    Private Sub txtBankName_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBankName.GotFocus, txtPartyName.GotFocus,
+        txtAdd1.GotFocus, txtAdd2.GotFocus, txtAdd3.GotFocus, txtPartyBank.GotFocus, txtTransport.GotFocus, txtLRNo.GotFocus, txtLRDate.GotFocus,
+        txtDate.GotFocus, txtInvNo.GotFocus, txtInvDate.GotFocus, txtInvPartyName.GotFocus
+        On Error Resume Next
+        CType(sender, TextBoxBase).SelectAll()
+        CType(sender, TextBoxBase).BackColor = Color.Lime
+    End Sub
+    Private Sub txtBankName_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBankName.LostFocus, txtPartyName.LostFocus,
+        txtAdd1.LostFocus, txtAdd2.LostFocus, txtAdd3.LostFocus, txtPartyBank.LostFocus, txtTransport.LostFocus, txtLRNo.LostFocus, txtLRDate.LostFocus,
+        txtDate.LostFocus, txtInvNo.LostFocus, txtInvDate.LostFocus, txtNo.LostFocus
+        On Error Resume Next
+        CType(sender, TextBoxBase).BackColor = Color.White
     End Sub
     Private Sub txtInvLRDate_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtInvLRDate.GotFocus
         On Error Resume Next
@@ -457,6 +474,27 @@ Partial Public Class as_frmbankcopy
         On Error Resume Next
         If Asc(e.KeyChar) >= 97 And Asc(e.KeyChar) <= 122 Then e.KeyChar = e.KeyChar.ToString.ToUpper
         KeyF(e)
+    End Sub
+
+    Private Sub txtBankName_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBankName.DoubleClick
+        On Error Resume Next
+        Sk_FrmSelection = New Sk_FrmSelectionJK
+        Sk_Selectionwindow(txtBankName, "Select pname As B From party Where accounttype = 17 Order By pname", "BANK LIST", G_Con, txtPartyName)
+        SK_Strvalidate(txtBankName, txtBankTag, "pcode", "pname", "party", G_Con, "")
+    End Sub
+
+    Private Sub txtPartyName_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPartyName.DoubleClick
+        On Error Resume Next
+        Sk_FrmSelection = New Sk_FrmSelectionJK
+        Sk_Selectionwindow(txtPartyName, "Select pname As B From party Where accounttype In (1,2,17) Order By pname", "PARTY LIST", G_Con, txtAdd1)
+        SK_Strvalidate(txtPartyName, txtPartyTag, "pcode", "pname", "party", G_Con, "")
+    End Sub
+
+    Private Sub txtInvNo_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtInvNo.DoubleClick
+        On Error Resume Next
+        ' The invoices of the chosen type, as AS_BankCopy_InvoiceChange looks them up: sales, or transfers out for Tout.
+        Sk_FrmSelection = New Sk_FrmSelectionJK
+        Sk_Selectionwindow(txtInvNo, "Select invno As B From " & IIf(Trim(cmbType.Text) = "Tout", "transferout", "sale") & " Order By invno", "INVOICE LIST", G_Con, txtInvDate)
     End Sub
 
     Private Sub txtBankName_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBankName.TextChanged

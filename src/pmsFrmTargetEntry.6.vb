@@ -515,7 +515,43 @@ err_Renamed:
       Keyb(e)
    End Sub
 
-   Private Sub txtmsrname_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtmsrname.TextChanged
+   Private Sub txtmsrname_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtmsrname.TextChanged, txtheadqtr.TextChanged, txtparticulars.TextChanged, Txtgroup.TextChanged
+   End Sub
+
+   Private Sub Txtgroup_PreviewKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.PreviewKeyDownEventArgs) Handles Txtgroup.PreviewKeyDown
+   End Sub
+
+   Private Sub TxtSalesMan_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtSalesMan.DoubleClick
+      On Error Resume Next
+      ' The sales man is a party: the pick fills TextBox1 with its pcode, which the save writes as SalesManNo.
+      Sk_FrmSelection = New Sk_FrmSelectionJK
+      Sk_Selectionwindow(TxtSalesMan, "Select pname As B From party Order By pname", "SALES MAN LIST", G_Con, Maskedtxttargetmonth, Nothing, Nothing)
+      SK_Strvalidate(TxtSalesMan, TextBox1, "pcode", "pname", "party", G_Con, "")
+   End Sub
+
+   Private Sub TxtSalesMan_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtSalesMan.KeyPress
+      On Error Resume Next
+      If Asc(e.KeyChar) >= 97 And Asc(e.KeyChar) <= 122 Then e.KeyChar = UCase(e.KeyChar)
+      KeyValidateSpecialChar(e)
+      ' Enter on a blank or unknown name opens the sales man list; on a known one it goes on.
+      If Asc(e.KeyChar) = 13 Then
+         If TxtSalesMan.Text.Trim = "" Or SK_Strvalidate(TxtSalesMan, TextBox1, "pcode", "pname", "party", G_Con, "") = False Then
+            TxtSalesMan_DoubleClick(sender, e)
+         Else
+            KeyF(e)
+         End If
+      End If
+   End Sub
+
+   Private Sub TxtSalesMan_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtSalesMan.TextChanged
+      On Error Resume Next
+      ' ReadTarget blanks the name; its code goes with it, so the next target does not take the sales man shown before.
+      If TxtSalesMan.Text.Trim = "" Then TextBox1.Text = ""
+   End Sub
+
+   Private Sub JK_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+      Dim Mem As New jkMemoryCleaner
+      Mem.FlushMem()
    End Sub
 
    Private Sub Txtgroup_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Txtgroup.Validating

@@ -125,7 +125,7 @@ Public Class AccountScreenTests
     End Sub
 
     <Fact>
-    Public Sub BankCopyListsASaleInvoiceAndIsSavedReadBackAndDeleted()
+    Public Sub BankCopyPicksItsBankPartyAndSaleInvoiceFromTheListsAndIsSavedReadBackAndDeleted()
         Dim dir As String = NewDatabases()
         G_Con.Execute("insert into party (pcode, pname, accounttype, city) values (5, 'RAM TRADERS', 1, 'PATNA'), (9, 'STATE BANK', 17, '')")
         G_Con.Execute("insert into sale (invno, invdate, pcode, lrno, gross, cases) values ('S1', #04/02/2024#, 5, 'LR7', 1200, 3)")
@@ -133,11 +133,11 @@ Public Class AccountScreenTests
         Call New Main().pmsShowpmsFrmBankcopyMaster(G_Con)
         Dim f As as_frmbankcopy = OpenForm(Of as_frmbankcopy)()
         Assert.Equal("1", f.txtNo.Text)
-        f.txtBankName.Focus() : Type(f.txtBankName, "STATE BANK")
-        f.txtPartyName.Focus() : Type(f.txtPartyName, "RAM TRADERS")
-        f.txtInvNo.Focus()
-        Assert.Equal({"9", "5", "PATNA"}, {f.txtBankTag.Text, f.txtPartyTag.Text, f.txtAdd3.Text})
-        Type(f.txtInvNo, "S1")
+        For Each box As TextBox In {f.txtBankName, f.txtPartyName, f.txtInvNo}
+            WhenIdle(Sub() Press(OpenForm(Of Sk_FrmSelectionJK)().Controls.Find("MSHFlexGrid1", True).First(), Keys.Enter))
+            box.Focus() : DoubleClick(box)
+        Next
+        Assert.Equal({"STATE BANK", "9", "RAM TRADERS", "5", "PATNA", "S1"}, {f.txtBankName.Text, f.txtBankTag.Text, f.txtPartyName.Text, f.txtPartyTag.Text, f.txtAdd3.Text, f.txtInvNo.Text})
         Assert.Equal({"02/04/2024", "RAM TRADERS", "1200.00", "2"}, {f.txtInvDate.Text, f.txtInvPartyName.Text, f.txtGross.Text, f.txtItems.Text})
         f.Command1.PerformClick()
         f.cmdAccept.PerformClick()
@@ -333,14 +333,20 @@ Public Class AccountScreenTests
     End Sub
 
     <Fact>
-    Public Sub TargetEntryForAnMsrIsSavedReadBackAndDeleted()
+    Public Sub TargetEntryForAnMsrWithItsSalesManIsSavedReadBackAndDeleted()
         Dim dir As String = NewDatabases()
         G_Con.Execute("insert into district (districtno, districtname) values (3, 'PATNA')")
         G_Con.Execute("insert into msr (msrno, msrname) values (4, 'AMIT')")
         G_Con.Execute("insert into product (pno1, pname) values (7, 'ASPIRIN')")
+        G_Con.Execute("insert into party (pcode, pname) values (8, 'RAVI')")
+        Dim log As String = IO.Path.Combine(Application.StartupPath, "Operation", "ErrorLog", "TargetEntrySaveErr.txt")
+        IO.File.Delete(log)
         Call New Main().pmsShowpmsFrmTargetEntryMaster(G_Con)
         Dim f As pmsFrmTargetEntry = OpenForm(Of pmsFrmTargetEntry)()
         Assert.Equal("1", f.txtno.Text)
+        WhenIdle(Sub() Press(OpenForm(Of Sk_FrmSelectionJK)().Controls.Find("MSHFlexGrid1", True).First(), Keys.Enter))
+        f.TxtSalesMan.Focus() : DoubleClick(f.TxtSalesMan)
+        Assert.Equal({"RAVI", "8"}, {f.TxtSalesMan.Text, f.TextBox1.Text})
         f.Maskedtxttargetmonth.Text = "04/2024" : f.MaskTargetDate.Text = "02/04/2024"
         f.txtheadqtr.Focus()
         Type(f.txtheadqtr, "PATNA") : Press(f.txtheadqtr, Keys.Enter)
@@ -352,16 +358,21 @@ Public Class AccountScreenTests
         f.btnaccept.PerformClick()
         Settle()
         Dim r As DataRow = Rows(dir, "PMS10.accdb", "select * from Target where targetno = 1").Rows(0)
-        Assert.Equal({4.0, 3.0, 1.0, 100.0, 250.0}, {CDbl(r("msrno")), CDbl(r("districtno")), CDbl(r("noofitem")), CDbl(r("quantity")), CDbl(r("amount"))})
+        Assert.Equal({4.0, 3.0, 8.0, 1.0, 100.0, 250.0}, {CDbl(r("msrno")), CDbl(r("districtno")), CDbl(r("salesmanno")), CDbl(r("noofitem")), CDbl(r("quantity")), CDbl(r("amount"))})
         Assert.Equal(New Date(2024, 4, 1), CDate(r("targetmonth")))
         Assert.Equal("7 100 2.5", String.Join(" ", Rows(dir, "PMS10.accdb", "select pno, quantity, rate from targetdetail where targetno = 1").Rows(0).ItemArray))
 
         f.txtno.Text = "1"
-        Assert.Equal({"04/2024", "AMIT", "PATNA", "ASPIRIN", "&Modify"}, {f.Maskedtxttargetmonth.Text, f.txtmsrname.Text, f.txtheadqtr.Text, CStr(f.dgproduct.Item(1, 0).Value), f.btnaccept.Text})
+        Assert.Equal({"04/2024", "AMIT", "PATNA", "RAVI", "8", "ASPIRIN", "&Modify"}, {f.Maskedtxttargetmonth.Text, f.txtmsrname.Text, f.txtheadqtr.Text, f.TxtSalesMan.Text, f.TextBox1.Text, CStr(f.dgproduct.Item(1, 0).Value), f.btnaccept.Text})
         f.btndelete.PerformClick()
         Settle()
         Assert.Equal(0, Rows(dir, "PMS10.accdb", "select * from Target").Rows.Count + Rows(dir, "PMS10.accdb", "select * from targetdetail").Rows.Count)
+        Assert.False(IO.File.Exists(log))
         f.Dispose()
+    End Sub
+
+    Private Sub DoubleClick(target As Control)
+        GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(target, {EventArgs.Empty})
     End Sub
 
 End Class
