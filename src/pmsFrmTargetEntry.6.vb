@@ -515,7 +515,17 @@ err_Renamed:
       Keyb(e)
    End Sub
 
-   Private Sub txtmsrname_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtmsrname.TextChanged, txtheadqtr.TextChanged, txtparticulars.TextChanged, Txtgroup.TextChanged
+   Private Sub txtmsrname_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtmsrname.TextChanged, Txtgroup.TextChanged
+   End Sub
+
+   Private Sub txtheadqtr_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtheadqtr.TextChanged
+      On Error Resume Next
+      If txtheadqtr.Text.Trim = "" Then txtheadqtrNo.Text = ""
+   End Sub
+
+   Private Sub txtparticulars_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtparticulars.TextChanged
+      On Error Resume Next
+      If txtparticulars.Text.Trim = "" Then txtpno.Text = ""
    End Sub
 
    Private Sub Txtgroup_PreviewKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.PreviewKeyDownEventArgs) Handles Txtgroup.PreviewKeyDown
@@ -545,7 +555,7 @@ err_Renamed:
 
    Private Sub TxtSalesMan_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtSalesMan.TextChanged
       On Error Resume Next
-      ' ReadTarget blanks the name; its code goes with it, so the next target does not take the sales man shown before.
+      ' Blanking a name also clears its code, so the next target does not take the one shown before.
       If TxtSalesMan.Text.Trim = "" Then TextBox1.Text = ""
    End Sub
 
