@@ -591,6 +591,7 @@ Module SK_ModFinProdAnalysis
             SK_PCmd.Parameters.AddWithValue("?", SK_AResult)
             SK_PCmd.ExecuteNonQuery()
         End If
+        Sk_ISlipTestedMark(SK_RefNo, True)
 
         ' Only a new record gets the next serial after saving. A modified record keeps its serial,
         ' and focus goes back to Text1.
@@ -678,6 +679,7 @@ Module SK_ModFinProdAnalysis
                     SK_PCmd.ExecuteNonQuery()
                 End If
                 SK_PDt2.Dispose()
+                Sk_ISlipTestedMark(frm.Text3.Text, False)
 
                 ' Text1 ends holding the serial that was just deleted, passed through SK_Count as
                 ' a number.

@@ -333,6 +333,7 @@ Module SK_ModPackProdAnalysis
                 scom.ExecuteNonQuery()
             End If
             dsVcno1.Dispose()
+            SK_ModWaterProdAnalysis.Sk_ISlipTestedMark(Snos, True)
             ' The caption set by Sk_GetPackProdARno decides this. A new record ("&Accept") moves
             ' Text1 on to the next serial, and a loaded one ("&Modify") keeps it.
             If frm.Command2.Text = "&Accept" Then
@@ -403,6 +404,7 @@ Module SK_ModPackProdAnalysis
                     scom.ExecuteNonQuery()
                 End If
                 dsVcno2.Dispose()
+                SK_ModWaterProdAnalysis.Sk_ISlipTestedMark(frm.Text3.Text, False)
 
                 ' The serial is converted to Integer here, so "0012" becomes 12.
                 srealpsno = frm.Text1.Text

@@ -45,6 +45,7 @@ Friend Class Sk_FrmRawProdAnalysis
             cmd.ExecuteNonQuery()
         Next
         cn.Close()
+        Sk_ISlipTestedMark(Text3.Text, True)
         Text1.Text = SK_NewMultiIntSNo("Sno", "RawProdAnalysis", CnSK, "", "")
         Text3.Focus()
     End Sub
@@ -69,6 +70,7 @@ Friend Class Sk_FrmRawProdAnalysis
         cmd.Parameters.AddWithValue("?", Val(Text1.Text))
         cmd.ExecuteNonQuery()
         cn.Close()
+        Sk_ISlipTestedMark(Text3.Text, False)
         Text1.Text = SK_NewMultiIntSNo("Sno", "RawProdAnalysis", CnSK, "", "")
         Text1.Focus()
     End Sub
@@ -181,12 +183,43 @@ Friend Class Sk_FrmRawProdAnalysis
         End If
     End Sub
 
-    Private Sub Text_KeyDown(ByVal eventSender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Text2.KeyDown, Text3.KeyDown, Text4.KeyDown
+    Private Sub Text_KeyDown(ByVal eventSender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Text2.KeyDown, Text4.KeyDown
         Keyb(e)
     End Sub
 
-    Private Sub Text_KeyPress(ByVal eventSender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Text2.KeyPress, Text3.KeyPress, Text4.KeyPress, DTPicker1.KeyPress, DTPicker2.KeyPress
+    Private Sub Text_KeyPress(ByVal eventSender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Text2.KeyPress, Text4.KeyPress, DTPicker1.KeyPress, DTPicker2.KeyPress
         KeyF(e)
+    End Sub
+
+    Private Sub Text3_DoubleClick(ByVal eventSender As System.Object, ByVal e As System.EventArgs) Handles Text3.DoubleClick
+        Sk_ISlipList()
+    End Sub
+
+    Private Sub Text3_KeyDown(ByVal eventSender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Text3.KeyDown
+        Keyb(e)
+        If e.KeyCode = Keys.F2 Then Sk_ISlipList()
+    End Sub
+
+    Private Sub Text3_KeyPress(ByVal eventSender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Text3.KeyPress
+        If Asc(e.KeyChar) = 39 Then e.KeyChar = ""
+        If Asc(e.KeyChar) = 13 Then
+            ' Enter on a number no slip has opens the list; a known slip moves on.
+            If Text3.Text.Trim = "" OrElse ReadTable("Select Sno From ISlip Where Sno = ?", Text3.Text.Trim).Rows.Count = 0 Then
+                e.Handled = True
+                Sk_ISlipList()
+            Else
+                KeyF(e)
+            End If
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Lists the raw material slips not yet tested; the picked slip's number comes back into Text3.
+    ''' </summary>
+    Private Sub Sk_ISlipList()
+        On Error Resume Next
+        Dim SqlStr As String = SK_ISlipRSource("RAW MATERIAL")
+        Sk_MultiColSelectionWindow(Text3, SqlStr, CnSK, Text4, "REF NO,REF DATE,PRODUCT NAME,BATCH NO,SAMPLE QTY,TEST REQUIRED,TYPE", "1500,1200,3000,2000,1500,3000,2000", "1,1,1,1,1,1,1", 2, 0, Nothing, "LIST OF RAW MATERIAL SLIPS")
     End Sub
 
     Private Sub Text_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Text1.Enter, Text2.Enter, Text3.Enter, Text4.Enter

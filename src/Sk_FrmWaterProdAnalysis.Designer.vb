@@ -73,6 +73,7 @@
 	Friend WithEvents Column4 As System.Windows.Forms.DataGridViewTextBoxColumn
 	Friend WithEvents Column5 As System.Windows.Forms.DataGridViewTextBoxColumn
 	Friend WithEvents Column6 As System.Windows.Forms.DataGridViewTextBoxColumn
+	Friend WithEvents Column7 As System.Windows.Forms.DataGridViewTextBoxColumn
 	Public WithEvents Frame4 As System.Windows.Forms.Panel
 	Public WithEvents Command2 As System.Windows.Forms.Button
 	Public WithEvents Command1 As System.Windows.Forms.Button
@@ -143,6 +144,7 @@
 		Me.Column4 = New System.Windows.Forms.DataGridViewTextBoxColumn()
 		Me.Column5 = New System.Windows.Forms.DataGridViewTextBoxColumn()
 		Me.Column6 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+		Me.Column7 = New System.Windows.Forms.DataGridViewTextBoxColumn()
 		Me.Frame4 = New System.Windows.Forms.Panel()
 		Me.Command2 = New System.Windows.Forms.Button()
 		Me.Command1 = New System.Windows.Forms.Button()
@@ -725,7 +727,7 @@
 		Me.dg1.AllowUserToAddRows = False
 		Me.dg1.AllowUserToDeleteRows = False
 		Me.dg1.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.DisableResizing
-		Me.dg1.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Column3, Me.Column4, Me.Column5, Me.Column6})
+		Me.dg1.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Column3, Me.Column4, Me.Column5, Me.Column6, Me.Column7})
 		Me.dg1.RowHeadersVisible = False
 		Me.dg1.Location = New System.Drawing.Point(8, 498)
 		Me.dg1.Name = "dg1"
@@ -762,6 +764,14 @@
 		Me.Column6.Name = "Column6"
 		Me.Column6.ReadOnly = True
 		Me.Column6.Width = 120
+		'
+		'Column7
+		'
+		Me.Column7.HeaderText = "No"
+		Me.Column7.Name = "Column7"
+		Me.Column7.ReadOnly = True
+		Me.Column7.Width = 40
+		Me.Column7.Visible = False
 		'
 		'Frame4
 		'

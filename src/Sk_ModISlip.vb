@@ -294,17 +294,43 @@ Module Sk_ModISlip
     End Sub
 
     '==============================================================================================================================
+    Private Function Sk_ISlipPickedCell(ByVal P_Col As Integer) As String
+    '==============================================================================================================================
+        ' A cell of the row just picked in the multi-column list; blank when the list was left
+        ' without a pick.
+        On Error Resume Next
+        Sk_ISlipPickedCell = ""
+        With SK_FrmMulticolSelection
+            If Val(.Text2.Text) = 0 And .Text1.Text.Trim() <> "" Then Sk_ISlipPickedCell = .MSHFlexGrid1.get_TextMatrix(.MSHFlexGrid1.Row, P_Col)
+        End With
+    End Function
+
+    '==============================================================================================================================
     Public Sub SK_GetFinProdDetailForIslip(ByVal frm As SK_FrmISlip)
     '==============================================================================================================================
-        ' After a pick from the processing list: the latest processing record of the product.
-        Sk_ISlipSourceDetail(frm, "", "")
+        ' After a pick from the processing list (Processing No, P.Date, Product Name, Batch No. ...):
+        ' the picked record's product, number, batch and details. Without a pick, the latest
+        ' processing record of the product.
+        On Error Resume Next
+        If Sk_ISlipPickedCell(0) <> "" Then
+            frm.Text4.Text = Sk_ISlipTable("Select Pno1 From processing Where Sno = ?", Val(Sk_ISlipPickedCell(0))).Rows(0)("Pno1").ToString()
+            frm.Text6.Text = Sk_ISlipPickedCell(2)
+        End If
+        Sk_ISlipSourceDetail(frm, Sk_ISlipPickedCell(0), Sk_ISlipPickedCell(3))
     End Sub
 
     '==============================================================================================================================
     Public Sub SK_GetRawProdDetailForIslip(ByVal frm As SK_FrmISlip)
     '==============================================================================================================================
-        ' After a pick from the purchase list: the latest purchase line of the product.
-        Sk_ISlipSourceDetail(frm, "", "")
+        ' After a pick from the purchase list (Pno1, S No., S.Date, INV No., INV Date, Product Name,
+        ' Batch No. ...): the picked line's product, purchase number, batch and details. Without a
+        ' pick, the latest purchase line of the product.
+        On Error Resume Next
+        If Sk_ISlipPickedCell(0) <> "" Then
+            frm.Text4.Text = Sk_ISlipPickedCell(0)
+            frm.Text6.Text = Sk_ISlipPickedCell(5)
+        End If
+        Sk_ISlipSourceDetail(frm, Sk_ISlipPickedCell(1), Sk_ISlipPickedCell(6))
     End Sub
 
     '==============================================================================================================================

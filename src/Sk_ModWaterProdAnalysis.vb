@@ -378,8 +378,8 @@ Module SK_ModWaterProdAnalysis
         DT.Dispose()
 
         ' S_ISlipRefno, S_Shift and S_ProductName are not cleared between rows, so an empty or
-        ' DBNull cell saves the value taken from the row before it. Column 0 is not written;
-        ' columns 1, 2 and 3 go to claim, found and ref.
+        ' DBNull cell saves the value taken from the row before it. Column 0 (the drug's name) is
+        ' not written; columns 1, 2 and 3 go to claim, found and ref, the hidden column 4 to Compno.
         For i = 0 To frm.dg1.Rows.Count - 1
             If Not IsDBNull(frm.dg1(1, i).Value) Then
                 If frm.dg1(1, i).Value <> "" Then
@@ -396,12 +396,13 @@ Module SK_ModWaterProdAnalysis
                     S_ProductName = frm.dg1(3, i).Value
                 End If
             End If
-            SqlStr = "insert into [WaterProdCompositiondetail] (sno,[claim],[found],[ref]) values(?,?,?,?)"
+            SqlStr = "insert into [WaterProdCompositiondetail] (sno,[claim],[found],[ref],Compno) values(?,?,?,?,?)"
             cmd = New System.Data.OleDb.OleDbCommand(SqlStr, Con)
             cmd.Parameters.AddWithValue("@Sno", frm.Text1.Text)
             cmd.Parameters.AddWithValue("@Claim", S_ISlipRefno)
             cmd.Parameters.AddWithValue("@Found", S_Shift)
             cmd.Parameters.AddWithValue("@Ref", S_ProductName)
+            cmd.Parameters.AddWithValue("@Compno", Val(frm.dg1(4, i).Value & ""))
             cmd.ExecuteNonQuery()
         Next i
 
@@ -517,6 +518,7 @@ Module SK_ModWaterProdAnalysis
         End If
 
         DT4.Dispose()
+        Sk_ISlipTestedMark(Refno, True)
         ' The caption is set by Sk_GetWaterProdARno: "&Accept" means no header existed, so a fresh
         ' serial number is issued for the next entry, while "&Modify" keeps the current number.
         If frm.Command2.Text = "&Accept" Then
@@ -609,6 +611,7 @@ Module SK_ModWaterProdAnalysis
                     cmd.ExecuteNonQuery()
                 End If
                 DT4.Dispose()
+                Sk_ISlipTestedMark(frm.Text3.Text, False)
 
                 ' Text1 ends up showing the deleted serial number again, because the newly
                 ' generated number is overwritten on the next assignment. The CInt conversion into
@@ -648,6 +651,19 @@ Module SK_ModWaterProdAnalysis
         DT.Dispose()
         Con.Close()
     End Function
+    ''' <summary>
+    ''' Marks the slip P_Refno tested when an analysis of it is accepted, and takes the mark off when
+    ''' that analysis is deleted. The release order lists only tested slips.
+    ''' </summary>
+    Public Sub Sk_ISlipTestedMark(ByVal P_Refno As Object, ByVal P_Tested As Boolean)
+        Dim Con As New System.Data.OleDb.OleDbConnection(PmsConMfg)
+        Con.Open()
+        Dim cmd As New System.Data.OleDb.OleDbCommand("Update ISlip Set Tested = ? Where Ltrim(Rtrim(Sno)) = ?", Con)
+        cmd.Parameters.AddWithValue("@Tested", P_Tested)
+        cmd.Parameters.AddWithValue("@Sno", Trim(P_Refno & ""))
+        cmd.ExecuteNonQuery()
+        Con.Close()
+    End Sub
     ''' <summary>
     ''' Loads the record whose serial number is in Text1. It clears both grids and the entry fields
     ''' first so nothing from the previous record stays on screen.
@@ -699,6 +715,7 @@ Module SK_ModWaterProdAnalysis
                 frm.dg1(1, i).Value = DataRow1("Claim")
                 frm.dg1(2, i).Value = DataRow1("Found")
                 frm.dg1(3, i).Value = DataRow1("Ref")
+                frm.dg1(4, i).Value = DataRow1("Compno")
             Next
             Connection.Close()
         End If
@@ -783,7 +800,8 @@ Module SK_ModWaterProdAnalysis
     End Sub
     ''' <summary>
     ''' Adds one composition row from the entry boxes. Text9, Text8 and Text10 go to columns 1 to 3,
-    ''' which the save stores as claim, found and ref, so that column order has to stay the same.
+    ''' which the save stores as claim, found and ref, so that column order has to stay the same; the
+    ''' drug's Compno (Text13) goes to the hidden column 4.
     ''' </summary>
     Public Sub Sk_FillWaterProdCompdetail(ByVal frm As Sk_FrmWaterProdAnalysis)
         Dim i As Integer
@@ -829,6 +847,7 @@ Module SK_ModWaterProdAnalysis
         frm.dg1(1, i).Value = frm.Text9.Text
         frm.dg1(2, i).Value = frm.Text8.Text
         frm.dg1(3, i).Value = frm.Text10.Text
+        frm.dg1(4, i).Value = frm.Text13.Text
         frm.Text11.Text = ""
         frm.Text9.Text = ""
         frm.Text8.Text = ""
@@ -855,6 +874,9 @@ Module SK_ModWaterProdAnalysis
         End If
         If Not IsDBNull(frm.dg1(3, i).Value) Then
             frm.Text10.Text = frm.dg1(3, i).Value
+        End If
+        If Not IsDBNull(frm.dg1(4, i).Value) Then
+            frm.Text13.Text = frm.dg1(4, i).Value
         End If
         frm.dg1.Rows.RemoveAt(i)
         frm.Text9.Focus()

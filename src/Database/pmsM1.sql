@@ -736,6 +736,7 @@ CREATE TABLE WaterProdAnalysisdetail (
 );
 CREATE TABLE WaterProdCompositiondetail (
   Sno NUMERIC,
+  Compno NUMERIC,
   claim TEXT COLLATE NOCASE,
   found TEXT COLLATE NOCASE,
   ref TEXT COLLATE NOCASE

@@ -38,7 +38,7 @@ Public Class AnalysisScreenTests
             Type(C(f, "Text4"), "AR7") : Type(C(f, "Text5"), "PASSES")
             C(f, "MaskEdBox2").Text = "20/03/2024"
             dg(1, 0).Value = "6.8"
-            If job.Item2 = "FinProdAnalysis" Then
+            If job.Item2 <> "PackProdAnalysis" Then
                 Type(C(f, "Text11"), "PARACETAMOL") : Press(C(f, "Text11"), Keys.Enter)
                 Type(C(f, "Text9"), "500MG") : Type(C(f, "Text8"), "498MG") : Type(C(f, "Text10"), "IP")
                 CType(C(f, "Command5"), Button).PerformClick()
@@ -46,14 +46,14 @@ Public Class AnalysisScreenTests
             CType(C(f, "Command2"), Button).PerformClick()
             Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from " & job.Item2 & " where Sno = 1 and Refno = '" & job.Item3 & "' and ARno = 'AR7' and Ardate like '2024-03-20%' and Result = 'PASSES'").Rows.Count)
             Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from " & job.Item2 & "detail where Sno = 1 and Analysis = 1 and ItemPos = 1 and Result = '6.8'").Rows.Count)
-            Assert.Equal("2", C(f, "Text1").Text)
-            If job.Item2 = "FinProdAnalysis" Then Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from FinProdCompositiondetail where Sno = 1 and Compno = 1 and claim = '500MG' and found = '498MG' and ref = 'IP'").Rows.Count)
+            Assert.Equal({"2", "1"}, {C(f, "Text1").Text, CStr(Rows(dir, "pmsM1.Accdb", "select count(*) from ISlip where Sno = '" & job.Item3 & "' and Tested <> 0").Rows(0)(0))})
+            If job.Item2 <> "PackProdAnalysis" Then Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from " & job.Item2.Replace("Analysis", "Compositiondetail") & " where Sno = 1 and Compno = 1 and claim = '500MG' and found = '498MG' and ref = 'IP'").Rows.Count)
 
             C(f, "Text1").Text = "1"
             Assert.Equal({job.Item3, "AR7", "20/03/2024", "6.8", "&Modify"}, {C(f, "Text3").Text, C(f, "Text4").Text, C(f, "MaskEdBox2").Text, CStr(dg(1, 0).Value), C(f, "Command2").Text})
-            If job.Item2 = "FinProdAnalysis" Then Assert.Equal("PARACETAMOL", CStr(CType(C(f, "dg1"), DataGridView)(1, 0).Value))
+            If job.Item2 <> "PackProdAnalysis" Then Assert.Equal("PARACETAMOL", CStr(CType(C(f, "dg1"), DataGridView)(If(job.Item2 = "FinProdAnalysis", 1, 0), 0).Value))
             CType(C(f, "Command1"), Button).PerformClick()
-            Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select Sno from " & job.Item2 & " union all select Sno from " & job.Item2 & "detail union all select Sno from FinProdCompositiondetail").Rows.Count)
+            Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select Sno from " & job.Item2 & " union all select Sno from " & job.Item2 & "detail union all select Sno from FinProdCompositiondetail union all select Sno from WaterProdCompositiondetail union all select Sno from ISlip where Tested <> 0").Rows.Count)
             f.Close()
         Next
     End Sub
@@ -64,18 +64,21 @@ Public Class AnalysisScreenTests
         Call New Main().pmsShowpmsSkFrmRawProdAnalysis(G_Con)
         Dim f As Sk_FrmRawProdAnalysis = OpenForm(Of Sk_FrmRawProdAnalysis)()
         Assert.Equal({"1", "PH"}, {f.Text1.Text, CStr(f.dg(0, 0).Value)})
-        Type(f.Text3, "IS2") : Type(f.Text4, "AR9") : Type(f.Text2, "COMPLIES")
+        WhenIdle(Sub() Press(OpenForm(Of SK_FrmMulticolSelectionJK)().Controls.Find("MSHFlexGrid1", True).First(), Keys.Enter))
+        Press(f.Text3, Keys.Enter)
+        Type(f.Text4, "AR9") : Type(f.Text2, "COMPLIES")
         f.DTPicker2.Value = New Date(2024, 3, 20)
         f.dg(1, 0).Value = "98.5"
         f.Command2.PerformClick()
         Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from RawProdAnalysis where Sno = 1 and Refno = 'IS2' and ARno = 'AR9' and Ardate like '2024-03-20%' and Result = 'COMPLIES'").Rows.Count)
         Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from RawProdAnalysisdetail where Sno = 1 and ItemPos = 1 and Analysis = 1 and Result = '98.5'").Rows.Count)
+        Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from ISlip where Sno = 'IS2' and Tested <> 0").Rows.Count)
         Assert.Equal("2", f.Text1.Text)
 
         f.Text1.Text = "1"
         Assert.Equal({"IS2", "AR9", "COMPLIES", "98.5", "20/03/2024", "&Modify"}, {f.Text3.Text, f.Text4.Text, f.Text2.Text, CStr(f.dg(1, 0).Value), f.DTPicker2.Value.ToString("dd/MM/yyyy"), f.Command2.Text})
         f.Command1.PerformClick()
-        Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select Sno from RawProdAnalysis union all select Sno from RawProdAnalysisdetail").Rows.Count)
+        Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select Sno from RawProdAnalysis union all select Sno from RawProdAnalysisdetail union all select Sno from ISlip where Tested <> 0").Rows.Count)
         f.Close()
     End Sub
 

@@ -10,14 +10,16 @@ Public Class SlipScreenTests
     End Function
 
     <Fact>
-    Public Sub IntimationSlipTakesAPurchasedBatchIsReadBackAndDeleted()
+    Public Sub IntimationSlipTakesAPurchasedBatchWhichOnceAnalysedIsReleasedIsReadBackAndDeleted()
         Dim dir As String = NewDatabases()
         G_Con.Execute("insert into product (pno1, pname, groupname) values (5, 'ASPIRIN', 'CHEMICALS')")
         G_Con.Execute("insert into purchase (sno, sdate, invno, pcode) values ('P1', '2024-03-01', 'INV9', 0)")
-        G_Con.Execute("insert into purchasedetail (sno, pno1, batchno, qtybilled) values ('P1', 5, 'B77', 40)")
+        G_Con.Execute("insert into purchase (sno, sdate, invno, pcode) values ('P2', '2024-03-05', 'INV10', 0)")
+        G_Con.Execute("insert into purchasedetail (sno, pno1, batchno, qtybilled) values ('P1', 5, 'B77', 40), ('P2', 5, 'B88', 60)")
         Dim mfg As New ADODB.Connection
         mfg.Open(PmsConMfg)
-        mfg.Execute("insert into ISliptype (Sno, Sname, [Type], Startno, Prefix) values (1, 'RAW SLIP', 'RAW', 1, 'IS')")
+        mfg.Execute("insert into ISliptype (Sno, Sname, [Type], Startno, Prefix) values (1, 'RAW SLIP', 'RAW MATERIAL', 1, 'IS')")
+        mfg.Execute("insert into Rordertype (Sno, Sname, [Type], Startno, Prefix) values (1, 'RAW RELEASE', 'RAW MATERIAL', 1, 'RO')")
         mfg.Execute("insert into SampleStage (Sno, Sname) values (1, 'INITIAL')")
         mfg.Execute("insert into ProdGroupType (Gno, Groupname, [Type]) values (1, 'CHEMICALS', 'R')")
         mfg.Close()
@@ -29,12 +31,27 @@ Public Class SlipScreenTests
         Assert.Equal("IS1", f.Text1.Text)
         Type(f.Text9, "INITIAL") : Press(f.Text9, Keys.Enter)
         WhenIdle(Sub() Press(Grid(Of SK_FrmMulticolSelectionJK)(), Keys.Enter))
-        Type(f.Text6, "ASPIRIN") : Press(f.Text6, Keys.Enter)
-        Assert.Equal("B77", f.Label8.Text)
+        Press(f.Text6, Keys.Enter)
+        Assert.Equal({"ASPIRIN", "5", "P1", "B77", "INV9"}, {f.Text6.Text, f.Text4.Text, f.Label24.Text, f.Label8.Text, f.Label28.Text})
         Type(f.Text10, "2") : Type(f.Text11, "ASSAY")
         f.Command2.PerformClick()
         Dim row As DataRow = Rows(dir, "pmsM1.Accdb", "select * from ISlip where Sno = 'IS1'").Rows(0)
         Assert.Equal({"5", "B77", "P1", "1", "2"}, {row("Pno1"), row("Batchno"), row("psno"), row("Stage"), row("SampleQty")}.Select(Function(x) CStr(x)).ToArray())
+
+        ' The raw analysis takes the slip from its list; once accepted, the release order lists it.
+        Call New Main().pmsShowpmsSkFrmRawProdAnalysis(G_Con)
+        Dim a As Sk_FrmRawProdAnalysis = OpenForm(Of Sk_FrmRawProdAnalysis)()
+        WhenIdle(Sub() Press(Grid(Of SK_FrmMulticolSelectionJK)(), Keys.Enter))
+        Press(a.Text3, Keys.Enter)
+        Type(a.Text4, "AR9") : a.Command2.PerformClick()
+        a.Close()
+        Call New Main().SK_FrmRorder(G_Con)
+        Dim r As SK_FrmRorder = OpenForm(Of SK_FrmRorder)()
+        Type(r.Text20, "RAW RELEASE") : Press(r.Text20, Keys.Enter)
+        WhenIdle(Sub() Press(Grid(Of SK_FrmMulticolSelectionJK)(), Keys.Enter))
+        Press(r.Text6, Keys.Enter)
+        Assert.Equal({"IS1", "B77"}, {r.Text6.Text, r.Label8.Text})
+        r.Close()
 
         f.Text1.Text = "IS1"
         Assert.Equal({"ASPIRIN", "INITIAL", "ASSAY", "&Modify"}, {f.Text6.Text, f.Text9.Text, f.Text11.Text, f.Command2.Text})
