@@ -27,10 +27,8 @@ Module DM_ModProblem
             ' Single quotes are doubled so a quote stays inside the SQL literal. For example, O'1
             ' becomes O''1.
             rs = cmnFunctions.GetRecordset("SELECT * from ProblemMaster WHERE Sno='" + Replace(Trim(.Text1.Text), "'", "''") & "'")
-            If (rs.RecordCount > 0 Or rs.RecordCount < 2) Then
+            If rs.RecordCount > 0 Then
                 .Text2.Text = rs("Sname")
-            Else
-                GoTo LastLevelCls
             End If
             rs.Close()
         End With

@@ -228,15 +228,14 @@ Partial Friend Class Dm_FrmProblemMaster
 
 
     ''' <summary>
-    ''' Runs the same two checks as Escape, and a failure cancels leaving Text1. The creatable check
-    ''' receives ActiveControl, which must be a TextBox for the CType to succeed.
+    ''' Runs the same two checks as Escape, and a failure cancels leaving Text1.
     ''' </summary>
     Private Sub Text1_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles Text1.Validating
         Dim Cancel As Boolean
         Dim sUser As String = String.Empty
         sUser = My.Computer.Name
 
-        If Sk_MultiIntNoCreatable(CType(Me.ActiveControl, System.Windows.Forms.TextBox), "Sno", "Sname", "ProblemMaster", G_Con, sUser) = False Then
+        If Sk_MultiIntNoCreatable(Text1, "Sno", "Sname", "ProblemMaster", G_Con, sUser) = False Then
             MsgBox("Please Try Other No !!!" & vbCr & "No Reserved By " & sUser & " ???", MsgBoxStyle.Information)
             Cancel = True
         ElseIf SK_SavemultiIntSno(Text1, "Sno", "ProblemMaster", G_Con) = False Then

@@ -329,8 +329,8 @@ Partial Public Class JK_FrmProductionEntryJK
         P_Val1 = True
 
         Dim querystr As String = ""
-        ' Row 0 is the header, so no input product row is selected or entered.
-        If MSHFlexGrid1.Row = 0 Then
+        ' Row 0 is the header, so a grid of one row has no input product entered.
+        If MSHFlexGrid1.Rows = 1 Then
             MsgBox("Please Enter In Product Details ???", MsgBoxStyle.Information)
             TxtInProduct.Focus()
         Else

@@ -1350,7 +1350,7 @@ HandlerErr:
                                "Ltrim(Rtrim(Str(Product.pack1))) + ' X ' + Ltrim(Rtrim(Str(Product.Pack2))) AS PACKING, " & _
                                "party.pname AS COMPANY, product.groupname AS [GROUP] " & _
                                "FROM product LEFT JOIN party ON product.company = party.pcode " & _
-                               "Where Product.Pno1 Not In (" & Sjj & ") And iif((" & sstringCnt & ")<>null,(" & sstringCnt & "),0) = (0) " & _
+                               "Where Product.Pno1 Not In (" & Sjj & ") And iif((" & sstringCnt & ") Is Not Null,(" & sstringCnt & "),0) = (0) " & _
                                "Order By product.pname"
         End If
         Dim msql As String
@@ -1472,7 +1472,7 @@ err:
                            "Ltrim(Rtrim(Str(Product.pack1))) + ' X ' + Ltrim(Rtrim(Str(Product.Pack2))) AS PACKING, " & _
                            "party.pname AS COMPANY, product.groupname AS [GROUP] " & _
                            "FROM product LEFT JOIN party ON product.company = party.pcode " & _
-                           "Where Val(Product.Pno1) Not In (" & Sjj & ") And iif((" & sstringCnt & ")<>null,(" & sstringCnt & "),0) = (0) " & _
+                           "Where Val(Product.Pno1) Not In (" & Sjj & ") And iif((" & sstringCnt & ") Is Not Null,(" & sstringCnt & "),0) = (0) " & _
                            "Order By product.pname"
         Dim msql As String
         msql = "SELECT product.Pno1 AS [NO], product.pname AS [PRODUCT NAME], product.Pno AS PNO, " & _

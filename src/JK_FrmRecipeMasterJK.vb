@@ -216,6 +216,7 @@ ErrHandler:
         Dim colVisibility As String = "1,1"
 
         SelSql = "SELECT unit.unitname,unit.unitno FROM unit"
+        Sk_FrmSelection = New Sk_FrmSelectionJK
         Call Sk_Selectionwindow(TxtUnit, SelSql, "UNIT LIST", G_Con, TxtInProd, Nothing, Nothing)
         Call SK_Strvalidate(TxtUnit, TextBox2, "unitno", "unitname", "unit", G_Con, "")
 
@@ -259,6 +260,7 @@ ErrHandler:
                 Dim colVisibility As String = "1,1"
 
                 SelSql = "SELECT unit.unitname,unit.unitno FROM unit"
+                Sk_FrmSelection = New Sk_FrmSelectionJK
                 Call Sk_Selectionwindow(TxtUnit, SelSql, "UNIT LIST", G_Con, TxtInProd, Nothing, Nothing)
                 Call SK_Strvalidate(TxtUnit, TextBox2, "unitno", "unitname", "unit", G_Con, "")
 

@@ -183,6 +183,7 @@ errFil:
         Dim strsql As String
         Dim Cancel As Boolean
         strsql = "Select GodownName As B From Godown " & "Order By GodownName"
+        Sk_FrmSelection = New Sk_FrmSelectionJK
         Sk_ModSelection.Sk_Selectionwindow(Text28, strsql, "GODOWN LIST", G_Con, Command5, Nothing, Nothing)
         ' After a pick, the chosen GodownName is looked up and its GodownNo goes into Text29.
         Cancel = SK_ModGlobal.SK_Strvalidate(Text28, Text29, "GodownNo", "GodownName", "Godown", G_Con, "")
@@ -198,6 +199,7 @@ errfil:
             ' blank. A filled box is not checked here.
             If Text28.Text.Trim = "" Then
                 strsql = "Select GodownName As B From Godown " & "Order By GodownName"
+                Sk_FrmSelection = New Sk_FrmSelectionJK
                 Sk_ModSelection.Sk_Selectionwindow(Text28, strsql, "GODOWN LIST", G_Con, Command5, Nothing, Nothing)
                 Dim Cancel As Boolean = SK_ModGlobal.SK_Strvalidate(Text28, Text29, "GodownNo", "GodownName", "Godown", G_Con, "")
             Else

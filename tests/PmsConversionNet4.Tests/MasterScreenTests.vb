@@ -270,8 +270,6 @@ Public Class MasterScreenTests
         f.Close()
     End Sub
 
-    ' The hours are checked as stored: Mono's time picker takes back only text in its own time format, and the
-    ' screen hands it the stored date and time, so the pickers do not show them on reading back.
     <Fact>
     Public Sub ShiftWithItsHoursIsSavedReadBackAndDeleted()
         Dim dir As String = NewDatabases()
@@ -290,6 +288,7 @@ Public Class MasterScreenTests
 
         f.txtno.Text = "1"
         Assert.Equal("MORNING", f.txtshiftname.Text)
+        Assert.Equal({"06:00", "14:30"}, {f.dtpfromtime.Value.ToString("HH:mm"), f.dtpTotime.Value.ToString("HH:mm")})
         f.btndelete.PerformClick()
         Settle()
         Assert.Equal(0, Rows(dir, "PMS10.accdb", "select * from ShiftMaster").Rows.Count)

@@ -36,6 +36,9 @@ Public Class MfgMasterScreenTests
     <Fact>
     Public Sub ProblemIsSavedReadBackOnReopeningAndDeleted()
         Dim dir As String = NewDatabases()
+        Dim logDir As String = IO.Path.Combine(Application.StartupPath, "Operation", "ErrorLog")
+        Dim logged As Func(Of String) = Function() If(IO.Directory.Exists(logDir), String.Concat(IO.Directory.GetFiles(logDir).Select(AddressOf IO.File.ReadAllText)), "")
+        Dim before As String = logged()
         Call New Main().pmsShowFrmProblemMaster(G_Con)
         Dim f As Dm_FrmProblemMaster = OpenForm(Of Dm_FrmProblemMaster)()
         Assert.Equal("1", f.Text1.Text)
@@ -50,12 +53,16 @@ Public Class MfgMasterScreenTests
         f = OpenForm(Of Dm_FrmProblemMaster)()
         Assert.Equal("2", f.Text1.Text)
         Assert.Equal("1", f.MSHFlexGrid3.get_TextMatrix(1, 0))
-        f.Text1.Text = "1"
+        ' The number is typed in its box, which is checked as the focus leaves it for Delete.
+        f.Text1.Focus() : f.Text1.Text = "" : Type(f.Text1, "1")
         Assert.Equal("COUGH", f.Text2.Text)
-        f.Command3.PerformClick()
+        f.Command3.Focus() : f.Command3.PerformClick()
         Settle()
         Assert.Equal(0, Rows(dir, "PMS10.accdb", "select * from ProblemMaster").Rows.Count)
-        f.Close()
+        f.Command4.PerformClick()
+        Settle()
+        Assert.False(f.Visible)
+        Assert.Equal(before, logged())
     End Sub
 
     ' Enters a slip type on the screen the launcher opens (name, type option, start number, prefix), saves it, reads it
