@@ -46,6 +46,7 @@ Partial Public Class JK_FrmProductionEntryJK
         On Error Resume Next
 
         Dim sql As String = "Select GodownName As B From Godown Order By GodownName"
+        Sk_FrmSelection = New Sk_FrmSelectionJK
         Sk_selectionwindow(TextBox8, sql, "GODOWN LIST", G_Con, TxtQty, Nothing, Nothing)
         ' The godown picked in the list is resolved to its GodownNo in TextBox9.
         SK_Strvalidate(TextBox8, TextBox9, "GodownNo", "GodownName", "Godown", G_Con, "")
@@ -81,6 +82,7 @@ Partial Public Class JK_FrmProductionEntryJK
         If Asc(e.KeyChar) = 13 Then
             If TextBox8.Text.Trim = "" Or SK_Strvalidate(TextBox8, TextBox9, "GodownNo", "GodownName", "Godown", G_Con, "") = False Then
                 sql = "Select GodownName As B From Godown Order By GodownName"
+                Sk_FrmSelection = New Sk_FrmSelectionJK
                 Sk_selectionwindow(TextBox8, sql, "GODOWN LIST", G_Con, TxtQty, Nothing, Nothing)
 
                 ' After the list closes, the chosen name is resolved again so TextBox9 holds the
@@ -118,6 +120,7 @@ Partial Public Class JK_FrmProductionEntryJK
         On Error Resume Next
 
         Dim sql As String = "Select GodownName As B From Godown Order By GodownName"
+        Sk_FrmSelection = New Sk_FrmSelectionJK
         Sk_selectionwindow(TxtIngodown, sql, "GODOWN LIST", G_Con, BtnINProcOk, Nothing, Nothing)
         SK_Strvalidate(TxtIngodown, TextBox6, "GodownNo", "GodownName", "Godown", G_Con, "")
         Sk_FrmSelection = New Sk_FrmSelectionJK
@@ -146,6 +149,7 @@ Partial Public Class JK_FrmProductionEntryJK
             ' passes BtnINProcOk to the list.
             If TxtIngodown.Text.Trim = "" Or SK_Strvalidate(TxtIngodown, TextBox6, "GodownNo", "GodownName", "Godown", G_Con, "") = False Then
                 sql = "Select GodownName As B From Godown Order By GodownName"
+                Sk_FrmSelection = New Sk_FrmSelectionJK
                 Sk_selectionwindow(TxtIngodown, sql, "GODOWN LIST", G_Con, BtnINProcOk, Nothing, Nothing)
 
                 SK_Strvalidate(TxtIngodown, TextBox6, "GodownNo", "GodownName", "Godown", G_Con, "")
@@ -177,6 +181,7 @@ Partial Public Class JK_FrmProductionEntryJK
         On Error Resume Next
 
         Dim sql As String = "Select GodownName As B From Godown Order By GodownName"
+        Sk_FrmSelection = New Sk_FrmSelectionJK
         Sk_selectionwindow(TxtOutgodown, sql, "GODOWN LIST", G_Con, BtnOutProdOk, Nothing, Nothing)
         SK_Strvalidate(TxtOutgodown, TextBox7, "GodownNo", "GodownName", "Godown", G_Con, "")
         Sk_FrmSelection = New Sk_FrmSelectionJK
@@ -205,6 +210,7 @@ Partial Public Class JK_FrmProductionEntryJK
             ' list.
             If TxtOutgodown.Text.Trim = "" Or SK_Strvalidate(TxtOutgodown, TextBox7, "GodownNo", "GodownName", "Godown", G_Con, "") = False Then
                 sql = "Select GodownName As B From Godown Order By GodownName"
+                Sk_FrmSelection = New Sk_FrmSelectionJK
                 Sk_selectionwindow(TxtOutgodown, sql, "GODOWN LIST", G_Con, BtnOutProdOk, Nothing, Nothing)
 
                 SK_Strvalidate(TxtOutgodown, TextBox7, "GodownNo", "GodownName", "Godown", G_Con, "")
