@@ -3,6 +3,7 @@ Imports PmsConversionNet4
 ' The account screens opened through Main: cheques, bank copy and reconciliation, party interest, multi ledger,
 ' sale type, targets, pack plan, regular customer, place and money receipt: enter, save, read back, delete.
 Public Class AccountScreenTests
+    Inherits JobTest
 
     <Fact>
     Public Sub SaleTypeIsSavedReadBackAndDeleted()
@@ -334,6 +335,7 @@ Public Class AccountScreenTests
 
     <Fact>
     Public Sub TargetEntryForAnMsrIsSavedReadBackAndDeleted()
+        Allow("Conversion from type 'DBNull' to type 'String'", "ReadTarget")
         Dim dir As String = NewDatabases()
         G_Con.Execute("insert into district (districtno, districtname) values (3, 'PATNA')")
         G_Con.Execute("insert into msr (msrno, msrname) values (4, 'AMIT')")

@@ -3,6 +3,7 @@ Imports PmsConversionNet4
 ' The analyses of an intimation slip (pack, D.M. water, finished, raw material), the mfg stock ledger, the BMR step
 ' master, the product compositions and the slip's sample stages.
 Public Class AnalysisScreenTests
+    Inherits JobTest
 
     Private Function C(f As Form, name As String) As Control
         Return f.Controls.Find(name, True).First()

@@ -4,6 +4,7 @@ Imports PmsConversionNet4
 ' Production start and its batch records: the start itself, its BMR detail, the protocol BMR, BMR equipment and the
 ' BMR manufacturing record.
 Public Class BmrScreenTests
+    Inherits JobTest
 
     <Fact>
     Public Sub ProductionStartOfAProtocolIsSavedReadBackAndDeleted()

@@ -2,6 +2,7 @@ Imports PmsConversionNet4
 
 ' The department master (manufacturing database, through OleDb): enter, save, read back, rename, delete.
 Public Class DepartmentTests
+    Inherits JobTest
 
     <Fact>
     Public Sub DepartmentIsSavedReadBackRenamedAndDeleted()

@@ -4,6 +4,7 @@ Imports PmsConversionNet4
 ' The product masters and the recipe and production screens: product levels 1-4, product group type, the
 ' recipe (conversion) master and the production entry; each entered, saved, read back and deleted.
 Public Class JkProductTests
+    Inherits JobTest
 
     Private Function Grid(Of T As Form)() As AxMSHFlexGrid
         Return OpenForm(Of T)().Controls.Find("MSHFlexGrid1", True).OfType(Of AxMSHFlexGrid)().First()
@@ -11,6 +12,7 @@ Public Class JkProductTests
 
     <Fact>
     Public Sub ProductLevel1IsSavedReadBackAndDeleted()
+        Allow("Not enough memory to complete operation [GDI+ status: OutOfMemory]", "ReadProductlevel", "pmsFrmProdLevel1_Load")
         Dim dir As String = NewDatabases()
         Call New Main().pmsShowpmsFrmProdLevel1Master(G_Con)
         Dim f As pmsFrmProdLevel1 = OpenForm(Of pmsFrmProdLevel1)()
@@ -33,6 +35,7 @@ Public Class JkProductTests
 
     <Fact>
     Public Sub ProductLevel2TakesItsLevel1FromThePickList()
+        Allow("Not enough memory to complete operation [GDI+ status: OutOfMemory]", "ReadProductleve2", "Rk_FrmProductlevel2_Load")
         Dim dir As String = NewDatabases()
         G_Con.Execute("insert into ProdLevel1 (Sno, Sname) values (1, 'SOAPS'), (2, 'OILS')")
         Call New Main().pmsShowpmsFrmProdLevel2Master(G_Con)
@@ -85,6 +88,7 @@ Public Class JkProductTests
 
     <Fact>
     Public Sub ProductLevel4KeepsTheProductsTickedForIt()
+        Allow("Operation is not allowed when the object is closed", "rKSaveProdLavel4", "rKDeleteProdLavel4")
         Dim dir As String = NewDatabases()
         G_Con.Execute("insert into ProdLevel3 (Sno, Sname, Level2no) values (1, 'COCONUT', 1)")
         G_Con.Execute("insert into product (Pno1, Pno, Pname, Pack1, Pack2) values (5, 'P5', 'PURE COCONUT OIL', 1, 100), (6, 'P6', 'ALMOND OIL', 1, 50)")
@@ -147,6 +151,7 @@ Public Class JkProductTests
 
     <Fact>
     Public Sub RecipeMasterSavesTheOutProductAndItsInputs()
+        Allow("Object reference not set", "Jk_AdittionalItemSelectionWindow")
         Dim dir As String = NewDatabases()
         G_Con.Execute("insert into ProdGroupType (Gno, Groupname, [Type]) values (1, 'SOAPS', 'F'), (2, 'OILS', 'R')")
         G_Con.Execute("insert into product (Pno1, Pname, Groupname) values (5, 'BATH SOAP', 'SOAPS'), (6, 'PALM OIL', 'OILS')")

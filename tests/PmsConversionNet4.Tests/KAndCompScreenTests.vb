@@ -4,6 +4,7 @@ Imports PmsConversionNet4
 ' masters (diagnosis, indication, contra-indication, side effect, chemical, drug group, dosage) and the e-commerce
 ' product screens: each opened from its Main launcher, a record entered, saved, read back and deleted.
 Public Class KAndCompScreenTests
+    Inherits JobTest
 
     ' Seeds rows in the manufacturing database.
     Private Sub Mfg(sql As String)

@@ -4,6 +4,7 @@ Imports PmsConversionNet4
 ' The small masters a host opens through Main: factory, vehicle, composition, unit (and its variety), godown, godown
 ' structure, product serve, product detail, product MSR rate and shift: enter, save, read back, delete.
 Public Class MasterScreenTests
+    Inherits JobTest
 
     ' Picks the row the typed text finds in the multi-column pick list that the next step opens.
     Private Sub Pick(text As String)
@@ -138,6 +139,7 @@ Public Class MasterScreenTests
 
     <Fact>
     Public Sub GodownIsSavedListedReadBackAndDeleted()
+        Allow("Item cannot be found in the collection corresponding to the requested name or ordinal: SeriesName", "Sk_GodownGrid")
         Dim dir As String = NewDatabases()
         Call New Main().pmsShowGodownMaster(G_Con)
         Dim f As pmsgodownmaster = OpenForm(Of pmsgodownmaster)()

@@ -4,6 +4,7 @@ Imports PmsConversionNet4
 ' problem; the slip types (intimation slip, requisition return, release order, requisition); equipment, equipment
 ' issue, production charge, section, analysis, BMR procedure and slip product group. Each: enter, save, read back, delete.
 Public Class MfgMasterScreenTests
+    Inherits JobTest
 
     Private Function Box(f As Form, name As String) As Control
         Return f.Controls.Find(name, True).First()
@@ -35,6 +36,7 @@ Public Class MfgMasterScreenTests
 
     <Fact>
     Public Sub ProblemIsSavedReadBackOnReopeningAndDeleted()
+        Allow("Either BOF or EOF is True", "GetProblem")
         Dim dir As String = NewDatabases()
         Call New Main().pmsShowFrmProblemMaster(G_Con)
         Dim f As Dm_FrmProblemMaster = OpenForm(Of Dm_FrmProblemMaster)()

@@ -3,6 +3,7 @@ Imports PmsConversionNet4
 ' The production entry screen: its rules that rest on the host's settings row (DAO), its print preview (report viewer),
 ' and an entry entered, saved with its stock, godown stock and journal rows, read back by its number and deleted.
 Public Class ProductionEntryTests
+    Inherits JobTest
 
     <Fact>
     Public Sub GodownBoxesFollowTheHostsSettingsRow()
@@ -36,6 +37,7 @@ Public Class ProductionEntryTests
 
     <Fact>
     Public Sub EntryPostsItsStockAndJournalIsReadBackByNumberAndDeleted()
+        Allow("Object reference not set", "Jk_AdittionalItemSelectionWindow")
         Dim dir As String = NewDatabases()
         G_Con.Execute("update parameter set Godown = True")
         G_Con.Execute("insert into ProdGroupType (Gno, Groupname, [Type]) values (1, 'SOAPS', 'F'), (2, 'OILS', 'R')")

@@ -4,6 +4,7 @@ Imports PmsConversionNet4
 ' The pick lists that nearly every screen opens with F2 or a double-click, through Sk_ModSelection's entry
 ' points as the screens call them: type to narrow, Enter to take the row, Escape to leave the field as it was.
 Public Class SelectionTests
+    Inherits JobTest
 
     Private Function Screen(ParamArray boxes As Control()) As Form
         Dim f As New Form

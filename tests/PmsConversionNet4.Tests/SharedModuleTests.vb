@@ -3,6 +3,7 @@ Imports PmsConversionNet4
 ' The shared modules the screens rest on: the user log written on its own thread into the user-log
 ' database, the main file worked out from the manufacturing connection, and list item data.
 Public Class SharedModuleTests
+    Inherits JobTest
 
     <Fact>
     Public Sub UserLogIsWrittenOnItsThreadWithTheNextLogNumber()

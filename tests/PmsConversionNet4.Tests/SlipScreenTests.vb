@@ -4,6 +4,7 @@ Imports PmsConversionNet4
 ' The manufacturing slips and batch records: intimation slip (+ sample stages), requisition slip and return, release
 ' order, mfg stock, the analyses, production start and its BMR screens, step master and product composition.
 Public Class SlipScreenTests
+    Inherits JobTest
 
     Private Function Grid(Of T As Form)() As AxMSHFlexGrid
         Return OpenForm(Of T)().Controls.Find("MSHFlexGrid1", True).OfType(Of AxMSHFlexGrid)().First()

@@ -1,7 +1,8 @@
 Imports PmsConversionNet4
 
-' The two starts: the main window (its menus and Update Link) and the class a host program calls.
+' The two starts: the main window (its menus, a screen inside it, and Update Link) and the class a host program calls.
 Public Class StartTests
+    Inherits JobTest
 
     <Fact>
     Public Sub MainWindowMenuOpensAScreenAndUpdateLinkReachesTheMainFile()
@@ -12,6 +13,9 @@ Public Class StartTests
         main.Show()
         main.PlaceEntryToolStripMenuItem.PerformClick()
         Assert.NotNull(OpenForm(Of pmsFrmPlaceEntry)())
+        main.ProductInformationForEcomerceToolStripMenuItem.PerformClick()
+        Dim child As SK_frmISlipType = OpenForm(Of SK_frmISlipType)()
+        Assert.True(main.Controls.OfType(Of MdiClient)().Single().ClientRectangle.Contains(child.Bounds))
 
         main.UpdateLinkToolStripMenuItem.PerformClick()
         Dim cn As New ADODB.Connection

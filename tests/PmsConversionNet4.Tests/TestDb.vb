@@ -7,6 +7,7 @@ Public Module TestDb
     ' In a new temp folder, or anew in the folder given (the program's own, for its main window).
     Public Function NewDatabases(Optional dir As String = Nothing) As String
         Messages.Clear()
+        NewRunFolder()
         ' The windows a test before left open go first, so none outlives the run.
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             f.Dispose()
@@ -31,6 +32,22 @@ Public Module TestDb
         Return dir
     End Function
 
+    ' The program's run folder (the test runner's): an empty Operation\ErrorLog and the blank img\NOIMAGE.JPG.
+    Public Sub NewRunFolder()
+        IO.Directory.CreateDirectory(ErrorLog)
+        For Each f As String In IO.Directory.GetFiles(ErrorLog)
+            IO.File.Delete(f)
+        Next
+        IO.Directory.CreateDirectory(IO.Path.Combine(Application.StartupPath, "img"))
+        IO.File.Copy(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "img", "NOIMAGE.JPG"), IO.Path.Combine(Application.StartupPath, "img", "NOIMAGE.JPG"), True)
+    End Sub
+
+    Public ReadOnly Property ErrorLog As String
+        Get
+            Return IO.Path.Combine(Application.StartupPath, "Operation", "ErrorLog")
+        End Get
+    End Property
+
     Private Sub Make(dir As String, script As String, file As String)
         Dim sql As String = IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Database", script))
         Using cn As New SqliteConnection("Data Source=" & IO.Path.Combine(dir, file))
@@ -54,3 +71,26 @@ Public Module TestDb
     End Function
 
 End Module
+
+' A job test fails when its screen logged an error under Operation\ErrorLog during the test, but for the lines it allows.
+Public MustInherit Class JobTest
+    Implements IDisposable
+
+    Private ReadOnly Allowed As New List(Of String())
+
+    Protected Sub New()
+        NewRunFolder()
+    End Sub
+
+    ' Lines the screen logs that the test lets pass: the start of their message and the routines that log it.
+    Protected Sub Allow(message As String, ParamArray routines As String())
+        Allowed.AddRange(routines.Select(Function(r) {"(" & message, ") Fun:" & r}))
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Dim logged As String() = IO.Directory.GetFiles(ErrorLog).SelectMany(Function(f) IO.File.ReadAllLines(f)).Where(Function(l) l.Trim() <> "" AndAlso
+            Not Allowed.Any(Function(a) l.Contains(a(0)) AndAlso l.TrimEnd().EndsWith(a(1)))).ToArray()
+        Assert.True(logged.Length = 0, "Logged under Operation\ErrorLog:" & vbLf & String.Join(vbLf, logged))
+    End Sub
+
+End Class
