@@ -204,7 +204,7 @@ Err_Handel:
         image3.Image = Nothing
         ' NOIMAGE.JPG must be in the img folder under the program. If it is missing, the error is
         ' logged and the picture box stays empty.
-        image3.Image = Image.FromFile(Application.StartupPath & "\img\NOIMAGE.JPG")
+        image3.Image = Image.FromFile(Application.StartupPath & "/img/NOIMAGE.JPG")
         btnbrowser.Text = P_BrowserString
         'end
         P_Cl = My.Computer.Name.ToString
@@ -676,7 +676,7 @@ Err_Handel:
 
             txtPImagepath.Text = ""
             image3.Image = Nothing
-            image3.Image = Image.FromFile(Application.StartupPath & "\img\NOIMAGE.JPG")
+            image3.Image = Image.FromFile(Application.StartupPath & "/img/NOIMAGE.JPG")
 
             If btnaccept.Text = "&Modify" Then
                 If txtPImagepath.Text.Trim <> "" Then
@@ -750,7 +750,7 @@ Err_Handel:
         txtPImagepath.Text = ""
         txtRemoveimage.Text = ""
         image3.Image = Nothing
-        image3.Image = Image.FromFile(Application.StartupPath & "\img\NOIMAGE.JPG")
+        image3.Image = Image.FromFile(Application.StartupPath & "/img/NOIMAGE.JPG")
         btnbrowser.Text = P_BrowserString
 
         p_Query = ""
@@ -778,25 +778,25 @@ Err_Handel:
                             rKReadProdlevelGroupImage()
                         Else
                             image3.Image = Nothing
-                            image3.Image = Image.FromFile(Application.StartupPath & "\img\NOIMAGE.JPG")
+                            image3.Image = Image.FromFile(Application.StartupPath & "/img/NOIMAGE.JPG")
                             P_BrowserString = "BROWSE"
                             btnbrowser.Text = P_BrowserString
                         End If
                     Else
                         image3.Image = Nothing
-                        image3.Image = Image.FromFile(Application.StartupPath & "\img\NOIMAGE.JPG")
+                        image3.Image = Image.FromFile(Application.StartupPath & "/img/NOIMAGE.JPG")
                         P_BrowserString = "BROWSE"
                         btnbrowser.Text = P_BrowserString
                     End If
                 Else
                     image3.Image = Nothing
-                    image3.Image = Image.FromFile(Application.StartupPath & "\img\NOIMAGE.JPG")
+                    image3.Image = Image.FromFile(Application.StartupPath & "/img/NOIMAGE.JPG")
                     P_BrowserString = "BROWSE"
                     btnbrowser.Text = P_BrowserString
                 End If
             Else
                 image3.Image = Nothing
-                image3.Image = Image.FromFile(Application.StartupPath & "\img\NOIMAGE.JPG")
+                image3.Image = Image.FromFile(Application.StartupPath & "/img/NOIMAGE.JPG")
                 P_BrowserString = "BROWSE"
                 btnbrowser.Text = P_BrowserString
                 txtPImagepath.Text = ""
@@ -895,7 +895,7 @@ Err_Handel:
         End If
         If btnbrowser.Text = p_RemoveString Then
             image3.Image = Nothing
-            image3.Image = Image.FromFile(Application.StartupPath & "\img\NOIMAGE.JPG")
+            image3.Image = Image.FromFile(Application.StartupPath & "/img/NOIMAGE.JPG")
             btnbrowser.Text = P_BrowserString
             txtPImagepath.Text = ""
         End If

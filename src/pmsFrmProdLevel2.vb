@@ -447,7 +447,7 @@ L0:
         txtdesc.Text = ""
         ' The placeholder comes from the img folder under the program folder. Image.FromFile keeps
         ' that file open while the image is shown.
-        image3.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\img\NOIMAGE.JPG")
+        image3.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/img/NOIMAGE.JPG")
         Dim BW2 As String = "BROWSE"
         btnbrowser.Text = BW2
         PrdleveL2 = "select Sno,Sname,Level1no, leveldesc,imgpath" &
@@ -492,17 +492,17 @@ L0:
                         If txtPImagepath.Text <> "" Then
                             rKReadProdlevelGroupImage()
                         Else
-                            image3.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\img\NOIMAGE.JPG")
+                            image3.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/img/NOIMAGE.JPG")
                             BW = "BROWSE"
                         End If
                     End If
                 Else
-                    image3.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\img\NOIMAGE.JPG")
+                    image3.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/img/NOIMAGE.JPG")
                     BW = "BROWSE"
                 End If
 
             Else
-                image3.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\img\NOIMAGE.JPG")
+                image3.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/img/NOIMAGE.JPG")
                 BW = "BROWSE"
                 btnbrowser.Text = BW
             End If
@@ -514,7 +514,7 @@ L0:
             btnaccept.Text = "&Accept"
             btndelete.Enabled = False
             txtname.Enabled = True
-            image3.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\img\NOIMAGE.JPG")
+            image3.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/img/NOIMAGE.JPG")
             BW = "BROWSE"
             btnbrowser.Text = BW
 
@@ -1008,7 +1008,7 @@ L0:
                 If System.IO.File.Exists(DearchedImage) = True Then
                     System.IO.File.Delete(DearchedImage)
                 End If
-                image3.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\img\NOIMAGE.JPG")
+                image3.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/img/NOIMAGE.JPG")
                 Dim BW2 As String = "BROWSE"
                 btnbrowser.Text = BW2
             End If
@@ -1135,7 +1135,7 @@ L0:
             Picture1_DoubleClick(sender, e)
         ElseIf btnbrowser.Text = RW Then
 
-            image3.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\img\NOIMAGE.JPG")
+            image3.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/img/NOIMAGE.JPG")
             If btnaccept.Text = "&Modify" Then
                 If txtPImagepath.Text.Trim <> "" Then
                     txtRemoveimage.Text = txtPImagepath.Text
@@ -1202,7 +1202,7 @@ L0:
         Txtno.Text = SK_NewMultiIntSNo("Sno", "ProdLevel2", G_Con, "", "")
         Dim BW As String = "BROWSE"
         Dim RW As String = "REMOVE"
-        image3.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\img\NOIMAGE.JPG")
+        image3.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/img/NOIMAGE.JPG")
         Txtno.Focus()
         P_Cl = My.Computer.Name.ToString
         BW = Nothing
@@ -1242,7 +1242,7 @@ L0:
             rKIdProdL2Browse(image3)
 
         ElseIf btnbrowser.Text = RW Then
-            image3.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\img\NOIMAGE.JPG")
+            image3.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/img/NOIMAGE.JPG")
             btnbrowser.Text = BW
             txtPImagepath.Text = ""
         End If
@@ -1736,7 +1736,7 @@ L0:
             ' Image.FromFile throws when the file is missing, so image3 is left empty instead.
             If System.IO.File.Exists(Application.StartupPath & "\img\NOIMAGE.JPG") Then
 
-                image3.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\img\NOIMAGE.JPG")
+                image3.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/img/NOIMAGE.JPG")
 
             Else
                 image3.Image = Nothing
@@ -1788,7 +1788,7 @@ L0:
             rKIdProdGroupBrowse(image3)
 
         ElseIf btnbrowser.Text = RW Then
-            image3.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\img\NOIMAGE.JPG")
+            image3.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/img/NOIMAGE.JPG")
             btnbrowser.Text = BW
             txtPImagepath.Text = ""
         End If

@@ -3,6 +3,7 @@ Imports PmsConversionNet4
 ' The account screens opened through Main: cheques, bank copy and reconciliation, party interest, multi ledger,
 ' sale type, targets, pack plan, regular customer, place and money receipt: enter, save, read back, delete.
 Public Class AccountScreenTests
+    Inherits JobTest
 
     <Fact>
     Public Sub SaleTypeIsSavedReadBackAndDeleted()
@@ -340,8 +341,6 @@ Public Class AccountScreenTests
         G_Con.Execute("insert into msr (msrno, msrname) values (4, 'AMIT')")
         G_Con.Execute("insert into product (pno1, pname) values (7, 'ASPIRIN')")
         G_Con.Execute("insert into party (pcode, pname) values (8, 'RAVI')")
-        Dim log As String = IO.Path.Combine(Application.StartupPath, "Operation", "ErrorLog", "TargetEntrySaveErr.txt")
-        IO.File.Delete(log)
         Call New Main().pmsShowpmsFrmTargetEntryMaster(G_Con)
         Dim f As pmsFrmTargetEntry = OpenForm(Of pmsFrmTargetEntry)()
         Assert.Equal("1", f.txtno.Text)
@@ -368,7 +367,6 @@ Public Class AccountScreenTests
         f.btndelete.PerformClick()
         Settle()
         Assert.Equal(0, Rows(dir, "PMS10.accdb", "select * from Target").Rows.Count + Rows(dir, "PMS10.accdb", "select * from targetdetail").Rows.Count)
-        Assert.False(IO.File.Exists(log))
         f.Dispose()
     End Sub
 

@@ -4,6 +4,7 @@ Imports PmsConversionNet4
 ' The small masters a host opens through Main: factory, vehicle, composition, unit (and its variety), godown, godown
 ' structure, product serve, product detail, product MSR rate and shift: enter, save, read back, delete.
 Public Class MasterScreenTests
+    Inherits JobTest
 
     ' Picks the row the typed text finds in the multi-column pick list that the next step opens.
     Private Sub Pick(text As String)
@@ -139,8 +140,6 @@ Public Class MasterScreenTests
     <Fact>
     Public Sub GodownIsSavedListedReadBackAndDeleted()
         Dim dir As String = NewDatabases()
-        Dim log As New IO.FileInfo(IO.Path.Combine(Application.StartupPath, "Operation", "ErrorLog", "pmsGodownMasterSaveErr.txt"))
-        Dim logged As Long = If(log.Exists, log.Length, 0)
         G_Con.Execute("insert into BillSeries (serialno, SeriesName) values (1, 'SERIES A')")
         G_Con.Execute("insert into Godown (godownno, godownname, billseriesno) values (1, 'TOWN STORE', 1)")
         Call New Main().pmsShowGodownMaster(G_Con)
@@ -163,8 +162,6 @@ Public Class MasterScreenTests
         f.BtnDelete.PerformClick()
         Settle()
         Assert.Equal(0, Rows(dir, "PMS10.accdb", "select * from Godown where godownno = 2").Rows.Count)
-        log.Refresh()
-        Assert.Equal(logged, If(log.Exists, log.Length, 0))
         f.Close()
     End Sub
 

@@ -4,6 +4,7 @@ Imports PmsConversionNet4
 ' problem; the slip types (intimation slip, requisition return, release order, requisition); equipment, equipment
 ' issue, production charge, section, analysis, BMR procedure and slip product group. Each: enter, save, read back, delete.
 Public Class MfgMasterScreenTests
+    Inherits JobTest
 
     Private Function Box(f As Form, name As String) As Control
         Return f.Controls.Find(name, True).First()
@@ -36,9 +37,6 @@ Public Class MfgMasterScreenTests
     <Fact>
     Public Sub ProblemIsSavedReadBackOnReopeningAndDeleted()
         Dim dir As String = NewDatabases()
-        Dim logDir As String = IO.Path.Combine(Application.StartupPath, "Operation", "ErrorLog")
-        Dim logged As Func(Of String) = Function() If(IO.Directory.Exists(logDir), String.Concat(IO.Directory.GetFiles(logDir).Select(AddressOf IO.File.ReadAllText)), "")
-        Dim before As String = logged()
         Call New Main().pmsShowFrmProblemMaster(G_Con)
         Dim f As Dm_FrmProblemMaster = OpenForm(Of Dm_FrmProblemMaster)()
         Assert.Equal("1", f.Text1.Text)
@@ -62,7 +60,6 @@ Public Class MfgMasterScreenTests
         f.Command4.PerformClick()
         Settle()
         Assert.False(f.Visible)
-        Assert.Equal(before, logged())
     End Sub
 
     ' Enters a slip type on the screen the launcher opens (name, type option, start number, prefix), saves it, reads it
