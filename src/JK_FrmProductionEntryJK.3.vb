@@ -285,9 +285,9 @@ Partial Public Class JK_FrmProductionEntryJK
     End Sub
 
     Private Sub BtnOutProdOk_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles BtnOutProdOk.Click
-        ' Row 0 is the header row, so a current row of 0 is taken to mean that no input details
-        ' exist yet. Output lines are refused until at least one input row exists.
-        If Me.MSHFlexGrid1.Row = 0 Then
+        ' Row 0 is the header row, so a grid of one row has no input details yet. Output lines are
+        ' refused until at least one input row exists.
+        If Me.MSHFlexGrid1.Rows = 1 Then
             MsgBox("Please Enter In Product Details ???", MsgBoxStyle.Information)
             TxtInProduct.Focus()
             Exit Sub
