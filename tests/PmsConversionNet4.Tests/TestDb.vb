@@ -7,7 +7,6 @@ Public Module TestDb
     ' In a new temp folder, or anew in the folder given (the program's own, for its main window).
     Public Function NewDatabases(Optional dir As String = Nothing) As String
         Messages.Clear()
-        NewRunFolder()
         ' The windows a test before left open go first, so none outlives the run.
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             f.Dispose()
