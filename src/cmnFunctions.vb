@@ -56,4 +56,29 @@ Module cmnFunctions
         MsgBox("Report File Not Found ???" & Chr(13) & P_Name.Trim, vbInformation)
         Return False
     End Function
+
+    ''' <summary>
+    ''' The print preview of one record: each statement's rows, read on P_Con with the record's
+    ''' number P_Sno for every ?, are the next table of the report WArea\P_Report.rpt, shown
+    ''' modally in JK_FrmReport as the production entry's preview is.
+    ''' </summary>
+    Public Sub Sk_ReportPreview(ByVal P_Con As String, ByVal P_Report As String, ByVal P_Sno As Object, ByVal ParamArray P_Sql() As String)
+        Dim Sk_rp As New CrystalDecisions.CrystalReports.Engine.ReportDocument
+        Sk_rp.FileName = WArea & "\" & P_Report & ".rpt"
+        For i As Integer = 0 To UBound(P_Sql)
+            Dim Cmd As New ADODB.Command
+            Cmd.CommandText = P_Sql(i)
+            For j As Integer = 1 To UBound(Split(P_Sql(i), "?"))
+                Cmd.Parameters.Append(Cmd.CreateParameter("Sno" & j, ADODB.DataTypeEnum.adVarChar, ADODB.ParameterDirectionEnum.adParamInput, 50, P_Sno))
+            Next
+            Dim Rs As New ADODB.Recordset
+            Rs.Open(Cmd, P_Con, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockReadOnly)
+            Sk_rp.Database.Tables(i).SetDataSource(Rs)
+        Next
+        Dim F2 As New JK_FrmReport
+        F2.Text = "Print Preview"
+        F2.Sk_CViewer.ReportSource = Sk_rp
+        F2.Sk_CViewer.Zoom(75)
+        F2.ShowDialog()
+    End Sub
 End Module
