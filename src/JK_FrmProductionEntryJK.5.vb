@@ -41,8 +41,10 @@ Partial Class JK_FrmProductionEntryJK
         Dim u8 As New List(Of common.UserLogModel)
         ' The accept call gets the empty list first and the log gets it afterwards. Action code 1
         ' marks an accept, under the same form code 2101 that delete uses.
+        ' The number is kept before the accept moves Txtsno on to the next entry.
+        Dim sno As String = Txtsno.Text
         JK_ModProductionEntry.JK_AcceptProductionEntryno(Me, u8)
-        common.WriteUserlog_Thread("PRODUCT CONVERSION", Txtsno.Text, "PURCHASE", "", "", "", "", "", u8, 1, 2101)
+        common.WriteUserlog_Thread("PRODUCT CONVERSION", sno, "PURCHASE", "", "", "", "", "", u8, 1, 2101)
         ' The entry date is reset to the current time after every accept, whether or not it
         ' succeeded.
         MTxtdate.Text = DateTime.Now

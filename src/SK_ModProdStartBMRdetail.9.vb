@@ -55,83 +55,83 @@ Partial Module SK_ModProdStartBMRdetail
                 ' TmpType starts empty, so a first record without a step gets no heading row.
                 If TmpTypename <> TmpType Then
                     frm.dg3.Rows.Add()
-                    frm.dg3(0, m).Value = rsstartBMR.Rows(m).Item("Type").ToString
-                    frm.dg3(1, m).Value = rsstartBMR.Rows(m).Item("Type").ToString
-                    frm.dg3(2, m).Value = rsstartBMR.Rows(m).Item("Type").ToString
-                    frm.dg3(3, m).Value = rsstartBMR.Rows(m).Item("Type").ToString
+                    frm.dg3(0, frm.dg3.RowCount - 1).Value = rsstartBMR.Rows(m).Item("Type").ToString
+                    frm.dg3(1, frm.dg3.RowCount - 1).Value = rsstartBMR.Rows(m).Item("Type").ToString
+                    frm.dg3(2, frm.dg3.RowCount - 1).Value = rsstartBMR.Rows(m).Item("Type").ToString
+                    frm.dg3(3, frm.dg3.RowCount - 1).Value = rsstartBMR.Rows(m).Item("Type").ToString
 
-                    frm.dg3(4, m).Value = rsstartBMR.Rows(m).Item("Type").ToString
-                    frm.dg3(5, m).Value = rsstartBMR.Rows(m).Item("Type").ToString
-                    frm.dg3(6, m).Value = 10000
+                    frm.dg3(4, frm.dg3.RowCount - 1).Value = rsstartBMR.Rows(m).Item("Type").ToString
+                    frm.dg3(5, frm.dg3.RowCount - 1).Value = rsstartBMR.Rows(m).Item("Type").ToString
+                    frm.dg3(6, frm.dg3.RowCount - 1).Value = 10000
 
 
                 End If
                 ' A procedure row is added only when the record has a procedure name.
                 If rsstartBMR.Rows(m).Item("Prcd").ToString <> "" Then
                     frm.dg3.Rows.Add()
-                    frm.dg3(0, m).Value = rsstartBMR.Rows(m).Item("Prcd").ToString
-                    frm.dg3(1, m).Value = rsstartBMR.Rows(m).Item("Prcd").ToString
-                    frm.dg3(2, m).Value = rsstartBMR.Rows(m).Item("Prcd").ToString
-                    frm.dg3(3, m).Value = rsstartBMR.Rows(m).Item("Prcd").ToString
+                    frm.dg3(0, frm.dg3.RowCount - 1).Value = rsstartBMR.Rows(m).Item("Prcd").ToString
+                    frm.dg3(1, frm.dg3.RowCount - 1).Value = rsstartBMR.Rows(m).Item("Prcd").ToString
+                    frm.dg3(2, frm.dg3.RowCount - 1).Value = rsstartBMR.Rows(m).Item("Prcd").ToString
+                    frm.dg3(3, frm.dg3.RowCount - 1).Value = rsstartBMR.Rows(m).Item("Prcd").ToString
 
-                    frm.dg3(4, m).Value = rsstartBMR.Rows(m).Item("Prcd").ToString
-                    frm.dg3(5, m).Value = rsstartBMR.Rows(m).Item("Prcd").ToString
+                    frm.dg3(4, frm.dg3.RowCount - 1).Value = rsstartBMR.Rows(m).Item("Prcd").ToString
+                    frm.dg3(5, frm.dg3.RowCount - 1).Value = rsstartBMR.Rows(m).Item("Prcd").ToString
 
 
-                    frm.dg3(6, m).Value = rsstartBMR.Rows(m).Item("Prcdno").ToString
-                    frm.dg3(7, m).Value = rsstartBMR.Rows(m).Item("Stepno").ToString
-                    frm.dg3(8, m).Value = rsstartBMR.Rows(m).Item("Slno").ToString
+                    frm.dg3(6, frm.dg3.RowCount - 1).Value = rsstartBMR.Rows(m).Item("Prcdno").ToString
+                    frm.dg3(7, frm.dg3.RowCount - 1).Value = rsstartBMR.Rows(m).Item("Stepno").ToString
+                    frm.dg3(8, frm.dg3.RowCount - 1).Value = rsstartBMR.Rows(m).Item("Slno").ToString
                 End If
 
 
-                If IsDBNull(rsstartBMR.Rows(m).Item("Particulars").ToString) = False Then
+                If IsDBNull(rsstartBMR.Rows(m).Item("Particulars")) = False Then
                     frm.dg3.Rows.Add()
                     If IsDBNull(rsstartBMR.Rows(m).Item("Particulars").ToString) = False Then
-                        frm.dg3(0, m).Value = rsstartBMR.Rows(m).Item("Particulars").ToString
+                        frm.dg3(0, frm.dg3.RowCount - 1).Value = rsstartBMR.Rows(m).Item("Particulars").ToString
                     Else
-                        frm.dg3(0, m).Value = ""
+                        frm.dg3(0, frm.dg3.RowCount - 1).Value = ""
                     End If
 
                     If IsDBNull(rsstartBMR.Rows(m).Item("Qty").ToString) = False Then
-                        frm.dg3(1, m).Value = rsstartBMR.Rows(m).Item("Qty").ToString
+                        frm.dg3(1, frm.dg3.RowCount - 1).Value = rsstartBMR.Rows(m).Item("Qty").ToString
                     Else
-                        frm.dg3(1, m).Value = ""
+                        frm.dg3(1, frm.dg3.RowCount - 1).Value = ""
                     End If
 
                     If IsDBNull(rsstartBMR.Rows(m).Item("Processedby").ToString) = False Then
-                        frm.dg3(2, m).Value = rsstartBMR.Rows(m).Item("Processedby").ToString
+                        frm.dg3(2, frm.dg3.RowCount - 1).Value = rsstartBMR.Rows(m).Item("Processedby").ToString
                     Else
-                        frm.dg3(2, m).Value = ""
+                        frm.dg3(2, frm.dg3.RowCount - 1).Value = ""
                     End If
 
                     If IsDBNull(rsstartBMR.Rows(m).Item("Checkedby").ToString) = False Then
-                        frm.dg3(3, m).Value = rsstartBMR.Rows(m).Item("Checkedby").ToString
+                        frm.dg3(3, frm.dg3.RowCount - 1).Value = rsstartBMR.Rows(m).Item("Checkedby").ToString
                     Else
-                        frm.dg3(3, m).Value = ""
+                        frm.dg3(3, frm.dg3.RowCount - 1).Value = ""
                     End If
 
                     If IsDBNull(rsstartBMR.Rows(m).Item("Remarks1").ToString) = False Then
-                        frm.dg3(4, m).Value = rsstartBMR.Rows(m).Item("Remarks1").ToString
+                        frm.dg3(4, frm.dg3.RowCount - 1).Value = rsstartBMR.Rows(m).Item("Remarks1").ToString
                     Else
-                        frm.dg3(4, m).Value = ""
+                        frm.dg3(4, frm.dg3.RowCount - 1).Value = ""
                     End If
 
                     If IsDBNull(rsstartBMR.Rows(m).Item("Remarks2").ToString) = False Then
-                        frm.dg3(5, m).Value = rsstartBMR.Rows(m).Item("Remarks2").ToString
+                        frm.dg3(5, frm.dg3.RowCount - 1).Value = rsstartBMR.Rows(m).Item("Remarks2").ToString
                     Else
-                        frm.dg3(5, m).Value = ""
+                        frm.dg3(5, frm.dg3.RowCount - 1).Value = ""
                     End If
-                    frm.dg3(6, m).Value = 0
+                    frm.dg3(6, frm.dg3.RowCount - 1).Value = 0
                     If IsDBNull(rsstartBMR.Rows(m).Item("Stepno")) = False Then
-                        frm.dg3(7, m).Value = rsstartBMR.Rows(m).Item("Stepno").ToString
+                        frm.dg3(7, frm.dg3.RowCount - 1).Value = rsstartBMR.Rows(m).Item("Stepno").ToString
                     Else
-                        frm.dg3(7, m).Value = ""
+                        frm.dg3(7, frm.dg3.RowCount - 1).Value = ""
                     End If
 
                     If IsDBNull(rsstartBMR.Rows(m).Item("Slno")) = False Then
-                        frm.dg3(8, m).Value = rsstartBMR.Rows(m).Item("Slno").ToString
+                        frm.dg3(8, frm.dg3.RowCount - 1).Value = rsstartBMR.Rows(m).Item("Slno").ToString
                     Else
-                        frm.dg3(8, m).Value = ""
+                        frm.dg3(8, frm.dg3.RowCount - 1).Value = ""
                     End If
                 End If
 

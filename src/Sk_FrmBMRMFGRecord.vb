@@ -172,6 +172,8 @@ Friend Class Sk_FrmBMRMFGRecord
             Command2.Text = "&Modify"
         Else
             Text2.Text = ""
+            ' On the bound combo one -1 may land on the first item; a second one blanks it.
+            Combo1.SelectedIndex = -1
             Combo1.SelectedIndex = -1
             Command2.Text = "&Accept"
         End If

@@ -90,6 +90,10 @@ Public Class BmrScreenTests
 
         f.Text1.Text = "1"
         Assert.Equal({"ASPIRIN", "SYRUP", "MOHAN", "RAVI", "&Modify"}, {f.Text3.Text, f.Text6.Text, f.Text7.Text, CStr(f.dg1(2, 1).Value), f.Command2.Text})
+        ' Read back and saved again, the step and its procedure lines stay in place.
+        Assert.Equal({"MIXING", "STIR", "add water", "HEAT", "warm to 40"}, Enumerable.Range(0, f.dg3.RowCount).Select(Function(r) CStr(f.dg3(0, r).Value)).ToArray())
+        f.Command2.PerformClick()
+        Assert.Equal(3, Rows(dir, "pmsM1.Accdb", "select * from ProdBMRMfgdetail where Stepno = 4 and ([Procedure] in (2, 3) or Particulars = 'add water' and Qty = '2')").Rows.Count)
         f.Command1.PerformClick()
         Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select Sno from ProdBMR union all select Sno from ProdBMREqdetail union all select Sno from ProdBMRMfgdetail").Rows.Count)
         f.Close()
@@ -162,6 +166,7 @@ Public Class BmrScreenTests
         Dim mfg As New ADODB.Connection
         mfg.Open(PmsConMfg)
         mfg.Execute("insert into BMR (Sno, ProtocolName) values (1, 'SYRUP')")
+        mfg.Execute("insert into BMRSteps (Sno, Sname) values (3, 'WEIGHING')")
         mfg.Execute("insert into BMRSteps (Sno, Sname) values (4, 'MIXING')")
         mfg.Execute("insert into BMRProcedure (Sno, Sname) values (2, 'STIR')")
         mfg.Close()
@@ -172,7 +177,7 @@ Public Class BmrScreenTests
         WhenIdle(Sub() Press(Grid(Of SK_FrmMulticolSelectionJK)(), Keys.Enter))
         Press(f.Text2, Keys.F2)
         Assert.Equal("SYRUP", f.Text2.Text)
-        f.Combo1.SelectedIndex = 0 : f.Combo2.SelectedIndex = 0
+        f.Combo1.SelectedIndex = 1 : f.Combo2.SelectedIndex = 0
         Type(f.Text4, "ADD WATER") : Type(f.Text5, "2")
         f.Command5.PerformClick()
         f.Command2.PerformClick()

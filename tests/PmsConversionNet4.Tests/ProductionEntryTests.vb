@@ -76,6 +76,14 @@ Public Class ProductionEntryTests
         Assert.Equal("6 P1 17.5; 5 125 10", table("select Pno1, Batchno, Quantity from stockGodown where Godownname = 'MAIN' order by Pno1 desc"))
         Assert.Equal("1 Dr 201 250 0; 1 Cr 101 0 250", table("select Mno, ACCTYPE, Pcode, DRAMOUNT, CRAMOUNT from journaldetail order by MNO2"))
         Assert.Equal("2", f.Txtsno.Text)
+        ' The user log, written on its own thread, names the entry saved.
+        Dim log As DataTable = Nothing
+        For i As Integer = 1 To 100
+            log = Rows(dir, "pmsur10.accdb", "select Rtype, Recno from Userlog")
+            If log.Rows.Count > 0 Then Exit For
+            Threading.Thread.Sleep(50)
+        Next
+        Assert.Equal({"PRODUCT CONVERSION", "1"}, {CStr(log.Rows(0)("Rtype")), CStr(log.Rows(0)("Recno"))})
 
         f.Txtsno.Text = "1"
         Assert.Equal({"BATH SOAP", "RAMU", "250.00", "1", "&Modify"}, {f.Txtproduct.Text, f.TxtWmanager.Text, f.TxtOtherCost.Text, f.lblJRLNo.Text, f.BtnAccept.Text})
