@@ -14,6 +14,11 @@ Friend Class SK_FrmRorder
         Sk_AcceptRorderRefno(Me)
     End Sub
 
+    Private Sub Command4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command4.Click
+        On Error Resume Next
+        SK_RorderPrintPreview(Text1.Text.Trim)
+    End Sub
+
     Private Sub Command3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command3.Click
         On Error Resume Next
         If MsgBox("Close ???" & vbCr & "Are You Sure ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Release Order") = MsgBoxResult.Yes Then

@@ -230,7 +230,9 @@ EventExitSub:
     End Sub
 
     Private Sub Command4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command4.Click
-
+        ' The issue with its department's name, and its lines with their equipment names.
+        Sk_ReportPreview(PmsConMfg, "Eqissue", Text1.Text.Trim, "Select Eqissue.*, Department.Sname As Departmentname From Eqissue Left Join Department On Eqissue.Department = Department.Sno Where Eqissue.Sno = ?", _
+            "Select Eqissuedetail.*, Eqmaster.Name As Equipmentname From Eqissuedetail Left Join Eqmaster On Eqissuedetail.Equipment = Eqmaster.Sno Where Eqissuedetail.Sno = ? Order By Eqissuedetail.Slno")
     End Sub
 
     Private Sub Command4_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Command4.KeyDown

@@ -112,7 +112,7 @@ Partial Friend Class Sk_FrmRegularCust
 
 	Private Sub Command5_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command5.Click
 		On Error Resume Next
-		Call Sk_AcceptRegularCustno(1, Nothing)
+		Call Sk_AcceptRegularCustno(Me, 1)
 	End Sub
 
 	Private Sub Command6_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command6.Click

@@ -414,6 +414,8 @@ Module Sk_ModISlip
 
     '****************ISLIP PRINTPREVIEW*************************
     Public Function SK_ISlipPrintPreview(ByRef P_Frm As Object, ByRef P_Sno As Object, Optional ByRef P_Type As Object = "", Optional ByRef P_Prodno As Short = 0, Optional ByRef P_Filename As String = "", Optional ByRef P_Rtype As Integer = 0, Optional ByRef P_PageType As Integer = 0)
+        ' The slip with the names of its type, sample stage and product.
+        Sk_ReportPreview(PmsConMfg, "ISlip", P_Sno, "Select ISlip.*, ISliptype.Sname As Typename, SampleStage.Sname As Stagename, a.Pname As Pname From ((ISlip Left Join ISliptype On ISlip.[Type] = ISliptype.Sno) Left Join SampleStage On ISlip.Stage = SampleStage.Sno) Left Join " & Sk_ISlipMainDbRef() & ".[Product] a On ISlip.Pno1 = a.Pno1 Where ISlip.Sno = ?")
     End Function
 
 End Module

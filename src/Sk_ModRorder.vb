@@ -158,6 +158,7 @@ Module Sk_ModRorder
             If frm.Command2.Text = "&Accept" Then
                 Msg = MsgBox("Print Preview ???" & vbCr & "Are You Sure ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo)
                 If CDbl(Msg) = CDbl(MsgBoxResult.Yes) Then
+                    SK_RorderPrintPreview(frm.Text1.Text.Trim)
                 End If
                 frm.Text1.Text = SK_NewMultiSeriesNo(frm.Text14.Text, "Sno", "Rorder", pcon, frm.MaskEdBox1.Text, "Sdate", frm.Text13.Text)
                 frm.Text6.Focus()
@@ -167,6 +168,13 @@ Module Sk_ModRorder
         End If
         pcon.Close()
         scon.Close()
+    End Sub
+    ''' <summary>
+    ''' Shows the order with its type name, and the slip it releases with its product name.
+    ''' </summary>
+    Public Sub SK_RorderPrintPreview(ByVal P_Sno As String)
+        Sk_ReportPreview(PmsConMfg, "Rorder", P_Sno, "Select Rorder.*, Rordertype.Sname As Typename From Rorder Left Join Rordertype On Rorder.[Type] = Rordertype.Sno Where Rorder.Sno = ?", _
+            "Select ISlip.*, a.Pname As Pname From (Rorder Inner Join ISlip On Rorder.ISlip = ISlip.Sno) Left Join [; PWD=" & D_Pwd & ";DATABASE=" & File & ".accdb].[Product] a On ISlip.Pno1 = a.Pno1 Where Rorder.Sno = ?")
     End Sub
     ''' <summary>
     ''' Deletes the order by trimmed Sno and unlinks its inspection slip.

@@ -1327,6 +1327,9 @@ Module Sk_ModRqTable
 
     '****************ISLIP PRINTPREVIEW*************************
     Public Function SK_RqTablePrintPreview(ByRef P_Frm As Object, ByRef P_Sno As Object, Optional ByRef P_Prodno As Short = 0, Optional ByRef P_Filename As String = "", Optional ByRef P_Rtype As Integer = 0, Optional ByRef P_PageType As Integer = 0, Optional ByRef P_Ktype As String = "")
+        ' The slip with its type name, and its lines with their product names.
+        Sk_ReportPreview(PmsConMfg, "RqTable", P_Sno, "Select Rqtable.*, Rqtabletype.Sname As Typename From Rqtable Left Join Rqtabletype On Rqtable.Stype = Rqtabletype.Sno Where Rqtable.Sno = ?", _
+            "Select Rqtabledetail.*, a.Pname As Pname From Rqtabledetail Left Join " & Sk_RqMainDbRef(New System.Data.OleDb.OleDbConnection(PmsConMfg)) & ".[Product] a On Rqtabledetail.Pno1 = a.Pno1 Where Rqtabledetail.Sno = ?")
     End Function
 
     '================================================================================

@@ -318,7 +318,7 @@ Public Class AccountScreenTests
         Type(f.Text5, "2") : Type(f.Text7, "30")
         f.Command4.PerformClick()
         Type(f.Text8, "MONTHLY")
-        f.Command2.PerformClick()
+        f.Command5.PerformClick()
         Settle()
         Dim r As DataRow = Rows(dir, "PMS10.accdb", "select * from RegularCust where sno = 1").Rows(0)
         Assert.Equal({5.0, 1.0}, {CDbl(r("pcode")), CDbl(r("noitem"))})

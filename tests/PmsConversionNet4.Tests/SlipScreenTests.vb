@@ -10,6 +10,18 @@ Public Class SlipScreenTests
         Return OpenForm(Of T)().Controls.Find("MSHFlexGrid1", True).OfType(Of AxMSHFlexGrid)().First()
     End Function
 
+    ' What the report window shows when the button is pressed; the window is closed.
+    Private Function Preview(button As Button) As String
+        Dim shown As String = ""
+        WhenIdle(Sub()
+                     Dim r As JK_FrmReport = OpenForm(Of JK_FrmReport)()
+                     shown = r.Sk_CViewer.Text
+                     r.Close()
+                 End Sub)
+        button.PerformClick()
+        Return shown
+    End Function
+
     <Fact>
     Public Sub IntimationSlipTakesAPurchasedBatchWhichOnceAnalysedIsReleasedIsReadBackAndDeleted()
         Dim dir As String = NewDatabases()
@@ -56,6 +68,8 @@ Public Class SlipScreenTests
 
         f.Text1.Text = "IS1"
         Assert.Equal({"ASPIRIN", "INITIAL", "ASSAY", "&Modify"}, {f.Text6.Text, f.Text9.Text, f.Text11.Text, f.Command2.Text})
+        Dim shown As String = Preview(f.Command4)
+        Assert.True({"ISlip.rpt", "IS1", "B77", "RAW SLIP", "INITIAL", "ASPIRIN"}.All(Function(x) shown.Contains(x)), shown)
         f.Command1.PerformClick()
         Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select * from ISlip").Rows.Count)
         f.Close()
@@ -93,6 +107,8 @@ Public Class SlipScreenTests
         f = OpenForm(Of SK_FrmRqTable)()
         f.Text1.Text = "RQ1"
         Assert.Equal({"ASPIRIN", "B77", "15/03/2024", "&Modify"}, {CStr(f.dg(0, 0).Value), CStr(f.dg(1, 0).Value), f.MaskEdBox1.Text, f.Command2.Text})
+        Dim shown As String = Preview(f.Command4)
+        Assert.True({"RqTable.rpt", "RQ1", "RAW REQ", "ASPIRIN", "B77"}.All(Function(x) shown.Contains(x)), shown)
         f.Command1.PerformClick()
         Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select Sno from RqTable where Sno = 'RQ1' union all select Sno from RqTabledetail").Rows.Count)
         f.Close()
@@ -148,12 +164,15 @@ Public Class SlipScreenTests
         Type(f.Text6, "IS1")
         Assert.Equal("B77", f.Label8.Text)
         Type(f.Text4, "IP") : Type(f.Text9, "2")
-        f.Command2.PerformClick()
+        ' Accept's "Print Preview ???", answered Yes, shows the order just saved.
+        Dim shown As String = Preview(f.Command2)
+        Assert.True({"Rorder.rpt", "RO1", "RAW RELEASE", "IP", "B77"}.All(Function(x) shown.Contains(x)), shown)
         Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from Rorder where Sno = 'RO1' and ISlip = 'IS1' and RStandard = 'IP' and ReleaseQty = 2").Rows.Count)
         Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from ISlip where Sno = 'IS1' and Rorder <> 0 and Rorderno = 'RO1'").Rows.Count)
 
         f.Text1.Text = "RO1"
         Assert.Equal({"IS1", "IP", "&Modify"}, {f.Text6.Text, f.Text4.Text, f.Command2.Text})
+        Assert.Equal(shown, Preview(f.Command4))
         f.Command1.PerformClick()
         Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select * from Rorder").Rows.Count)
         f.Close()
