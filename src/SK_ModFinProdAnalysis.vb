@@ -942,7 +942,14 @@ Module SK_ModFinProdAnalysis
         End If
     End Sub
 
+    ''' <summary>
+    ''' Shows analysis P_Sno in the report window: the analysis with its slip's product and batch, its
+    ''' results with the analysis names, and its compositions with their names.
+    ''' </summary>
     Public Function SK_FinProdAnalysisPreview(ByRef P_Frm As Object, ByRef P_Sno As Object, Optional ByRef P_Prodno As Short = 0, Optional ByRef P_Filename As String = "", Optional ByRef P_Rtype As Integer = 0, Optional ByRef P_PageType As Integer = 0)
-
+        Sk_ReportPreview(PmsConMfg, "FinProdAnalysis", P_Sno,
+                         "Select FinProdAnalysis.*, a.Pname, ISlip.Batchno From (FinProdAnalysis Left Join ISlip On FinProdAnalysis.Refno = ISlip.Sno) Left Join [product] a On ISlip.Pno1 = a.Pno1 Where FinProdAnalysis.Sno = ?",
+                         "Select FinProdAnalysisdetail.*, ProdAnalysismaster.Sname From FinProdAnalysisdetail Left Join ProdAnalysismaster On FinProdAnalysisdetail.Analysis = ProdAnalysismaster.Sno Where FinProdAnalysisdetail.Sno = ? Order By FinProdAnalysisdetail.ItemPos",
+                         "Select FinProdCompositiondetail.*, Comp.Compname From FinProdCompositiondetail Left Join [Comp] On FinProdCompositiondetail.Compno = Comp.Compno Where FinProdCompositiondetail.Sno = ?")
     End Function
 End Module

@@ -529,13 +529,18 @@ Module SK_ModPackProdAnalysis
     End Sub
     Public Sub Sk_PackProdARnoGrid()
     End Sub
+    ''' <summary>
+    ''' Shows analysis P_Sno in the report window: the analysis with its slip's product and batch, and
+    ''' its results with the analysis names.
+    ''' </summary>
     Public Function SK_PackProdAnalysisPreview(ByRef P_Frm As Object, _
                                ByRef P_Sno As Object, _
                                Optional ByRef P_Prodno As Short = 0, _
                                Optional ByRef P_Filename As String = "", _
                                Optional ByRef P_Rtype As Integer = 0, _
                                Optional ByRef P_PageType As Integer = 0)
-
-
+        Sk_ReportPreview(PmsConMfg, "PackProdAnalysis", P_Sno, _
+                         "Select PackProdAnalysis.*, a.Pname, ISlip.Batchno From (PackProdAnalysis Left Join ISlip On PackProdAnalysis.Refno = ISlip.Sno) Left Join [product] a On ISlip.Pno1 = a.Pno1 Where PackProdAnalysis.Sno = ?", _
+                         "Select PackProdAnalysisdetail.*, ProdAnalysismaster.Sname From PackProdAnalysisdetail Left Join ProdAnalysismaster On PackProdAnalysisdetail.Analysis = ProdAnalysismaster.Sno Where PackProdAnalysisdetail.Sno = ? Order By PackProdAnalysisdetail.ItemPos")
     End Function
 End Module

@@ -39,6 +39,19 @@ Partial Module SK_ModProdStartBMRdetail
         ' tables in the main company database.
         Return "[; PWD=" & A_Pwd & ";DATABASE=" & A_DataSource & "]"
     End Function
+    ''' <summary>
+    ''' The print preview's statements of the batch records whose P_Key (Sno or Prodno) is the one ?:
+    ''' each record with its product's name, then its equipment, requisition and manufacturing lines
+    ''' with the names of their masters.
+    ''' </summary>
+    Friend Function Sk_ProdBMRPreviewSql(ByVal P_Key As String) As String()
+        Dim A_Product As String = Sk_ProdBMRMainDbRef(New OleDbConnection(PmsConMfg)) & ".[product] a"
+        Dim A_Where As String = " Where ProdBMR." & P_Key & " = ?"
+        Return {"Select ProdBMR.*, a.Pname From ProdBMR Left Join " & A_Product & " On ProdBMR.Pno1 = a.Pno1" & A_Where,
+                "Select ProdBMREqdetail.*, Eqmaster.Name From (ProdBMREqdetail Inner Join ProdBMR On ProdBMREqdetail.Sno = ProdBMR.Sno) Left Join Eqmaster On ProdBMREqdetail.Equipment = Eqmaster.Sno" & A_Where & " Order By ProdBMREqdetail.Sno, ProdBMREqdetail.Slno",
+                "Select ProdBMRReqdetail.*, a.Pname From (ProdBMRReqdetail Inner Join ProdBMR On ProdBMRReqdetail.Sno = ProdBMR.Sno) Left Join " & A_Product & " On ProdBMRReqdetail.Pno1 = a.Pno1" & A_Where & " Order By ProdBMRReqdetail.Sno, ProdBMRReqdetail.Slno",
+                "Select ProdBMRMfgdetail.*, BMRSteps.Sname As Stepname, BMRProcedure.Sname As Prcd From ((ProdBMRMfgdetail Inner Join ProdBMR On ProdBMRMfgdetail.Sno = ProdBMR.Sno) Left Join BMRSteps On ProdBMRMfgdetail.Stepno = BMRSteps.Sno) Left Join BMRProcedure On ProdBMRMfgdetail.[Procedure] = BMRProcedure.Sno" & A_Where & " Order By ProdBMRMfgdetail.Sno, ProdBMRMfgdetail.ItemPos"}
+    End Function
     Public Sub SK_PrepareProdBMRForm(ByVal frm)
         Dim A_ConMfg As New ADODB.Connection
         A_ConMfg.Open(PmsConMfg)

@@ -161,7 +161,9 @@ L0:
     End Sub
 
     Private Sub Command5_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command5.Click
-
+        On Error Resume Next
+        ' Preview All: the start with its batch records.
+        Call SK_ProdStartPrintPreview(Me, Text1.Text, 0, "", 1, 0)
     End Sub
 
     Private Sub Command5_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command5.Enter

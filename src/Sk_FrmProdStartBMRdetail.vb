@@ -104,6 +104,7 @@ Friend Class Sk_FrmProdStartBMRdetail
         Dim myans As String
         myans = MsgBox("Print Preview ???" & Chr(13) & "Are You Sure ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo)
         If myans = vbYes Then
+            Sk_ReportPreview(PmsConMfg, "ProdBMR", Text1.Text, Sk_ProdBMRPreviewSql("Sno"))
         End If
     End Sub
 

@@ -705,9 +705,18 @@ Module Sk_ModProdstart
         frm.RefreshProtocolDetails()
     End Sub
 
+    ''' <summary>
+    ''' Shows start P_Sno in the report window: the start with its protocol's product names, then its
+    ''' requisitions. Any P_Rtype but 0 (Preview All) adds its batch records with their lines.
+    ''' </summary>
     Public Function SK_ProdStartPrintPreview(ByRef P_Frm As Object, ByRef P_Sno As Object, Optional ByRef P_Prodno As Short = 0, Optional ByRef P_Filename As String = "", Optional ByRef P_Rtype As Integer = 0, Optional ByRef P_PageType As Integer = 0)
         On Error Resume Next
-
+        Dim M_Sql As New List(Of String)
+        M_Sql.Add("Select ProdStart.*, a.Pname As Product From (ProdStart Left Join batchtabledetail2 On ProdStart.ProtocolName = batchtabledetail2.batchtablename) Left Join " _
+                  & Sk_ProdStartMainDbRef(New OleDbConnection(PmsConMfg)) & ".[product] a On batchtabledetail2.Pno = a.Pno1 Where ProdStart.Sno = ?")
+        M_Sql.Add("Select Rqtabletype.Sname As Type, Rqtable.* From Rqtable Left Join Rqtabletype On Rqtable.Stype = Rqtabletype.Sno Where Rqtable.Prodno = ?")
+        If P_Rtype <> 0 Then M_Sql.AddRange(Sk_ProdBMRPreviewSql("Prodno"))
+        Sk_ReportPreview(PmsConMfg, If(P_Rtype = 0, "ProdStart", "ProdStartAll"), P_Sno, M_Sql.ToArray())
     End Function
 
     Public Function Sk_ProdStartSelectionwindow(ByRef P_Nbox As TextBox, ByRef P_SQL As Object, ByRef P_Sbox As Control, ByRef P_Con As ADODB.Connection, Optional ByRef P_FocusCol As Integer = 0)

@@ -881,8 +881,15 @@ Module SK_ModWaterProdAnalysis
         frm.dg1.Rows.RemoveAt(i)
         frm.Text9.Focus()
     End Sub
+    ''' <summary>
+    ''' Shows analysis P_Sno in the report window: the analysis with its slip's product and batch, its
+    ''' results with the analysis names, and its compositions with their names.
+    ''' </summary>
     Public Function SK_WaterProdAnalysisPreview(ByRef P_Frm As Object, ByRef P_Sno As Object, Optional ByRef P_Prodno As Short = 0, Optional ByRef P_Filename As String = "", Optional ByRef P_Rtype As Integer = 0, Optional ByRef P_PageType As Integer = 0)
-
+        Sk_ReportPreview(PmsConMfg, "WaterProdAnalysis", P_Sno, _
+                         "Select WaterProdAnalysis.*, a.Pname, ISlip.Batchno From (WaterProdAnalysis Left Join ISlip On WaterProdAnalysis.Refno = ISlip.Sno) Left Join [product] a On ISlip.Pno1 = a.Pno1 Where WaterProdAnalysis.Sno = ?", _
+                         "Select WaterProdAnalysisdetail.*, ProdAnalysismaster.Sname From WaterProdAnalysisdetail Left Join ProdAnalysismaster On WaterProdAnalysisdetail.Analysis = ProdAnalysismaster.Sno Where WaterProdAnalysisdetail.Sno = ? Order By WaterProdAnalysisdetail.ItemPos", _
+                         "Select WaterProdCompositiondetail.*, Comp.Compname From WaterProdCompositiondetail Left Join [Comp] On WaterProdCompositiondetail.Compno = Comp.Compno Where WaterProdCompositiondetail.Sno = ?")
     End Function
     Public Function SK_WaterProdAnalysisPreview1(ByRef P_Frm As System.Windows.Forms.Form, ByRef P_Sno As Object)
 

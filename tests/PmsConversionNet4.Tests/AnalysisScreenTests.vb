@@ -60,6 +60,36 @@ Public Class AnalysisScreenTests
     End Sub
 
     <Fact>
+    Public Sub PackWaterAndFinishedAnalysesPreviewTheirRecordInTheReportViewer()
+        SlipsToTest()
+        G_Con.Execute("insert into Comp (Compno, Compname) values (1, 'PARACETAMOL')")
+        Dim mfg As New ADODB.Connection
+        mfg.Open(PmsConMfg)
+        For Each job In {Tuple.Create("pmsShowpmsSkFrmPackProdAnalysis", "PackProdAnalysis", "IS1"),
+                         Tuple.Create("pmsShowpmsSkFrmWaterProdAnalysis", "WaterProdAnalysis", "IS2"),
+                         Tuple.Create("FrmFinProdAnalysis", "FinProdAnalysis", "IS3")}
+            mfg.Execute("insert into " & job.Item2 & " (Sno, Refno, ARno) values (1, '" & job.Item3 & "', 'AR7')")
+            mfg.Execute("insert into " & job.Item2 & "detail (Sno, ItemPos, Analysis, Result) values (1, 1, 1, '6.8')")
+            If job.Item2 <> "PackProdAnalysis" Then mfg.Execute("insert into " & job.Item2.Replace("Analysis", "Compositiondetail") & " (Sno, Compno, claim) values (1, 1, '500MG')")
+            CallByName(New Main(), job.Item1, CallType.Method, G_Con, Nothing)
+            Dim f As Form = Application.OpenForms.Cast(Of Form)().Last(Function(x) x.Visible AndAlso x.Name.EndsWith(job.Item2))
+            C(f, "Text1").Text = "1"
+            Dim shown As String = ""
+            WhenIdle(Sub()
+                         Dim r As JK_FrmReport = OpenForm(Of JK_FrmReport)()
+                         shown = r.Sk_CViewer.Text
+                         r.Close()
+                     End Sub)
+            CType(C(f, "Command4"), Button).PerformClick()
+            Assert.Contains(job.Item2 & ".rpt", shown)
+            Assert.All({job.Item3, "AR7", "ASPIRIN", "B77", "PH", "6.8"}, Sub(v) Assert.Contains(v, shown))
+            Assert.Equal(job.Item2 <> "PackProdAnalysis", shown.Contains("PARACETAMOL"))
+            f.Close()
+        Next
+        mfg.Close()
+    End Sub
+
+    <Fact>
     Public Sub RawMaterialAnalysisListsTheRawTestsIsReadBackAndDeleted()
         Dim dir As String = SlipsToTest()
         Call New Main().pmsShowpmsSkFrmRawProdAnalysis(G_Con)

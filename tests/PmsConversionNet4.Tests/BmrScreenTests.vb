@@ -47,6 +47,55 @@ Public Class BmrScreenTests
         f.Close()
     End Sub
 
+    ' Start 1 of protocol SYRUP (product ASPIRIN) with a requisition, and its batch record 1 with a line of each kind.
+    Private Sub StartWithItsBatchRecord()
+        NewDatabases()
+        G_Con.Execute("insert into product (pno1, pname) values (5, 'ASPIRIN')")
+        Dim mfg As New ADODB.Connection
+        mfg.Open(PmsConMfg)
+        mfg.Execute("insert into batchtabledetail2 (Sno, BatchTableName, Pno) values (1, 'SYRUP', 5)")
+        mfg.Execute("insert into ProdStart (Sno, Sdate, ProtocolName, BMRNo, Batchno, BatchSize) values (1, '2024-03-01', 'SYRUP', 'BMR7', 'S1', 500)")
+        mfg.Execute("insert into Rqtabletype (Sno, Sname) values (1, 'ISSUE')")
+        mfg.Execute("insert into Rqtable (Sno, Stype, Prodno) values ('RQ4', 1, 1)")
+        mfg.Execute("insert into Eqmaster (Sno, Name) values (3, 'MIXER')")
+        mfg.Execute("insert into BMRSteps (Sno, Sname) values (4, 'MIXING')")
+        mfg.Execute("insert into BMRProcedure (Sno, Sname) values (2, 'STIR')")
+        mfg.Execute("insert into ProdBMR (Sno, Sdate, Prodno, Pno1, Supervisor) values (1, '2024-03-02', 1, 5, 'MOHAN')")
+        mfg.Execute("insert into ProdBMREqdetail (Sno, Slno, Equipment, Operator) values (1, 1, 3, 'RAVI')")
+        mfg.Execute("insert into ProdBMRReqdetail (Sno, Slno, Pno1, Qty, Qcno) values (1, 1, 5, 2, 'QC9')")
+        mfg.Execute("insert into ProdBMRMfgdetail (Sno, Slno, ItemPos, Stepno, [Procedure], Particulars) values (1, 1, 1, 4, 2, 'add water')")
+        mfg.Close()
+    End Sub
+
+    ' The report window's text after the button is pressed; the window is then closed.
+    Private Function Preview(button As Button) As String
+        Dim shown As String = ""
+        WhenIdle(Sub()
+                     Dim r As JK_FrmReport = OpenForm(Of JK_FrmReport)()
+                     shown = r.Sk_CViewer.Text
+                     r.Close()
+                 End Sub)
+        button.PerformClick()
+        Return shown
+    End Function
+
+    <Fact>
+    Public Sub ProductionStartPreviewsItselfAndPreviewAllAddsItsBatchRecords()
+        StartWithItsBatchRecord()
+        Call New Main().pmsShowFRMFrmProdStart(G_Con)
+        Dim f As Sk_FrmProdStart = OpenForm(Of Sk_FrmProdStart)()
+        f.Text1.Focus() : f.Text1.Clear() : Type(f.Text1, "1") : Press(f.Text1, Keys.Escape)
+
+        Dim shown As String = Preview(f.Command4)
+        Assert.Contains("ProdStart.rpt", shown)
+        Assert.All({"BMR7", "ASPIRIN", "ISSUE", "RQ4"}, Sub(v) Assert.Contains(v, shown))
+        Assert.DoesNotContain("MIXER", shown)
+        shown = Preview(f.Command5)
+        Assert.Contains("ProdStartAll.rpt", shown)
+        Assert.All({"BMR7", "RQ4", "MOHAN", "MIXER", "RAVI", "QC9", "MIXING", "STIR", "add water"}, Sub(v) Assert.Contains(v, shown))
+        f.Close()
+    End Sub
+
     Private Function Grid(Of T As Form)() As AxMSHFlexGrid
         Return OpenForm(Of T)().Controls.Find("MSHFlexGrid1", True).OfType(Of AxMSHFlexGrid)().First()
     End Function
@@ -92,6 +141,19 @@ Public Class BmrScreenTests
         Assert.Equal({"ASPIRIN", "SYRUP", "MOHAN", "RAVI", "&Modify"}, {f.Text3.Text, f.Text6.Text, f.Text7.Text, CStr(f.dg1(2, 1).Value), f.Command2.Text})
         f.Command1.PerformClick()
         Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select Sno from ProdBMR union all select Sno from ProdBMREqdetail union all select Sno from ProdBMRMfgdetail").Rows.Count)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub BmrDetailPreviewShowsTheRecordWithItsLines()
+        StartWithItsBatchRecord()
+        Call New Main().pmsShowFrmProdStartBMRdetail(G_Con)
+        Dim f As Sk_FrmProdStartBMRdetail = OpenForm(Of Sk_FrmProdStartBMRdetail)()
+        f.Text1.Text = "1"
+
+        Dim shown As String = Preview(f.Command4)
+        Assert.Contains("ProdBMR.rpt", shown)
+        Assert.All({"MOHAN", "ASPIRIN", "MIXER", "RAVI", "QC9", "MIXING", "STIR", "add water"}, Sub(v) Assert.Contains(v, shown))
         f.Close()
     End Sub
 
