@@ -74,13 +74,7 @@ Public Class AnalysisScreenTests
             CallByName(New Main(), job.Item1, CallType.Method, G_Con, Nothing)
             Dim f As Form = Application.OpenForms.Cast(Of Form)().Last(Function(x) x.Visible AndAlso x.Name.EndsWith(job.Item2))
             C(f, "Text1").Text = "1"
-            Dim shown As String = ""
-            WhenIdle(Sub()
-                         Dim r As JK_FrmReport = OpenForm(Of JK_FrmReport)()
-                         shown = r.Sk_CViewer.Text
-                         r.Close()
-                     End Sub)
-            CType(C(f, "Command4"), Button).PerformClick()
+            Dim shown As String = Preview(CType(C(f, "Command4"), Button))
             Assert.Contains(job.Item2 & ".rpt", shown)
             Assert.All({job.Item3, "AR7", "ASPIRIN", "B77", "PH", "6.8"}, Sub(v) Assert.Contains(v, shown))
             Assert.Equal(job.Item2 <> "PackProdAnalysis", shown.Contains("PARACETAMOL"))

@@ -68,17 +68,6 @@ Public Class BmrScreenTests
     End Sub
 
     ' The report window's text after the button is pressed; the window is then closed.
-    Private Function Preview(button As Button) As String
-        Dim shown As String = ""
-        WhenIdle(Sub()
-                     Dim r As JK_FrmReport = OpenForm(Of JK_FrmReport)()
-                     shown = r.Sk_CViewer.Text
-                     r.Close()
-                 End Sub)
-        button.PerformClick()
-        Return shown
-    End Function
-
     <Fact>
     Public Sub ProductionStartPreviewsItselfAndPreviewAllAddsItsBatchRecords()
         StartWithItsBatchRecord()

@@ -168,13 +168,7 @@ Public Class MfgMasterScreenTests
 
         f.Text1.Text = "1"
         Assert.Equal({"PACKING", "MIXER", "3", "&Modify"}, {f.Text4.Text, CStr(f.dg.Item(0, 0).Value), CStr(f.dg.Item(1, 0).Value), f.Command2.Text})
-        Dim shown As String = ""
-        WhenIdle(Sub()
-                     Dim r As JK_FrmReport = OpenForm(Of JK_FrmReport)()
-                     shown = r.Sk_CViewer.Text
-                     r.Close()
-                 End Sub)
-        f.Command4.PerformClick()
+        Dim shown As String = Preview(f.Command4)
         Assert.True({"Eqissue.rpt", "PACKING", "MIXER"}.All(Function(x) shown.Contains(x)), shown)
         f.Command1.PerformClick()
         Settle()

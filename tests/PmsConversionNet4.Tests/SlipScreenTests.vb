@@ -11,17 +11,6 @@ Public Class SlipScreenTests
     End Function
 
     ' What the report window shows when the button is pressed; the window is closed.
-    Private Function Preview(button As Button) As String
-        Dim shown As String = ""
-        WhenIdle(Sub()
-                     Dim r As JK_FrmReport = OpenForm(Of JK_FrmReport)()
-                     shown = r.Sk_CViewer.Text
-                     r.Close()
-                 End Sub)
-        button.PerformClick()
-        Return shown
-    End Function
-
     <Fact>
     Public Sub IntimationSlipTakesAPurchasedBatchWhichOnceAnalysedIsReleasedIsReadBackAndDeleted()
         Dim dir As String = NewDatabases()

@@ -46,6 +46,18 @@ Public Module Ui
         Return Application.OpenForms.OfType(Of T)().LastOrDefault(Function(f) f.Visible)
     End Function
 
+    ' Presses a preview button and returns what the report window showed.
+    Public Function Preview(button As Button) As String
+        Dim shown As String = ""
+        WhenIdle(Sub()
+                     Dim r As JK_FrmReport = OpenForm(Of JK_FrmReport)()
+                     shown = r.Sk_CViewer.Text
+                     r.Close()
+                 End Sub)
+        button.PerformClick()
+        Return shown
+    End Function
+
     Sub New()
         AddHandler Application.Idle, AddressOf OnIdle
     End Sub
