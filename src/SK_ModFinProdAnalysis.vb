@@ -496,10 +496,9 @@ Module SK_ModFinProdAnalysis
         SK_PDt1.Dispose()
 
         For SK_GridCount = 0 To frm.dg.Rows.Count - 1
-            ' Analysis stores the 1-based row position when the row has a result and 0 when it is
-            ' blank, while ItemPos always stores the position. For example, a third row with
-            ' "Complies" saves Analysis 3 and ItemPos 3, and a blank fourth row saves Analysis 0
-            ' and ItemPos 4.
+            ' Analysis stores the master Sno of the row's test (the row's Tag, set by
+            ' Sk_GetFinProdARno) when the row has a result and 0 when it is blank, while ItemPos
+            ' always stores the 1-based row position.
             SK_GridCount1 = SK_GridCount + 1
             If Not IsDBNull(frm.dg(1, SK_GridCount).Value) Then
                 If frm.dg(1, SK_GridCount).Value <> "" Then
@@ -507,7 +506,7 @@ Module SK_ModFinProdAnalysis
                 End If
             End If
             If SK_Yld.Trim <> "" Then
-                SK_GridCount2 = SK_GridCount1
+                SK_GridCount2 = Val(frm.dg.Rows(SK_GridCount).Tag & "")
             Else
                 SK_GridCount2 = 0
             End If
@@ -800,9 +799,9 @@ Module SK_ModFinProdAnalysis
         End If
         SK_PDt1.Dispose()
 
-        ' Analysis is joined back to ProdAnalysismaster.Sno, so a saved row position is read as a
-        ' master Sno. The INNER JOIN drops any saved row whose Analysis has no matching master
-        ' Sno, and the remaining rows come back in ItemPos order.
+        ' Analysis is joined back to ProdAnalysismaster.Sno. The INNER JOIN drops any saved row
+        ' whose Analysis has no matching master Sno, and the remaining rows come back in ItemPos
+        ' order.
         SK_CmdTxt1 = "Select ProdAnalysismaster.Sname, FinProdAnalysisdetail.Result , FinProdAnalysisdetail.Analysis from FinProdAnalysisdetail INNER JOIN ProdAnalysismaster  On  " &
                         "FinProdAnalysisdetail.Analysis = ProdAnalysismaster.Sno where Val(FinProdAnalysisdetail.Sno) = ? Order By FinProdAnalysisdetail.ItemPos"
         SK_PAdapt = New OleDb.OleDbDataAdapter(SK_CmdTxt1, SK_PCon)
@@ -815,13 +814,14 @@ Module SK_ModFinProdAnalysis
                 SK_Count1 = frm.dg.RowCount - 1
                 frm.dg(0, SK_Count1).Value = Sk_Row("Sname")
                 frm.dg(1, SK_Count1).Value = Sk_Row("Result")
+                frm.dg.Rows(SK_Count1).Tag = Sk_Row("Analysis")
             Next
 
         Else
 
-            ' When there are no saved results, the default list is the active ForDMWater analyses
-            ' in WaterPos order, with blank results.
-            SK_CmdTxt1 = "Select Sname,'' As Result, Sno From ProdAnalysismaster Where ForDMWater = True And ActiveWater = true Order By WaterPos"
+            ' When there are no saved results, the default list is the finished analyses in Sno
+            ' order, with blank results.
+            SK_CmdTxt1 = "Select Sname,'' As Result, Sno From ProdAnalysismaster Where ForFineshed = True Order By Sno"
 
             SK_PAdapt = New OleDb.OleDbDataAdapter(SK_CmdTxt1, SK_PCon)
             SK_PAdapt.Fill(SK_PDt3)
@@ -833,7 +833,7 @@ Module SK_ModFinProdAnalysis
                     frm.dg.Rows.Add()
                     SK_Count1 = frm.dg.RowCount - 1
                     frm.dg(0, SK_Count1).Value = Sk_Row("Sname")
-
+                    frm.dg.Rows(SK_Count1).Tag = Sk_Row("Sno")
                 Next
             End If
             SK_PDt3.Dispose()

@@ -249,11 +249,10 @@ Module SK_ModPackProdAnalysis
                         Result = frm.dg.Item(1, i).Value
                     End If
                 End If
-                ' Analysis stores the row position only when a result was entered. For example,
-                ' the third row with "Complies" gives Analysis 3 and ItemPos 3, while a blank
-                ' third row gives Analysis 0 and ItemPos 3.
+                ' Analysis stores the master Sno of the row's test (the row's Tag, set by
+                ' Sk_GetPackProdARno) only when a result was entered, and 0 for a blank row.
                 If Result.Trim <> "" Then
-                    Testcode = serialno
+                    Testcode = Val(frm.dg.Rows(i).Tag & "")
                 Else
                     Testcode = 0
                 End If
@@ -310,10 +309,11 @@ Module SK_ModPackProdAnalysis
             If col > 0 Then
                 ' OleDb ignores parameter names and binds by position, so Sno must be added last
                 ' to fill the WHERE placeholder.
-                sSqlstr = "update PackProdAnalysis set Sdate = ? ,Refno = ? ,Arno = ?, Ardate = ? ,Result = ?  where Val(Sno) = ?"
+                sSqlstr = "update PackProdAnalysis set Sdate = ? ,Testname = ? ,Refno = ? ,Arno = ?, Ardate = ? ,Result = ?  where Val(Sno) = ?"
 
                 scom = New OleDb.OleDbCommand(sSqlstr, scn)
                 scom.Parameters.AddWithValue("?", Sdate)
+                scom.Parameters.AddWithValue("?", Testname)
                 scom.Parameters.AddWithValue("?", Snos)
                 scom.Parameters.AddWithValue("?", Arnos)
                 scom.Parameters.AddWithValue("?", ardate)
@@ -321,11 +321,12 @@ Module SK_ModPackProdAnalysis
                 scom.Parameters.AddWithValue("?", frm.Text1.Text)
                 scom.ExecuteNonQuery()
             Else
-                sSqlstr = "insert into PackProdAnalysis (Sno,Sdate,Refno,Arno,Ardate,Result) values " _
-                & "(?,?,?,?,?,?)"
+                sSqlstr = "insert into PackProdAnalysis (Sno,Sdate,Testname,Refno,Arno,Ardate,Result) values " _
+                & "(?,?,?,?,?,?,?)"
                 scom = New OleDb.OleDbCommand(sSqlstr, scn)
                 scom.Parameters.AddWithValue("?", frm.Text1.Text)
                 scom.Parameters.AddWithValue("?", Sdate)
+                scom.Parameters.AddWithValue("?", Testname)
                 scom.Parameters.AddWithValue("?", Snos)
                 scom.Parameters.AddWithValue("?", Arnos)
                 scom.Parameters.AddWithValue("?", ardate)
@@ -500,6 +501,7 @@ Module SK_ModPackProdAnalysis
                 j = frm.dg.RowCount - 1
                 frm.dg(0, j).Value = dRow.Item("Sname")
                 frm.dg(1, j).Value = dRow.Item("Result")
+                frm.dg.Rows(j).Tag = dRow.Item("Analysis")
             Next dRow
 
 
@@ -520,6 +522,7 @@ Module SK_ModPackProdAnalysis
                     frm.dg.Rows.Add()
                     j = frm.dg.RowCount - 1
                     frm.dg(0, j).Value = dRow.Item("Sname")
+                    frm.dg.Rows(j).Tag = dRow.Item("Sno")
                 Next dRow
             End If
             dsVcno1.Dispose()

@@ -60,6 +60,10 @@ Friend Class Sk_FrmRawProdAnalysis
     End Sub
 
     Private Sub Command1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command1.Click
+        If Not Sk_ProAnalysisDelPermission(Text3.Text) Then
+            MsgBox("Please First Delete Rorder For This I-Slip No ???", MsgBoxStyle.Information)
+            Exit Sub
+        End If
         If MsgBox("Delete  !!!" & Chr(13) & "Are you Sure ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) <> MsgBoxResult.Yes Then Exit Sub
         Dim cn As New OleDb.OleDbConnection(PmsConMfg)
         cn.Open()

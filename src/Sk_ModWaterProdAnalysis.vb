@@ -421,11 +421,9 @@ Module SK_ModWaterProdAnalysis
         End If
         DT1.Dispose()
 
-        ' Each grid row is stored with ItemPos = row index + 1, and Analysis gets the same number
-        ' only when the row has a result, otherwise 0. Example: a result "7.2" in the third row is
-        ' stored as Analysis 3, ItemPos 3, and a blank fourth row as Analysis 0, ItemPos 4.
-        ' Sk_GetWaterProdARno joins Analysis to ProdAnalysismaster.Sno, so a stored row shows the
-        ' matching name only when the grid row order lines up with the master Sno values, and
+        ' Each grid row is stored with ItemPos = row index + 1, and Analysis gets the master Sno
+        ' of the row's test (kept in the row's Tag by Sk_GetWaterProdARno) only when the row has a
+        ' result, otherwise 0. Sk_GetWaterProdARno joins Analysis to ProdAnalysismaster.Sno, so
         ' Analysis 0 rows join only if the master has an Sno of 0.
         Dim RNo As Integer = frm.dg.Rows.Count - 1
         For i = 0 To RNo
@@ -436,7 +434,7 @@ Module SK_ModWaterProdAnalysis
                 End If
             End If
             If Result2.Trim <> "" Then
-                Snop = ItemPosition
+                Snop = Val(frm.dg.Rows(i).Tag & "")
             Else
                 Snop = 0
             End If
@@ -773,6 +771,7 @@ Module SK_ModWaterProdAnalysis
                 i = frm.dg.RowCount - 1
                 frm.dg(0, i).Value = DataRow1("Sname")
                 frm.dg(1, i).Value = DataRow1("Result")
+                frm.dg.Rows(i).Tag = DataRow1("Analysis")
             Next
         Else
             SqlStr = "Select Sname,'' As Result, Sno From ProdAnalysismaster Where ForDMWater = True And ActiveWater = true " & _
@@ -785,6 +784,7 @@ Module SK_ModWaterProdAnalysis
                     frm.dg.Rows.Add()
                     i = frm.dg.RowCount - 1
                     frm.dg(0, i).Value = DataRow1("Sname")
+                    frm.dg.Rows(i).Tag = DataRow1("Sno")
                 Next
             End If
             DT3.Dispose()

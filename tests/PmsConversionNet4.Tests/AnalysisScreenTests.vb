@@ -27,6 +27,11 @@ Public Class AnalysisScreenTests
     Public Sub PackWaterAndFinishedAnalysesTakeTheirSlipFromTheListAreReadBackAndDeleted()
         Dim dir As String = SlipsToTest()
         G_Con.Execute("insert into Comp (Compno, Compname) values (1, 'PARACETAMOL')")
+        ' Masters numbered out of grid order: TDS (Sno 3) is the second test of each list, and the finished list is its own.
+        Dim mfg As New ADODB.Connection
+        mfg.Open(PmsConMfg)
+        mfg.Execute("insert into ProdAnalysismaster (Sno, Sname, ForFineshed, ForPack, ForDMWater, ActivePack, ActiveWater, PackPos, WaterPos) values (2, 'ASSAY', True, False, False, False, False, 0, 0), (3, 'TDS', True, True, True, True, True, 2, 2)")
+        mfg.Close()
         For Each job In {Tuple.Create("pmsShowpmsSkFrmPackProdAnalysis", "PackProdAnalysis", "IS1"),
                          Tuple.Create("pmsShowpmsSkFrmWaterProdAnalysis", "WaterProdAnalysis", "IS2"),
                          Tuple.Create("FrmFinProdAnalysis", "FinProdAnalysis", "IS3")}
@@ -35,10 +40,11 @@ Public Class AnalysisScreenTests
             Dim dg As DataGridView = C(f, "dg")
             WhenIdle(Sub() Press(OpenForm(Of SK_FrmMulticolSelectionJK)().Controls.Find("MSHFlexGrid1", True).First(), Keys.Enter))
             Press(C(f, "Text3"), Keys.Enter)
-            Assert.Equal({job.Item3, "ASPIRIN", "B77", "PH"}, {C(f, "Text3").Text, C(f, "Label6").Text, C(f, "Label8").Text, CStr(dg(0, 0).Value)})
-            Type(C(f, "Text4"), "AR7") : Type(C(f, "Text5"), "PASSES")
+            Dim first As Integer = If(job.Item2 = "FinProdAnalysis", 2, 1)
+            Assert.Equal({job.Item3, "ASPIRIN", "B77", If(first = 2, "ASSAY", "PH"), "TDS"}, {C(f, "Text3").Text, C(f, "Label6").Text, C(f, "Label8").Text, CStr(dg(0, 0).Value), CStr(dg(0, 1).Value)})
+            Type(C(f, "Text2"), "PACK TEST") : Type(C(f, "Text4"), "AR7") : Type(C(f, "Text5"), "PASSES")
             C(f, "MaskEdBox2").Text = "20/03/2024"
-            dg(1, 0).Value = "6.8"
+            dg(1, 0).Value = "6.8" : dg(1, 1).Value = "12"
             If job.Item2 <> "PackProdAnalysis" Then
                 Type(C(f, "Text11"), "PARACETAMOL") : Press(C(f, "Text11"), Keys.Enter)
                 Type(C(f, "Text9"), "500MG") : Type(C(f, "Text8"), "498MG") : Type(C(f, "Text10"), "IP")
@@ -46,12 +52,12 @@ Public Class AnalysisScreenTests
             End If
             CType(C(f, "Command2"), Button).PerformClick()
             Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from " & job.Item2 & " where Sno = 1 and Refno = '" & job.Item3 & "' and ARno = 'AR7' and Ardate like '2024-03-20%' and Result = 'PASSES'").Rows.Count)
-            Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from " & job.Item2 & "detail where Sno = 1 and Analysis = 1 and ItemPos = 1 and Result = '6.8'").Rows.Count)
+            Assert.Equal(2, Rows(dir, "pmsM1.Accdb", "select * from " & job.Item2 & "detail where Sno = 1 and (Analysis = " & first & " and ItemPos = 1 and Result = '6.8' or Analysis = 3 and ItemPos = 2 and Result = '12')").Rows.Count)
             Assert.Equal({"2", "1"}, {C(f, "Text1").Text, CStr(Rows(dir, "pmsM1.Accdb", "select count(*) from ISlip where Sno = '" & job.Item3 & "' and Tested <> 0").Rows(0)(0))})
             If job.Item2 <> "PackProdAnalysis" Then Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from " & job.Item2.Replace("Analysis", "Compositiondetail") & " where Sno = 1 and Compno = 1 and claim = '500MG' and found = '498MG' and ref = 'IP'").Rows.Count)
 
             C(f, "Text1").Text = "1"
-            Assert.Equal({job.Item3, "AR7", "20/03/2024", "6.8", "&Modify"}, {C(f, "Text3").Text, C(f, "Text4").Text, C(f, "MaskEdBox2").Text, CStr(dg(1, 0).Value), C(f, "Command2").Text})
+            Assert.Equal({job.Item3, "PACK TEST", "AR7", "20/03/2024", "6.8", "TDS", "12", "&Modify"}, {C(f, "Text3").Text, C(f, "Text2").Text, C(f, "Text4").Text, C(f, "MaskEdBox2").Text, CStr(dg(1, 0).Value), CStr(dg(0, 1).Value), CStr(dg(1, 1).Value), C(f, "Command2").Text})
             If job.Item2 <> "PackProdAnalysis" Then Assert.Equal("PARACETAMOL", CStr(CType(C(f, "dg1"), DataGridView)(If(job.Item2 = "FinProdAnalysis", 1, 0), 0).Value))
             CType(C(f, "Command1"), Button).PerformClick()
             Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select Sno from " & job.Item2 & " union all select Sno from " & job.Item2 & "detail union all select Sno from FinProdCompositiondetail union all select Sno from WaterProdCompositiondetail union all select Sno from ISlip where Tested <> 0").Rows.Count)
@@ -78,6 +84,14 @@ Public Class AnalysisScreenTests
 
         f.Text1.Text = "1"
         Assert.Equal({"IS2", "AR9", "COMPLIES", "98.5", "20/03/2024", "&Modify"}, {f.Text3.Text, f.Text4.Text, f.Text2.Text, CStr(f.dg(1, 0).Value), f.DTPicker2.Value.ToString("dd/MM/yyyy"), f.Command2.Text})
+        ' A release order that holds the slip refuses the delete.
+        Dim mfg As New ADODB.Connection
+        mfg.Open(PmsConMfg)
+        mfg.Execute("insert into Rorder (Sno, ISlip) values ('R1', 'IS2')")
+        f.Command1.PerformClick()
+        Assert.Equal(3, Rows(dir, "pmsM1.Accdb", "select Sno from RawProdAnalysis union all select Sno from RawProdAnalysisdetail union all select Sno from ISlip where Tested <> 0").Rows.Count)
+        mfg.Execute("delete from Rorder")
+        mfg.Close()
         f.Command1.PerformClick()
         Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select Sno from RawProdAnalysis union all select Sno from RawProdAnalysisdetail union all select Sno from ISlip where Tested <> 0").Rows.Count)
         f.Close()
