@@ -124,6 +124,7 @@ Friend Class SK_FrmRorder
             Sk_FrmSelection = New Sk_FrmSelectionJK
             Sk_Selectionwindow(Text20, "Select Sname As B From Rordertype Where Sname is not null Order By SName", "RELEASE ORDER TYPE LIST", Con, Text6)
             SK_Strvalidate(Text20, Text12, "Sno", "Sname", "Rordertype", Con)
+            Check4.Checked = True
         End If
         If Check4.Checked = True Or P_List Then
             Sk_GetRorderTypedetail(Me)

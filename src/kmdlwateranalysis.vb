@@ -210,6 +210,7 @@ Module kmdlwateranalysis
         ' Items cannot be cleared while a DataSource is bound, so the binding is dropped first.
         frm.Combo1.DataSource = Nothing
         frm.Combo1.items.Clear()
+        frm.Combo1.Text = ""
         ' With no rows the combo is left empty and unbound.
         If PmsRecordSet.Rows.Count > 0 Then
             frm.Combo1.DataSource = PmsRecordSet

@@ -193,6 +193,8 @@ Public Class KAndCompScreenTests
         Dim saved As DataRow = Rows(dir, "pmsM1.Accdb", "select dmmfgsno, date(dateofreceipt), Batchno, analyticalreportno, date(dateofreport), totalarabicSpc, salmonella from DmWaterAnalysis where Sno = 1").Rows(0)
         Assert.Equal({"3", "2024-03-07", "DM03", "AR7", "2024-03-08", "12", "ABSENT"}, saved.ItemArray.Select(Function(x) CStr(x)).ToArray())
         Assert.Equal("AR7", CStr(Rows(dir, "pmsM1.Accdb", "select testreportno from Dailymfgdmwater where Sno = 3").Rows(0)(0)))
+        ' The last untested entry is analysed: the Mfg No list and its box are empty.
+        Assert.Equal("", f.Combo1.Text)
         Dim lines = Function() Rows(dir, "pmsM1.Accdb", "select Sno, Protocol, protocolvalue, porder from DmWaterAnalysisdetail order by porder").Rows.Cast(Of DataRow)().Select(Function(r) String.Join(" ", r.ItemArray)).ToArray()
         Assert.Equal({"1 4 7.1 1", "1 6 2.5 2"}, lines())
 
