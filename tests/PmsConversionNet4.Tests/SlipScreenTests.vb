@@ -143,14 +143,21 @@ Public Class SlipScreenTests
         Dim mfg As New ADODB.Connection
         mfg.Open(PmsConMfg)
         mfg.Execute("insert into Rordertype (Sno, Sname, [Type], Startno, Prefix) values (1, 'RAW RELEASE', 'RAW', 1, 'RO')")
-        mfg.Execute("insert into ISlip (Sno, Sdate, [Type], Pno1, Batchno, SampleQty) values ('IS1', '2024-03-01', 1, 5, 'B77', 2)")
+        mfg.Execute("insert into ISlip (Sno, Sdate, [Type], Pno1, Batchno, SampleQty, Tested) values ('IS1', '2024-03-01', 1, 5, 'B77', 2, -1)")
+        mfg.Execute("insert into ISliptype (Sno, Sname, [Type]) values (1, 'RAW SLIP', 'RAW')")
         mfg.Close()
+        G_Con.Execute("insert into product (pno1, pname) values (5, 'ASPIRIN')")
+        Call New MDIParent1().JK_CreateLinkTableForMFG()
         Call New Main().SK_FrmRorder(G_Con)
         Dim f As SK_FrmRorder = OpenForm(Of SK_FrmRorder)()
 
-        Type(f.Text20, "RAW RELEASE") : Press(f.Text20, Keys.Enter)
+        ' Enter on the empty type opens the type list; the pick loads the order number and the tested slips.
+        WhenIdle(Sub() Press(Grid(Of Sk_FrmSelectionJK)(), Keys.Enter))
+        Press(f.Text20, Keys.Enter)
         Assert.Equal("RO1", f.Text1.Text)
-        Type(f.Text6, "IS1")
+        WhenIdle(Sub() Press(Grid(Of SK_FrmMulticolSelectionJK)(), Keys.Enter))
+        Press(f.Text6, Keys.Enter)
+        Assert.Equal("IS1", f.Text6.Text)
         Assert.Equal("B77", f.Label8.Text)
         Type(f.Text4, "IP") : Type(f.Text9, "2")
         ' Accept's "Print Preview ???", answered Yes, shows the order just saved.
