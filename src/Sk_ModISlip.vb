@@ -9,43 +9,11 @@ Option Compare Text
 Module Sk_ModISlip
 
     '==========================================================================================================
-    Private Function Sk_ISlipConnectionPart(ByVal P_ConnectionString As String, ByVal P_Key As String) As String
-    '==========================================================================================================
-        If IsNothing(P_ConnectionString) Then Return ""
-        For Each m_Part As String In P_ConnectionString.Split(New Char() {";"c})
-            Dim m_EqualPos As Integer = m_Part.IndexOf("="c)
-            If m_EqualPos > 0 AndAlso String.Compare(m_Part.Substring(0, m_EqualPos).Trim(), P_Key, True) = 0 Then
-                Return m_Part.Substring(m_EqualPos + 1).Trim()
-            End If
-        Next
-        Return ""
-    End Function
-
-    '==========================================================================================================
-    Private Function Sk_ISlipMainDbRef(ByVal P_MfgCon As System.Data.OleDb.OleDbConnection) As String
-    '==========================================================================================================
-        ' The Access external-database prefix of the main file, as Sk_ModRqTable builds it:
-        ' "[; PWD=p;DATABASE=main.accdb]" placed before a bracketed main table name.
-        Dim m_ConStr As String = ADOStrcnn.Trim()
-        If m_ConStr = "" Then
-            On Error Resume Next
-            m_ConStr = G_Con.ConnectionString
-            On Error GoTo 0
-        End If
-        Dim m_DataSource As String = Sk_ISlipConnectionPart(m_ConStr, "Data Source")
-        Dim m_Password As String = Sk_ISlipConnectionPart(m_ConStr, "Jet OLEDB:Database Password")
-        If m_DataSource = "" Then
-            m_DataSource = System.IO.Path.Combine(System.IO.Path.GetDirectoryName(P_MfgCon.DataSource), makeMainFile(P_MfgCon)("File") & ".accdb")
-        End If
-        If m_Password = "" Then m_Password = D_Pwd
-        Return "[; PWD=" & m_Password & ";DATABASE=" & m_DataSource & "]"
-    End Function
-
-    '==========================================================================================================
     Private Function Sk_ISlipMainDbRef() As String
     '==========================================================================================================
+        ' The main file's external-database prefix, as the requisition return builds it.
         Dim m_Con As New System.Data.OleDb.OleDbConnection(PmsConMfg)
-        Sk_ISlipMainDbRef = Sk_ISlipMainDbRef(m_Con)
+        Sk_ISlipMainDbRef = Sk_RqReturnMainDbRef(m_Con)
     End Function
 
     '==========================================================================================================

@@ -67,7 +67,6 @@ Public Class BmrScreenTests
         mfg.Close()
     End Sub
 
-    ' The report window's text after the button is pressed; the window is then closed.
     <Fact>
     Public Sub ProductionStartPreviewsItselfAndPreviewAllAddsItsBatchRecords()
         StartWithItsBatchRecord()

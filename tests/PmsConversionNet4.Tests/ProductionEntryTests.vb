@@ -77,12 +77,7 @@ Public Class ProductionEntryTests
         Assert.Equal("1 Dr 201 250 0; 1 Cr 101 0 250", table("select Mno, ACCTYPE, Pcode, DRAMOUNT, CRAMOUNT from journaldetail order by MNO2"))
         Assert.Equal("2", f.Txtsno.Text)
         ' The user log, written on its own thread, names the entry saved.
-        Dim log As DataTable = Nothing
-        For i As Integer = 1 To 100
-            log = Rows(dir, "pmsur10.accdb", "select Rtype, Recno from Userlog")
-            If log.Rows.Count > 0 Then Exit For
-            Threading.Thread.Sleep(50)
-        Next
+        Dim log As DataTable = UserLogRows(dir, "select Rtype, Recno from Userlog", 1)
         Assert.Equal({"PRODUCT CONVERSION", "1"}, {CStr(log.Rows(0)("Rtype")), CStr(log.Rows(0)("Recno"))})
 
         f.Txtsno.Text = "1"

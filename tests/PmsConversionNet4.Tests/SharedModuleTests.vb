@@ -12,11 +12,7 @@ Public Class SharedModuleTests
         Dim log As DataTable = Nothing
         For Each recno As String In {"3", "4"}
             WriteUserlog_Thread("Dosage", recno, "", "", "", "", "", "", Nothing, 1, 0)
-            For i As Integer = 1 To 100
-                log = Rows(dir, "pmsur10.accdb", "select UserLogNumber, UserName, Rtype, Recno, EntryMode from Userlog order by UserLogNumber")
-                If log.Rows.Count = CInt(recno) - 2 Then Exit For
-                Threading.Thread.Sleep(50)
-            Next
+            log = UserLogRows(dir, "select UserLogNumber, UserName, Rtype, Recno, EntryMode from Userlog order by UserLogNumber", CInt(recno) - 2)
         Next
         Assert.Equal(2, log.Rows.Count)
         Assert.Equal({1, 2}, log.Rows.Cast(Of DataRow).Select(Function(r) CInt(r("UserLogNumber"))).ToArray())

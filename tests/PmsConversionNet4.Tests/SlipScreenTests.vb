@@ -10,7 +10,6 @@ Public Class SlipScreenTests
         Return OpenForm(Of T)().Controls.Find("MSHFlexGrid1", True).OfType(Of AxMSHFlexGrid)().First()
     End Function
 
-    ' What the report window shows when the button is pressed; the window is closed.
     <Fact>
     Public Sub IntimationSlipTakesAPurchasedBatchWhichOnceAnalysedIsReleasedIsReadBackAndDeleted()
         Dim dir As String = NewDatabases()

@@ -69,6 +69,17 @@ Public Module TestDb
         End Using
     End Function
 
+    ' The user log's rows once it holds n of them (or after five seconds): it is written on its own thread.
+    Public Function UserLogRows(dir As String, sql As String, n As Integer) As DataTable
+        Dim log As DataTable = Nothing
+        For i As Integer = 1 To 100
+            log = Rows(dir, "pmsur10.accdb", sql)
+            If log.Rows.Count = n Then Exit For
+            Threading.Thread.Sleep(50)
+        Next
+        Return log
+    End Function
+
 End Module
 
 ' A job test fails when its screen logged an error under Operation\ErrorLog during the test, but for the lines it allows.
