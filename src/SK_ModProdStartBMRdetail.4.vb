@@ -47,27 +47,27 @@ Module SK_ModProdStartBMRdetail
                 End If
                 If tb.Rows(i)("Qty").ToString = "" Then
                 Else
-                    frm.dg2(2, i).Value = Format(tb.Rows(i)("Qty").ToString, "########0.00")
+                    frm.dg2(2, i).Value = Format(Val(tb.Rows(i)("Qty").ToString), "########0.00")
                 End If
                 If tb.Rows(i)("Grosswt").ToString = "" Then
                 Else
-                    frm.dg2(3, i).Value = Format(tb.Rows(i)("Grosswt").ToString, "########0.00")
+                    frm.dg2(3, i).Value = Format(Val(tb.Rows(i)("Grosswt").ToString), "########0.00")
                 End If
                 If tb.Rows(i)("Tarewt").ToString = "" Then
                 Else
-                    frm.dg2(4, i).Value = Format(tb.Rows(i)("Tarewt").ToString, "########0.00")
+                    frm.dg2(4, i).Value = Format(Val(tb.Rows(i)("Tarewt").ToString), "########0.00")
                 End If
                 If tb.Rows(i)("Netwt").ToString = "" Then
                 Else
-                    frm.dg2(5, i).Value = Format(tb.Rows(i)("Netwt").ToString, "########0.00")
+                    frm.dg2(5, i).Value = Format(Val(tb.Rows(i)("Netwt").ToString), "########0.00")
                 End If
                 If tb.Rows(i)("qcno").ToString = "" Then
                 Else
-                    frm.dg2(6, i).Value = Format(tb.Rows(i)("qcno").ToString, "########0.00")
+                    frm.dg2(6, i).Value = tb.Rows(i)("qcno").ToString
                 End If
                 If tb.Rows(i)("pno1").ToString = "" Then
                 Else
-                    frm.dg2(9, i).Value = Format(tb.Rows(i)("pno1").ToString, "########0.00")
+                    frm.dg2(9, i).Value = tb.Rows(i)("pno1").ToString
                 End If
 
             Next

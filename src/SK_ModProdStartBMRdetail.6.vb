@@ -70,7 +70,8 @@ Partial Module SK_ModProdStartBMRdetail
         Cmd.Parameters.AddWithValue("?", frm.Text1.Text)
         Cmd.ExecuteNonQuery()
 
-        ' Grid row 0 is never saved because every loop starts at 1.
+        ' Row 0 of dg1 and dg3 is never saved because their loops start at 1; dg2 has no heading
+        ' row, so its loop starts at 0.
         If frm.dg1.Rows.Count > 1 Then
             ' Slno is a running counter over saved rows only. For example, equipment values 5, 0,
             ' 8 give two lines with Slno 1 and 2.
@@ -116,7 +117,7 @@ Partial Module SK_ModProdStartBMRdetail
         End If
         If frm.dg2.Rows.Count > 1 Then
             sSno = 1
-            For k = 1 To frm.dg2.Rows.Count - 1
+            For k = 0 To frm.dg2.Rows.Count - 1
                 If IsDBNull(frm.dg2.Item(9, k).Value) = False Then
                     iItemno = Val(frm.dg2.Item(9, k).Value)
                 Else
