@@ -174,7 +174,7 @@ Module Sk_ModRorder
     ''' </summary>
     Public Sub SK_RorderPrintPreview(ByVal P_Sno As String)
         Sk_ReportPreview(PmsConMfg, "Rorder", P_Sno, "Select Rorder.*, Rordertype.Sname As Typename From Rorder Left Join Rordertype On Rorder.[Type] = Rordertype.Sno Where Rorder.Sno = ?", _
-            "Select ISlip.*, a.Pname As Pname From (Rorder Inner Join ISlip On Rorder.ISlip = ISlip.Sno) Left Join [; PWD=" & D_Pwd & ";DATABASE=" & File & ".accdb].[Product] a On ISlip.Pno1 = a.Pno1 Where Rorder.Sno = ?")
+            "Select ISlip.*, a.Pname As Pname From (Rorder Inner Join ISlip On Rorder.ISlip = ISlip.Sno) Left Join " & Sk_RqReturnMainDbRef(New OleDbConnection(PmsConMfg)) & ".[Product] a On ISlip.Pno1 = a.Pno1 Where Rorder.Sno = ?")
     End Sub
     ''' <summary>
     ''' Deletes the order by trimmed Sno and unlinks its inspection slip.

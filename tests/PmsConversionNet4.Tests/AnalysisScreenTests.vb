@@ -19,7 +19,7 @@ Public Class AnalysisScreenTests
         mfg.Execute("insert into ISlip (Sno, Sdate, [Type], Pno1, Batchno, SampleQty, Tested) values ('IS1', '2024-03-01', 1, 5, 'B77', 2, False), ('IS2', '2024-03-01', 2, 5, 'B77', 2, False), ('IS3', '2024-03-01', 3, 5, 'B77', 2, False)")
         mfg.Execute("insert into ProdAnalysismaster (Sno, Sname, ForRaw, ForPack, ForDMWater, ActivePack, ActiveWater, PackPos, WaterPos) values (1, 'PH', True, True, True, True, True, 1, 1)")
         mfg.Close()
-        Call New MDIParent1().JK_CreateLinkTableForMFG()
+        LinkMainTables()
         Return dir
     End Function
 
@@ -130,7 +130,7 @@ Public Class AnalysisScreenTests
         mfg.Execute("insert into ProdGroupType (Gno, Groupname, [Type]) values (1, 'CHEMICALS', 'R')")
         mfg.Execute("insert into batchtable (Sno, BatchTableName) values (1, 'SYRUP')")
         mfg.Close()
-        Call New MDIParent1().JK_CreateLinkTableForMFG()
+        LinkMainTables()
         Call New Main().FrmMfgStock(G_Con)
         Dim f As Sk_FrmMfgStock = OpenForm(Of Sk_FrmMfgStock)()
 
@@ -179,7 +179,7 @@ Public Class AnalysisScreenTests
         Dim dir As String = NewDatabases()
         G_Con.Execute("insert into product (pno1, pname) values (5, 'ASPIRIN')")
         G_Con.Execute("insert into Comp (Compno, Compname) values (1, 'PARACETAMOL')")
-        Call New MDIParent1().JK_CreateLinkTableForMFG()
+        LinkMainTables()
         Call New Main().ProdComposition(G_Con)
         Dim f As SK_frmProdComposition = OpenForm(Of SK_frmProdComposition)()
 

@@ -24,7 +24,7 @@ Public Class SlipScreenTests
         mfg.Execute("insert into SampleStage (Sno, Sname) values (1, 'INITIAL')")
         mfg.Execute("insert into ProdGroupType (Gno, Groupname, [Type]) values (1, 'CHEMICALS', 'R')")
         mfg.Close()
-        Call New MDIParent1().JK_CreateLinkTableForMFG()
+        LinkMainTables()
         Call New Main().pmsShowFrmISlip(G_Con)
         Dim f As SK_FrmISlip = OpenForm(Of SK_FrmISlip)()
 
@@ -73,7 +73,7 @@ Public Class SlipScreenTests
         mfg.Execute("insert into Rqtabletype (Sno, Sname, [Type], Startno, Prefix) values (1, 'RAW REQ', 'RAW', 1, 'RQ')")
         mfg.Execute("insert into ProdStart (Sno, Sdate, ProtocolName, Batchno) values (1, '2024-03-01', 'SYRUP', 'S1')")
         mfg.Close()
-        Call New MDIParent1().JK_CreateLinkTableForMFG()
+        LinkMainTables()
         Call New Main().pmsShowpmsSKFrmRqTable(G_Con)
         Dim f As SK_FrmRqTable = OpenForm(Of SK_FrmRqTable)()
 
@@ -111,7 +111,7 @@ Public Class SlipScreenTests
         mfg.Execute("insert into RqReturntype (Sno, Sname, [Type], Startno, Prefix) values (1, 'RAW RETURN', 'RAW', 1, 'RR')")
         mfg.Execute("insert into ProdStart (Sno, Sdate, ProtocolName, Batchno) values (1, '2024-03-01', 'SYRUP', 'S1')")
         mfg.Close()
-        Call New MDIParent1().JK_CreateLinkTableForMFG()
+        LinkMainTables()
         Call New Main().pmsShowsSK_FrmRqReturn(G_Con)
         Dim f As SK_FrmRqReturn = OpenForm(Of SK_FrmRqReturn)()
 
@@ -146,7 +146,7 @@ Public Class SlipScreenTests
         mfg.Execute("insert into ISliptype (Sno, Sname, [Type]) values (1, 'RAW SLIP', 'RAW')")
         mfg.Close()
         G_Con.Execute("insert into product (pno1, pname) values (5, 'ASPIRIN')")
-        Call New MDIParent1().JK_CreateLinkTableForMFG()
+        LinkMainTables()
         Call New Main().SK_FrmRorder(G_Con)
         Dim f As SK_FrmRorder = OpenForm(Of SK_FrmRorder)()
 
@@ -161,7 +161,7 @@ Public Class SlipScreenTests
         Type(f.Text4, "IP") : Type(f.Text9, "2")
         ' Accept's "Print Preview ???", answered Yes, shows the order just saved.
         Dim shown As String = Preview(f.Command2)
-        Assert.True({"Rorder.rpt", "RO1", "RAW RELEASE", "IP", "B77"}.All(Function(x) shown.Contains(x)), shown)
+        Assert.True({"Rorder.rpt", "RO1", "RAW RELEASE", "IP", "B77", "ASPIRIN"}.All(Function(x) shown.Contains(x)), shown)
         Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from Rorder where Sno = 'RO1' and ISlip = 'IS1' and RStandard = 'IP' and ReleaseQty = 2").Rows.Count)
         Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from ISlip where Sno = 'IS1' and Rorder <> 0 and Rorderno = 'RO1'").Rows.Count)
 

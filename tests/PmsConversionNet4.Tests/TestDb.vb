@@ -1,7 +1,7 @@
 Imports Mono.Data.Sqlite
 
 ' A fresh database set for each test: the three files made from src/Database/*.sql in a new temp folder,
-' and the program's globals pointed at them as MDIParent1.Dbopen does.
+' and the program's globals pointed at them as MDIParent1.Dbopen does, but for File.
 Public Module TestDb
 
     ' In a new temp folder, or anew in the folder given (the program's own, for its main window).
@@ -20,7 +20,8 @@ Public Module TestDb
         Make(dir, "pmsM1.sql", "pmsM1.Accdb")
         Make(dir, "pmsur10.sql", "pmsur10.accdb")
         PmsConversionNet4.common.WArea = dir
-        PmsConversionNet4.common.File = dir & "\PMS10"
+        ' File as the program starts it, not the main file: only MDIParent1's start sets that, and a test before may have.
+        PmsConversionNet4.common.File = dir & "\HMS1"
         PmsConversionNet4.common.ADOStrcnn4 = ""
         ' Several screens leave the program's shared OleDb connection open on the set of the test before.
         PmsConversionNet4.common.scon.Close()
@@ -30,6 +31,15 @@ Public Module TestDb
         PmsConversionNet4.common.G_Con.Open(PmsConversionNet4.JK_RModFunctions.ADOStrcnn)
         Return dir
     End Function
+
+    ' The main file's tables linked into the manufacturing file as MDIParent1's Update Link does, with File set as its
+    ' start sets it only for the while: a screen opened through its launcher has File as the program starts it.
+    Public Sub LinkMainTables()
+        Dim started As String = PmsConversionNet4.common.File
+        PmsConversionNet4.common.File = PmsConversionNet4.common.WArea & "\PMS10"
+        Call New MDIParent1().JK_CreateLinkTableForMFG()
+        PmsConversionNet4.common.File = started
+    End Sub
 
     ' The program's run folder (the test runner's): an empty Operation\ErrorLog and the blank img\NOIMAGE.JPG.
     Public Sub NewRunFolder()
