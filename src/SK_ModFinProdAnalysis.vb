@@ -372,7 +372,7 @@ Module SK_ModFinProdAnalysis
             Exit Sub
         End If
 
-        If frm.MaskEdBox1.text = "" Then
+        If frm.MaskEdBox1.text = "  /  /    " Then
             MsgBox("Please Enter Date ???", MsgBoxStyle.Information)
             frm.MaskEdBox1.Focus()
             SK_Pacon.Close()
@@ -393,7 +393,7 @@ Module SK_ModFinProdAnalysis
             SK_PCon.Close()
             Exit Sub
         End If
-        If frm.MaskEdBox2.text = "" Then
+        If frm.MaskEdBox2.text = "  /  /    " Then
             MsgBox("Please Enter Analysis Date ???", MsgBoxStyle.Information)
             frm.MaskEdBox2.Focus()
             SK_Pacon.Close()

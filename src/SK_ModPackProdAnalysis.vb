@@ -207,7 +207,7 @@ Module SK_ModPackProdAnalysis
         ElseIf frm.Text1.Text = "0" Then
             MsgBox("Serial No Cannot Be Zero ???", MsgBoxStyle.Information)
             frm.Text1.Focus()
-        ElseIf frm.MaskEdBox1.Text = "" Then
+        ElseIf frm.MaskEdBox1.Text = "  /  /    " Then
             MsgBox("Please Enter Date ???", MsgBoxStyle.Information)
             frm.MaskEdBox1.Focus()
         ElseIf frm.Text3.Text = "" Then
@@ -216,7 +216,7 @@ Module SK_ModPackProdAnalysis
         ElseIf frm.Text4.Text = "" Then
             MsgBox("Please Enter AR No ???", MsgBoxStyle.Information)
             frm.Text4.Focus()
-        ElseIf frm.MaskEdBox2.Text = "" Then
+        ElseIf frm.MaskEdBox2.Text = "  /  /    " Then
             MsgBox("Please Enter Analysis Date ???", MsgBoxStyle.Information)
             frm.MaskEdBox2.Focus()
         Else
@@ -275,7 +275,7 @@ Module SK_ModPackProdAnalysis
             sadp.SelectCommand.Parameters.AddWithValue("?", frm.Text1.Text)
             sadp.Fill(dsVcno1)
             col = dsVcno1.Rows.Count
-            If frm.MaskEdBox1.Text <> "" Then
+            If frm.MaskEdBox1.Text <> "  /  /    " Then
                 Sdate = frm.MaskEdBox1.Text
             Else
                 Sdate = ""
@@ -295,7 +295,7 @@ Module SK_ModPackProdAnalysis
             Else
                 Arnos = ""
             End If
-            If frm.MaskEdBox2.Text <> "" Then
+            If frm.MaskEdBox2.Text <> "  /  /    " Then
                 ardate = frm.MaskEdBox2.Text
             Else
                 ardate = ""

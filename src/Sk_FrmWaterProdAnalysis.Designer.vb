@@ -228,6 +228,7 @@
 		Me.MaskEdBox1.Font = New System.Drawing.Font("Courier New", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.MaskEdBox1.Mask = "##/##/####"
 		Me.MaskEdBox1.PromptChar = Global.Microsoft.VisualBasic.ChrW(32)
+		Me.MaskEdBox1.TextMaskFormat = System.Windows.Forms.MaskFormat.IncludePromptAndLiterals
 		Me.MaskEdBox1.Location = New System.Drawing.Point(260, 21)
 		Me.MaskEdBox1.Name = "MaskEdBox1"
 		Me.MaskEdBox1.Size = New System.Drawing.Size(90, 22)
@@ -291,6 +292,7 @@
 		Me.MaskEdBox2.Font = New System.Drawing.Font("Courier New", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.MaskEdBox2.Mask = "##/##/####"
 		Me.MaskEdBox2.PromptChar = Global.Microsoft.VisualBasic.ChrW(32)
+		Me.MaskEdBox2.TextMaskFormat = System.Windows.Forms.MaskFormat.IncludePromptAndLiterals
 		Me.MaskEdBox2.Location = New System.Drawing.Point(450, 49)
 		Me.MaskEdBox2.Name = "MaskEdBox2"
 		Me.MaskEdBox2.Size = New System.Drawing.Size(90, 22)

@@ -334,7 +334,7 @@ Module SK_ModWaterProdAnalysis
             frm.Text1.Focus()
             Exit Sub
         End If
-        If frm.MaskEdBox1.Text = "" Then
+        If frm.MaskEdBox1.Text = "  /  /    " Then
             MsgBox("Please Enter Date ???", MsgBoxStyle.Information)
             frm.MaskEdBox1.Focus()
             Exit Sub
@@ -350,7 +350,7 @@ Module SK_ModWaterProdAnalysis
             Exit Sub
         End If
 
-        If frm.MaskedBox2.Text = "" Then
+        If frm.MaskedBox2.Text = "  /  /    " Then
             MsgBox("Please Enter Analysis Date ???", MsgBoxStyle.Information)
             frm.MaskedBox2.Focus()
             Exit Sub
@@ -815,7 +815,7 @@ Module SK_ModWaterProdAnalysis
             frm.Text1.Focus()
             Exit Sub
         End If
-        If frm.MaskEdBox1.Text = "" Then
+        If frm.MaskEdBox1.Text = "  /  /    " Then
             MsgBox("Please Enter Date ???", MsgBoxStyle.Information)
             frm.MaskEdBox1.Focus()
             Exit Sub
@@ -830,7 +830,7 @@ Module SK_ModWaterProdAnalysis
             frm.Text4.Focus()
             Exit Sub
         End If
-        If frm.MaskEdBox2.Text = "" Then
+        If frm.MaskEdBox2.Text = "  /  /    " Then
             MsgBox("Please Enter Analysis Date ???", MsgBoxStyle.Information)
             frm.MaskEdBox2.Focus()
             Exit Sub

@@ -66,6 +66,21 @@ Public Class AnalysisScreenTests
     End Sub
 
     <Fact>
+    Public Sub WaterAnalysisRefusesAnEmptyDateAndSavesNothing()
+        Dim dir As String = SlipsToTest()
+        Call New Main().pmsShowpmsSkFrmWaterProdAnalysis(G_Con)
+        Dim f As Sk_FrmWaterProdAnalysis = OpenForm(Of Sk_FrmWaterProdAnalysis)()
+        WhenIdle(Sub() Press(OpenForm(Of SK_FrmMulticolSelectionJK)().Controls.Find("MSHFlexGrid1", True).First(), Keys.Enter))
+        Press(f.Text3, Keys.Enter)
+        Type(f.Text4, "AR7") : Type(f.Text5, "PASSES")
+        f.MaskEdBox1.Text = ""
+        f.Command2.PerformClick()
+        Assert.Equal({"1", "MaskEdBox1"}, {CStr(Messages.Count), f.ActiveControl.Name})
+        Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select Sno from WaterProdAnalysis union all select Sno from WaterProdAnalysisdetail").Rows.Count)
+        f.Close()
+    End Sub
+
+    <Fact>
     Public Sub PackWaterAndFinishedAnalysesPreviewTheirRecordInTheReportViewer()
         SlipsToTest()
         G_Con.Execute("insert into Comp (Compno, Compname) values (1, 'PARACETAMOL')")
