@@ -199,6 +199,7 @@
 		Me.MaskEdBox1.Font = New System.Drawing.Font("Courier New", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.MaskEdBox1.Mask = "##/##/####"
 		Me.MaskEdBox1.PromptChar = Global.Microsoft.VisualBasic.ChrW(32)
+		Me.MaskEdBox1.TextMaskFormat = System.Windows.Forms.MaskFormat.IncludePromptAndLiterals
 		Me.MaskEdBox1.Location = New System.Drawing.Point(380, 21)
 		Me.MaskEdBox1.Name = "MaskEdBox1"
 		Me.MaskEdBox1.Size = New System.Drawing.Size(90, 22)

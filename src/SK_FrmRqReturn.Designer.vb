@@ -187,6 +187,7 @@ Partial Friend Class SK_FrmRqReturn
         Me.MaskEdBox1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.MaskEdBox1.Mask = "##/##/####"
         Me.MaskEdBox1.PromptChar = Global.Microsoft.VisualBasic.ChrW(32)
+        Me.MaskEdBox1.TextMaskFormat = System.Windows.Forms.MaskFormat.IncludePromptAndLiterals
         Me.MaskEdBox1.Location = New System.Drawing.Point(610, 20)
         Me.MaskEdBox1.Name = "MaskEdBox1"
         Me.MaskEdBox1.Size = New System.Drawing.Size(96, 20)

@@ -272,6 +272,7 @@ Partial Friend Class SK_FrmRqTable
         Me.MaskEdBox1.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.MaskEdBox1.Mask = "##/##/####"
         Me.MaskEdBox1.PromptChar = Global.Microsoft.VisualBasic.ChrW(32)
+        Me.MaskEdBox1.TextMaskFormat = System.Windows.Forms.MaskFormat.IncludePromptAndLiterals
         Me.MaskEdBox1.Location = New System.Drawing.Point(568, 20)
         Me.MaskEdBox1.Name = "MaskEdBox1"
         Me.MaskEdBox1.Size = New System.Drawing.Size(96, 22)

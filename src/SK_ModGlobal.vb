@@ -1511,6 +1511,8 @@ L0:
     Public Function Sk_IsNullMskDate(ByVal P_Msk As System.Windows.Forms.MaskedTextBox, Optional ByVal P_Type As Long = 0) As Boolean
         On Error Resume Next
         Sk_IsNullMskDate = False
+        ' Setting Mask puts TextMaskFormat back to its default on Mono; the box's own format is kept.
+        Dim P_Fmt As System.Windows.Forms.MaskFormat = P_Msk.TextMaskFormat
         If P_Type = 1 Then
             Dim P_Var As Object
             Dim P_Var1 As Object
@@ -1518,6 +1520,7 @@ L0:
             P_Msk.Mask = ""
             P_Msk.Text = ""
             P_Msk.Mask = "##:## >??"
+            P_Msk.TextMaskFormat = P_Fmt
             P_Var1 = P_Msk.Text
             P_Msk.Text = P_Var
             If P_Var = P_Var1 Then
@@ -1530,6 +1533,7 @@ L0:
             P_Msk.Mask = ""
             P_Msk.Text = ""
             P_Msk.Mask = "##/##/####"
+            P_Msk.TextMaskFormat = P_Fmt
             P_Var1 = P_Msk.Text
             P_Msk.Text = P_Var
             If P_Var = P_Var1 Then

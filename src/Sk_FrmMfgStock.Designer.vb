@@ -155,6 +155,7 @@ Me.MaskEdBox1.Location = New System.Drawing.Point(275, 16)
 Me.MaskEdBox1.Mask = "##/##/####"
 Me.MaskEdBox1.Name = "MaskEdBox1"
 Me.MaskEdBox1.PromptChar = Global.Microsoft.VisualBasic.ChrW(32)
+Me.MaskEdBox1.TextMaskFormat = System.Windows.Forms.MaskFormat.IncludePromptAndLiterals
 Me.MaskEdBox1.Size = New System.Drawing.Size(89, 22)
 Me.MaskEdBox1.TabIndex = 1
 Me.ToolTip1.SetToolTip(Me.MaskEdBox1, "Enter Date [DD/MM/YYYY Format]")

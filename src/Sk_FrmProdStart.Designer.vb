@@ -221,6 +221,7 @@ Partial Class Sk_FrmProdStart
 		Me.MaskEdBox1.Mask = "##/##/####"
 		Me.MaskEdBox1.Name = "MaskEdBox1"
 		Me.MaskEdBox1.PromptChar = " "c
+		Me.MaskEdBox1.TextMaskFormat = System.Windows.Forms.MaskFormat.IncludePromptAndLiterals
 		Me.MaskEdBox1.Size = New System.Drawing.Size(93, 22)
 		Me.MaskEdBox1.TabIndex = 1
 		Me.ToolTip1.SetToolTip(Me.MaskEdBox1, "Enter Date[DD/MM/YYYY Format]")

@@ -279,6 +279,7 @@ Partial Class Sk_FrmRegularCust
         Me.MaskEdBox2.Mask = "##/##/####"
         Me.MaskEdBox2.Name = "MaskEdBox2"
         Me.MaskEdBox2.PromptChar = Global.Microsoft.VisualBasic.ChrW(32)
+        Me.MaskEdBox2.TextMaskFormat = System.Windows.Forms.MaskFormat.IncludePromptAndLiterals
         Me.MaskEdBox2.Size = New System.Drawing.Size(89, 22)
         Me.MaskEdBox2.TabIndex = 11
         Me.ToolTip1.SetToolTip(Me.MaskEdBox2, "Enter From Date[DD/MM/YYYY Format]")
@@ -292,6 +293,7 @@ Partial Class Sk_FrmRegularCust
         Me.MaskEdBox3.Mask = "##/##/####"
         Me.MaskEdBox3.Name = "MaskEdBox3"
         Me.MaskEdBox3.PromptChar = Global.Microsoft.VisualBasic.ChrW(32)
+        Me.MaskEdBox3.TextMaskFormat = System.Windows.Forms.MaskFormat.IncludePromptAndLiterals
         Me.MaskEdBox3.Size = New System.Drawing.Size(89, 22)
         Me.MaskEdBox3.TabIndex = 13
         Me.ToolTip1.SetToolTip(Me.MaskEdBox3, "Enter To Date [DD/MM/YYYY Format]")
@@ -550,6 +552,7 @@ Partial Class Sk_FrmRegularCust
         Me.MaskEdBox1.Mask = "##/##/####"
         Me.MaskEdBox1.Name = "MaskEdBox1"
         Me.MaskEdBox1.PromptChar = Global.Microsoft.VisualBasic.ChrW(32)
+        Me.MaskEdBox1.TextMaskFormat = System.Windows.Forms.MaskFormat.IncludePromptAndLiterals
         Me.MaskEdBox1.Size = New System.Drawing.Size(89, 22)
         Me.MaskEdBox1.TabIndex = 3
         '

@@ -316,14 +316,17 @@ Module Sk_ModRegularCust
         Sk_ResizeRegularCustDetailGrid(frm)
 
         ' Text must fit the mask, so the mask is removed while the box is blanked and then put
-        ' back.
+        ' back. Mono resets TextMaskFormat when Mask is set, so each box's format is put back too.
+        Dim M_Fmt2 As System.Windows.Forms.MaskFormat = frm.MaskEdBox2.TextMaskFormat, M_Fmt3 As System.Windows.Forms.MaskFormat = frm.MaskEdBox3.TextMaskFormat
         frm.MaskEdBox2.Mask = ""
         frm.MaskEdBox2.Text = ""
         frm.MaskEdBox2.Mask = "##/##/####"
+        frm.MaskEdBox2.TextMaskFormat = M_Fmt2
 
         frm.MaskEdBox3.Mask = ""
         frm.MaskEdBox3.Text = ""
         frm.MaskEdBox3.Mask = "##/##/####"
+        frm.MaskEdBox3.TextMaskFormat = M_Fmt3
 
         Dim CmdDetailClick As String = String.Empty
         CmdDetailClick = "Select * From RegularCustdetail Where Sno = (" & Val(frm.Text1.Text) & ")"

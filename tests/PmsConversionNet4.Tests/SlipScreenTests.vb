@@ -159,6 +159,11 @@ Public Class SlipScreenTests
         Assert.Equal("IS1", f.Text6.Text)
         Assert.Equal("B77", f.Label8.Text)
         Type(f.Text4, "IP") : Type(f.Text9, "2")
+        ' An emptied date is refused with its own message and saves nothing; a typed one is saved and read back.
+        f.MaskEdBox1.Text = "" : Answer = "No" : f.Command2.PerformClick() : Answer = "Yes"
+        Assert.Same(f.MaskEdBox1, f.ActiveControl)
+        Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select * from Rorder").Rows.Count)
+        f.MaskEdBox1.Text = "15/03/2024"
         ' Accept's "Print Preview ???", answered Yes, shows the order just saved.
         Dim shown As String = Preview(f.Command2)
         Assert.True({"Rorder.rpt", "RO1", "RAW RELEASE", "IP", "B77"}.All(Function(x) shown.Contains(x)), shown)
@@ -166,7 +171,7 @@ Public Class SlipScreenTests
         Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from ISlip where Sno = 'IS1' and Rorder <> 0 and Rorderno = 'RO1'").Rows.Count)
 
         f.Text1.Text = "RO1"
-        Assert.Equal({"IS1", "IP", "&Modify"}, {f.Text6.Text, f.Text4.Text, f.Command2.Text})
+        Assert.Equal({"IS1", "IP", "15/03/2024", "&Modify"}, {f.Text6.Text, f.Text4.Text, f.MaskEdBox1.Text, f.Command2.Text})
         Assert.Equal(shown, Preview(f.Command4))
         f.Command1.PerformClick()
         Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select * from Rorder").Rows.Count)
