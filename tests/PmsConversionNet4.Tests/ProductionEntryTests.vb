@@ -24,13 +24,7 @@ Public Class ProductionEntryTests
     Public Sub PrintPreviewShowsTheEntrysLinesInTheReportViewer()
         NewDatabases()
         G_Con.Execute("insert into processingindetail (Sno, inpno1, inpno1qty, Batchno) values (7, 11, 2.5, 'B7')")
-        Dim shown As String = ""
-        WhenIdle(Sub()
-                     Dim r As JK_FrmReport = OpenForm(Of JK_FrmReport)()
-                     shown = r.Sk_CViewer.Text
-                     r.Close()
-                 End Sub)
-        RG_ProductConversionPreview("7")
+        Dim shown As String = Preview(Sub() RG_ProductConversionPreview("7"))
         Assert.Contains("prodconversion.rpt", shown)
         Assert.Contains("B7", shown)
     End Sub

@@ -48,13 +48,18 @@ Public Module Ui
 
     ' Presses a preview button and returns what the report window showed.
     Public Function Preview(button As Button) As String
+        Return Preview(AddressOf button.PerformClick)
+    End Function
+
+    ' Runs a preview step and returns what the report window showed.
+    Public Function Preview(show As Action) As String
         Dim shown As String = ""
         WhenIdle(Sub()
                      Dim r As JK_FrmReport = OpenForm(Of JK_FrmReport)()
                      shown = r.Sk_CViewer.Text
                      r.Close()
                  End Sub)
-        button.PerformClick()
+        show()
         Return shown
     End Function
 
