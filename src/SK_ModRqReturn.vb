@@ -919,6 +919,8 @@ Module Sk_ModRqReturn
         If dt1.Rows.Count > 0 Then
             If dt1.Rows(0).Item("Sdate").ToString <> "" Then
                 FRM.MaskEdBox1.Text = Format(dt1.Rows(0).Item("Sdate"), "dd/MM/yyyy")
+            Else
+                FRM.MaskEdBox1.Text = ""
             End If
             ' The return type and its details are reloaded only when the stored type differs from
             ' the one already shown.

@@ -86,8 +86,12 @@ Namespace Global.System.Data.OleDb
             Return _reader.GetDataTypeName(ordinal)
         End Function
 
+        ' A computed column (Sum, an expression) has no declared type, and SQLite types it from its
+        ' first row's value; a whole first sum would make a later row's fraction be rounded away.
         Public Overrides Function GetFieldType(ordinal As Integer) As Type
-            Return _reader.GetFieldType(ordinal)
+            Dim t As Type = _reader.GetFieldType(ordinal)
+            If t Is GetType(Long) AndAlso _reader.GetDataTypeName(ordinal) = "" Then Return GetType(Double)
+            Return t
         End Function
 
         Public Overrides Function GetValue(ordinal As Integer) As Object

@@ -105,13 +105,14 @@ Public Class BmrScreenTests
         mfg.Execute("insert into BatchMfgrecord (Sno, ProtocolName, Stepno) values (1, 'SYRUP', 4)")
         mfg.Execute("insert into BatchMfgrecorddetail (Sno, Slno, [Procedure], Particulars, Qty) values (1, 1, 2, 'add water', 2)")
         mfg.Execute("insert into BatchMfgrecorddetail (Sno, Slno, [Procedure], Particulars, Qty) values (1, 2, 3, 'warm to 40', 1)")
-        ' Two raw material requisitions of start 1: SUCROSE 20 and 8 of QC1 make one line, CITRIC ACID another.
+        ' Two raw material requisitions of start 1: SUCROSE 20 and 8 of QC1 make one line, whole in its quantity, and
+        ' CITRIC ACID 3.5 another, whose fraction stays.
         mfg.Execute("insert into Rqtabletype (Sno, Sname, [Type]) values (1, 'RAW', 'RAW MATERIAL')")
         mfg.Execute("insert into Rqtable (Sno, Stype, Prodno) values ('RQ1', 1, 1)")
         mfg.Execute("insert into Rqtable (Sno, Stype, Prodno) values ('RQ2', 1, 1)")
         mfg.Execute("insert into Rqtabledetail (Sno, Pno1, ARno, Quantity, NetWght) values ('RQ1', 7, 'QC1', 20, 19)")
         mfg.Execute("insert into Rqtabledetail (Sno, Pno1, ARno, Quantity, NetWght) values ('RQ2', 7, 'QC1', 8, 7.5)")
-        mfg.Execute("insert into Rqtabledetail (Sno, Pno1, ARno, Quantity, NetWght) values ('RQ2', 8, 'QC2', 3, 3)")
+        mfg.Execute("insert into Rqtabledetail (Sno, Pno1, ARno, Quantity, NetWght) values ('RQ2', 8, 'QC2', 3.5, 3)")
         mfg.Close()
         G_Con.Execute("insert into product (pno1, pname) values (7, 'SUCROSE')")
         G_Con.Execute("insert into product (pno1, pname) values (8, 'CITRIC ACID')")
@@ -127,7 +128,7 @@ Public Class BmrScreenTests
         Assert.Equal({"2", "1"}, {CStr(f.dg3(1, 2).Value), CStr(f.dg3(1, 4).Value)})
         ' The requisition tab: name, quantity, net weight, QC number and item number of each material.
         Dim req As Func(Of String()) = Function() {0, 1}.SelectMany(Function(r) {1, 2, 5, 6, 9}.Select(Function(c) CStr(f.dg2(c, r).Value))).ToArray()
-        Dim materials As String() = {"SUCROSE", "28.00", "26.50", "QC1", "7", "CITRIC ACID", "3.00", "3.00", "QC2", "8"}
+        Dim materials As String() = {"SUCROSE", "28.00", "26.50", "QC1", "7", "CITRIC ACID", "3.50", "3.00", "QC2", "8"}
         Assert.Equal(materials, req())
         f.dg1(2, 1).Value = "RAVI"
         Type(f.Text7, "MOHAN") : Type(f.Text8, "GITA")
@@ -137,7 +138,7 @@ Public Class BmrScreenTests
         Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from ProdBMREqdetail where Sno = 1 and Slno = 1 and Equipment = 3 and Operator = 'RAVI'").Rows.Count)
         Assert.Equal(4, Rows(dir, "pmsM1.Accdb", "select * from ProdBMRMfgdetail where Sno = 1 and Stepno = 4").Rows.Count)
         Assert.Equal(3, Rows(dir, "pmsM1.Accdb", "select * from ProdBMRMfgdetail where [Procedure] in (2, 3) or Particulars = 'add water' and Qty = '2'").Rows.Count)
-        Const Saved As String = "select * from ProdBMRReqdetail where Sno = 1 and (Slno = 1 and Pno1 = 7 and Qty = 28 and NetWt = 26.5 and Qcno = 'QC1' or Slno = 2 and Pno1 = 8 and Qty = 3 and Qcno = 'QC2')"
+        Const Saved As String = "select * from ProdBMRReqdetail where Sno = 1 and (Slno = 1 and Pno1 = 7 and Qty = 28 and NetWt = 26.5 and Qcno = 'QC1' or Slno = 2 and Pno1 = 8 and Qty = 3.5 and Qcno = 'QC2')"
         Assert.Equal(2, Rows(dir, "pmsM1.Accdb", Saved).Rows.Count)
 
         f.Text1.Text = "1"

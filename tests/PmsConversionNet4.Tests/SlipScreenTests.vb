@@ -122,15 +122,17 @@ Public Class SlipScreenTests
         f.Text6.Text = "1"
         f.Text4.Text = "ASPIRIN" : f.Text11.Text = "5"
         Type(f.Text20, "B77") : Type(f.Text7, "3") : Type(f.Text5, "3")
+        f.MaskEdBox1.Text = ""
         f.Command5.PerformClick()
         f.Command2.PerformClick()
         f.Close()
-        Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from RqReturn where Sno = 'RR1' and nitems = 1 and Prodno = 1").Rows.Count)
+        Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from RqReturn where Sno = 'RR1' and nitems = 1 and Prodno = 1 and Sdate is null").Rows.Count)
 
         Call New Main().pmsShowsSK_FrmRqReturn(G_Con)
         f = OpenForm(Of SK_FrmRqReturn)()
         f.Text1.Text = "RR1"
-        Assert.Equal({"ASPIRIN", "B77", "&Modify"}, {CStr(f.dg(1, 0).Value), CStr(f.dg(2, 0).Value), f.Command2.Text})
+        ' Saved without a date, it reads back with an empty date box, not the date the box showed.
+        Assert.Equal({"ASPIRIN", "B77", "  /  /    ", "&Modify"}, {CStr(f.dg(1, 0).Value), CStr(f.dg(2, 0).Value), f.MaskEdBox1.Text, f.Command2.Text})
         f.Command1.PerformClick()
         Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select Sno from RqReturn union all select Sno from RqReturndetail").Rows.Count)
         f.Close()
