@@ -352,7 +352,7 @@ Public Class AS_frmChequeRevieveFromBank_091011
 
     Private Sub cmdDelete_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmdDelete.KeyPress
         On Error Resume Next
-        Dim KeyAscii As Integer
+        Dim KeyAscii As Integer = Asc(e.KeyChar)
         If KeyAscii = 27 Then
             txtNo.Focus()
         End If
@@ -544,6 +544,7 @@ Public Class AS_frmChequeRevieveFromBank_091011
             Sql = ""
             Dim MyData As New Recordset
             Dim MyLogData As New ADODB.Command
+            Err.Clear()
             ' rst = 0 means no row has this serial yet, so a new row is added and given the
             ' serial. Otherwise the loaded row is edited in place.
             Sql = "Select * from bankcheque where sno=" & Val(txtNo.Text)
@@ -572,6 +573,12 @@ Public Class AS_frmChequeRevieveFromBank_091011
                 MyData.Update()
             Else
                 MyData.UpdateBatch(AffectEnum.adAffectCurrent)
+            End If
+            If Err.Number <> 0 Then
+                MsgBox(Err.Description, MsgBoxStyle.Information, "Product Conversion")
+                MyData.CancelUpdate()
+                If Not MyData Is Nothing Then MyData.Close()
+                Exit Sub
             End If
             If Not MyData Is Nothing Then MyData.Close()
 
@@ -633,7 +640,7 @@ Public Class AS_frmChequeRevieveFromBank_091011
             LastNo = CInt(Val(txtToNo.Text))
         End If
         ComboNo = FirstNo.ToString & LastNo.ToString
-        If ComboNo = "01" Or ComboNo = "10" Or ComboNo = "00" Then
+        If FirstNo = 0 Or LastNo = 0 Then
             lblPage.Text = 0
         Else
             lblPage.Text = Val(txtToNo.Text) + 1 - Val(txtFromNo.Text)
