@@ -37,7 +37,7 @@ Module common
                 Dim ConstStr As String = Con.Substring(0, Con.ToLower.LastIndexOf(".accdb"))
                 Dim CdbName As String = ConstStr.Substring(ConstStr.LastIndexOf("\") + 1)
                 Dim UserLogMfg As String = "pmsur" & (CdbName.ToLower.Replace("pms", "")) & ".accdb"
-                Con = Con.Replace("\" & CdbName & ".accdb", "\" & UserLogMfg)
+                Con = Microsoft.VisualBasic.Strings.Replace(Con, "\" & CdbName & ".accdb", "\" & UserLogMfg, 1, -1, CompareMethod.Text)
             End If
             ADOStrcnn4 = Con
         End If
