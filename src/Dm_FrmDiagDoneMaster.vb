@@ -128,8 +128,8 @@ Friend Class Dm_FrmDiagDoneMaster
 		
 	End Sub
 	
-	Private Sub Dm_FrmDiagDoneMaster_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-		Dim Cancel As Boolean
+	Private Sub Dm_FrmDiagDoneMaster_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+		Dim Cancel As Boolean = eventArgs.Cancel
 		
 		' The serial check runs only when SK_UnloadForm returns True.
 		If SK_UnloadForm(Check1, "Reject ???") = False Then
@@ -137,6 +137,7 @@ Friend Class Dm_FrmDiagDoneMaster
 		Else
 			Call SK_CheckMultiIntSno(Text1, Text3, "Sno", "Sname", "DiagDoneMaster", G_Con)
 		End If
+		eventArgs.Cancel = Cancel
 		
 	End Sub
 	
