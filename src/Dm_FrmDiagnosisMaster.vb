@@ -99,13 +99,14 @@ Friend Class Dm_FrmDiagnosisMaster
 		Call ShowDiagnosisInGrid(Me)
 	End Sub
 	
-	Private Sub Dm_FrmDiagnosisMaster_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+	Private Sub Dm_FrmDiagnosisMaster_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         On Error Resume Next
         Dim Cancel As Boolean
         ' The closing prompt is tied to the hidden Check1. The number check runs only when the
         ' prompt returns True.
         If SK_UnloadForm(Check1, "Reject ???") = False Then
             Cancel = True
+            eventArgs.Cancel = Cancel
             Exit Sub
         Else
             Call SK_CheckMultiIntSno(Text1, Text3, "Sno", "Sname", "DiagMaster", G_Con)
