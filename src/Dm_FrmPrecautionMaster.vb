@@ -136,8 +136,8 @@ Partial Friend Class Dm_FrmPrecautionMaster
         ShowPrecautionInGrid(Me)
     End Sub
 	
-	Private Sub Dm_FrmPrecautionMaster_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
-		Dim Cancel As Boolean
+	Private Sub Dm_FrmPrecautionMaster_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+		Dim Cancel As Boolean = eventArgs.Cancel
 		Dim UnloadMode As System.Windows.Forms.CloseReason = eventArgs.CloseReason
 		On Error Resume Next
 		If Not SK_UnloadForm(Check1, "Reject ???") Then
@@ -145,6 +145,7 @@ Partial Friend Class Dm_FrmPrecautionMaster
 		Else
 			SK_CheckMultiIntSno(Text1, Text3, "Sno", "Sname", "PrecautionMaster", G_Con)
 		End If
+		eventArgs.Cancel = Cancel
 	End Sub
 	
 	Private Sub MSHFlexGrid3_EnterCell(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MSHFlexGrid3.EnterCell
@@ -300,7 +301,7 @@ Partial Friend Class Dm_FrmPrecautionMaster
 	End Sub
 	
 	''' <summary>
-	''' This handler runs in addition to the FormClosed handler above.
+	''' This handler runs after the closing handler above, once the close is not cancelled.
 	''' </summary>
 	Private Sub JK_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 		Dim objMem As New jkMemoryCleaner
