@@ -18,8 +18,8 @@ Partial Public Class ECommerceProduct
     ''' assigned, so they keep whatever ClearFunction left.
     ''' </summary>
     Sub Sk_ReadECommerceProductDetails_G10042023(frm As Object)
-        ' Any failure is skipped silently. If Open or Fill fails, DTECom stays an empty table, so
-        ' the form falls through to new-entry mode.
+        ' Any failure is skipped silently, except that if Open or Fill fails the load stops with a
+        ' message, so the form does not fall through to new-entry mode.
         On Error Resume Next
         Dim sno As Integer
         Dim DTECom As DataTable = New DataTable
@@ -30,6 +30,7 @@ Partial Public Class ECommerceProduct
         ' fields untouched.
         Call ECommerceProductModel.ClearFunction(Me)
 
+        Err.Clear()
         G_OleCon = New OleDbConnection(ADOStrcnn)
         G_OleCon.Open()
 
@@ -42,6 +43,11 @@ Partial Public Class ECommerceProduct
         DTECom = New DataTable
         OleDAECom = New OleDbDataAdapter(StrSql, G_OleCon)
         OleDAECom.Fill(DTECom)
+        If Err.Number <> 0 Then
+            MsgBox(Err.Description, vbExclamation, "ECommerce Product Entry")
+            G_OleCon.Close()
+            Exit Sub
+        End If
         ' The & in the caption makes the following letter the Alt access key, here Alt+M for
         ' Modify.
         If DTECom.Rows.Count > 0 Then
@@ -182,7 +188,7 @@ Partial Public Class ECommerceProduct
                     ' FileMode.Open raises if the file is missing. Under Resume Next that error is
                     ' skipped, and the box stays empty.
                     Dim file As FileStream = System.IO.File.Open(ImageName, FileMode.Open)
-                    Image1.Image = System.Drawing.Bitmap.FromStream(file)
+                    Image1.Image = CopyImageFromStream(file)
                     file.Flush()
                     file.Close()
                 Else
@@ -195,6 +201,7 @@ Partial Public Class ECommerceProduct
             End If
 
         End If
+        Rs_ReadImage.Close()
 
     End Sub
     ''' <summary>
@@ -235,7 +242,7 @@ Partial Public Class ECommerceProduct
                     Image2.Image = Nothing
 
                     Dim file As FileStream = System.IO.File.Open(ImageName, FileMode.Open)
-                    Image2.Image = System.Drawing.Bitmap.FromStream(file)
+                    Image2.Image = CopyImageFromStream(file)
                     file.Flush()
                     file.Close()
                 Else
@@ -247,6 +254,7 @@ Partial Public Class ECommerceProduct
             End If
 
         End If
+        Rs_ReadImage.Close()
 
     End Sub
     ''' <summary>
@@ -287,7 +295,7 @@ Partial Public Class ECommerceProduct
                     Image3.Image = Nothing
 
                     Dim file As FileStream = System.IO.File.Open(ImageName, FileMode.Open)
-                    Image3.Image = System.Drawing.Bitmap.FromStream(file)
+                    Image3.Image = CopyImageFromStream(file)
                     file.Flush()
                     file.Close()
                 Else
@@ -299,6 +307,7 @@ Partial Public Class ECommerceProduct
             End If
 
         End If
+        Rs_ReadImage.Close()
 
     End Sub
     ''' <summary>
@@ -339,7 +348,7 @@ Partial Public Class ECommerceProduct
                     Image4.Image = Nothing
 
                     Dim file As FileStream = System.IO.File.Open(ImageName, FileMode.Open)
-                    Image4.Image = System.Drawing.Bitmap.FromStream(file)
+                    Image4.Image = CopyImageFromStream(file)
                     file.Flush()
                     file.Close()
                 Else
@@ -351,9 +360,16 @@ Partial Public Class ECommerceProduct
             End If
 
         End If
+        Rs_ReadImage.Close()
 
     End Sub
 
+
+    Private Function CopyImageFromStream(file As Stream) As System.Drawing.Image
+        Using img As System.Drawing.Image = System.Drawing.Image.FromStream(file)
+            Return New System.Drawing.Bitmap(img)
+        End Using
+    End Function
 
     Private Sub ECommerceProduct_Closing(sender As Object, e As CancelEventArgs)
 
