@@ -15,9 +15,9 @@ Partial Public Class ECommerceProduct
     ''' the saved row, and 5 the main product.
     ''' </summary>
     Public Sub EcommerceMiscProductAccept(ByVal frm As Object)
-        ' With On Error Resume Next a failing statement is skipped and the loop carries on, so
-        ' rows after a failed insert, update or delete are still written.
-        On Error Resume Next
+        ' A failing insert, update or delete stops the save; the connection is closed, and the
+        ' error is shown and passed on to the caller.
+        On Error GoTo SaveError
         Dim ECommerceProduct1 As String = String.Empty
         ' This opens a fresh connection on each save, replacing whatever G_OleCon held before; it
         ' is closed again at the end of the method.
@@ -40,7 +40,7 @@ Partial Public Class ECommerceProduct
                 Dim num As Integer = 0
                 Dim CmdApproove As New OleDbCommand
                 Pno1Id = grdRelatedProduct.Item(1, I).Value
-                pno1 = grdRelatedProduct.Item(2, I).Value
+                pno1 = grdRelatedProduct.Item(2, I).Value & ""
                 Type = grdRelatedProduct.Item(3, I).Value
                 AutoId = grdRelatedProduct.Item(4, I).Value
                 ' A blank AutoId becomes 0, which sends the row down the insert path below.
@@ -98,7 +98,7 @@ Partial Public Class ECommerceProduct
                 Dim num As Integer = 0
                 Dim CmdApproove As New OleDbCommand
                 Pno1Id = grdAddOnProduct.Item(1, I).Value
-                pno1 = grdAddOnProduct.Item(2, I).Value
+                pno1 = grdAddOnProduct.Item(2, I).Value & ""
                 Type = grdAddOnProduct.Item(3, I).Value
                 AutoId = grdAddOnProduct.Item(4, I).Value
                 MainPNo = grdAddOnProduct.Item(5, I).Value
@@ -152,7 +152,7 @@ Partial Public Class ECommerceProduct
                 Dim num As Integer = 0
                 Dim CmdApproove As New OleDbCommand
                 Pno1Id = grdSimilarProduct.Item(1, I).Value
-                pno1 = grdSimilarProduct.Item(2, I).Value
+                pno1 = grdSimilarProduct.Item(2, I).Value & ""
                 Type = grdSimilarProduct.Item(3, I).Value
                 AutoId = grdSimilarProduct.Item(4, I).Value
                 MainPNo = grdSimilarProduct.Item(5, I).Value
@@ -195,6 +195,11 @@ Partial Public Class ECommerceProduct
             G_OleCon.Close()
             OleDb.OleDbConnection.ReleaseObjectPool()
         End If
+        Exit Sub
+SaveError:
+        If G_OleCon.State = ConnectionState.Open Then G_OleCon.Close()
+        MsgBox(Err.Description, vbExclamation, "ECommerce Product Entry")
+        Throw Err.GetException()
     End Sub
 
     ''' <summary>
@@ -364,7 +369,9 @@ Partial Public Class ECommerceProduct
                     PcBProductImageshow.Image = Nothing
                     Dim fStream As FileStream = IO.File.Open(pictureFilePath1, FileMode.Open)
 
-                    PcBProductImageshow.Image = System.Drawing.Image.FromStream(fStream)
+                    Dim srcImage As System.Drawing.Image = System.Drawing.Image.FromStream(fStream)
+                    PcBProductImageshow.Image = New System.Drawing.Bitmap(srcImage)
+                    srcImage.Dispose()
                     fStream.Flush()
                     fStream.Close()
                     ' The main label is shown in brown and the four other labels in blue, with
@@ -378,6 +385,7 @@ Partial Public Class ECommerceProduct
                 End If
             End If
         End If
+        If rs.State = ObjectStateEnum.adStateOpen Then rs.Close()
     End Sub
 
     ''' <summary>
@@ -439,6 +447,7 @@ Partial Public Class ECommerceProduct
             If SK_ModGlobal.Sk_MultiIntNoCreatable(prdid, "Sno", " ", "[EProduct]", G_Con, StrSessnName) = False Then
                 MsgBox("Please Try Other No !!!" & Chr(13) & "No Reserved By " & StrSessnName & " ???", MsgBoxStyle.Information)
                 prdid.Focus()
+                Exit Sub
             Else
                 If SK_ModGlobal.SK_SavemultiIntSno(prdid, "Sno", "[EProduct]", G_Con) Then
                     ' CheckBox1 asks for one reload of the details; it is cleared afterwards so
@@ -511,6 +520,8 @@ Partial Public Class ECommerceProduct
         If SK_ModGlobal.Sk_MultiIntNoCreatable(prdid, "Sno", " ", "[EProduct]", G_Con, StrSessnName) = False Then
             MsgBox("Please Try Other No !!!" & Chr(13) & "No Reserved By " & StrSessnName & " ???", MsgBoxStyle.Information)
             prdid.Focus()
+            e.Cancel = True
+            Exit Sub
         Else
             If SK_ModGlobal.SK_SavemultiIntSno(prdid, "Sno", "[EProduct]", G_Con) Then
                 If CheckBox1.Checked = True Then
