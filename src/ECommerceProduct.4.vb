@@ -254,13 +254,15 @@ Partial Public Class ECommerceProduct
 
                 Dim ProductImageLibrary As String = target.Tag
 
-                ' If Image.FromFile throws, for example on a file GDI+ cannot decode, On Error
-                ' Resume Next carries on, so the path box below is still filled with no picture
-                ' shown. Each FromFile call opens its own Image, and that image holds the file
-                ' until it is disposed.
-                target.Image = Image.FromFile(.FileName)
+                ' If the file cannot be read or decoded, On Error Resume Next carries on, so the
+                ' error is checked and the path box is left as it was. The images are made from
+                ' an in-memory copy of the file, so the file itself is not held open.
+                Err.Clear()
+                Dim ProductImageBytes As Byte() = System.IO.File.ReadAllBytes(.FileName)
+                target.Image = Image.FromStream(New System.IO.MemoryStream(ProductImageBytes))
 
-                Image3.Image = Image.FromFile(.FileName)
+                Image3.Image = Image.FromStream(New System.IO.MemoryStream(ProductImageBytes))
+                If Err.Number <> 0 Then Exit Sub
 
 
                 ' Blanking first makes TextChanged fire with the new path even when the same file
@@ -272,9 +274,9 @@ Partial Public Class ECommerceProduct
                 Browse_VariableMain = "BROWSE"
                 Remove_VariableMain = "REMOVE"
 
-                ' The caption follows Picture1.BackgroundImage only; the Image loaded above does
-                ' not change it.
-                If IsNothing(Picture1.BackgroundImage) Then
+                ' The caption follows Picture1.BackgroundImage and the Image3 preview loaded
+                ' above.
+                If IsNothing(Picture1.BackgroundImage) AndAlso IsNothing(Image3.Image) Then
 
                     btnbrowser3.Text = Browse_VariableMain
                 Else
@@ -443,8 +445,11 @@ Partial Public Class ECommerceProduct
 
                 Dim ProductImageLibrary As String = target.Tag
 
-                target.Image = Image.FromFile(.FileName)
-                Image1.Image = Image.FromFile(.FileName)
+                Err.Clear()
+                Dim ProductImageBytes As Byte() = System.IO.File.ReadAllBytes(.FileName)
+                target.Image = Image.FromStream(New System.IO.MemoryStream(ProductImageBytes))
+                Image1.Image = Image.FromStream(New System.IO.MemoryStream(ProductImageBytes))
+                If Err.Number <> 0 Then Exit Sub
                 txtPImagepath1.Text = ""
                 txtPImagepath1.Text = ProductImageLibrary
 
@@ -452,8 +457,8 @@ Partial Public Class ECommerceProduct
                 Browse_VariableMain = "BROWSE"
                 Remove_VariableMain = "REMOVE"
 
-                ' The caption follows PictureBox1.BackgroundImage only, not the Image just loaded.
-                If IsNothing(PictureBox1.BackgroundImage) Then
+                ' The caption follows PictureBox1.BackgroundImage and the Image1 preview just loaded.
+                If IsNothing(PictureBox1.BackgroundImage) AndAlso IsNothing(Image1.Image) Then
 
                     btnbrowser1.Text = Browse_VariableMain
                 Else
@@ -585,15 +590,18 @@ Partial Public Class ECommerceProduct
 
                 Dim ProductImageLibrary As String = target.Tag
 
-                target.Image = Image.FromFile(.FileName)
-                Image2.Image = Image.FromFile(.FileName)
+                Err.Clear()
+                Dim ProductImageBytes As Byte() = System.IO.File.ReadAllBytes(.FileName)
+                target.Image = Image.FromStream(New System.IO.MemoryStream(ProductImageBytes))
+                Image2.Image = Image.FromStream(New System.IO.MemoryStream(ProductImageBytes))
+                If Err.Number <> 0 Then Exit Sub
                 txtPImagepath2.Text = ""
                 txtPImagepath2.Text = ProductImageLibrary
 
                 Browse_VariableMain = "BROWSE"
                 Remove_VariableMain = "REMOVE"
 
-                If IsNothing(PictureBox2.BackgroundImage) Then
+                If IsNothing(PictureBox2.BackgroundImage) AndAlso IsNothing(Image2.Image) Then
 
 
                     btnbrowser2.Text = Browse_VariableMain
@@ -722,8 +730,11 @@ Partial Public Class ECommerceProduct
 
                 Dim ProductImageLibrary As String = target.Tag
 
-                target.Image = Image.FromFile(.FileName)
-                Image4.Image = Image.FromFile(.FileName)
+                Err.Clear()
+                Dim ProductImageBytes As Byte() = System.IO.File.ReadAllBytes(.FileName)
+                target.Image = Image.FromStream(New System.IO.MemoryStream(ProductImageBytes))
+                Image4.Image = Image.FromStream(New System.IO.MemoryStream(ProductImageBytes))
+                If Err.Number <> 0 Then Exit Sub
 
                 txtPImagepath4.Text = ""
                 txtPImagepath4.Text = ProductImageLibrary
@@ -732,7 +743,7 @@ Partial Public Class ECommerceProduct
                 Browse_VariableMain = "BROWSE"
                 Remove_VariableMain = "REMOVE"
 
-                If IsNothing(Picture4.BackgroundImage) Then
+                If IsNothing(Picture4.BackgroundImage) AndAlso IsNothing(Image4.Image) Then
 
                     btnbrowser4.Text = Browse_VariableMain
                 Else
