@@ -69,6 +69,7 @@ Partial Public Class ECommerceProduct
                 Me.Image1.Visible = False
             End If
         End If
+        G_OleCon.Close()
     End Sub
 
     Private Sub RdbtnScdImage_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RdbtnScdImage.CheckedChanged
@@ -91,6 +92,7 @@ Partial Public Class ECommerceProduct
                 Me.Image2.Visible = False
             End If
         End If
+        G_OleCon.Close()
     End Sub
 
     Private Sub RdbtnThrdImage_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RdbtnThrdImage.CheckedChanged
@@ -113,6 +115,7 @@ Partial Public Class ECommerceProduct
                 Me.Image3.Visible = False
             End If
         End If
+        G_OleCon.Close()
     End Sub
 
     Private Sub RdbtnFourImage_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RdbtnFourImage.CheckedChanged
@@ -135,6 +138,7 @@ Partial Public Class ECommerceProduct
                 Me.Image4.Visible = False
             End If
         End If
+        G_OleCon.Close()
     End Sub
 
     Private Sub txtShortableId_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtShortableId.TextChanged
@@ -272,6 +276,8 @@ Partial Public Class ECommerceProduct
             End If
         Catch ex As Exception
             MsgBox("ProductRead:" & ex.Message.ToString)
+        Finally
+            If G_OleCon IsNot Nothing Then G_OleCon.Close()
         End Try
     End Sub
 
