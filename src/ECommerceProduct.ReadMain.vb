@@ -20,6 +20,7 @@ Partial Public Class ECommerceProduct
         ' blank rather than keeping the previous product's value.
         ECommerceProductModel.ClearFunction(Me)
 
+        Err.Clear()
         G_OleCon = New OleDbConnection(ADOStrcnn)
         G_OleCon.Open()
 
@@ -37,6 +38,12 @@ Partial Public Class ECommerceProduct
         ' placeholder takes the product id text.
         DtAdapter.SelectCommand.Parameters.AddWithValue("?", frm.prdid.Text)
         DtAdapter.Fill(DtTable)
+        If Err.Number <> 0 Then
+            MsgBox("Product details could not be loaded: " & Err.Description)
+            DtTable.Dispose()
+            G_OleCon.Close()
+            Exit Sub
+        End If
 
 
         ' A match switches the screen to modify mode. No match prepares it for a new entry.
@@ -200,8 +207,7 @@ Partial Public Class ECommerceProduct
         DtTable.Dispose()
 
 
-        ' The connection is opened and closed within this one call; there is no early exit between
-        ' the two.
+        ' The connection is opened and closed within this one call; any early exit closes it first.
         G_OleCon.Close()
 
     End Sub
