@@ -115,6 +115,10 @@ Partial Public Class ECommerceProduct
             ' Any failure, including a failed open or frm lacking prdid, only shows the message.
             ' Grids already filled keep their rows.
             MsgBox(ex.Message.ToString)
+        Finally
+            If G_OleCon IsNot Nothing AndAlso G_OleCon.State = ConnectionState.Open Then
+                G_OleCon.Close()
+            End If
         End Try
 
     End Sub
