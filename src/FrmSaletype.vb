@@ -93,12 +93,11 @@ k4:
             If Not rsAcs Is Nothing Then
                 rsAcs.Close()
             End If
-            ' Both branches build the same query, so the list is ordered by sno whatever ASDS
-            ' holds.
+            ' ASDS True lists by sno in ascending order, otherwise in descending order.
             If ASDS = True Then
                 scnstr = "SELECT sno, Saletype  FROM Saletype order By sno "
             Else
-                scnstr = "SELECT sno, Saletype  FROM Saletype order By sno "
+                scnstr = "SELECT sno, Saletype  FROM Saletype order By sno desc "
             End If
             scncol = "SNO,SNAME "
             scnwidth = "1000,3000"
@@ -213,8 +212,17 @@ localErr:
         If n1 = 0 Then rs.AddNew()
         If n1 = 0 Then rs("sno").Value = CDbl(Val(Txtno.Text))
         rs("saletype").Value = txtname.Text
-        If n1 = 0 Then rs.Update() Else rs.UpdateBatch(AffectEnum.adAffectCurrent)
-        If n1 = 0 Then rs.Update() Else rs.UpdateBatch(AffectEnum.adAffectCurrent)
+        If btnAccept.Text <> "&Accept" Then
+            If n1 = 0 Then rs.Update() Else rs.UpdateBatch(AffectEnum.adAffectCurrent)
+            If n1 = 0 Then rs.Update() Else rs.UpdateBatch(AffectEnum.adAffectCurrent)
+            If Err.Number <> 0 Then
+                MsgBox(Err.Description, MsgBoxStyle.Exclamation)
+                rs.CancelUpdate()
+                rs.Close()
+                rs = Nothing
+                Exit Sub
+            End If
+        End If
 
         ' The caption set by Readsaletype or by a delete picks the branch. Mid drops the "&"
         ' mnemonic, so "&Accept" shows "    Accept !!! " followed by "Are You Sure ?" on a new
@@ -225,12 +233,17 @@ localErr:
             msg = Space(4) & Mid(title, 2, title.Length) & " !!! " & Chr(13) & "Are You Sure ?"
             response = MsgBox(msg, style)
             If response = MsgBoxResult.Yes Then
-            Else
+                If n1 = 0 Then rs.Update() Else rs.UpdateBatch(AffectEnum.adAffectCurrent)
             End If
-            ' Setting the next free number raises TextChanged, which runs Readsaletype and clears
-            ' the name.
-            Txtno.Text = SK_ModGlobal.SK_NewMultiIntSNo("sno", "saletype", G_Con, "", "")
-            txtname.Text = ""
+            If response = MsgBoxResult.Yes And Err.Number = 0 Then
+                ' Setting the next free number raises TextChanged, which runs Readsaletype and clears
+                ' the name.
+                Txtno.Text = SK_ModGlobal.SK_NewMultiIntSNo("sno", "saletype", G_Con, "", "")
+                txtname.Text = ""
+            Else
+                If Err.Number <> 0 Then MsgBox(Err.Description, MsgBoxStyle.Exclamation)
+                rs.CancelUpdate()
+            End If
             txtname.Focus()
 
 
@@ -249,6 +262,7 @@ localErr:
         msg = Nothing
         response = Nothing
         n1 = Nothing
+        rs.Close()
         rs = Nothing
     End Sub
 
@@ -277,6 +291,7 @@ localErr:
                 txtname.Focus()
             End If
         End If
+        rs.Close()
         rs = Nothing
         n1 = Nothing
         response = Nothing
@@ -348,6 +363,7 @@ localErr:
             txtname.Text = ""
             btnAccept.Text = "&Accept"
         End If
+        rs.Close()
         rs = Nothing : n1 = Nothing : strsql = Nothing
     End Sub
 
