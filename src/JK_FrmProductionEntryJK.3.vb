@@ -99,6 +99,7 @@ Partial Public Class JK_FrmProductionEntryJK
             ' numeric becomes 0.
             sqlCmp1 = "SELECT stock.batchno,Format( stock.netrate,'########0.00##') as netrate , Format(stock.quantity,'##0.000##') as qty ,stock.expdate FROM stock WHERE stock.pno1 = (" & Val(TxtInPNo1.Text) & ")"
             jk_AdittionalItemSelectionWindow1(TxtInProBatchNo, sqlCmp1, G_Con, TxtInQty, colmNames1, colmSize1, colmFlag1, 0, 0, Nothing, "BATCH LIST", 1, 1, sqlCmp1, 0, Nothing, "", "", 0, "", 0, stTargetRateq2, "", 0, "", "")
+            TxtInProRate.Text = Val(stTargetRateq2)
         End If
         ColmName = Nothing
         ColmSize = Nothing
@@ -193,7 +194,7 @@ Partial Public Class JK_FrmProductionEntryJK
             TxtInPNo1.Text = ""
             TxtInProBatchNo.Text = ""
             TxtInProRate.Text = ""
-            TxtInQtyxxx.Text = ""
+            TxtInQty.Text = ""
         End If
     End Sub
 
@@ -257,9 +258,8 @@ Partial Public Class JK_FrmProductionEntryJK
     Private Sub TxtQty_LostFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TxtQty.LostFocus
         On Error Resume Next
         If TxtQty.Text <> "" Then
-            ' CInt rounds half to even after Val, so a quantity of 2.5 is passed as 2 and 3.5 as
-            ' 4. A fractional quantity never reaches the grid routine as typed.
-            DkproductconversationReadgrid(Me, CInt(Val(TxtQty.Text)))
+            ' Val gives the quantity as typed, so a quantity of 2.5 is passed without rounding.
+            DkproductconversationReadgrid(Me, Val(TxtQty.Text))
         Else
             TxtQty.Text = " "
         End If
