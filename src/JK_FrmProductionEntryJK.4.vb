@@ -99,6 +99,9 @@ Partial Public Class JK_FrmProductionEntryJK
                             Tgt.set_TextMatrix(FJ, Tgt.Cols - 1, Val(StrReverse(P_Fir)))
                         Next
                         Tgt.Col = Tgt.Cols - 1
+                        ' Sort value 3 orders rows by the helper key column as numbers, ascending.
+                        Tgt.Sort = 3
+                        Tgt.Refresh()
                         Tgt.Cols -= 1
                         Tgt.Col = P_Col
                     Else
@@ -345,6 +348,7 @@ Partial Public Class JK_FrmProductionEntryJK
                 If rstemp.RecordCount > 0 Then
                     TxtOutPno1.Text = rstemp.Fields("Pno1").Value
                 End If
+                rstemp.Close()
                 rstemp = Nothing
             End If
 
