@@ -20,9 +20,9 @@ Partial Public Class JK_FrmProductionEntryJK
         MTxtexpdate.Text = kmdldailyconsuption.Sk_MaskDateConversion(MTxtexpdate.Text)
         Dim m1 As Date = New Date
         If MTxtexpdate.Text.Replace("/", "").Trim <> "" Then
-            ' The floor is the financial-year end ('yearto' of Mytable1000) plus ten years. For
-            ' example, a year end in year N gives a floor in year N+10.
-            m1 = Convert.ToDateTime(Mytable1000.Fields("yearto").Value).AddYears(10)
+            ' The floor is the financial-year end ('yearto' of Mytable1000). For
+            ' example, a year end on a given day in year N gives a floor on that day in year N.
+            m1 = Convert.ToDateTime(Mytable1000.Fields("yearto").Value)
             ' A non-blank expiry date earlier than that floor is refused, and focus stays here. A
             ' field holding only slashes and spaces skips the check.
             If CDate(MTxtexpdate.Text) < m1 Then
@@ -378,8 +378,6 @@ Partial Public Class JK_FrmProductionEntryJK
     Private Sub Txtothercost_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtOtherCost.KeyDown
         If e.KeyCode = Keys.Escape Then
             BtnAccept.Focus()
-        Else
-            BtnReject.Focus()
         End If
     End Sub
     Private Sub TxtInQtyxxx_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtInQtyxxx.TextChanged
