@@ -177,7 +177,7 @@ L0:
     Private Sub Command3_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command3.Click
         On Error Resume Next
         Dim strclose As String
-        strclose = MsgBox("Close ???" & vbCr & "Are You Sure ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton3, "Product Conversion")
+        strclose = MsgBox("Close ???" & vbCr & "Are You Sure ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, "Product Conversion")
         If strclose = vbYes Then
             ' Disabling AutoValidate lets the form close without the Validating handlers of Txtno
             ' or txtlevel2 cancelling it. Command3 also has CausesValidation off, so clicking it
@@ -695,15 +695,22 @@ L0:
         For Each sf As StackFrame In st.GetFrames
             fun = sf.GetMethod.Name & vbNewLine
         Next
-        ' Here a retry repeats the failing recordset call, such as the Open or the Update, every 2
-        ' seconds until it succeeds or a different error occurs.
+        ' Here a retry repeats the failing recordset call, such as the Open or the Update, after 2
+        ' seconds for as long as the user chooses Retry. Any other error is shown and the save stops.
         If Err.Description.Contains("currently locked") Or Err.Description.Contains("Could not update") Then
             My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\Operation\ErrorLog\ProdLevel3SaveErr.txt", "  LN: -" & ln & Err.Number.ToString & " -Run Time Ex:(" & Err.Description & ") Fun:" & fun & vbNewLine, True)
+            If MsgBox(Err.Description, MsgBoxStyle.RetryCancel + MsgBoxStyle.Exclamation, "Product Conversion") = MsgBoxResult.Cancel Then GoTo L1
             System.Threading.Thread.Sleep(2000)
             Resume
         Else
             My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\Operation\ErrorLog\ProdLevel3SaveErr.txt", "  LN: -" & ln & Err.Number.ToString & " -Run Time Ex:(" & Err.Description & ") Fun:" & fun & vbNewLine, True)
-            Resume Next
+            MsgBox(Err.Description, MsgBoxStyle.Critical, "Product Conversion")
+        End If
+L1:
+        ' A stopped save closes its recordset, so the row it locked is free again.
+        If Not rs Is Nothing AndAlso rs.State = 1 Then
+            If rs.EditMode <> 0 Then rs.CancelUpdate()
+            rs.Close()
         End If
     End Sub
 
@@ -823,6 +830,7 @@ L0:
         If i > 0 Then
             MsgBox("First Delete All Product Level4 Under This Level ???", MsgBoxStyle.Information)
             Txtno.Focus()
+            rs.Close()
             Exit Sub
         End If
         If Not rs Is Nothing Then rs.Close()
@@ -866,6 +874,7 @@ L0:
         Next
         If Err.Description.Contains("currently locked") Or Err.Description.Contains("Could not update") Then
             My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\Operation\ErrorLog\ProdLevel3SaveErr.txt", "  LN: -" & ln & Err.Number.ToString & " -Run Time Ex:(" & Err.Description & ") Fun:" & fun & vbNewLine, True)
+            If MsgBox(Err.Description, MsgBoxStyle.RetryCancel + MsgBoxStyle.Exclamation, "Product Conversion") = MsgBoxResult.Cancel Then Exit Sub
             System.Threading.Thread.Sleep(2000)
             Resume
         Else
@@ -915,26 +924,27 @@ L0:
             ' txtPImagepath. The copy into the photo folder happens on save.
             .InitialDirectory = WArea
             .Filter = "Pictures (*.bmp;*.jpg;*.jpeg;*.gif;*.png;*.tiff;*.tif;*.webp;*.jfif;*.svg)|*.bmp;*.jpg;*.jpeg;*.gif;*.png;*.tiff;*.tif;*.webp;*.jfif;*.svg"
-            .ShowDialog()
-            ' An empty FileName means no file was chosen, and nothing changes.
+            If .ShowDialog() <> System.Windows.Forms.DialogResult.OK Then .FileName = ""
+            ' A cancelled dialog leaves FileName empty. An empty FileName means no file was
+            ' chosen, and nothing changes.
             If .FileName = "" Then
             Else
                 target.Tag = .FileName
                 Dim strCurrentfil As String = target.Tag
-                target.Image = System.Drawing.Bitmap.FromFile(.FileName)
-                Image3.Image = System.Drawing.Bitmap.FromFile(.FileName)
+                target.Image = System.Drawing.Bitmap.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(.FileName)))
+                Image3.Image = System.Drawing.Bitmap.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(.FileName)))
 
                 txtPImagepath.Text = ""
                 txtPImagepath.Text = strCurrentfil
 
                 bRowe = "B" & Chr(13) & Chr(10) & "R" & Chr(13) & Chr(10) & "O" & Chr(13) & Chr(10) & "W" & Chr(13) & Chr(10) & "S" & Chr(13) & Chr(10) & "E"
                 ' In this method browss holds BROWSE and strbrows holds REMOVE, the reverse of the
-                ' other handlers. The test reads Picture1.BackgroundImage, while this method sets
-                ' only target.Image and Image3.Image.
+                ' other handlers. The test reads Picture1.BackgroundImage and Image3.Image, which this
+                ' method sets.
                 browss = bRowe
                 Dim strrev As String = "R" & Chr(13) & Chr(10) & "E" & Chr(13) & Chr(10) & "M" & Chr(13) & Chr(10) & "O" & Chr(13) & Chr(10) & "V" & Chr(13) & Chr(10) & "E"
                 Dim strbrows As String = strrev
-                If IsNothing(Picture1.BackgroundImage) Then
+                If IsNothing(Picture1.BackgroundImage) AndAlso IsNothing(Image3.Image) Then
                     Command17.Text = browss
                 Else
                     Command17.Text = strbrows
@@ -1057,6 +1067,7 @@ L0:
                         If exist_Image_File.FileExists(strNewName) Then exist_Image_File.DeleteFile(strNewName, False)
                     End If
                 End If
+                If rs.State = 1 Then rs.Close()
                 exist_Image_File = Nothing
             End If
 
@@ -1118,6 +1129,7 @@ L0:
                 End If
             End If
         End If
+        If rs.State = 1 Then rs.Close()
         exist_Image_File = Nothing
         editimg = Nothing
         str = Nothing
@@ -1180,19 +1192,19 @@ L0:
                 fso = Nothing
                 ' The file name is rebuilt from the record number, and only the extension comes
                 ' from the stored imgpath. Sno 42 with imgpath "imgL3000042.jpg" loads
-                ' WArea\ProductPhotograph\imgL3000042.jpg. If the file is missing, FromFile throws
+                ' WArea\ProductPhotograph\imgL3000042.jpg. If the file is missing, reading it throws
                 ' and the handler logs it. Resume Next then carries on, and the button stays
                 ' BROWSE because no background was set.
                 Sfilename = WArea & "\ProductPhotograph\" _
                             & "imgL3" & Format(Val(Str), "000000") & "." & extinfo
-                ' Bitmap.FromFile keeps the file open until the image is disposed, and here the
-                ' same file is opened twice, once for each box. Assigning Nothing elsewhere does
-                ' not dispose these bitmaps.
-                Image3.Image = System.Drawing.Bitmap.FromFile(Sfilename)
+                ' Each box gets its own image built from a copy of the file's bytes in memory, so
+                ' the file itself is not held open and can later be deleted or overwritten.
+                Image3.Image = System.Drawing.Image.FromStream(New MemoryStream(System.IO.File.ReadAllBytes(Sfilename)))
                 Picture1.BackgroundImageLayout = ImageLayout.None
-                Picture1.BackgroundImage = System.Drawing.Bitmap.FromFile(Sfilename)
+                Picture1.BackgroundImage = System.Drawing.Image.FromStream(New MemoryStream(System.IO.File.ReadAllBytes(Sfilename)))
             End If
         End If
+        If rs.State = 1 Then rs.Close()
         Dim bRowe, browss As String
         bRowe = "B" & Chr(13) & Chr(10) & "R" & Chr(13) & Chr(10) & "O" & Chr(13) & Chr(10) & "W" & Chr(13) & Chr(10) & "S" & Chr(13) & Chr(10) & "E"
         browss = bRowe
