@@ -166,6 +166,7 @@ Module JK_ModOperator
                                     Next
                                     If MTemp > 0 Then Exit For
                                 Next
+                                If MTemp > 0 Then Exit For
                             Next
                         End If
                         If MTemp > 0 Then Exit For
@@ -276,7 +277,7 @@ Module JK_ModOperator
                 For Each GC1 In ctl.Controls
                     If TypeOf GC1 Is Button Then
                         MName = GC1.Text.Trim.ToUpper
-                        If MName = " &ACCEPT" Or MName = "ACCEPT" Or MName = "&MODIFY" Or MName = "MODIFY" Or MName = "&DELETE" Or MName = "DELETE" Or MName = "&OK" And P_OkLock = 1 Or MName = "OK" And P_OkLock = 1 Or InStr(MName, "PRINT") > 0 Then
+                        If MName = "&ACCEPT" Or MName = "ACCEPT" Or MName = "&MODIFY" Or MName = "MODIFY" Or MName = "&DELETE" Or MName = "DELETE" Or MName = "&OK" And P_OkLock = 1 Or MName = "OK" And P_OkLock = 1 Or InStr(MName, "PRINT") > 0 Then
                             GC1.Tag = P_Menu.Tag
                         End If
                         MRight = GC1.Tag
@@ -374,8 +375,8 @@ Module JK_ModOperator
                     If TypeOf Ctl_frm Is Button Then
                         If Ctl_frm.Text = "&Accept" Or Ctl_frm.Text = "&Modify" Or Ctl_frm.Text = "&Delete" Or Ctl_frm.Text = "Accept" Or Ctl_frm.Text = "Modify" Or Ctl_frm.Text = "Delete" Then
                             P_Right = Ctl_frm.Tag
+                            Exit For
                         End If
-                        Exit For
                     End If
                 Next
             End If
@@ -1053,10 +1054,12 @@ Module JK_ModOperator
         MtmpFlds = Nothing
         J = 0
         M_DelCode = Nothing
+        M_Con1.Close()
         M_Con1 = Nothing
         MRec = Nothing
         Exit Sub
 PMSERR1:
+        If Not M_Con1 Is Nothing AndAlso M_Con1.State <> ADODB.ObjectStateEnum.adStateClosed Then M_Con1.Close()
         MsgBox(Err.Description, MsgBoxStyle.Information)
     End Sub
     Public Function JK_AddMenuList(ByRef P_TreeView As TreeView, ByRef P_Frm As Form)
@@ -1329,7 +1332,7 @@ PMSERR1:
                                                 M_GU6 = GetSubMenu(M_GU8, iSSub)
                                                 iSSSubCnt = GetMenuItemCount(M_GU6)
                                                 Mmnu14 = Mmnu11.DropDownItems(M_Idx2)
-                                                iSSubCnt = Mmnu14.DropDownItems.Count
+                                                iSSSubCnt = Mmnu14.DropDownItems.Count
                                                 If Val(iSSSubCnt) > 0 Then
                                                     M_SSSPath = M_SSPath & "\" & Mmnu
                                                     For iSSSub = 0 To iSSSubCnt - 1
@@ -1369,7 +1372,7 @@ PMSERR1:
                                                                 M_GU7 = GetSubMenu(M_GU6, iSSSub)
                                                                 iLvl4Cnt = GetMenuItemCount(M_GU7)
                                                                 Mmnu15 = Mmnu14.DropDownItems(M_Idx3)
-                                                                iSSubCnt = Mmnu15.DropDownItems.Count
+                                                                iLvl4Cnt = Mmnu15.DropDownItems.Count
                                                                 If Val(iLvl4Cnt) > 0 Then
                                                                     M_Path4 = M_SSSPath & "\" & Mmnu
                                                                     For iLvl4 = 0 To iLvl4Cnt - 1
@@ -1409,7 +1412,7 @@ PMSERR1:
                                                                                 M_GU5 = GetSubMenu(M_GU7, iLvl4)
                                                                                 iLvl5Cnt = GetMenuItemCount(M_GU5)
                                                                                 Mmnu16 = Mmnu15.DropDownItems(M_Idx4)
-                                                                                iSSubCnt = Mmnu16.DropDownItems.Count
+                                                                                iLvl5Cnt = Mmnu16.DropDownItems.Count
                                                                                 If Val(iLvl5Cnt) > 0 Then
                                                                                     M_Path5 = M_Path4 & "\" & Mmnu
                                                                                     For iLvl5 = 0 To iLvl5Cnt - 1
@@ -1423,7 +1426,7 @@ PMSERR1:
                                                                                         Mmnu = Mmnu16.DropDownItems(M_Idx5).Name
                                                                                         M_GU2 = CInt(ChkValsplit(M_trv))
                                                                                         M_trv = M_trv + 1
-                                                                                        If M_Desc4.Trim <> "" Then
+                                                                                        If M_Desc5.Trim <> "" Then
                                                                                             M_MenuNode.Expand()
                                                                                             M_MenuNode.Checked = True
                                                                                             M_MenuNode = P_TreeView.Nodes.Find(M_FrmName & Str(iMfi) & Str(isubsub) & Str(iSSub) & Str(iSSSub) & Str(iLvl4), True)(0).Nodes.Add(M_FrmName & Str(iMfi) & Str(isubsub) & Str(iSSub) & Str(iSSSub) & Str(iLvl4) & Str(iLvl5), M_Desc5)
