@@ -72,7 +72,7 @@ Module JK_ModOperatorGroup
         Dim s_MenuName3 As System.Windows.Forms.ToolStripDropDownItem
         Dim sMenu As System.Windows.Forms.MenuStrip
         Dim sRejoin As Integer
-        Dim sTagAllStr As Integer
+        Dim sTagAllStr As String
         Dim sTagAllChkStr As Object
         Dim sName As String
         Dim sChk As String
@@ -226,11 +226,11 @@ Module JK_ModOperatorGroup
                 nNode.ExpandAll()
 
                 strNodeKey = sStr
-                ' Child keys are the parent key followed by this level's index, with no separator.
-                ' For example, top item 2 under a form named F gets key "F2", and its sub-item 0
-                ' gets "F20". The parent is looked up by that key across the whole tree, and the
+                ' Child keys are the parent key followed by this level's index and a dot.
+                ' For example, top item 2 under a form named F gets key "F2.", and its sub-item 0
+                ' gets "F2.0.". The parent is looked up by that key across the whole tree, and the
                 ' first match is used.
-                nNode = P_TreeView.Nodes.Find(sStr, True)(0).Nodes.Add(sStr & lngLoop.ToString, strWindowMenuName)
+                nNode = P_TreeView.Nodes.Find(sStr, True)(0).Nodes.Add(sStr & lngLoop.ToString & ".", strWindowMenuName)
                 nNode.Tag = strMenuNodeKey
                 nNode.Checked = True
 
@@ -265,7 +265,7 @@ Module JK_ModOperatorGroup
                             ' The parent is located by rebuilding its key from the outer loop
                             ' indices. This works only if the parent node was added by the outer
                             ' loop above.
-                            nNode = P_TreeView.Nodes.Find(sStr & lngLoop.ToString, True)(0).Nodes.Add(sStr & lngLoop.ToString & lngSubLoop.ToString, strDesc)
+                            nNode = P_TreeView.Nodes.Find(sStr & lngLoop.ToString & ".", True)(0).Nodes.Add(sStr & lngLoop.ToString & "." & lngSubLoop.ToString & ".", strDesc)
                             nNode.Tag = strMenuNodeKey
                             nNode.Checked = True
 
@@ -281,20 +281,20 @@ Module JK_ModOperatorGroup
 
                                 sRejoin = 1
                                 ' The action nodes take the item's key plus 1, 2 or 3. For
-                                ' example, item "F20" gets "F201" for Entry, "F202" for Modify and
-                                ' "F203" for Delete. All three share the item's Name as Tag, so
+                                ' example, item "F2.0." gets "F2.0.1" for Entry, "F2.0.2" for Modify and
+                                ' "F2.0.3" for Delete. All three share the item's Name as Tag, so
                                 ' only the key suffix or the text tells them apart.
-                                nNode = P_TreeView.Nodes.Find(sStr & lngLoop.ToString & lngSubLoop.ToString, True)(0).Nodes.Add(sStr & lngLoop.ToString & lngSubLoop.ToString & sRejoin.ToString, "Entry")
+                                nNode = P_TreeView.Nodes.Find(sStr & lngLoop.ToString & "." & lngSubLoop.ToString & ".", True)(0).Nodes.Add(sStr & lngLoop.ToString & "." & lngSubLoop.ToString & "." & sRejoin.ToString, "Entry")
                                 nNode.Tag = strMenuNodeKey
                                 nNode.Checked = True
 
                                 sRejoin = 2
-                                nNode = P_TreeView.Nodes.Find(sStr & lngLoop.ToString & lngSubLoop.ToString, True)(0).Nodes.Add(sStr & lngLoop.ToString & lngSubLoop.ToString & sRejoin.ToString, "Modify")
+                                nNode = P_TreeView.Nodes.Find(sStr & lngLoop.ToString & "." & lngSubLoop.ToString & ".", True)(0).Nodes.Add(sStr & lngLoop.ToString & "." & lngSubLoop.ToString & "." & sRejoin.ToString, "Modify")
                                 nNode.Tag = strMenuNodeKey
                                 nNode.Checked = True
 
                                 sRejoin = 3
-                                nNode = P_TreeView.Nodes.Find(sStr & lngLoop.ToString & lngSubLoop.ToString, True)(0).Nodes.Add(sStr & lngLoop.ToString & lngSubLoop.ToString & sRejoin.ToString, "Delete")
+                                nNode = P_TreeView.Nodes.Find(sStr & lngLoop.ToString & "." & lngSubLoop.ToString & ".", True)(0).Nodes.Add(sStr & lngLoop.ToString & "." & lngSubLoop.ToString & "." & sRejoin.ToString, "Delete")
                                 nNode.Tag = strMenuNodeKey
                                 nNode.Checked = True
                             Else
@@ -302,10 +302,11 @@ Module JK_ModOperatorGroup
                                 lngSubMenu2 = GetSubMenu(lngSubMenu, lngSubLoop)
                                 lngSubMenuCount2 = GetMenuItemCount(lngSubMenu2)
                                 ' A ToolStripDropDownItem is needed for its DropDownItems. If the
-                                ' cast fails, the step is skipped and s_MenuName keeps its earlier
-                                ' value.
-                                s_MenuName = CType(s_MenuNameAll.DropDownItems.Item(SC), System.Windows.Forms.ToolStripDropDownItem)
-                                lngSubMenuCount2 = s_MenuName.DropDownItems.Count
+                                ' item is not one, s_MenuName is Nothing and no sub-items are
+                                ' walked.
+                                s_MenuName = TryCast(s_MenuNameAll.DropDownItems.Item(SC), System.Windows.Forms.ToolStripDropDownItem)
+                                lngSubMenuCount2 = 0
+                                If s_MenuName IsNot Nothing Then lngSubMenuCount2 = s_MenuName.DropDownItems.Count
                                 If Val(lngSubMenuCount2) > 0 Then
                                     strNodeUp3 = strNodeUp2 & "\" & strMenuNodeKey
                                     For lngSubLoop2 = 0 To lngSubMenuCount2 - 1
@@ -328,10 +329,10 @@ Module JK_ModOperatorGroup
                                             nNode.Checked = True
 
                                             ' Third-level keys extend the second-level key with
-                                            ' lngSubLoop2. For example, "F20" plus index 1 gives
-                                            ' "F201". This can match an Entry key built one level
-                                            ' up.
-                                            nNode = P_TreeView.Nodes.Find(sStr & lngLoop.ToString & lngSubLoop.ToString, True)(0).Nodes.Add(sStr & lngLoop.ToString & lngSubLoop.ToString & lngSubLoop2.ToString, strDesc2)
+                                            ' lngSubLoop2. For example, "F2.0." plus index 1 gives
+                                            ' "F2.0.1.". Entry keys built one level up end
+                                            ' without a dot, so they do not match.
+                                            nNode = P_TreeView.Nodes.Find(sStr & lngLoop.ToString & "." & lngSubLoop.ToString & ".", True)(0).Nodes.Add(sStr & lngLoop.ToString & "." & lngSubLoop.ToString & "." & lngSubLoop2.ToString & ".", strDesc2)
                                             nNode.Tag = strMenuNodeKey
                                             nNode.Checked = True
 
@@ -343,17 +344,17 @@ Module JK_ModOperatorGroup
                                                 nNode.Checked = True
 
                                                 sRejoin = 1
-                                                nNode = P_TreeView.Nodes.Find(sStr & lngLoop.ToString & lngSubLoop.ToString & lngSubLoop2.ToString, True)(0).Nodes.Add(sStr & lngLoop.ToString & lngSubLoop.ToString & lngSubLoop2.ToString & sRejoin.ToString, "Entry")
+                                                nNode = P_TreeView.Nodes.Find(sStr & lngLoop.ToString & "." & lngSubLoop.ToString & "." & lngSubLoop2.ToString & ".", True)(0).Nodes.Add(sStr & lngLoop.ToString & "." & lngSubLoop.ToString & "." & lngSubLoop2.ToString & "." & sRejoin.ToString, "Entry")
                                                 nNode.Tag = strMenuNodeKey
                                                 nNode.Checked = True
 
                                                 sRejoin = 2
-                                                nNode = P_TreeView.Nodes.Find(sStr & lngLoop.ToString & lngSubLoop.ToString & lngSubLoop2.ToString, True)(0).Nodes.Add(sStr & lngLoop.ToString & lngSubLoop.ToString & lngSubLoop2.ToString & sRejoin.ToString, "Modify")
+                                                nNode = P_TreeView.Nodes.Find(sStr & lngLoop.ToString & "." & lngSubLoop.ToString & "." & lngSubLoop2.ToString & ".", True)(0).Nodes.Add(sStr & lngLoop.ToString & "." & lngSubLoop.ToString & "." & lngSubLoop2.ToString & "." & sRejoin.ToString, "Modify")
                                                 nNode.Tag = strMenuNodeKey
                                                 nNode.Checked = True
 
                                                 sRejoin = 3
-                                                nNode = P_TreeView.Nodes.Find(sStr & lngLoop.ToString & lngSubLoop.ToString & lngSubLoop2.ToString, True)(0).Nodes.Add(sStr & lngLoop.ToString & lngSubLoop.ToString & lngSubLoop2.ToString & sRejoin.ToString, "Delete")
+                                                nNode = P_TreeView.Nodes.Find(sStr & lngLoop.ToString & "." & lngSubLoop.ToString & "." & lngSubLoop2.ToString & ".", True)(0).Nodes.Add(sStr & lngLoop.ToString & "." & lngSubLoop.ToString & "." & lngSubLoop2.ToString & "." & sRejoin.ToString, "Delete")
                                                 nNode.Tag = strMenuNodeKey
                                                 nNode.Checked = True
                                             Else
@@ -362,8 +363,9 @@ Module JK_ModOperatorGroup
                                                 ' This is declared inside the loop but set again on
                                                 ' every pass, so it always refers to the current
                                                 ' third-level item.
-                                                Dim s_MenuName4 As System.Windows.Forms.ToolStripDropDownItem = CType(s_MenuName.DropDownItems.Item(SC), System.Windows.Forms.ToolStripDropDownItem)
-                                                lngSubMenuCount3 = s_MenuName4.DropDownItems.Count
+                                                Dim s_MenuName4 As System.Windows.Forms.ToolStripDropDownItem = TryCast(s_MenuName.DropDownItems.Item(SC), System.Windows.Forms.ToolStripDropDownItem)
+                                                lngSubMenuCount3 = 0
+                                                If s_MenuName4 IsNot Nothing Then lngSubMenuCount3 = s_MenuName4.DropDownItems.Count
                                                 If Val(lngSubMenuCount3) > 0 Then
                                                     strNodeUp4 = strNodeUp3 & "\" & strMenuNodeKey
                                                     For lngSubLoop3 = 0 To lngSubMenuCount3 - 1
@@ -386,7 +388,7 @@ Module JK_ModOperatorGroup
                                                             ' The parent key is rebuilt from the first three
                                                             ' loop indices, and lngSubLoop3 is appended for the
                                                             ' new node.
-                                                            nNode = P_TreeView.Nodes.Find(sStr & lngLoop.ToString & lngSubLoop.ToString & lngSubLoop2.ToString, True)(0).Nodes.Add(sStr & lngLoop.ToString & lngSubLoop.ToString & lngSubLoop2.ToString & lngSubLoop3.ToString, strDesc3)
+                                                            nNode = P_TreeView.Nodes.Find(sStr & lngLoop.ToString & "." & lngSubLoop.ToString & "." & lngSubLoop2.ToString & ".", True)(0).Nodes.Add(sStr & lngLoop.ToString & "." & lngSubLoop.ToString & "." & lngSubLoop2.ToString & "." & lngSubLoop3.ToString & ".", strDesc3)
                                                             nNode.Tag = strMenuNodeKey
                                                             nNode.Checked = True
 
@@ -398,24 +400,25 @@ Module JK_ModOperatorGroup
                                                                 nNode.Checked = True
 
                                                                 sRejoin = 1
-                                                                nNode = P_TreeView.Nodes.Find(sStr & lngLoop.ToString & lngSubLoop.ToString & lngSubLoop2.ToString & lngSubLoop3.ToString, True)(0).Nodes.Add(sStr & lngLoop.ToString & lngSubLoop.ToString & lngSubLoop2.ToString & lngSubLoop3.ToString & sRejoin.ToString, "Entry")
+                                                                nNode = P_TreeView.Nodes.Find(sStr & lngLoop.ToString & "." & lngSubLoop.ToString & "." & lngSubLoop2.ToString & "." & lngSubLoop3.ToString & ".", True)(0).Nodes.Add(sStr & lngLoop.ToString & "." & lngSubLoop.ToString & "." & lngSubLoop2.ToString & "." & lngSubLoop3.ToString & "." & sRejoin.ToString, "Entry")
                                                                 nNode.Tag = strMenuNodeKey
                                                                 nNode.Checked = True
 
                                                                 sRejoin = 2
-                                                                nNode = P_TreeView.Nodes.Find(sStr & lngLoop.ToString & lngSubLoop.ToString & lngSubLoop2.ToString & lngSubLoop3.ToString, True)(0).Nodes.Add(sStr & lngLoop.ToString & lngSubLoop.ToString & lngSubLoop2.ToString & lngSubLoop3.ToString & sRejoin.ToString, "Modify")
+                                                                nNode = P_TreeView.Nodes.Find(sStr & lngLoop.ToString & "." & lngSubLoop.ToString & "." & lngSubLoop2.ToString & "." & lngSubLoop3.ToString & ".", True)(0).Nodes.Add(sStr & lngLoop.ToString & "." & lngSubLoop.ToString & "." & lngSubLoop2.ToString & "." & lngSubLoop3.ToString & "." & sRejoin.ToString, "Modify")
                                                                 nNode.Tag = strMenuNodeKey
                                                                 nNode.Checked = True
 
                                                                 sRejoin = 3
-                                                                nNode = P_TreeView.Nodes.Find(sStr & lngLoop.ToString & lngSubLoop.ToString & lngSubLoop2.ToString & lngSubLoop3.ToString, True)(0).Nodes.Add(sStr & lngLoop.ToString & lngSubLoop.ToString & lngSubLoop2.ToString & lngSubLoop3.ToString & sRejoin.ToString, "Delete")
+                                                                nNode = P_TreeView.Nodes.Find(sStr & lngLoop.ToString & "." & lngSubLoop.ToString & "." & lngSubLoop2.ToString & "." & lngSubLoop3.ToString & ".", True)(0).Nodes.Add(sStr & lngLoop.ToString & "." & lngSubLoop.ToString & "." & lngSubLoop2.ToString & "." & lngSubLoop3.ToString & "." & sRejoin.ToString, "Delete")
                                                                 nNode.Tag = strMenuNodeKey
                                                                 nNode.Checked = True
                                                             Else
                                                                 lngSubMenu4 = GetSubMenu(lngSubMenu3, lngSubLoop3)
                                                                 lngSubMenuCount4 = GetMenuItemCount(lngSubMenu4)
-                                                                Dim s_MenuName5 As System.Windows.Forms.ToolStripDropDownItem = CType(s_MenuName4.DropDownItems.Item(SC), System.Windows.Forms.ToolStripDropDownItem)
-                                                                lngSubMenuCount4 = s_MenuName5.DropDownItems.Count
+                                                                Dim s_MenuName5 As System.Windows.Forms.ToolStripDropDownItem = TryCast(s_MenuName4.DropDownItems.Item(SC), System.Windows.Forms.ToolStripDropDownItem)
+                                                                lngSubMenuCount4 = 0
+                                                                If s_MenuName5 IsNot Nothing Then lngSubMenuCount4 = s_MenuName5.DropDownItems.Count
                                                                 If Val(lngSubMenuCount4) > 0 Then
                                                                     strNodeUp5 = strNodeUp4 & "\" & strMenuNodeKey
                                                                     For lngSubLoop4 = 0 To lngSubMenuCount4 - 1
@@ -438,7 +441,7 @@ Module JK_ModOperatorGroup
                                                                             ' Fifth-level node. Its parent is found by the
                                                                             ' four-index key and its own key appends
                                                                             ' lngSubLoop4.
-                                                                            nNode = P_TreeView.Nodes.Find(sStr & lngLoop.ToString & lngSubLoop.ToString & lngSubLoop2.ToString & lngSubLoop3.ToString, True)(0).Nodes.Add(sStr & lngLoop.ToString & lngSubLoop.ToString & lngSubLoop2.ToString & lngSubLoop3.ToString & lngSubLoop4.ToString, strDesc4)
+                                                                            nNode = P_TreeView.Nodes.Find(sStr & lngLoop.ToString & "." & lngSubLoop.ToString & "." & lngSubLoop2.ToString & "." & lngSubLoop3.ToString & ".", True)(0).Nodes.Add(sStr & lngLoop.ToString & "." & lngSubLoop.ToString & "." & lngSubLoop2.ToString & "." & lngSubLoop3.ToString & "." & lngSubLoop4.ToString & ".", strDesc4)
                                                                             nNode.Tag = strMenuNodeKey
                                                                             nNode.Checked = True
 
@@ -450,24 +453,25 @@ Module JK_ModOperatorGroup
                                                                                 nNode.Checked = True
 
                                                                                 sRejoin = 1
-                                                                                nNode = P_TreeView.Nodes.Find(sStr & lngLoop.ToString & lngSubLoop.ToString & lngSubLoop2.ToString & lngSubLoop3.ToString & lngSubLoop4.ToString, True)(0).Nodes.Add(sStr & lngLoop.ToString & lngSubLoop.ToString & lngSubLoop2.ToString & lngSubLoop3.ToString & lngSubLoop4.ToString & sRejoin.ToString, "Entry")
+                                                                                nNode = P_TreeView.Nodes.Find(sStr & lngLoop.ToString & "." & lngSubLoop.ToString & "." & lngSubLoop2.ToString & "." & lngSubLoop3.ToString & "." & lngSubLoop4.ToString & ".", True)(0).Nodes.Add(sStr & lngLoop.ToString & "." & lngSubLoop.ToString & "." & lngSubLoop2.ToString & "." & lngSubLoop3.ToString & "." & lngSubLoop4.ToString & "." & sRejoin.ToString, "Entry")
                                                                                 nNode.Tag = strMenuNodeKey
                                                                                 nNode.Checked = True
 
                                                                                 sRejoin = 2
-                                                                                nNode = P_TreeView.Nodes.Find(sStr & lngLoop.ToString & lngSubLoop.ToString & lngSubLoop2.ToString & lngSubLoop3.ToString & lngSubLoop4.ToString, True)(0).Nodes.Add(sStr & lngLoop.ToString & lngSubLoop.ToString & lngSubLoop2.ToString & lngSubLoop3.ToString & lngSubLoop4.ToString & sRejoin.ToString, "Modify")
+                                                                                nNode = P_TreeView.Nodes.Find(sStr & lngLoop.ToString & "." & lngSubLoop.ToString & "." & lngSubLoop2.ToString & "." & lngSubLoop3.ToString & "." & lngSubLoop4.ToString & ".", True)(0).Nodes.Add(sStr & lngLoop.ToString & "." & lngSubLoop.ToString & "." & lngSubLoop2.ToString & "." & lngSubLoop3.ToString & "." & lngSubLoop4.ToString & "." & sRejoin.ToString, "Modify")
                                                                                 nNode.Tag = strMenuNodeKey
                                                                                 nNode.Checked = True
 
                                                                                 sRejoin = 3
-                                                                                nNode = P_TreeView.Nodes.Find(sStr & lngLoop.ToString & lngSubLoop.ToString & lngSubLoop2.ToString & lngSubLoop3.ToString & lngSubLoop4.ToString, True)(0).Nodes.Add(sStr & lngLoop.ToString & lngSubLoop.ToString & lngSubLoop2.ToString & lngSubLoop3.ToString & lngSubLoop4.ToString & sRejoin.ToString, "Delete")
+                                                                                nNode = P_TreeView.Nodes.Find(sStr & lngLoop.ToString & "." & lngSubLoop.ToString & "." & lngSubLoop2.ToString & "." & lngSubLoop3.ToString & "." & lngSubLoop4.ToString & ".", True)(0).Nodes.Add(sStr & lngLoop.ToString & "." & lngSubLoop.ToString & "." & lngSubLoop2.ToString & "." & lngSubLoop3.ToString & "." & lngSubLoop4.ToString & "." & sRejoin.ToString, "Delete")
                                                                                 nNode.Tag = strMenuNodeKey
                                                                                 nNode.Checked = True
                                                                             Else
                                                                                 lngSubMenu5 = GetSubMenu(lngSubMenu4, lngSubLoop4)
                                                                                 lngSubMenuCount5 = GetMenuItemCount(lngSubMenu5)
-                                                                                Dim s_MenuName6 As System.Windows.Forms.ToolStripDropDownItem = CType(s_MenuName5.DropDownItems.Item(SC), System.Windows.Forms.ToolStripDropDownItem)
-                                                                                lngSubMenuCount5 = s_MenuName6.DropDownItems.Count
+                                                                                Dim s_MenuName6 As System.Windows.Forms.ToolStripDropDownItem = TryCast(s_MenuName5.DropDownItems.Item(SC), System.Windows.Forms.ToolStripDropDownItem)
+                                                                                lngSubMenuCount5 = 0
+                                                                                If s_MenuName6 IsNot Nothing Then lngSubMenuCount5 = s_MenuName6.DropDownItems.Count
                                                                                 If Val(lngSubMenuCount5) > 0 Then
                                                                                     strNodeUp6 = strNodeUp5 & "\" & strMenuNodeKey
                                                                                     ' This is the deepest level read. Items here get
@@ -491,8 +495,8 @@ Module JK_ModOperatorGroup
                                                                                             nNode.Checked = True
 
                                                                                             ' Sixth-level key: the form name followed by six
-                                                                                            ' indices with no separators.
-                                                                                            nNode = P_TreeView.Nodes.Find(sStr & lngLoop.ToString & lngSubLoop.ToString & lngSubLoop2.ToString & lngSubLoop3.ToString & lngSubLoop4.ToString, True)(0).Nodes.Add(sStr & lngLoop.ToString & lngSubLoop.ToString & lngSubLoop2.ToString & lngSubLoop3.ToString & lngSubLoop4.ToString & lngSubLoop5.ToString, strDesc5)
+                                                                                            ' indices, each followed by a dot.
+                                                                                            nNode = P_TreeView.Nodes.Find(sStr & lngLoop.ToString & "." & lngSubLoop.ToString & "." & lngSubLoop2.ToString & "." & lngSubLoop3.ToString & "." & lngSubLoop4.ToString & ".", True)(0).Nodes.Add(sStr & lngLoop.ToString & "." & lngSubLoop.ToString & "." & lngSubLoop2.ToString & "." & lngSubLoop3.ToString & "." & lngSubLoop4.ToString & "." & lngSubLoop5.ToString & ".", strDesc5)
                                                                                             nNode.Tag = strMenuNodeKey
                                                                                             nNode.Checked = True
                                                                                         End If
