@@ -6,7 +6,7 @@ Partial Module JK_ModProductionEntry
     ''' each quantity is scaled as dqty / mqty * QTY, so dqty 4, mqty 2 and QTY 5 give 10. Otherwise
     ''' the stored dqty is shown unchanged.
     ''' </summary>
-    Public Sub DkproductconversationReadgrid(ByVal obj As JK_FrmProductionEntryJK, Optional ByVal QTY As Integer = 0)
+    Public Sub DkproductconversationReadgrid(ByVal obj As JK_FrmProductionEntryJK, Optional ByVal QTY As Double = 0)
         ' Under On Error Resume Next, a failing statement is skipped and the following lines still
         ' run.
         On Error Resume Next
@@ -48,8 +48,8 @@ Partial Module JK_ModProductionEntry
                     If RGStkNrm.EOF Then Exit Do
                     J = 0
                 Loop
-                If Not RGStkNrm Is Nothing Then RGStkNrm.Close()
             End If
+            If Not RGStkNrm Is Nothing Then RGStkNrm.Close()
             i = 0
             RGStkNrm = Nothing
             strSql = Nothing
@@ -80,9 +80,9 @@ Partial Module JK_ModProductionEntry
             If from = 0 Then
                 ' OLE DB placeholders are positional, so the parameters must be added batchno
                 ' first, then godownname. Their names are ignored.
-                strQry = "update stockGodown set quantity=quantity-" & qty & " where pno1=" & pno1 & " and batchno=? and godownname=?"
+                strQry = "update stockGodown set quantity=quantity-" & qty.ToString(System.Globalization.CultureInfo.InvariantCulture) & " where pno1=" & pno1 & " and batchno=? and godownname=?"
             Else
-                strQry = "update stockGodown set quantity=quantity+" & qty & " where pno1=" & pno1 & " and batchno=? and godownname=?"
+                strQry = "update stockGodown set quantity=quantity+" & qty.ToString(System.Globalization.CultureInfo.InvariantCulture) & " where pno1=" & pno1 & " and batchno=? and godownname=?"
             End If
             cmd = New OleDb.OleDbCommand(strQry, mcon)
             cmd.Parameters.AddWithValue("@batchno", If(batchno, String.Empty))
@@ -90,6 +90,7 @@ Partial Module JK_ModProductionEntry
             cmd.ExecuteNonQuery()
 
             dmSaveGodownStock = ""
+            mcon.Close()
         Else
             strQry = "select quantity from stockGodown where pno1=" & pno1 & " and batchno=? and godownname=?"
 
@@ -102,9 +103,9 @@ Partial Module JK_ModProductionEntry
             If rd.HasRows Then
                 rd.Read()
                 If from = 0 Then
-                    strQry = "update stockGodown set quantity=quantity+" & qty & " where pno1=" & pno1 & " and batchno=? and godownname=?"
+                    strQry = "update stockGodown set quantity=quantity+" & qty.ToString(System.Globalization.CultureInfo.InvariantCulture) & " where pno1=" & pno1 & " and batchno=? and godownname=?"
                 Else
-                    strQry = "update stockGodown set quantity=quantity-" & qty & " where pno1=" & pno1 & " and batchno=? and godownname=?"
+                    strQry = "update stockGodown set quantity=quantity-" & qty.ToString(System.Globalization.CultureInfo.InvariantCulture) & " where pno1=" & pno1 & " and batchno=? and godownname=?"
                 End If
 
             Else
@@ -112,9 +113,10 @@ Partial Module JK_ModProductionEntry
                     ' This insert has its two placeholders in the same batchno, godownname order,
                     ' so the shared parameter adds below suit every statement. The #MM/dd/yyyy#
                     ' literal keeps month-first order whatever the locale.
-                    strQry = "insert into stockGodown(pno1,batchno,entdate,quantity,mrp,godownname) values (" & pno1 & ",?,#" & Format(Now, "MM/dd/yyyy") & "#," & qty & "," & mrp & ",?)"
+                    strQry = "insert into stockGodown(pno1,batchno,entdate,quantity,mrp,godownname) values (" & pno1 & ",?,#" & Format(Now, "MM/dd/yyyy") & "#," & qty.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & mrp.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",?)"
                 End If
             End If
+            rd.Close()
             cmd = New OleDb.OleDbCommand(strQry, mcon)
             cmd.Parameters.AddWithValue("@batchno", If(batchno, String.Empty))
             cmd.Parameters.AddWithValue("@godownname", If(gwnName, String.Empty))
@@ -170,6 +172,8 @@ Partial Module JK_ModProductionEntry
                 Return Mno.ToString
             End If
             rsParty.Close()
+            Err.Clear()
+            G_Con.BeginTrans()
             strsql = "DELETE FROM JOURNAL WHERE MNO='" & Mno & "'"
             G_Con.Execute(strsql)
             strsql = "DELETE FROM JOURNALDETAIL WHERE MNO='" & Mno & "'"
@@ -189,6 +193,13 @@ Partial Module JK_ModProductionEntry
         G_Con.Execute(strsql)
         strsql = "DELETE FROM XXX WHERE SNO='JOURNAL" & Sno.ToString & "'"
         G_Con.Execute(strsql)
+        If Mno <> 0 Then
+            If Err.Number <> 0 Then
+                G_Con.RollbackTrans()
+                Return Mno.ToString
+            End If
+            G_Con.CommitTrans()
+        End If
         Return Sno.ToString
     End Function
 
@@ -287,6 +298,8 @@ Partial Module JK_ModProductionEntry
         rsOutDetail.Close()
         rsOutDetailProduct.Close()
         conn.Close()
+        Sk_rp.Close()
+        Sk_rp.Dispose()
 
         Dim fso As New IWshRuntimeLibrary.FileSystemObject
         ' After the dialog, an Sk_TempReport.rpt found in WArea replaces prodconversion.rpt and is
