@@ -102,6 +102,7 @@ Partial Module JK_ModProductionEntry
                             ' quantity. For example, 50 * 2 / 10 = 10. A zero OutQty gives
                             ' Infinity, or NaN when the item quantity is also 0, not an exception.
                             Godwnqty = Val(.TxtQty.Text) * Val(Mytableprod.Fields.Item("InQty").Value) / Val(Mytableprod.Fields.Item("OutQty").Value)
+                            .TextBox8.Tag = ""
 
                             ' Godown checks run only when godown tracking is on and a godown is
                             ' entered in TextBox8.
@@ -171,8 +172,8 @@ Partial Module JK_ModProductionEntry
                             ' This branch prices at purchase rate; the net rate branch below
                             ' differs only in using stock.netrate.
                             .MSHFlexGrid1.set_TextMatrix(k, 4, Format(Val(Mytableprod.Fields.Item("purchaserate").Value.ToString), "########0.00"))
-                            ' When the godown checks were skipped, Tag keeps whatever value it
-                            ' held before.
+                            ' When the godown checks were skipped, Tag is empty and column 5 is
+                            ' left blank.
                             If .TextBox8.Tag.ToString.Trim <> "" Then .MSHFlexGrid1.set_TextMatrix(k, 5, .TextBox8.Tag)
                             If IsDBNull(Mytableprod.Fields.Item("batchno").Value) = True Then
                                 PGodownName = ""
@@ -238,6 +239,7 @@ endzzz:
                                 .MSHFlexGrid1.set_TextMatrix(k, 0, Mytableprod.Fields.Item("Pno").Value)
                             End If
                             Godwnqty = Val(.TxtQty.Text) * Val(Mytableprod.Fields.Item("InQty").Value) / Val(Mytableprod.Fields.Item("OutQty").Value)
+                            .TextBox8.Tag = ""
 
                             If Mytable328.Fields.Item("Godown").Value = True And .TextBox8.Text.Trim <> "" Then
                                 If Mytable328.Fields.Item("GodNegative").Value = False And Mytable328.Fields.Item("Godown").Value = True And .TextBox8.Text.Trim <> "" Then
