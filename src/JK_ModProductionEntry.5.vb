@@ -83,6 +83,7 @@ Partial Module JK_ModProductionEntry
             Rs2.Open(StrQry, common.G_Con, 3, 2)
             If Rs2.RecordCount > 0 Then
                 Do While Not Rs2.EOF
+                    QtyIn = 0.0
                     If Not IsDBNull(Rs2.Fields.Item("inpno1qty").Value) And Rs2.Fields.Item("inpno1qty").Value > 0 Then
                         QtyIn = Val(Rs2.Fields.Item("inpno1qty").Value)
                     End If
@@ -108,8 +109,8 @@ Partial Module JK_ModProductionEntry
                         NewQty = Val(NewQty + QtyIn)
                         Rs1.Fields.Item("quantity").Value = Format(NewQty, "######0.000")
                         Rs1.UpdateBatch()
-                        If Not Rs1 Is Nothing Then Rs1.Close()
                     End If
+                    If Rs1.State = 1 Then Rs1.Close()
                     Rs2.MoveNext()
                 Loop
 
@@ -169,13 +170,13 @@ Partial Module JK_ModProductionEntry
                 ConRs.Fields.Item("Rate").Value = .MSHFlexGrid1.get_TextMatrix(extTmp1, 4)
                 ConRs.Fields.Item("GodownName").Value = .MSHFlexGrid1.get_TextMatrix(extTmp1, 5)
                 Rs1 = New Recordset
-                ' The consumed quantity is taken from the batch, e.g. 20 - 3.5 gives 16.50. If no
+                ' The consumed quantity is taken from the batch, e.g. 20 - 3.5 gives 16.500. If no
                 ' stock row exists for the product and batch, none is created for an input.
                 Rs1.Open("Select stock.quantity From stock  Where stock.pno1 = (" & Val(mP1) & ") And   stock.batchno = '" & Replace(aD, "'", "''") & "'", common.G_Con, 3, 2)
                 If Rs1.RecordCount > 0 Then
                     tC = Val(Rs1.Fields.Item("quantity").Value)
                     tC = Val(tC - slQ)
-                    Rs1.Fields.Item("quantity").Value = Format(tC, "######0.00")
+                    Rs1.Fields.Item("quantity").Value = Format(tC, "######0.000")
                     Rs1.UpdateBatch()
                     slQ = 0
                     tC = 0
@@ -206,6 +207,7 @@ Partial Module JK_ModProductionEntry
             Rs2.Open(StrQry, common.G_Con, 3, 2)
             If Rs2.RecordCount > 0 Then
                 Do While Not Rs2.EOF
+                    QtyIn = 0.0
                     If Not IsDBNull(Rs2.Fields.Item("outpno1qty").Value) And Rs2.Fields.Item("outpno1qty").Value > 0 Then
                         QtyIn = Val(Rs2.Fields.Item("outpno1qty").Value)
                     End If
@@ -224,10 +226,10 @@ Partial Module JK_ModProductionEntry
                         End If
                         NewQty = Val(Rs1.Fields.Item("quantity").Value)
                         NewQty = Val(NewQty - QtyIn)
-                        Rs1.Fields.Item("quantity").Value = Format(NewQty, "######0.00")
+                        Rs1.Fields.Item("quantity").Value = Format(NewQty, "######0.000")
                         Rs1.UpdateBatch()
-                        If Not Rs1 Is Nothing Then Rs1.Close()
                     End If
+                    If Rs1.State = 1 Then Rs1.Close()
                     Rs2.MoveNext()
                 Loop
                 If Not Rs2 Is Nothing Then Rs2.Close()
