@@ -31,7 +31,7 @@ Partial Module JK_ModProductionEntry
         ' Nothing is posted unless the other cost and the warehouse manager are both above zero.
         wmanagerno = Val(myform.TxtWmanagerno.Text)
         othercostvalue = Val(myform.TxtOtherCost.Text)
-        If othercostvalue <= 0 Then
+        If othercostvalue <= 0 And myform.BtnAccept.Text = "&Accept" Then
             Exit Sub
         End If
         If wmanagerno <= 0 Then
@@ -95,7 +95,7 @@ Num:
             sno = myform.Txtsno.Text.Trim()
             snono = myform.Txtsno.Text.Trim()
             vedit = 1
-            delt = 0
+            delt = If(othercostvalue <= 0, 1, 0)
         ElseIf myform.BtnAccept.Text = "&Modify" And asTag = "DELETE" Then
             sno = myform.Txtsno.Text.Trim()
             snono = myform.Txtsno.Text.Trim()
@@ -143,6 +143,7 @@ Num:
                         frs1.Delete()
                         frs1.MoveNext()
                     Loop
+                End If
                     If vedit = 1 Then
                         If delt = 1 Then
                             ' On delete, the pending header edit is closed before the header row
@@ -158,10 +159,13 @@ Num:
                         End If
                     End If
 
-                End If
             Else
                 ' This is a modify with no journal header on file, so a fresh header is added
                 ' under the number stored on the transfer.
+                If delt = 1 Then
+                    Exit Sub
+                End If
+                rss = Db.OpenRecordset("journal", RecordsetTypeEnum.dbOpenTable)
                 rss.Index = "journal1"
                 numberd = 0
 
@@ -183,9 +187,11 @@ Num:
         End If
 
         vpcode = wmanagerno
+        rrg = Db.OpenRecordset("select * from journaldetail where mno='" & Replace(salesmantrfjrlno, "'", "''") & "'", RecordsetTypeEnum.dbOpenDynaset)
+        rssales = Db.OpenRecordset("select * from party", RecordsetTypeEnum.dbOpenDynaset)
         ' The Dr line and the suspense debit update are written only when the suspense party row
         ' is found. The Cr line below is always written.
-        rssales.Seek("=", Val(vsuspendacc))
+        rssales.FindFirst("pcode=" & Val(vsuspendacc))
         If rssales.NoMatch = False Then
             rrg.AddNew()
             rrg!mno = salesmantrfjrlno
@@ -210,7 +216,7 @@ Num:
         rrg!cramount = Val(othercostvalue)
         rrg!mdate = CDate(myform.MTxtdate.Text)
         rrg.Update(1, False)
-        rssales.Seek("=", Val(wmanagerno))
+        rssales.FindFirst("pcode=" & Val(wmanagerno))
         If rssales.NoMatch = False Then
             rssales.Edit()
             rssales!credit = rssales!credit + Val(othercostvalue)
