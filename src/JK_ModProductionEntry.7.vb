@@ -6,7 +6,8 @@ Partial Module JK_ModProductionEntry
 
     Public Sub JK_GetProductionEntry(ByVal JK_FrmProductionEntry As JK_FrmProductionEntryJK)
         ' Any failing statement is skipped and execution continues, so a missing column or failed
-        ' query leaves the affected fields at their cleared values instead of stopping the load.
+        ' detail query leaves the affected fields at their cleared values instead of stopping the
+        ' load. A failed header query is shown and stops the load, as its callers skip errors.
         On Error Resume Next
         Dim j As Integer, i As Integer
         With JK_FrmProductionEntry
@@ -174,7 +175,12 @@ Partial Module JK_ModProductionEntry
             End If
 
 
+            Err.Clear()
             rs.Open("SELECT * FROM processing  Where processing.sno = (" & Val(.Txtsno.Text) & ")", G_Con, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockUnspecified)
+            If Err.Number <> 0 Then
+                MsgBox(Err.Description, MsgBoxStyle.Information, "Product Conversion")
+                Exit Sub
+            End If
 
             i = rs.RecordCount
 
