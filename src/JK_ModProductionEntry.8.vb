@@ -77,7 +77,8 @@ Partial Module JK_ModProductionEntry
                     ' When no stock row matches, the line changes neither stock nor godown stock.
                     If MyRecordSet.RecordCount > 0 Then
                         ' Only a non-null, positive line quantity is taken from the row.
-                        If Not IsDBNull(MyRecordSet1.Fields("inpno1qty").Value) And MyRecordSet1.Fields("inpno1qty").Value > 0 Then
+                        stockqty = 0
+                        If Not IsDBNull(MyRecordSet1.Fields("inpno1qty").Value) AndAlso MyRecordSet1.Fields("inpno1qty").Value > 0 Then
                             stockqty = Val(MyRecordSet1.Fields("inpno1qty").Value)
                         End If
                         ' Godown stock is updated only for lines that carry a godown name. The
@@ -94,6 +95,7 @@ Partial Module JK_ModProductionEntry
                         MyRecordSet.UpdateBatch(ADODB.AffectEnum.adAffectCurrent)
                         If MyRecordSet.State = 1 Then MyRecordSet.Close()
                     End If
+                    If MyRecordSet.State = 1 Then MyRecordSet.Close()
                     MyRecordSet1.MoveNext()
                 Loop
                 If MyRecordSet1.State = 1 Then MyRecordSet1.Close()
@@ -120,7 +122,8 @@ Partial Module JK_ModProductionEntry
                     MyRecordSet.Open(sqlstrot, G_Con, adOpenStatic, adLockPessimistic)
 
                     If MyRecordSet.RecordCount > 0 Then
-                        If Not IsDBNull(MyRecordSet1.Fields("outpno1qty").Value) And MyRecordSet1.Fields("outpno1qty").Value > 0 Then
+                        stockqty = 0
+                        If Not IsDBNull(MyRecordSet1.Fields("outpno1qty").Value) AndAlso MyRecordSet1.Fields("outpno1qty").Value > 0 Then
                             stockqty = Val(MyRecordSet1.Fields("outpno1qty").Value)
                         End If
                         If MyRecordSet1.Fields("godownname").Value.ToString <> "" Then
@@ -138,6 +141,7 @@ Partial Module JK_ModProductionEntry
                         End If
                         If MyRecordSet.State = 1 Then MyRecordSet.Close()
                     End If
+                    If MyRecordSet.State = 1 Then MyRecordSet.Close()
                     MyRecordSet1.MoveNext()
                 Loop
                 If MyRecordSet1.State = 1 Then MyRecordSet1.Close()
@@ -272,10 +276,12 @@ Partial Module JK_ModProductionEntry
 
         ' The Tag holds "search[::]sql[::]filter". Split uses the whole "[::]" string as the
         ' delimiter.
-        If P_Nbox.Tag.ToString.Trim <> "" Then TagParts = Split(P_Nbox.Tag, "[::]")
-        SearchText = TagParts(0)
-        TagSql = TagParts(1)
-        TagFilter = TagParts(2)
+        If P_Nbox.Tag IsNot Nothing AndAlso P_Nbox.Tag.ToString.Trim <> "" Then TagParts = Split(P_Nbox.Tag, "[::]")
+        If TagParts IsNot Nothing Then
+            SearchText = TagParts(0)
+            If UBound(TagParts) >= 1 Then TagSql = TagParts(1)
+            If UBound(TagParts) >= 2 Then TagFilter = TagParts(2)
+        End If
         If TagSql.Trim <> "" Then P_Sql = TagSql
         SK_FrmSelectionWindow.Label11.Text = TagSql
 
@@ -298,7 +304,7 @@ Partial Module JK_ModProductionEntry
         ' GetString puts the row delimiter after every row, including the last, so UBound equals
         ' the record count. For example, 3 records split into 4 parts, giving UBound 3 and Rows 4:
         ' one header row plus three data rows.
-        ClipStr = GbqRec.GetString(ClipStr, -1, Chr(9), Chr(13))
+        ClipStr = GbqRec.GetString(ADODB.StringFormatEnum.adClipString, -1, Chr(9), Chr(13))
         R_strArr = Split(ClipStr, Chr(13))
         R_strArrTCount = UBound(R_strArr)
         If R_strArrTCount > 0 Then
