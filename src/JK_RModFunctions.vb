@@ -197,15 +197,18 @@ ErrorHandler:
                 Trs.Open(mysql3, P_Cnn, 3, -1)
             End If
 
-            If Trs.BOF Then Exit Function
+            If Trs.BOF Then
+                Trs.Close()
+                Cursor.Current = Cursors.Default
+                JK_PrevMultiIntSno = KeyCode
+                Exit Function
+            End If
             If KeyCode = 33 Then
                 Trs.MoveLast()
             End If
 
             If Not DFd.Trim = "" Then
                 If JK_DateWiseRights(LoginOperator, Tbl, DFd, Trs.Fields(DFd).Value, P_Nbox.FindForm, P_Cnn) Then
-                    If Trs.Fields(Fd1).Value > 0 Then P_Nbox.Text = Trs.Fields(Fd1).Value
-                Else
                     If Trs.Fields(Fd1).Value > 0 Then P_Nbox.Text = Trs.Fields(Fd1).Value
                 End If
             Else
@@ -228,7 +231,12 @@ ErrorHandler:
                 Trs.Open(mysql2, P_Cnn, 3, -1)
             End If
 
-            If Trs.BOF Then Exit Function
+            If Trs.BOF Then
+                Trs.Close()
+                Cursor.Current = Cursors.Default
+                JK_PrevMultiIntSno = KeyCode
+                Exit Function
+            End If
 
             If KeyCode = 34 Then
                 Trs.MoveLast()
@@ -355,7 +363,7 @@ ErrorHandler:
             Tsno = "" : Tsno = Trs.Fields("Date").Name
             If Tsno.ToString.Trim <> "" Then
                 Trs.Fields("Date").Value = Format(Today, "dd/MM/yyyy")
-                Trs.Fields("Time").Value = Format(TimeOfDay, "hh:mm:ss AM/PM")
+                Trs.Fields("Time").Value = Format(TimeOfDay, "hh:mm:ss tt")
             End If
             If SK_StrSnoExist(mysql5, "Sno", "XXX", P_Cnn) = False Then
 
@@ -409,7 +417,7 @@ Tsno_DuplicateRecord:
             Tsno = "" : Tsno = Trs.Fields("Date").Name
             If Tsno.ToString.Trim <> "" Then
                 Trs.Fields("Date").Value = Format(Today, "dd/MM/yyyy")
-                Trs.Fields("Time").Value = Format(TimeOfDay, "hh:mm:ss AM/PM")
+                Trs.Fields("Time").Value = Format(TimeOfDay, "hh:mm:ss tt")
             End If
             If SK_StrSnoExist(mysql5, "Sno", "XXX", P_Cnn) = False Then
                 On Error GoTo ERR_LABEL
@@ -469,7 +477,7 @@ ERR_LABEL:
                 Tsno = "" : Tsno = Trs.Fields("Date").Name
                 If Tsno.ToString.Trim <> "" Then
                     Trs.Fields("Date").Value = Format(Today, "dd/MM/yyyy")
-                    Trs.Fields("Time").Value = Format(TimeOfDay, "hh:mm:ss AM/PM")
+                    Trs.Fields("Time").Value = Format(TimeOfDay, "hh:mm:ss tt")
                 End If
                 If SK_StrSnoExist(mysql5, "Sno", "XXX", P_Cnn) = False Then
                     On Error GoTo ERR_LABEL
@@ -487,7 +495,8 @@ ERR_LABEL:
                 GoTo Tsno_DuplicateRecord
             End If
         End If
-        Resume Next
+        Trs.CancelUpdate()
+        If Not Trs Is Nothing Then Trs.Close()
         varX = Nothing
         Tsno = Nothing
         tmprint = Nothing
@@ -714,7 +723,7 @@ err_handler:
                     mysql1 = "Select Top 10 [" & Fd1 & "] From " & Tbl & " Where [" & Fd1 & "] Like '" & OldTbale & "' And Val(mid([" & Fd1 & "]," & LenofPrf & ")) < (" & Val(StrSno) & ") And [" & Fd1 & "] is not null Order By Len([" & Fd1 & "]) DESC,[" & Fd1 & "] DESC"
                     Trs.Open(mysql1, Pccn, 3, -1)
                 End If
-                If KeyCode = 33 Then Trs.MoveLast()
+                If KeyCode = 33 And Not Trs.EOF Then Trs.MoveLast()
             Else
                 If Not DFd.Trim = "" Then
                     mysql2 = "Select [" & Fd1 & "]," & DFd & ",(" & mysql7 & ") As Mdt From " & Tbl & " Where " & Fd1 & " Like '" & OldTbale & "' Group By [" & Fd1 & "]," & DFd & " Order By " & DFd & ",Len(" & Fd1 & ")," & Fd1 & ""
@@ -781,7 +790,7 @@ err_handler:
                     mysql5 = "Select Top 10 [" & Fd1 & "] From " & Tbl & " Where [" & Fd1 & "] Like '" & OldTbale & "' And Val(mid([" & Fd1 & "]," & LenofPrf & ")) > (" & Val(StrSno) & ") And [" & Fd1 & "] is not null Order By Len([" & Fd1 & "])," & "[" & Fd1 & "]"
                     Trs.Open(mysql5, Pccn, 3, -1)
                 End If
-                If KeyCode = 34 Then Trs.MoveLast()
+                If KeyCode = 34 And Not Trs.EOF Then Trs.MoveLast()
             Else
                 If Not DFd.Trim = "" Then
                     mysql6 = "Select [" & Fd1 & "]," & DFd & ",(" & mysql7 & ") As Mdt From " & Tbl & " Where " & Fd1 & " Like '" & OldTbale & "' Group By [" & Fd1 & "]," & DFd & " Order By " & DFd & ",Len(" & Fd1 & ")," & Fd1 & ""
@@ -866,7 +875,11 @@ err_handler:
         Exit Function
 
 ERR_COMBO_JUMPS:
-        Trs.MoveLast()
+        If Trs.BOF And Not Trs.EOF Then
+            Trs.MoveFirst()
+        Else
+            Trs.MoveLast()
+        End If
         If Not Trs.EOF Then
             If Not DFd.Trim = "" Then
                 Mdt = Trs.Fields(DFd).Value : FldMdt = Trs.Fields("Mdt").Value
@@ -982,6 +995,7 @@ ERR_COMBO_JUMPS:
                 Loop
             End If
 
+            If Not MyTable Is Nothing Then MyTable.Close()
             .MSHFlexGrid1.CellBackColor = ColorTranslator.FromOle(65280)
 
         End With
@@ -1202,10 +1216,10 @@ ERR_COMBO_JUMPS:
         Dim NselVal As String = ""
         Dim TmpCnt As Integer, Ctl_String As String
         Dim FrmStr As String
-        Frmname = FrmStr
+        FrmStr = Frmname
         Dim CtlStr As String
-        Ctlname = CtlStr
-        Dim Tmpstr As String
+        CtlStr = Ctlname
+        Dim Tmpstr As String = Tcontrol.Text
 
         With Sk_FrmNmaster
             .MSHFlexGrid1.BeginInit()
@@ -1228,7 +1242,6 @@ ERR_COMBO_JUMPS:
         End If
 
 
-        SK_GetNarration_PMS = Tcontrol.Text
         Tcontrol.Text = SK_GetNarration_PMS.ToString.Trim
         Tcontrol.SelectAll()
         Tcontrol.Focus()
