@@ -80,8 +80,6 @@ Module Kmdlplanning
 
         kmycon.ConnectionString = PmsConMfg
 
-        kmycon.Open()
-
         With kfrmplanning
 
             'validation
@@ -124,6 +122,7 @@ Module Kmdlplanning
 
             ' Val turns non-numeric text into 0. Whether this lookup finds a row decides between
             ' Update and Insert.
+            kmycon.Open()
             kmysql = "select * from prplanning where sno=" & Val(.Text1.Text)
             kmyda = New OleDbDataAdapter(kmysql, kmycon)
             kmyda.Fill(kmyrs)
@@ -202,6 +201,7 @@ Err_pro:
 
         End With
 
+        kmycon.Close()
         Resume Next
     End Sub
     ''' <summary>
@@ -264,6 +264,8 @@ Err_pro:
             End If
 
         End With
+        kmyrs.Close()
+        kmyconn.Close()
     End Sub
     ''' <summary>
     ''' The form fields are reset first, so an sno with no stored row leaves a blank form.
@@ -450,16 +452,19 @@ Err_pro:
                     If K_Keycode = Keys.PageUp Then
                         Krs.MoveFirst()
                         K_NextCode = Krs.Fields(K_field).Value
+                        Krs.Close()
                         Form.ActiveForm.ActiveControl.Text = K_NextCode
                         Return K_NextCode
                     ElseIf K_Keycode = Keys.PageDown Then
                         Krs.MoveLast()
                         K_NextCode = Krs.Fields(K_field).Value
+                        Krs.Close()
                         Form.ActiveForm.ActiveControl.Text = K_NextCode
                         Return K_NextCode
                     End If
                 Else
                     K_NextCode = 1
+                    Krs.Close()
                     Form.ActiveForm.ActiveControl.Text = K_NextCode
                     Return K_NextCode
                 End If
@@ -489,6 +494,7 @@ Err_pro:
             ElseIf K_Keycode = Keys.PageUp And K_Str = 1 Then
             ElseIf K_Keycode = Keys.PageDown And K_Str = 1 Then
             End If
+            Krs.Close()
             K_NextCode = K_Retsno
         Else
             K_NextCode = K_sno
