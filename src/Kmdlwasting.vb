@@ -12,7 +12,7 @@ Module Kmdlwasting
         frm.Text2.Text = ""
     End Sub
     Sub K_EditAdd_Wasting(ByVal frm As Object)
-        On Error Resume Next
+        On Error GoTo K_EditAdd_Err
         Dim K_RcdCount As Integer
         Dim Kno As Integer
         Dim K_cn As New OleDbConnection
@@ -46,6 +46,11 @@ Module Kmdlwasting
         End If
         K_dt.Dispose()
         K_cn.Close()
+        Exit Sub
+K_EditAdd_Err:
+        K_cn.Close()
+        MsgBox(Err.Description)
+        Throw Err.GetException()
     End Sub
     Sub K_Increament_Wasting(ByVal frm As Object)
         On Error Resume Next
@@ -97,8 +102,8 @@ Module Kmdlwasting
             End If
             frm.Text2.Focus()
             K_dt.Dispose()
-            K_cn.Close()
         End If
+        K_cn.Close()
     End Sub
     Sub K_AddCombo_Wasting()
         On Error Resume Next
