@@ -237,7 +237,7 @@ Public Class MDIParent1
                 ' LocalAttached is never set True here, so the network form of the path is always
                 ' tried first.
                 If Not LocalAttached Then
-                    Newfile = "\\" & My.Computer.Name & File.Substring(File.IndexOf(": ") + 1)
+                    Newfile = "\\" & My.Computer.Name & File.Substring(File.IndexOf(":") + 1)
                     ' The network path is kept only if that file exists. Otherwise, or if building
                     ' it throws, the local File path is used.
                     If Not (System.IO.File.Exists(Newfile & ".accdb")) Then Newfile = File
