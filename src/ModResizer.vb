@@ -301,6 +301,9 @@ Module ModResizer
                                 ' Reposition True, the size step at the end of that call resizes
                                 ' the TabControl itself.
                                 Call Resize_For_ResolutionFull(SFX, SFY, .Controls(liGI), 0)
+                                .Controls.Item(liGI).Left = .Controls.Item(liGI).Left * SFX
+                                .Controls.Item(liGI).Top = .Controls.Item(liGI).Top * SFY
+                                .Controls.Item(liGI).Font = VB6.FontChangeSize(.Controls.Item(liGI).Font, .Controls.Item(liGI).Font.Size * varScaleW)
                             Else
                                 .Controls.Item(liGI).SetBounds(.Controls.Item(liGI).Left * SFX, .Controls.Item(liGI).Top * SFY, _
                                                                 .Controls.Item(liGI).Width * SFX, .Controls.Item(liGI).Height * SFY)
@@ -639,6 +642,7 @@ l0:
 
         ' This is the font factor for flex grids: SFX 1.3 and SFY 1.2 give 1.25.
         varScaleW = (SFX + SFY) / 2.0
+        varScaleH = SFY
 
 
       With mytab
