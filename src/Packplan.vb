@@ -9,10 +9,10 @@ Public Class Packplan
         ' maxsize is still 0 every click ends here, so the fields ignore clicks until Default or
         ' Customise sets maxsize to 11.
         If Tb > maxsize - 1 Then Tb = 0 : Exit Sub
-        ' Numbers start at 0, so the first field clicked gets 0, which the form's note reads as no
-        ' tab stop. Clicking a field again overwrites its number, and nothing stops two fields
+        ' Numbers start at 1, so the first field clicked gets 1. Clicking a field again overwrites
+        ' its number, and nothing stops two fields
         ' sharing a number.
-        obj.Text = Tb.ToString
+        obj.Text = (Tb + 1).ToString
         ' Every number written here is 0 or more, so the clicked field always turns lime.
         If Val(obj.Text) >= 0 Then obj.BackColor = Color.Lime
         Tb = Tb + 1
@@ -20,32 +20,32 @@ Public Class Packplan
 
     Private Sub btnsettab_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnsettab1.GotFocus
         On Error Resume Next
-        btnsettab.BackColor = Color.Orange
+        btnsettab1.BackColor = Color.Orange
     End Sub
 
     Private Sub btnsettab_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnsettab1.LostFocus
         On Error Resume Next
-        btnsettab.BackColor = Color.Lime
+        btnsettab1.BackColor = Color.Lime
     End Sub
 
     Private Sub btnaccept_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnaccept1.GotFocus
         On Error Resume Next
-        btnaccept.BackColor = Color.Orange
+        btnaccept1.BackColor = Color.Orange
     End Sub
 
     Private Sub btnaccept_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnaccept1.LostFocus
         On Error Resume Next
-        btnaccept.BackColor = Color.Lime
+        btnaccept1.BackColor = Color.Lime
     End Sub
 
     Private Sub btnclose_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnclose1.GotFocus
         On Error Resume Next
-        btnclose.BackColor = Color.Orange
+        btnclose1.BackColor = Color.Orange
     End Sub
 
     Private Sub btnclose_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnclose1.LostFocus
         On Error Resume Next
-        btnclose.BackColor = Color.Lime
+        btnclose1.BackColor = Color.Lime
     End Sub
 
     Private Sub btnclose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnclose1.Click
@@ -287,6 +287,7 @@ Public Class Packplan
         If Val(lblgodown1.Text) > 0 Then lblgodown1.BackColor = Color.FromArgb(192, 255, 192)
         If Val(lblsaletout1.Text) > 0 Then lblsaletout1.BackColor = Color.FromArgb(192, 255, 192)
         Red = Nothing : Ref_Str = Nothing : MRP = Nothing : SALERATE = Nothing : QUANTITY = Nothing : FREEQTY = Nothing : RPL = Nothing : DISC = Nothing
+        Red1.Close()
         SALETOUT = Nothing : BATCHTOPRINT = Nothing : TAXPLAN = Nothing : GODOWN = Nothing : SETTAB = Nothing : SQL = Nothing : Red1 = Nothing
     End Sub
 
@@ -312,13 +313,23 @@ Public Class Packplan
         Dim VBMsgResult As MsgBoxResult
         VBMsgResult = MsgBox("Customise Tab Settings ???" & Chr(13) & "Are You Sure ?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question)
         If VBMsgResult = MsgBoxResult.Yes Then
-            ' Label texts are not cleared, so fields the user does not click keep their previous
-            ' numbers and are saved with them on Accept.
+            ' Label texts are cleared, so fields the user does not click are left blank
+            ' and are saved blank on Accept.
             Tb = 0
             dNctroldisable1()
             cleartab()
-            ' 11 allows numbers 0 to 10 for the ten fields; clicking all ten once each gives 0 to
-            ' 9.
+            lblmrp1.Text = ""
+            lblsalerate1.Text = ""
+            lblquantity1.Text = ""
+            lblfreeqty1.Text = ""
+            lblrpl1.Text = ""
+            lbldiscount1.Text = ""
+            lblbatchtoprint1.Text = ""
+            lbltaxplan1.Text = ""
+            lblgodown1.Text = ""
+            lblsaletout1.Text = ""
+            ' 11 allows numbers 1 to 11 for the ten fields; clicking all ten once each gives 1 to
+            ' 10.
             maxsize = 11
             btnaccept1.Focus()
         End If
