@@ -155,11 +155,13 @@ Public Class PmsGodownStructure
         On Error Resume Next
         Dim I As Integer = 0
         Dim k As Integer = 0
-        txtnoofitems.Text = Val(txtnoofitems.Text) - 1
 
         k = dgGodown.CurrentRow.Index
         ' A row already blanked has code "" and Val 0, so it cannot be taken out twice.
         If Val(dgGodown.Item(0, k).Value) = 0 Then Exit Sub
+        ' Only one row can be out at a time; Ok must write it back first.
+        If txtcindexgodown.Text <> "" Then Exit Sub
+        txtnoofitems.Text = Val(txtnoofitems.Text) - 1
         txtcindexgodown.Text = ""
         txtcindexgodown.Text = k
         If Not IsDBNull(dgGodown.Item(0, k).Value) Then
@@ -343,6 +345,7 @@ Public Class PmsGodownStructure
         txtGodownName.Text = ""
         txtGodownno.Text = ""
         txtnoofitems.Text = ""
+        txtcindexgodown.Text = ""
         Dim SqlRec As New Recordset
         Dim Sqlstr As String
         Dim Rcount As Integer = 0
