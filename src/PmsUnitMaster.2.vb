@@ -82,6 +82,10 @@ Partial Public Class PmsUnitMaster
         If Y = 0 Then RsUnit.Update() Else RsUnit.UpdateBatch(ADODB.AffectEnum.adAffectCurrent)
         If Y = 0 Then RsUnit.Update() Else RsUnit.UpdateBatch(ADODB.AffectEnum.adAffectCurrent)
         If RsUnit IsNot Nothing Then RsUnit.Close()
+        If Err.Number <> 0 Then
+            MsgBox("Unit Not Saved Sucessfully." & vbNewLine & "Error:-" & Err.Description, MsgBoxStyle.Information)
+            Exit Sub
+        End If
 
         ' Conversion rows are written only while CheckBox2 is ticked.
         If CheckBox2.Checked = True Then
@@ -124,6 +128,7 @@ Partial Public Class PmsUnitMaster
                 UnitNameCmd.Parameters.AddWithValue("?", Val(dgUnitName.Rows(0).Cells(LCnt).Value))
                 UnitNameCmd.Parameters.AddWithValue("?", CStr(dgUnitName.Rows(2).Cells(LCnt).Value & ""))
                 UnitNameCmd.Parameters.AddWithValue("?", CStr(dgUnitName.Rows(3).Cells(LCnt).Value & ""))
+                RecCnt = 0
                 RecCnt = UnitNameCmd.ExecuteNonQuery()
                 ' If an insert affects no rows, every detail row of this unit is removed so no
                 ' partial set is left; the unit row saved above stays in place.
@@ -244,6 +249,10 @@ Partial Public Class PmsUnitMaster
         If Y = 0 Then RsUnit.Update() Else RsUnit.UpdateBatch(ADODB.AffectEnum.adAffectCurrent)
         If Y = 0 Then RsUnit.Update() Else RsUnit.UpdateBatch(ADODB.AffectEnum.adAffectCurrent)
         If RsUnit IsNot Nothing Then RsUnit.Close()
+        If Err.Number <> 0 Then
+            MsgBox("Unit Not Saved Sucessfully." & vbNewLine & "Error:-" & Err.Description, MsgBoxStyle.Information)
+            Exit Sub
+        End If
 
         ' Conversion rows are written only while CheckBox2 is ticked.
         If CheckBox2.Checked = True Then
@@ -300,6 +309,7 @@ Partial Public Class PmsUnitMaster
                 UnitNameCmd.Parameters.AddWithValue("?", Val(txtSno.Text))
                 UnitNameCmd.Parameters.AddWithValue("?", CStr(dgUnitName.Rows(1).Cells(LCnt).Value & ""))
                 UnitNameCmd.Parameters.AddWithValue("?", Val(dgUnitName.Rows(0).Cells(LCnt).Value))
+                RecCnt = 0
                 RecCnt = UnitNameCmd.ExecuteNonQuery()
                 If RecCnt = 0 Then
                     M = "delete from unitDetail where unitno = ?"
