@@ -149,12 +149,12 @@ Partial Public Class PmsUnitMaster
                     dgUnitName.Columns.Add(tag)
                 Next
 
-                dgUnitName.Item("TP", 2).ToolTipText = "Use " & batchName() & " As Factor:Here " & batchName() & " Value Will Use As Quantity Calculation Factor Value"
-                dgUnitName.Rows.Item(3).Cells("TP").Value = "Use Pack2 As Factor:"
-                dgUnitName.Item("TP", 3).ToolTipText = "Use Pack2 As Factor:Here Product's Pack2 Value Will Use As Quantity Calculation Factor Value"
                 ' Four rows, one each for the unit value, unit factor, batch factor and pack
                 ' factor.
                 dgUnitName.Rows.Add(4)
+                dgUnitName.Item("TP", 2).ToolTipText = "Use " & batchName() & " As Factor:Here " & batchName() & " Value Will Use As Quantity Calculation Factor Value"
+                dgUnitName.Rows.Item(3).Cells("TP").Value = "Use Pack2 As Factor:"
+                dgUnitName.Item("TP", 3).ToolTipText = "Use Pack2 As Factor:Here Product's Pack2 Value Will Use As Quantity Calculation Factor Value"
                 dgUnitName.Rows.Item(0).Cells("TP").Value = "Unit Value:"
                 dgUnitName.Rows.Item(1).Cells("TP").Value = "Unit Factor:"
                 dgUnitName.Rows.Item(2).Cells("TP").Value = batchName() & " Factor:"
@@ -435,6 +435,7 @@ Partial Public Class PmsUnitMaster
                 Next
 
                 dgUnitName.Rows.Add(2)
+                rbCustom.Checked = True
 
                 For n As Integer = 0 To sk.Rows.Count - 1
 
