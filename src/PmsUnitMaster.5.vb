@@ -259,7 +259,7 @@ dsp:
             ' The edit is committed first so that the cell Value holds the typed text. Without it,
             ' the checks below would see the old value.
             dgUnitName.CommitEdit(DataGridViewDataErrorContexts.Commit)
-            If dgUnitName.Rows(0).Cells(e.ColumnIndex).Value IsNot Nothing Then
+            If dgUnitName.Rows(0).Cells(e.ColumnIndex).Value IsNot Nothing AndAlso Not IsDBNull(dgUnitName.Rows(0).Cells(e.ColumnIndex).Value) Then
                 If IsNumeric(dgUnitName.Rows(0).Cells(e.ColumnIndex).Value) = False Then
                     ' Cancelling keeps focus in the invalid cell. The No cursor and lblMsg tell
                     ' the user why.
@@ -534,7 +534,7 @@ dsp:
                 dgUnitName.CurrentCell = dgUnitName.Item(dgUnitName.CurrentCell.ColumnIndex + 1, 0)
             End If
             If dgUnitName.CurrentCell.RowIndex = 1 And dgUnitName.CurrentCell.ColumnIndex <= (dgUnitName.Columns.Count - 2) Then
-                dgUnitName.CurrentCell = dgUnitName.Item(dgUnitName.CurrentCell.ColumnIndex + 1, 0)
+                dgUnitName.CurrentCell = dgUnitName.Item(dgUnitName.CurrentCell.ColumnIndex + 1, 1)
             End If
         End If
         ' Escape leaves the grid in a fixed order: to the create-primary button if visible,
