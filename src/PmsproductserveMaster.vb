@@ -302,7 +302,7 @@ Public Class PmsproductserveMaster
         If txtSname.Text.Trim = "" Then
             MsgBox("Please Enter The ProductServe Name ???", MsgBoxStyle.Information) : txtSname.Focus() : Exit Sub
         End If
-        If txtSname.Text.Length = "60" Then
+        If txtSname.Text.Length > 60 Then
             MsgBox("ProductServe Name Cannot Be More Than 60 Characters ???", MsgBoxStyle.Information) : txtSname.Focus() : Exit Sub
         End If
         If SK_DplRecord("ITEMNO", "ITEMNAME", "ProductServe", txtSno.Text, txtSname.Text.Trim, G_Con) = True Then
