@@ -42,23 +42,22 @@ Public Class ProductMSRRate
         Dim i As Integer
         Dim ssql As String = ""
         ssql = "select pname, msrrate from product order by pname asc"
-        ' A static cursor makes RecordCount return the real count rather than -1.
-        mRs.Open(ssql, G_Con, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockPessimistic)
-        iRecCount = mRs.RecordCount
-        For cnt = 0 To iRecCount - 1
-            mRs.Fields("msrrate").Value = dg.Item(1, cnt).Value
-            ' Each record is saved as it is visited, so an error partway leaves the earlier rows
-            ' already written.
-            mRs.Update()
-            mRs.MoveNext()
-        Next
-        If Not mRs Is Nothing Then mRs.Close()
         MsgType = MsgBoxStyle.Question + MsgBoxStyle.YesNo
         Title = btnAccept.Text.Trim
         ' Mid from position 2 drops the mnemonic ampersand, e.g. "&Accept" becomes "Accept".
         i = MsgBox(Space(4) & Mid(Title, 2, Title.Length) & " !!! " & Chr(13) & "Are You Sure ?", MsgType)
         If i = MsgBoxResult.Yes Then
-
+            ' A static cursor makes RecordCount return the real count rather than -1.
+            mRs.Open(ssql, G_Con, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockPessimistic)
+            iRecCount = mRs.RecordCount
+            For cnt = 0 To iRecCount - 1
+                mRs.Fields("msrrate").Value = dg.Item(1, cnt).Value
+                ' Each record is saved as it is visited, so an error partway leaves the earlier rows
+                ' already written.
+                mRs.Update()
+                mRs.MoveNext()
+            Next
+            If Not mRs Is Nothing Then mRs.Close()
         End If
         mRs = Nothing
         iRecCount = Nothing
@@ -75,6 +74,10 @@ err_handler:
         ' Append is False, so the file keeps only the most recent error. The loader writes to the
         ' same file.
         My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\operation\errorlog\MsrrateSaveErr.txt", " " & "LN: " & "-" & error_line & Err.Number.ToString, False)
+        If Not mRs Is Nothing AndAlso mRs.State = ADODB.ObjectStateEnum.adStateOpen Then
+            If mRs.EditMode <> ADODB.EditModeEnum.adEditNone Then mRs.CancelUpdate()
+            mRs.Close()
+        End If
 
     End Sub
 
@@ -139,6 +142,9 @@ err_handler:
         Dim error_line As String = st.ToString
         createErrorLogDir()
         My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\operation\errorlog\MsrrateSaveErr.txt", " " & "LN: " & "-" & error_line & Err.Number.ToString, False)
+        If Not mRs Is Nothing AndAlso mRs.State = ADODB.ObjectStateEnum.adStateOpen Then
+            mRs.Close()
+        End If
     End Sub
 
     Private Sub btnAccept_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAccept.GotFocus
