@@ -468,11 +468,13 @@ L1:
         Call createErrorLogDir()
         If Err.Description.Contains("currently locked") Or Err.Description.Contains("Could not update") Then
             My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\" & "Operation" & "\" & "ErrorLog" & "\" & "ProductdetailSaveErr.txt", "  LN: -" & str & Err.Number.ToString & " -Run Time Ex:(" & Err.Description & ")" & " Fun:" & strMsg & vbNewLine, True)
+            If MsgBox(Err.Description, MsgBoxStyle.RetryCancel + MsgBoxStyle.Exclamation) = MsgBoxResult.Cancel Then Exit Sub
             Threading.Thread.Sleep(2000)
             Resume
         End If
         My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\" & "Operation" & "\" & "ErrorLog" & "\" & "ProductdetailSaveErr.txt", "  LN: -" & str & Err.Number.ToString & " -Run Time Ex:(" & Err.Description & ")" & " Fun:" & strMsg & vbNewLine, True)
-        Resume Next
+        MsgBox("Product detail was not saved." & Chr(13) & Err.Description, MsgBoxStyle.Critical, "Product Detail")
+        Exit Sub
     End Sub
     Private Sub btnaccept_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) _
     Handles btnaccept.GotFocus
