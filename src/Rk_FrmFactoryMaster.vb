@@ -51,7 +51,6 @@ Public Class Rk_FrmFactoryMaster
     Public Sub rKProductdetailAddUp()
         Dim c2, cundex As Integer
         On Error Resume Next
-        txtnoofitemproduct.Text = Val(txtnoofitemproduct.Text) - 1
         cundex = Dgproduct.CurrentRow.Index
 
 
@@ -60,6 +59,8 @@ Public Class Rk_FrmFactoryMaster
         If Val(Dgproduct(0, cundex).Value) = 0 Then
             Exit Sub
         End If
+        If txtcindexproduct.Text <> "" Then Exit Sub
+        txtnoofitemproduct.Text = Val(txtnoofitemproduct.Text) - 1
 
         txtcindexproduct.Text = ""
         txtcindexproduct.Text = cundex
@@ -88,6 +89,7 @@ Public Class Rk_FrmFactoryMaster
         If Val(dgvehicle(0, cundex).Value) = 0 Then
             Exit Sub
         End If
+        If txtcindexvehicle.Text <> "" Then Exit Sub
 
         txtcindexvehicle.Text = ""
         txtcindexvehicle.Text = cundex
@@ -814,10 +816,10 @@ Public Class Rk_FrmFactoryMaster
                     c1 = 0
                 End If
             Loop
-            If rsloc IsNot Nothing Then
-                rsloc.Close()
-            End If
 
+        End If
+        If rsloc IsNot Nothing Then
+            rsloc.Close()
         End If
 
 
@@ -855,10 +857,10 @@ Public Class Rk_FrmFactoryMaster
                 End If
 
             Loop
-            If rsloc2 IsNot Nothing Then
-                rsloc2.Close()
-            End If
 
+        End If
+        If rsloc2 IsNot Nothing Then
+            rsloc2.Close()
         End If
 
 
