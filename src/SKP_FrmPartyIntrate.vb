@@ -114,6 +114,7 @@ Public Class SKP_FrmPartyIntrate
         MaskEdBox2.Mask = "##/##/####"
 
         ComboTag.Text = ""
+        Gridindex.Text = ""
         ' Text1 is refilled with the next number for the following entry.
         Text1.Text = SK_NewMultiIntSNo("sno", "interestrate", G_Con, "", "")
         Combo1.Focus()
@@ -348,7 +349,7 @@ fillGridErr:
             If CDate(MaskEdBox2.Text) < CDate(MaskEdBox1.Text) Then Sk_WrongDate = True : Exit Function
         End If
     End Function
-    Public Function Sk_Dateperiod(ByVal P_MSG) As Boolean
+    Public Function Sk_Dateperiod(ByRef P_MSG) As Boolean
         On Error Resume Next
 
         Sk_Dateperiod = False
@@ -361,6 +362,7 @@ fillGridErr:
         Dim k As Int32
         Dim Mn As Object
         Dim a As Int32 = Rs1.RecordCount
+        k = a
 
         If k > 0 Then
 
@@ -384,7 +386,7 @@ fillGridErr:
         Mn = Nothing
         a = 0
     End Function
-    Public Function SK_DPlDateperiodFordate(ByVal P_MSG) As Boolean
+    Public Function SK_DPlDateperiodFordate(ByRef P_MSG) As Boolean
         On Error Resume Next
 
         Dim Rs1 As New Recordset
@@ -407,7 +409,7 @@ fillGridErr:
         Dim s3 As String
         Dim s1 As String
         Dim uu As String
-        If k > 0 Then
+        If ss > 0 Then
 
             s3 = "Select * from [interestrate] Where Val(Pcode) = ?"
             Rs2.Open(SK_ParamCommand(G_Con, s3, ComboTag.Text), , 3, 2)
@@ -435,7 +437,7 @@ fillGridErr:
                     gh = Format(d1, "MM/dd/yyyy")
 
 
-                    uu = "Select * from [interestrate] Where Val(Pcode) = ? And Cdate(Fdate) <= #" & CDate(gh) & "# And Cdate(Tdate) >= #" & CDate(gh) & "#"
+                    uu = "Select * from [interestrate] Where Val(Pcode) = ? And Cdate(Fdate) <= #" & gh & "# And Cdate(Tdate) >= #" & gh & "#"
                     Rs1.Open(SK_ParamCommand(G_Con, uu, ComboTag.Text), , 3, 2)
                     fn = Rs1.RecordCount
 
@@ -460,6 +462,7 @@ fillGridErr:
         Rs2 = Nothing
         ss = 0
         mm = Nothing
+        If Rs3.State = 1 Then Rs3.Close()
         Rs3 = Nothing
         cmd = Nothing
         k = 0
@@ -517,7 +520,7 @@ fillGridErr:
                         Else
                             .Item(2, gg).Value = ""
                         End If
-                        If Not IsDBNull(Rs1.Fields("fdate").Value) Then
+                        If Not IsDBNull(Rs1.Fields("tdate").Value) Then
                             .Item(3, gg).Value = Format(CDate(Rs1.Fields("tdate").Value), "dd/MM/yyyy ")
                         Else
                             .Item(3, gg).Value = ""
@@ -529,6 +532,7 @@ fillGridErr:
             Loop
         End If
         str = Nothing
+        If Rs1.State = 1 Then Rs1.Close()
         Rs1 = Nothing
         a = 0
         gg = 0
@@ -580,6 +584,8 @@ fillGridErr:
         a = rs.RecordCount
         If a > 0 Then Sk_InValidPinterestSno = True
         a = 0
+        If rs.State = 1 Then rs.Close()
+        If cn.State = 1 Then cn.Close()
         cn = Nothing
         rs = Nothing
     End Function
@@ -939,7 +945,7 @@ fillGridErr:
         On Error Resume Next
         If G_Con.State = 1 Then G_Con.Close()
         ' Also sets the shared ADOStrcnn, which the routines that open their own connection use.
-        ADOStrcnn = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & File & ".accdb;Persist Security Info=False"
+        ADOStrcnn = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & File & ".accdb;Persist Security Info=False"
         G_Con = New Connection
         G_Con.Open(ADOStrcnn)
         Return G_Con
