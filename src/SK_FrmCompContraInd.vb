@@ -133,14 +133,17 @@ Friend Class SK_FrmCompContraInd
       
 	End Sub
 	
-	Private Sub SK_FrmCompContraInd_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-		Dim Cancel As Boolean
+	Private Sub SK_FrmCompContraInd_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 		
         If SK_ModGlobal.SK_UnloadForm(Check1, "Reject ???") = False Then
-            Cancel = True
-        Else
-            SK_ModGlobal.SK_CheckMultiIntSno(Text1, Text3, "Sno", "Sname", "CompContraInd", G_Con)
+            eventArgs.Cancel = True
         End If
+
+	End Sub
+	
+	Private Sub SK_FrmCompContraInd_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+		
+        SK_ModGlobal.SK_CheckMultiIntSno(Text1, Text3, "Sno", "Sname", "CompContraInd", G_Con)
 
 	End Sub
 	
