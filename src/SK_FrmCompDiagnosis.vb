@@ -90,15 +90,18 @@ Partial Friend Class SK_FrmCompDiagnosis
         Text1.TabStop = False
         Call ShowCompDiagnosisnogrid(Me)
     End Sub
-    Private Sub SK_FrmCompDiagnosis_FormClosed(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+    Private Sub SK_FrmCompDiagnosis_FormClosing(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         ' On Error Resume Next
-        Dim Cancel As Boolean
+        Dim Cancel As Boolean = eventArgs.Cancel
         ' The checks and the number handling run only after the user confirms the reject prompt.
         If SK_UnloadForm(Check1, "Reject ???") = False Then
             Cancel = True
-        Else
-            Call SK_CheckMultiIntSno(Text1, Text3, "Sno", "Diagnosisname", "CompDiagnosis", G_Con)
         End If
+        eventArgs.Cancel = Cancel
+    End Sub
+    Private Sub SK_FrmCompDiagnosis_FormClosed(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        ' On Error Resume Next
+        Call SK_CheckMultiIntSno(Text1, Text3, "Sno", "Diagnosisname", "CompDiagnosis", G_Con)
     End Sub
     Private Sub MSHFlexGrid3_EnterCell(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MSHFlexGrid3.EnterCell
         ' On Error Resume Next
@@ -239,7 +242,7 @@ Partial Friend Class SK_FrmCompDiagnosis
     End Sub
     Private Sub JK_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
 
-        ' This second FormClosed handler runs on every close, whatever the reject prompt returned.
+        ' This second FormClosed handler runs on every close that the reject prompt lets through.
         Dim MemoryCleanser As jkMemoryCleaner
         MemoryCleanser = New jkMemoryCleaner
         Call MemoryCleanser.FlushMem()
