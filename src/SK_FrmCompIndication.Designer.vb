@@ -290,7 +290,7 @@ Partial Class SK_FrmCompIndication
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 14.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(409, 315)
+        Me.ClientSize = New System.Drawing.Size(409, 333)
         Me.Controls.Add(Me.Check2)
         Me.Controls.Add(Me.Check1)
         Me.Controls.Add(Me.Frame2)
