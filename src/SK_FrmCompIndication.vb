@@ -116,16 +116,19 @@ On Error Resume Next
     End Sub
 
 
+	Private Sub SK_FrmCompIndication_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+On Error Resume Next
+        If SK_UnloadForm(Me.Check1, "Reject ???") = False Then
+            eventArgs.Cancel = True
+        End If
+    End Sub
+
+
 	Private Sub SK_FrmCompIndication_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         
 On Error Resume Next
-        Dim Cancel As Boolean
-        If SK_UnloadForm(Me.Check1, "Reject ???") = False Then
-            Cancel = True
-        Else
-            ' This runs only when SK_UnloadForm returns True for the hidden Check1.
-            Call SK_CheckMultiIntSno(Me.Text1, Me.Text3, "Sno", "Sname", "CompIndication", G_Con)
-        End If
+        ' This runs only after SK_UnloadForm has returned True for the hidden Check1 in FormClosing.
+        Call SK_CheckMultiIntSno(Me.Text1, Me.Text3, "Sno", "Sname", "CompIndication", G_Con)
     End Sub
 
 
