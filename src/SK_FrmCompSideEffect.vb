@@ -3,8 +3,8 @@ Friend Class SK_FrmCompSideEffect
 
 
     ''' <summary>
-    ''' Accepts the current entry. Any error raised inside AcceptCompSideeffectno is dropped by On
-    ''' Error Resume Next, so no message reaches the user.
+    ''' Accepts the current entry. A save that fails inside AcceptCompSideeffectno is shown to the
+    ''' user in a message there.
     ''' </summary>
     Private Sub Command2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command2.Click
         On Error Resume Next
