@@ -288,6 +288,7 @@ Partial Friend Class SK_FrmISlip
                 End If
             End If
         End If
+        e.Cancel = Cancel
 
         Con.Close()
     End Sub
@@ -542,7 +543,7 @@ Partial Friend Class SK_FrmISlip
         Con.Open(PmsConMfg)
 
         If SK_ModGlobal.SK_Strvalidate(Text20, Text12, "Sno", "Sname", "Isliptype", Con) = False Then
-            Cancel = True
+            e.Cancel = True
         Else
             ' Same regeneration as the Escape path, guarded by the same Check4 flag.
             If Check4.Checked = True Then
@@ -691,10 +692,10 @@ Partial Friend Class SK_FrmISlip
             ' Pno1 leads the list with a width of 1, so the key column is carried but practically
             ' hidden.
             Coll = "Pno1,S No., S.Date,INV No.,INV Date,Product Name,Batch No.,Batch size,Mfg Date,Exp Date,Group Name,Mfg By,Supplied By"
-            Wid = "1,2000,2000,2000,2000,3000,2000,2000,2000,2000,3000,3000,3000,1000"
+            Wid = "1,2000,2000,2000,2000,3000,2000,2000,2000,2000,3000,3000,3000"
             Colm = "1,1,1,1,1,1,1,1,1,1,1,1,1"
 
-            Sk_MultiColSelectionWindow(Text6, ProdSQL, Con, Text10, Coll, Wid, Colm, 1, 1, Nothing, "LIST OF FINISHED PRODUCTS")
+            Sk_MultiColSelectionWindow(Text6, ProdSQL, Con, Text10, Coll, Wid, Colm, 1, 1, Nothing, Msg)
             SK_ModGlobal.SK_Strvalidate(Text6, Text4, "Pno1", "Pname", "Product", Con)
             Sk_ModISlip.SK_GetRawProdDetailForIslip(Me)
 
@@ -862,7 +863,7 @@ Partial Friend Class SK_FrmISlip
 
         Con.Open(PmsConMfg)
 
-        If SK_ModGlobal.SK_Strvalidate(Text9, Text18, "Sno", "Sname", "Samplestage", Con) = False Then Cancel = True
+        If SK_ModGlobal.SK_Strvalidate(Text9, Text18, "Sno", "Sname", "Samplestage", Con) = False Then e.Cancel = True
 
         Con.Close()
     End Sub
