@@ -102,7 +102,7 @@ Partial Friend Class SK_FrmRqTable
     Private Sub Command3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command3.Click
         On Error Resume Next
         Dim Response As MsgBoxResult
-        Response = MsgBox("Close ???" & Chr(13) & "Are You Sure ?", MsgBoxStyle.Question Or MsgBoxStyle.YesNo Or MsgBoxStyle.DefaultButton3)
+        Response = MsgBox("Close ???" & Chr(13) & "Are You Sure ?", MsgBoxStyle.Question Or MsgBoxStyle.YesNo Or MsgBoxStyle.DefaultButton2)
         If Response = MsgBoxResult.Yes Then
             ' With AutoValidate disabled, a Validating handler that sets Cancel on the focused
             ' control cannot block the close the user has just confirmed.
