@@ -71,8 +71,8 @@ ErrFil:
         Cancel = SK_ModGlobal.SK_CheckMultiStrSno(Text1, Text22, "Sno", "Prodno", "Rqtable", SkCon)
         Text1.Text = SK_ModGlobal.SK_NewMultiSeriesNo(Text14.Text, "Sno", "Rqtable", SkCon, MaskEdBox1.Text, "Sdate", CLng(Text13.Text))
 
-        SkCon.Close()
 errFil:
+        If SkCon.State = ADODB.ObjectStateEnum.adStateOpen Then SkCon.Close()
     End Sub
 
     Private Sub Text21_GotFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Text21.GotFocus
@@ -107,8 +107,8 @@ errfil:
                 Text4.Focus()
             End If
         End If
-        SkCon.Close()
 errfil:
+        If SkCon.State = ADODB.ObjectStateEnum.adStateOpen Then SkCon.Close()
     End Sub
 
     Private Sub Text21_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles Text21.KeyPress
@@ -169,8 +169,8 @@ errfil:
                 Check4.CheckState = 0
             End If
         End If
-        SkCon.Close()
 errFil:
+        If SkCon.State = ADODB.ObjectStateEnum.adStateOpen Then SkCon.Close()
     End Sub
 #End Region
 #Region " Text28 : GodownPick "
