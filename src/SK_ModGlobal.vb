@@ -63,7 +63,7 @@ Module SK_ModGlobal
         For P_I = 1 To P_G - 2
             p_len = Len(Trim(P_Tx))
             p_str2 = P_Tgt.TextMatrix(P_I, 0)
-            p_str1 = P_Tx
+            p_str1 = Trim(P_Tx)
             p_str3 = Left(p_str2, p_len)
             If UCase(p_str1) = UCase(p_str3) Then
                 P_Tgt.RowPosition(P_I) = 1
@@ -107,7 +107,7 @@ Module SK_ModGlobal
 
                 Rs.Open("Select Max(" & DFd & ") as Sdate From " & Tbl & "", P_Cnn, 3, -1)
                 If Rs.Fields("Sdate").Value <> "" Then
-                    P_DDDate = Format(Rs.Fields("Sdate").Value, "dd/mm/yyyy")
+                    P_DDDate = Format(Rs.Fields("Sdate").Value, "dd/MM/yyyy")
                 End If
                 Rs.Close()
                 If IsDate(P_DDDate) Then
@@ -268,7 +268,8 @@ L1:
                 GoTo L0
             End If
         Else
-            Resume Next
+            Rs.CancelUpdate()
+            Rs.Close()
         End If
     End Function
     '------------------------------------------------------------------------------------------------
@@ -505,6 +506,9 @@ L1:
         If LTrim(RTrim(DFd)) <> "" Then
             If IsDate(P_Date) Then
                 Rs.Open("Select Max(" & DFd & ") as Sdate From " & Tbl & " Where " & Fd & " Like '" & A_No & "'", P_Cnn, 3, -1)
+                If Not IsDBNull(Rs.Fields("Sdate").Value) Then
+                    P_DFdDate = Rs.Fields("Sdate").Value
+                End If
                 Rs.Close()
                 If IsDate(P_DFdDate) Then
                     If CDate(P_DFdDate) > CDate(P_Date) Then
@@ -521,7 +525,7 @@ L1:
                 DChkVar = SK_MissingStrSnoWD(P_Prf, Fd, Tbl, P_Cnn)
             End If
         End If
-        If Val(DChkVar) = "0" Then
+        If Val(Mid(DChkVar, Len(P_Prf) + 1)) = 0 Then
             DChkVar = ""
         End If
         If P_Startno > 0 Then
@@ -683,7 +687,8 @@ L1:
 
             End If
         Else
-            Resume Next
+            Rs.CancelUpdate()
+            Rs.Close()
         End If
     End Function
     '------------------------------------------------------------------------------------------------
@@ -1221,8 +1226,8 @@ L0:
                 rs.Open("Select " & P_Strfield & " , " & P_Intfield & " From " & P_Tbl & " Where val(" & P_Intfield & ") = '" & Replace(P_Tbox.Text, "'", "''") & "' And " & P_OField & " = '" & Replace(P_Ovalue, "'", "''") & "'", ConS, 3, -1)
                 rcount = rs.RecordCount
                 If rcount > 0 Then
-                    P_Nbox.Text = rs.Fields(0).Value
-                    P_Tbox.Text = rs.Fields(1).Value
+                    P_Tbox.Text = rs.Fields(0).Value
+                    P_Nbox.Text = rs.Fields(1).Value
                     JK_GetGuestName = True
                     Exit Function
                 Else
@@ -1342,6 +1347,7 @@ L0:
                     Rs.Close()
                 End If
             Next
+            db1.Close()
 
 
         Else
@@ -1743,10 +1749,10 @@ L0:
     '------------------------------------------------------------------------------------------------
     Public Function P_CalTaxAmt(ByVal P_Taxper As String, ByVal Qty1 As Double, ByVal Rate1 As Double, ByVal Mrp1 As Double, ByVal Free1 As Double, ByVal Dis1 As Double, Optional ByVal Addl As Double = 0, Optional ByVal acname As Integer = 0, Optional ByVal ddd As Double = 0, Optional ByVal RsDis As Double = 0) As Double
         Dim P_LessAmt As Double
-        Dim P_TaxableAmt As Integer
-        Dim P_DisLessPer As Integer
-        Dim P_DisAmt As Integer
-        Dim P_TaxAmt As Integer
+        Dim P_TaxableAmt As Double
+        Dim P_DisLessPer As Double
+        Dim P_DisAmt As Double
+        Dim P_TaxAmt As Double
         On Error Resume Next
         On Error GoTo L0
         Dim P_AcCount As Double
@@ -1760,8 +1766,8 @@ L0:
         Dim P_TaxOnFree As Integer
         Dim P_CalculateOn As Integer
         Dim P_LessPer As Integer
-        Dim P_GrossAmt As Integer
-        Dim P_CurTax As Integer
+        Dim P_GrossAmt As Double
+        Dim P_CurTax As Double
         Dim P_FirstTax As Double
         Dim Rs As New ADODB.Recordset
         P_FirstTax = 0
@@ -1852,7 +1858,7 @@ L0:
             Dim P_LessTax As Double = 0
             P_CurTax = 0
             P_NetAmt = P_TaxableAmt
-            Dim P_BaseAmt As Integer = P_NetAmt
+            Dim P_BaseAmt As Double = P_NetAmt
             If Val(Rs.Fields("percent").Value) <> 0 Then
                 If Rs.Fields("taxsur").Value = 2 Then
                     If P_CalculateOn = 2 Then
@@ -2046,16 +2052,16 @@ L0:
                 If Val(P_Amt) > 0 Then
                     If Val(Rs.Fields("TaxType").Value) = 2 Then
                         If Val(P_Amt2) > 0 Then
-                            P_Amt1 = (Val(P_Amt) - Val(DisAmt)) * Val(P_Amt2) / 100
+                            P_Amt1 = P_Amt1 + (Val(P_Amt) - Val(DisAmt)) * Val(P_Amt2) / 100
                         End If
                     Else
                         If Val(Rs.Fields("TaxType").Value) = 3 Then
                             If Val(P_Amt2) > 0 Then
-                                P_Amt1 = (Val(P_Amt) + Val(TaxAmt) - Val(DisAmt)) * Val(P_Amt2) / 100
+                                P_Amt1 = P_Amt1 + (Val(P_Amt) + Val(TaxAmt) - Val(DisAmt)) * Val(P_Amt2) / 100
                             End If
                         Else
                             If Val(P_Amt2) > 0 Then
-                                P_Amt1 = Val(P_Amt) * Val(P_Amt2) / 100
+                                P_Amt1 = P_Amt1 + Val(P_Amt) * Val(P_Amt2) / 100
                             End If
                         End If
 
@@ -2125,6 +2131,7 @@ L0:
         CurValue = UCase(SrchText.Text)
         SerchVal = MyView.CurrentCell.Value
         For RowCount = 0 To MyView.Rows.Count - 1
+            RowCellValue = ""
             If Not IsDBNull(MyView.Rows(RowCount).Cells(CurCol).Value) Then
                 RowCellValue = Trim(MyView.Rows(RowCount).Cells(CurCol).Value)
             End If
@@ -2135,6 +2142,7 @@ L0:
             If SerchVal = CurValue Then
                 MyView.CurrentCell = MyView.Rows(RowCount).Cells(CurCol)
                 MyView.CurrentCell.Selected = True
+                Exit For
             End If
         Next
         MyView = Nothing
