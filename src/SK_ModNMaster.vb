@@ -174,7 +174,7 @@ Module Sk_ModNMaster
                     ' "ABCDEFGH", P_St 2, P_Sl 3 gives Lt 2, Lx 5, Rz 3 and the result "AB" &
                     ' phrase & "FGH". With both at 0, the phrase goes before the whole existing
                     ' text.
-                    Pn = Lfname.Trim.Length
+                    Pn = Lfname.Length
                     Lctlname = Microsoft.VisualBasic.Left(Lfname, P_St)
 
                     Lt = Lctlname.Length
@@ -244,7 +244,7 @@ Module Sk_ModNMaster
         Dim Cl As Integer = 0
         Dim Lg1, Lg2, Lg3, Lg4 As String
 
-        For I = 1 To Rw - 2
+        For I = 1 To Rw - 1
             Lg1 = Tx.Trim.Length
             Lg2 = Tgt.TextMatrix(I, Cl)
             Lg3 = Tx
@@ -583,15 +583,8 @@ Module Sk_ModNMaster
             Nw = "Now" & Mrow & Fname & Lname
             Thisrowfname = "Row" & Mrow & Fname & Lname
 
-            ' Undo entries for the row are removed before the user confirms, so answering No still
-            ' clears them.
+            ' Undo entries for the row are removed only once the user confirms the delete.
             Thisserial = GetSetting("NMasterdetail", "Saved", Thisrowfname, "No")
-
-            If Thisserial = "Yes" Then
-                DeleteSetting("NMasterdetail", "Saved", Thisrowfname)
-                DeleteSetting("NMasterdetail", "NMEdit", Hd)
-                DeleteSetting("NMasterdetail", "NMEdit", Nw)
-            End If
 
             Dim Rw As Integer = .MSHFlexGrid1.Row
             LD = .MSHFlexGrid1.Rows
@@ -601,6 +594,12 @@ Module Sk_ModNMaster
                 ' PX now holds the MsgBox result, and 6 is Yes.
                 PX = MsgBox("Delete ???" & Chr(13) & "Are You Sure ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo)
                 If PX = 6 Then
+                    If Thisserial = "Yes" Then
+                        DeleteSetting("NMasterdetail", "Saved", Thisrowfname)
+                        DeleteSetting("NMasterdetail", "NMEdit", Hd)
+                        DeleteSetting("NMasterdetail", "NMEdit", Nw)
+                    End If
+
                     Iq = .MSHFlexGrid1.TextMatrix(Rw, 0)
 
                     DelQry = "Select * From NMaster Where ltrim(rtrim(NDetail)) = '" & Replace(Iq.Trim, "'", "''") & "'"                       'Query To Deleting Sno From NMaster
@@ -829,8 +828,8 @@ Module Sk_ModNMaster
         Dim Nx As Integer
         Dim Tx As String
 
-        ' Every row is scanned from column Cf1, not only the starting row. A start at row 0
-        ' includes the fixed header row.
+        ' The starting row is scanned from column Cf1 and later rows from column 0. A start at
+        ' row 0 includes the fixed header row.
         For J = Rf1 To P_Tgt.Rows - 1
             For I = Cf1 To P_Tgt.Cols - 1
                 T1 = P_Tgt.TextMatrix(J, I)
@@ -861,6 +860,7 @@ Module Sk_ModNMaster
                     End If
                 Next Nx
             Next I
+            Cf1 = 0
         Next J
 
         ' With no match the stored start position is left unchanged, and the current cell is
