@@ -28,7 +28,7 @@ Module SK_ModProdComposition
 
                 M_ProdCompQry = "Select [Comp].Compname,[Comp].Compno,ProdCompdetail.Pno From ProdCompdetail INNER JOIN [Comp] On ProdCompdetail.Compno = [Comp].Compno Where Val(ProdCompdetail.Pno) = '" & SqlText(P_Pno) & "'"
                 Rs_ProdCompdet.Open(M_ProdCompQry, PmsCon, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockPessimistic)
-                M_RecCount = Rs_ProdMast.RecordCount
+                M_RecCount = Rs_ProdCompdet.RecordCount
                 If M_RecCount > 0 Then
                     .MSHFlexGrid1.Recordset = Rs_ProdCompdet
                 End If
@@ -62,6 +62,7 @@ Module SK_ModProdComposition
                 Rs_ProdMast.Close()
             End If
         End With
+        O_frmAcc.Dispose()
 
         PmsCon.Close()
     End Function
