@@ -12,6 +12,7 @@ Partial Module SK_ModProdStartBMRdetail
         Myconn = New OleDb.OleDbConnection
         Mydt = New DataTable
         Myconn.ConnectionString = PmsConMfg
+        Try
         Myconn.Open()
 
         FLAG_DUPLICATE = False
@@ -36,7 +37,9 @@ Partial Module SK_ModProdStartBMRdetail
         End If
 
 
+        Finally
         Myconn.Close()
+        End Try
         Sk_DuplicateProdStartBMRdetail = FLAG_DUPLICATE
 
     End Function
