@@ -86,13 +86,13 @@ Partial Module SK_ModProdStartBMRdetail
             End If
 
             If IsDBNull(oDs.Rows(0)("MfgDate")) = False Then
-                frm.MaskedBox6.Text = Format(CDate(oDs.Rows(0)("MfgDate")), "/MM/yyyy").ToString
+                frm.MaskedBox6.Text = Format(CDate(oDs.Rows(0)("MfgDate")), "MM/yyyy").ToString
             Else
                 frm.MaskedBox6.Text = ""
             End If
 
             If IsDBNull(oDs.Rows(0)("expDate")) = False Then
-                frm.MaskedBox7.Text = Format(CDate(oDs.Rows(0)("expDate")), "/MM/yyyy").ToString
+                frm.MaskedBox7.Text = Format(CDate(oDs.Rows(0)("expDate")), "MM/yyyy").ToString
             Else
                 frm.MaskedBox7.Text = ""
             End If
