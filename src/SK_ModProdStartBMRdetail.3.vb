@@ -37,6 +37,7 @@ Partial Module SK_ModProdStartBMRdetail
 
         MyConn1.ConnectionString = PmsConMfg
         MyConn1.Open()
+        Try
         ' The grid must be unbound before Rows.Clear, which throws on a data-bound DataGridView.
         frm.dg1.DataSource = Nothing
 
@@ -89,6 +90,10 @@ Partial Module SK_ModProdStartBMRdetail
             MyadapterNew.SelectCommand.Parameters.AddWithValue("?", LTrim(RTrim(frm.Text6.Text)))
         Next
         MyadapterNew.Fill(MyDatatableNew)
+        ' Slno is compared by its length first, so remark 10 follows remark 9 instead of remark 1.
+        MyDatatableNew.Columns.Add("SlnoLen", GetType(Integer), "Len(Convert(Slno, 'System.String'))")
+        MyDatatableNew.DefaultView.Sort = "Type,SlnoLen,Slno"
+        MyDatatableNew = MyDatatableNew.DefaultView.ToTable()
         j = MyDatatableNew.Rows.Count
         ' With no rows, nothing is added, not even the header, so the grid stays empty.
         If j > 0 Then
@@ -190,7 +195,9 @@ Partial Module SK_ModProdStartBMRdetail
 
         End If
         MyDatatableNew.Dispose()
-        MyConn1.Close()
+        Finally
+            MyConn1.Close()
+        End Try
 
     End Sub
 
