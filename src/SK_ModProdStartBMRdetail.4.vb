@@ -3,9 +3,8 @@ Option Compare Text
 Module SK_ModProdStartBMRdetail
 
     Sub SK_ProdBMRReqdetail(ByVal frm As Object)
-        ' Any failing statement is skipped and execution continues, so a failed open or fill
-        ' leaves dg2 cleared and empty with no message.
-        On Error Resume Next
+        ' A failing statement stops the fill, shows the error message and closes the connection.
+        On Error GoTo ErrHandler
         Dim cmd As New OleDb.OleDbCommand
         Dim da As New OleDb.OleDbDataAdapter
         Dim dc As New OleDb.OleDbConnection
@@ -87,6 +86,12 @@ Module SK_ModProdStartBMRdetail
                 frm.dg2(8, i).Value = "STEP 2"
             End If
         End If
+        tb.Dispose()
+        dc.Close()
+        Exit Sub
+
+ErrHandler:
+        MsgBox(Err.Description)
         tb.Dispose()
         dc.Close()
 
