@@ -5,9 +5,8 @@ Imports System.Data.OleDb
 Partial Module SK_ModProdStartBMRdetail
 
     Public Sub Sk_AcceptProdMFGRecord(ByVal frm As Sk_FrmProdStartBMRdetail)
-        ' With On Error Resume Next a failing statement is skipped and the next one runs, so one
-        ' failed insert or conversion does not stop the rest of the save.
-        On Error Resume Next
+        ' A failing statement stops the save, shows the error and closes both connections.
+        On Error GoTo SaveError
         Dim SerialNo As Integer
         Dim sSno As Integer
         Dim k As Integer
@@ -52,6 +51,18 @@ Partial Module SK_ModProdStartBMRdetail
             Cnacc.Close()
             Exit Sub
         End If
+        str2 = frm.Command2.Text.Trim
+        ' Mid from position 2 drops the leading "&" mnemonic marker, so "&Accept" is shown as
+        ' "Accept !!!".
+        str1 = Space(4) & Mid(str2, 2, str2.Length) & " !!! " & vbCr & "Are You Sure ?"
+        ' Nothing is written until this question is answered Yes.
+        If MsgBox(str1, vbYesNo + vbInformation, "Batch Step SOP Entry") = vbYes Then
+
+        Else
+            rs.Close()
+            Cnacc.Close()
+            Exit Sub
+        End If
         ' All detail lines for this serial are deleted first and then rebuilt from the grids, so
         ' saving the same record again never duplicates lines. val(Sno) compares numerically, so a
         ' stored "007" matches an entered 7.
@@ -77,7 +88,7 @@ Partial Module SK_ModProdStartBMRdetail
             ' 8 give two lines with Slno 1 and 2.
             sSno = 1
             For k = 1 To frm.dg1.Rows.Count - 1
-                iEqno = frm.dg1.Item(6, k).Value
+                If IsDBNull(frm.dg1.Item(6, k).Value) Then iEqno = 0 Else iEqno = Val(frm.dg1.Item(6, k).Value)
                 ' A row is saved only when column 6 holds a positive equipment number.
                 If Val(iEqno) > 0 Then
                     If Not IsDBNull(frm.dg1.Item(2, k).Value) Then
@@ -121,7 +132,7 @@ Partial Module SK_ModProdStartBMRdetail
                 If IsDBNull(frm.dg2.Item(9, k).Value) = False Then
                     iItemno = Val(frm.dg2.Item(9, k).Value)
                 Else
-                    iItemno = CInt("")
+                    iItemno = 0
                 End If
                 ' A row is saved only when column 9 holds a positive item number. Columns 2 to 5
                 ' go to Qty, GrossWt, TareWt and NetWt. Columns 6 to 8 go to Qcno, Whdby and
@@ -130,22 +141,22 @@ Partial Module SK_ModProdStartBMRdetail
                     If Not IsDBNull(frm.dg2.Item(2, k).Value) Then
                         i = frm.dg2.Item(2, k).Value
                     Else
-                        i = CDbl("")
+                        i = 0
                     End If
                     If Not IsDBNull(frm.dg2.Item(3, k).Value) Then
                         j = frm.dg2.Item(3, k).Value
                     Else
-                        j = CDbl("")
+                        j = 0
                     End If
                     If Not IsDBNull(frm.dg2.Item(4, k).Value) Then
                         m = frm.dg2.Item(4, k).Value
                     Else
-                        m = CDbl("")
+                        m = 0
                     End If
                     If Not IsDBNull(frm.dg2.Item(5, k).Value) Then
                         mNetWt = frm.dg2.Item(5, k).Value
                     Else
-                        mNetWt = CDbl("")
+                        mNetWt = 0
                     End If
                     If Not IsDBNull(frm.dg2.Item(6, k).Value) Then
                         mProcedure = CStr(frm.dg2.Item(6, k).Value)
@@ -327,20 +338,13 @@ Partial Module SK_ModProdStartBMRdetail
             frm.Text1.Focus()
         End If
 
-        str2 = frm.Command2.Text.Trim
-        ' Mid from position 2 drops the leading "&" mnemonic marker, so "&Accept" is shown as
-        ' "Accept !!!".
-        str1 = Space(4) & Mid(str2, 2, str2.Length) & " !!! " & vbCr & "Are You Sure ?"
-        ' All lines and the header are already written by the time this question is asked.
-        If MsgBox(str1, vbYesNo + vbInformation, "Batch Step SOP Entry") = vbYes Then
-
-        Else
-            rs.Close()
-            Cnacc.Close()
-            Exit Sub
-        End If
         rs.Close()
 
+        Cnacc.Close()
+        Exit Sub
+SaveError:
+        MsgBox(Err.Description, MsgBoxStyle.Critical)
+        If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
         Cnacc.Close()
     End Sub
 
@@ -361,6 +365,7 @@ Partial Module SK_ModProdStartBMRdetail
         rs.Open(common.PmsConMfg)
         ' The three detail tables are cleared before the header row for the same serial is
         ' deleted.
+        Try
         mSqlStr = "delete * From ProdBMREqdetail where val(Sno) = ?"
         Cmd = New OleDbCommand(mSqlStr, Cnacc)
         Cmd.Parameters.AddWithValue("?", frm.Text1.Text)
@@ -387,8 +392,10 @@ Partial Module SK_ModProdStartBMRdetail
 
         frm.Text3.Focus()
 
-        rs.Close()
-        Cnacc.Close()
+        Finally
+            rs.Close()
+            Cnacc.Close()
+        End Try
 
 
     End Sub
