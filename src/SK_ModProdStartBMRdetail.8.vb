@@ -4,7 +4,7 @@ Imports System
 Partial Module SK_ModProdStartBMRdetail
 
     Sub SK_ProdSnoBMRReqdetail(ByVal frm)
-        On Error Resume Next
+        On Error GoTo ErrHandler
         Dim i, n As Integer
         Dim Text As String
         Dim PmsCmdMfg As New System.Data.OleDb.OleDbCommand
@@ -68,6 +68,11 @@ Partial Module SK_ModProdStartBMRdetail
                 frm.dg2(8, i).Value = "STEP 2"
             End If
         End If
+        dt.Dispose()
+        PmsCnMfg.Close()
+        Exit Sub
+ErrHandler:
+        MsgBox(Err.Description)
         dt.Dispose()
         PmsCnMfg.Close()
     End Sub
