@@ -38,7 +38,7 @@ Module SK_ModProtocolBMRDetail
         If Left$(VarTmp2, 1) = "R" Then
             tempResult1 = InStr(VarTmp, VarTmp2, CompareMethod.Text)
         End If
-        If Left$(VarTmp2, 1) = "B" Then
+        If Left$(VarTmp2, 1) = "M" Then
             tempResult2 = InStr(VarTmp1, VarTmp2, CompareMethod.Text)
         End If
         If tempResult > 0 Then
@@ -172,7 +172,8 @@ Module SK_ModProtocolBMRDetail
         On Error Resume Next
         ' If no row is current, the failing statement is skipped by On Error Resume Next and
         ' nothing is removed.
-        Dim rowNo As Integer = frm.dg.CurrentRow.Index
+        Dim rowNo As Integer = -1
+        rowNo = frm.dg.CurrentRow.Index
         If rowNo >= 0 Then
             ' The row's values are copied back into the entry boxes before removal, so the step
             ' can be edited and added again.
@@ -229,6 +230,17 @@ Module SK_ModProtocolBMRDetail
         If frm.Text2.Text = "" Then
             MsgBox("Please Enter Protocol Name ???", vbInformation)
             frm.Text2.Focus()
+            PmsMfg.Close()
+            conn4.Close()
+            Exit Sub
+        End If
+        rstitle = frm.Command2.Text.Trim
+        ' Mid from position 2 drops the leading "&" of the caption, so "&Accept" reads "Accept" in
+        ' the prompt.
+        msg = Space(4) + Mid(rstitle, 2, rstitle.Length) + " !!! " + vbCr + "Are You Sure ?"
+        selection = MsgBox(msg, vbYesNo + vbInformation, "Protocol BMR Detail ")
+        If selection = vbYes Then
+        Else
             PmsMfg.Close()
             conn4.Close()
             Exit Sub
@@ -347,17 +359,6 @@ Module SK_ModProtocolBMRDetail
         Else
             frm.Text1.Focus()
         End If
-        rstitle = frm.Command2.Text.Trim
-        ' Mid from position 2 drops the leading "&" of the caption, so "&Accept" reads "Accept" in
-        ' the prompt.
-        msg = Space(4) + Mid(rstitle, 2, rstitle.Length) + " !!! " + vbCr + "Are You Sure ?"
-        selection = MsgBox(msg, vbYesNo + vbInformation, "Protocol BMR Detail ")
-        If selection = vbYes Then
-        Else
-            PmsMfg.Close()
-            conn4.Close()
-            Exit Sub
-        End If
         PmsMfg.Close()
         conn4.Close()
     End Sub
@@ -373,8 +374,9 @@ Module SK_ModProtocolBMRDetail
         Dim strsql As String
         Dim match As Integer
         conn.ConnectionString = PmsConMfg
-        conn.Open()
         Dim PmsMfg As New ADODB.Connection
+        Try
+        conn.Open()
         PmsMfg.Open(PmsConMfg)
         ' Step rows are removed before the header row for the same serial.
         strsql = "delete * from [BMRdetail] where Val(Sno) = ?"
@@ -387,11 +389,13 @@ Module SK_ModProtocolBMRDetail
         Comm1.ExecuteNonQuery()
         match = frm.Text1.Text
         frm.Text1.Text = ""
-        frm.Text1.Text = SK_NewMultiIntSNo("Sno", "BMR", PmsMfg, "", "")
         frm.Text1.Text = match
+        frm.Text1.Text = SK_NewMultiIntSNo("Sno", "BMR", PmsMfg, "", "")
         frm.Text1.Focus()
-        PmsMfg.Close()
-        conn.Close()
+        Finally
+            If PmsMfg.State = ADODB.ObjectStateEnum.adStateOpen Then PmsMfg.Close()
+            conn.Close()
+        End Try
     End Sub
     Public Sub Sk_GetBMRdetailSno(ByVal frm)
         Dim Comm3 As New System.Data.OleDb.OleDbCommand
@@ -502,6 +506,7 @@ Module SK_ModProtocolBMRDetail
         Dim SelfCount As Integer
         Dim strsql As String
         Dim No As Integer
+        No = Val(P_Sno)
         conn.ConnectionString = PmsConMfg
         conn.Open()
         Sk_DuplicateProtocolBMRdetail = False
