@@ -447,6 +447,7 @@ Module Sk_ModRqReturn
             End If
             Rs.Close()
         End If
+        ConMfg.Close()
     End Function
     ''' <summary>
     ''' Removes a header whose Nitems is empty or zero, which clears away slips that were numbered
@@ -485,6 +486,7 @@ Module Sk_ModRqReturn
         Dim S1 As String
         Dim Conmfg As New ADODB.Connection
         Conmfg.Open(PmsConMfg)
+        Rno = P_Nbox.Text
         Sno = Rno
         Dim RS As New ADODB.Recordset
         S1 = "Select * From RqReturn Where Sno = '" & Sno & "'"
@@ -601,6 +603,7 @@ Module Sk_ModRqReturn
             frm.Text8.Text = frm.dg(5, Idx).Value
             frm.Text9.Text = frm.dg(6, Idx).Value
             frm.Text10.Text = frm.dg(7, Idx).Value
+            Sk_ReqRemoveFromstock(frm.Text11.Text, frm.Text20.Text, frm.Text5.Text, Nothing)
             Sk_DeleteRqReturndetail(frm.Text1.Text, frm.Text11.Text, frm.Text20.Text)
             frm.dg.Rows.RemoveAt(Idx)
             frm.Text9.Focus()
@@ -630,7 +633,7 @@ Module Sk_ModRqReturn
         Dim Conmfg As New ADODB.Connection
         Conmfg.Open(PmsConMfg)
         Rs = New ADODB.Recordset
-        S1 = "Select * From RqReturndetail Where Sno = '" & Sk_RqReturnSqlQuote(frm.Text1.Text) & "'"
+        S1 = "Select * From RqReturndetail Where Sno = '" & Sk_RqReturnSqlQuote(frm.Text1.Text) & "' And Pno1 = (" & Val(frm.Text11.Text) & ") And Batchno = '" & Sk_RqReturnSqlQuote(frm.Text20.Text) & "'"
         Rs.Open(S1, Conmfg, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockPessimistic)
         Cnt = Rs.RecordCount
         If Cnt = 0 Then
@@ -722,6 +725,16 @@ Module Sk_ModRqReturn
             MsgBox("Please Enter Prod Start No. ???", vbInformation)
             frm.Text6.Focus()
         Else
+            Dim y As String = frm.Command2.Text.Trim
+            ' Mid from position 2 drops the leading "&" of the caption, so "&Accept" becomes
+            ' "Accept".
+            Dim Ans2 As String = Space(4) & Mid(y, 2, y.Length) & " !!! " & vbCr & "Are You Sure ?"
+            Ans = MsgBox(Ans2, MsgBoxStyle.YesNo Or MsgBoxStyle.Information, " Requesition Slip Return Type")
+            If Ans = MsgBoxResult.Yes Then
+            Else
+                ConMfg.Close()
+                Exit Sub
+            End If
             Rs = New ADODB.Recordset
             S1 = "Select * From RqReturn Where Sno = '" & Sk_RqReturnSqlQuote(frm.Text1.Text) & "'"
             Rs.Open(S1, ConMfg, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
@@ -761,15 +774,6 @@ Module Sk_ModRqReturn
                 frm.Text6.Focus()
             Else
                 frm.Text1.Focus()
-            End If
-            Dim y As String = frm.Command2.Text.Trim
-            ' Mid from position 2 drops the leading "&" of the caption, so "&Accept" becomes
-            ' "Accept".
-            Dim Ans2 As String = Space(4) & Mid(y, 2, y.Length) & " !!! " & vbCr & "Are You Sure ?"
-            Ans = MsgBox(Ans2, MsgBoxStyle.YesNo Or MsgBoxStyle.Information, " Requesition Slip Return Type")
-            If Ans = MsgBoxResult.Yes Then
-            Else
-                Exit Sub
             End If
         End If
         ConMfg.Close()
@@ -942,6 +946,7 @@ Module Sk_ModRqReturn
             FRM.Command2.Text = "&Accept"
         End If
         scon.Close()
+        ConMfg.Close()
     End Sub
     Function SK_RqReturnPrintPreview(ByRef P_Frm As Object, ByRef P_Sno As Object, Optional ByRef P_Prodno As Short = 0, Optional ByRef P_Filename As String = "", Optional ByRef P_Rtype As Integer = 0, Optional ByRef P_PageType As Integer = 0, Optional ByRef P_Ktype As String = "") As Object
     End Function
@@ -982,7 +987,7 @@ Module Sk_ModRqReturn
         ' The seed branch, for product number 0, keeps the query valid when no products are found.
         Dim S2 As String = "Select RqReturn.Sno As Sno,RqReturn.Sdate As Sdate,'' As Product,ProdStart.Batchno As Batchno,ProdStart.BatchSize As BatchSize,ProdStart.Mfgdate As Mfgdate,ProdStart.Expdate As Expdate,ProdStart.BMRNo As BMRNo,ProdStart.Sno As Prodno,Prodstart.Sdate As Proddate,Prodstart.CommDate As CommDate,Prodstart.CompleteDate As CompleteDate,Prodstart.ProtocolName As ProtocolName From RqReturn INNER JOIN (Prodstart INNER JOIN batchtabledetail2 On Prodstart.Protocolname = batchtabledetail2.batchtablename) On RqReturn.Prodno = Prodstart.Sno Where Val(batchtabledetail2.Pno) = '0'"
 
-        S1 = "Select * From Product Where Val(Pno1) In (" & Pnoq & ")"
+        S1 = "Select * From " & Sk_RqReturnMainDbRef(scon) & ".[Product] Where Val(Pno1) In (" & Pnoq & ")"
         DT1 = New DataTable
         Adp = New OleDb.OleDbDataAdapter(S1, scon)
         Adp.Fill(DT1)
