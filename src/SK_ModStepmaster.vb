@@ -37,6 +37,16 @@ Module SK_ModStepmaster
             FRM.Text2.Focus()
             Exit Sub
         End If
+        Dim msgvar As MsgBoxResult
+        Dim msgstring As String
+        Dim c As String = FRM.Command2.Text.Trim()
+        ' Mid from position 2 drops the leading accelerator marker, e.g. "&Modify" becomes
+        ' "Modify".
+        msgstring = Space(4) & Mid(c, 2, c.Length) & " !!! " & vbCr & "Are You Sure ?"
+        msgvar = MsgBox(msgstring, MsgBoxStyle.Information + MsgBoxStyle.YesNo, " Batch Manufacturing Record(Steps)")
+        If msgvar <> vbYes Then
+            Exit Sub
+        End If
 
         rs = New ADODB.Recordset
         Dim cn5 As New ADODB.Connection
@@ -89,16 +99,6 @@ Module SK_ModStepmaster
             FRM.Text1.Focus()
         End If
         cn5.Close()
-        Dim msgvar As MsgBoxResult
-        Dim msgstring As String
-        Dim c As String = FRM.Command2.Text.Trim()
-        ' Mid from position 2 drops the leading accelerator marker, e.g. "&Modify" becomes
-        ' "Modify".
-        msgstring = Space(4) & Mid(c, 2, c.Length) & " !!! " & vbCr & "Are You Sure ?"
-        msgvar = MsgBox(msgstring, MsgBoxStyle.Information + MsgBoxStyle.YesNo, " Batch Manufacturing Record(Steps)")
-        If msgvar = vbYes Then
-            Exit Sub
-        End If
 
     End Sub
 
