@@ -138,12 +138,14 @@ Friend Class SK_frmEqIssue
             ' UserName starts empty and is shown only after the check, so the message names
             ' whatever the check left in it.
             MsgBox("Please Try Other Issue No !!!" & Chr(13) + "Issue No Reserved By " + UserName + " ???", MsgBoxStyle.Information)
-            Cancel = True
+            e.Cancel = True
+            Mconn.Close()
             Exit Sub
         End If
 
         If (SK_SavemultiIntSno(Text1, "Sno", "Eqissue", Mconn) = False) Then
-            Cancel = True
+            e.Cancel = True
+            Mconn.Close()
 
             GoTo EventExitSub
         End If
@@ -479,8 +481,8 @@ EventExitSub:
             Else
                 KeyF(e)
             End If
-            Mconn.Close()
         End If
+        Mconn.Close()
     End Sub
 
     Private Sub Text4_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Text4.Validated
