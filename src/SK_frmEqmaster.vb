@@ -183,8 +183,8 @@ Friend Class SK_frmEqmaster
                     End If
                 End If
             End If
-            MyConnectionMfg.Close()
         End If
+        MyConnectionMfg.Close()
     End Sub
 	
     Private Sub Text1_KeyPress(ByVal eventSender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Text1.KeyPress
