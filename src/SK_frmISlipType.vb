@@ -95,8 +95,7 @@ Friend Class SK_frmISlipType
         CommonDialog1Open.InitialDirectory = WArea
         CommonDialog1Open.Filter = "Report File (*.Rpt)|*.Rpt"
         CommonDialog1Open.FilterIndex = 2
-        CommonDialog1Open.ShowDialog()
-        Text5.Text = CommonDialog1Open.FileName
+        If CommonDialog1Open.ShowDialog() = System.Windows.Forms.DialogResult.OK Then Text5.Text = CommonDialog1Open.FileName
         Text5.Focus()
     End Sub
     Private Sub Command7_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command7.Enter
