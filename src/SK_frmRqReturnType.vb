@@ -90,8 +90,9 @@ Friend Class SK_frmRqReturnType
         CommonDialog1Open.InitialDirectory = WArea
         CommonDialog1Open.Filter = "Report File (*.Rpt)|*.Rpt"
         CommonDialog1Open.FilterIndex = 2
-        CommonDialog1Open.ShowDialog()
-        Text5.Text = CommonDialog1Open.FileName
+        If CommonDialog1Open.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+            Text5.Text = CommonDialog1Open.FileName
+        End If
         Text5.Focus()
         Exit Sub
     End Sub
@@ -301,7 +302,7 @@ Friend Class SK_frmRqReturnType
                 End If
             End If
         End If
-        eventArgs.Cancel = eventArgsCancel
+        eventArgs.Cancel = eventArgs.Cancel Or eventArgsCancel
         CnSK.Close()
     End Sub
     Private Sub Text2_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Text2.Enter
