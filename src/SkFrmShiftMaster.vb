@@ -35,9 +35,12 @@ Public Class SkFrmShiftMaster
                 Else
                 ' Accept and Modify share this path. The old row for this number is deleted, then
                 ' a fresh one is inserted, so a modify replaces every column.
+                Err.Clear()
+                Dim tr As OleDbTransaction = con1.BeginTransaction()
                 savestr = "Delete * From ShiftMaster where Val(Sno) = ?"
                 Using comm1 As New OleDbCommand
                     comm1.Connection = con1
+                    comm1.Transaction = tr
                     comm1.CommandText = savestr
                     comm1.Parameters.AddWithValue("?", Val(txtno.Text))
                     comm1.ExecuteNonQuery()
@@ -45,6 +48,7 @@ Public Class SkFrmShiftMaster
                 savestr = "INSERT INTO ShiftMaster (Sno,ShiftName,FromTime,ToTime) Values(?,?,?,?)"
                 Using comm As New OleDbCommand
                     comm.Connection = con1
+                    comm.Transaction = tr
                     comm.CommandText = savestr
                     comm.Parameters.AddWithValue("?", Val(txtno.Text))
                     comm.Parameters.AddWithValue("?", txtshiftname.Text.Trim)
@@ -54,6 +58,13 @@ Public Class SkFrmShiftMaster
                     comm.Parameters.AddWithValue("?", dtpTotime.Text.Trim)
                     comm.ExecuteNonQuery()
                 End Using
+                If Err.Number <> 0 Then
+                    MsgBox("Shift Not Saved ???" & Chr(13) & Err.Description, MsgBoxStyle.Information, "Shift Master")
+                    tr.Rollback()
+                    con1.Close()
+                    Exit Sub
+                End If
+                tr.Commit()
                 ' ShiftTimeRead sets this caption to "&Modify" when the number already has a row.
                 ' Only a new record moves on to a freshly proposed number.
                 If BtnAccept.Text = "&Accept" Then
@@ -223,7 +234,7 @@ Public Class SkFrmShiftMaster
                 Exit Sub
             End If
             If SK_SavemultiIntSno(txtno, "Sno", "ShiftMaster", G_Con) Then
-                If Check2.Checked = 1 Then
+                If Check2.Checked Then
                     ShiftTimeRead(Me)
                     Check2.Checked = False
                 End If
