@@ -79,7 +79,7 @@ End Sub
 ''' </summary>
 Private Sub Sk_FrmBMREqdetail_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
     On Error Resume Next
-    Call RejectValidate(sender.KeyChar, Check1)
+    Call RejectValidate(e, Check1)
 End Sub
 ''' <summary>
 ''' This repeats the same serial-number check as Text1_TextChanged on its own connection, just
@@ -136,7 +136,7 @@ Private Sub Text1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Form
             GoTo lastline
         End If
         If SK_SavemultiIntSno(Text1, "Sno", "BMREq", Rs) = True Then
-            If Check2.Checked = 1 Then
+            If Check2.Checked Then
                 Sk_GetBMREqdetailSno(Me)
                 Check2.Checked = False
             End If
@@ -182,6 +182,7 @@ Private Sub Text1_Validating(ByVal sender As Object, ByVal e As System.Component
     If Sk_MultiIntNoCreatable(Text1, "Sno", "ProtocolName", "BMREq", Rs, userfield24) = False Then
         MsgBox("Please Try Other No !!!" & Chr(13) & "No Reserved By " & userfield24 & " ???", MsgBoxStyle.Information)
         cancl = True
+        e.Cancel = True
         GoTo lastline
     End If
     ' If the number cannot be saved, cancelling keeps focus in Text1.
@@ -189,7 +190,7 @@ Private Sub Text1_Validating(ByVal sender As Object, ByVal e As System.Component
         e.Cancel = True
         GoTo lastline
     End If
-    If Check2.Checked = 1 Then
+    If Check2.Checked Then
         Sk_GetBMREqdetailSno(Me)
         Check2.Checked = False
     End If
@@ -223,7 +224,7 @@ Private Sub dg_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.K
     If e.Shift = 2 And e.KeyCode = Keys.A Or e.Shift = 0 And e.KeyCode = Keys.F9 Then
         Text3.Focus()
     End If
-    Dim Control As Object = ((e.Shift And 2) > 0)
+    Dim Control As Object = e.Control
     If (e.KeyCode = Keys.A And Control) Or (e.KeyCode = Keys.F9) Then
         Text4.Focus()
     End If
@@ -298,6 +299,8 @@ Private Sub Text2_Validating(ByVal sender As Object, ByVal e As System.Component
     Rs.Close()
 End Sub
 Private Sub Text28_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Text28.TextChanged
+End Sub
+Private Sub Text28_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Text28.GotFocus
     Text28.SelectAll()
 End Sub
 Private Sub Text28_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Text28.KeyDown
@@ -494,7 +497,7 @@ Private Sub Text4_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Form
     Dim Rs As ADODB.Connection = New ADODB.Connection
     Rs.Open(PmsConMfg, "", "", -1)
     Call Keyb(e)
-    Dim Control As Object = ((e.Shift And 2) > 0)
+    Dim Control As Object = e.Control
     If (e.KeyCode = Keys.A And Control) Or (e.KeyCode = Keys.F9) Then
         dg.Focus()
         dg.CellBorderStyle = DataGridViewCellBorderStyle.Raised
@@ -561,7 +564,7 @@ End Sub
 Private Sub Text5_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Text5.KeyDown
     On Error Resume Next
     Call Keyb(e)
-    Dim Control As Object = ((e.Shift And 2) > 0)
+    Dim Control As Object = e.Control
     ' Frame11 holds the nine extra remark boxes. It is shown only from here and is hidden again
     ' whenever Text5 gets focus.
     If e.KeyCode = Keys.Insert Then
@@ -578,8 +581,8 @@ Private Sub Text5_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Form
     End If
     If e.KeyCode = Keys.Escape Then
         ' The grid has no new-row placeholder because AllowUserToAddRows is False. This test
-        ' therefore needs two or more equipment rows; with one row or none, focus goes to Close.
-        If dg.Rows.Count > 1 Then
+        ' therefore needs one or more equipment rows; with none, focus goes to Close.
+        If dg.Rows.Count > 0 Then
             Command2.Focus()
         Else
             Command3.Focus()
