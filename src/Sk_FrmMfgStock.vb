@@ -335,7 +335,7 @@ Partial Friend Class Sk_FrmMfgStock
                 Check2.CheckState = System.Windows.Forms.CheckState.Unchecked
             End If
         End If
-        eventArgs.Cancel = (Cancel)
+        eventArgs.Cancel = eventArgs.Cancel Or Cancel
         ConMfg.Close()
     End Sub
     Private Sub Text11_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Text11.TextChanged
@@ -506,6 +506,7 @@ Partial Friend Class Sk_FrmMfgStock
             Dim Ntitles2 As String = "Code, Product Name, PNo, Packing, Company, Product Group,Unit Name"
             Dim NSize2 As String = "1500, 3000, 1500, 1500, 3000, 3000,1500"
             Dim NAlign2 As String = "1,1,1,1,1,1,1"
+            If grpnamestr = "" Then grpnamestr = "NULL"
             Sstr = "SELECT product.Pno1 AS Pno1, product.pname AS PRODUCT, product.Pno AS PNO, Str(Product.pack1) + ' X ' + Str(Product.Pack2) AS PACKING, party.pname AS COMPANY, product.groupname AS groupname,unit.unitname as UnitName FROM ((product LEFT JOIN party ON product.company = party.pcode)  LEFT JOIN unit ON product.unit = unit.unitno)  Where product.groupname In ( " & grpnamestr & " )  Order By product.pname"
             Jk_AdittionalItemSelectionWindow(Text5, Sstr, ConMfg, Text6, Ntitles2, NSize2, NAlign2, 1, 0, Nothing, "Product In Details", 0, 0, "", 0, Nothing, "", "", 0, "", 0, Nothing, 0)
 
@@ -612,7 +613,7 @@ Partial Friend Class Sk_FrmMfgStock
         Text5.BackColor = System.Drawing.Color.Lime
     End Sub
     Private Sub Text5_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles Text5.KeyDown
-        Dim ShiftDown As Object = (eventArgs.Shift And 2) > 0
+        Dim ShiftDown As Object = eventArgs.Control
         If (eventArgs.KeyCode = Keys.A) And (ShiftDown) Then
             If ShiftDown Then
                 If dg.RowCount > 1 Then
@@ -676,6 +677,7 @@ Partial Friend Class Sk_FrmMfgStock
                     Dim Ntitles As String = "Code, Product Name, PNo, Packing, Company, Product Group,Unit Name"
                     Dim NSize As String = "1500, 3000, 1500, 1500, 3000, 3000,1500"
                     Dim NAlign As String = "1,1,1,1,1,1,1"
+                    If grpnamestr = "" Then grpnamestr = "NULL"
                     Sstr = "SELECT product.Pno1 AS Pno1, product.pname AS PRODUCT, product.Pno AS PNO, Str(Product.pack1) + ' X ' + Str(Product.Pack2) AS PACKING, party.pname AS COMPANY, product.groupname AS groupname,unit.unitname as UnitName FROM ((product LEFT JOIN party ON product.company = party.pcode)  LEFT JOIN unit ON product.unit = unit.unitno)  Where product.groupname In ( " & grpnamestr & " )  Order By product.pname"
                     Jk_AdittionalItemSelectionWindow(Text5, Sstr, ConMfg, Text6, Ntitles, NSize, NAlign, 1, 0, Nothing, "Product In Details", 0, 0, "", 0, Nothing, "", "", 0, "", 0, Nothing, 0)
                     ' After a product is picked, focus moves straight to the line date.
@@ -727,7 +729,7 @@ Partial Friend Class Sk_FrmMfgStock
         Dim ConMfg As New Connection
         ConMfg.Open(PmsConMfg)
         If SK_ModGlobal.SK_Strvalidate(Text5, Text6, "Pno1", "pname", "Product", ConMfg, "PNo") = False Then
-            eventArgs.Cancel = True
+            Cancel = True
         End If
         ConMfg.Close()
         eventArgs.Cancel = Cancel
@@ -832,7 +834,7 @@ Partial Friend Class Sk_FrmMfgStock
     End Sub
     Private Sub Text8_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles Text8.KeyDown
         SK_ModGlobal.Keyb(eventArgs)
-        Dim ShiftDown As Object = (eventArgs.Shift And 2) > 0
+        Dim ShiftDown As Object = eventArgs.Control
         If eventArgs.KeyCode = Keys.A Then
             If ShiftDown Then
                 If dg.RowCount > 1 Then
@@ -911,7 +913,7 @@ Partial Friend Class Sk_FrmMfgStock
     End Sub
     Private Sub dg_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dg.KeyDown
         On Error Resume Next
-        Dim ShiftDown As Object = (e.Shift And 2) > 0
+        Dim ShiftDown As Object = e.Control
         If e.KeyCode = Keys.A Then
             If ShiftDown Then
                 Text8.Focus()
