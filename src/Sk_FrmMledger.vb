@@ -271,11 +271,13 @@ error_:
         common.createErrorLogDir()
         If Err.Description.Contains("currently locked") Or Err.Description.Contains("Could not update") Then
             My.Computer.FileSystem.WriteAllText(Application.StartupPath + "\Operation\ErrorLog\MLedgerSaveErr.txt", "  LN: -" & StLNo & Err.Number.ToString & " -Run Time Ex:(" & Err.Description & ") Fun:" & functionName & vbCrLf, True)
+            If MsgBox(Err.Description, MsgBoxStyle.RetryCancel + MsgBoxStyle.Exclamation) = MsgBoxResult.Cancel Then Exit Sub
             System.Threading.Thread.Sleep(2000)
             Resume
         End If
         My.Computer.FileSystem.WriteAllText(Application.StartupPath + "\Operation\ErrorLog\MLedgerSaveErr.txt", "  LN: -" & StLNo & Err.Number.ToString & " -Run Time Ex:(" & Err.Description & ") Fun:" & functionName & vbCrLf, True)
-        Resume Next
+        MsgBox("Multi Ledger Not Saved ???" & Chr(13) & Err.Description, MsgBoxStyle.Critical)
+        Exit Sub
     End Sub
     Sub Sk_DeleteMledgerSno()
         On Error Resume Next
@@ -506,7 +508,7 @@ error_:
         If Sk_SavemultiIntSno(Text1, "Sno", "Mledger", G_Con) = True Then
             ' The grid is reloaded only when Check2 is set, and the flag is cleared afterwards so
             ' the reload happens once.
-            If Check2.Checked = 1 Then
+            If Check2.Checked Then
                 Sk_GetMledgerSno()
 
                 Check2.Checked = False
@@ -834,7 +836,7 @@ error_:
             e.Cancel = True
             Exit Sub
         Else
-            If Check2.Checked = 1 Then
+            If Check2.Checked Then
                 Sk_GetMledgerSno()
 
                 Check2.Checked = False
@@ -886,7 +888,7 @@ error_:
         End If
 
         Dim IntLen As Integer
-        If e.KeyCode = Asc(8) Then
+        If e.KeyCode = Keys.Back Then
             IntLen = Len(Label22.Text)
             If IntLen > 0 Then
 
@@ -974,7 +976,7 @@ error_:
             lblMSHSearch.Text = Trim(strval)
 
         End If
-        lblMSHSearch.Text = lblMSHSearch.Text + UCase(e.KeyChar)
+        If e.KeyChar <> Chr(0) Then lblMSHSearch.Text = lblMSHSearch.Text + UCase(e.KeyChar)
 
         ' The accumulated text in lblMSHSearch is searched in the column of the current cell.
         JKSearchInDataGrid(DataGridView1, lblMSHSearch, DataGridView1.CurrentCell.ColumnIndex)
