@@ -231,9 +231,9 @@ L0:
 
     End Sub
 
-    Private Sub Sk_FrmProdStart_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub Sk_FrmProdStart_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         On Error Resume Next
-        Dim Cancel As Boolean
+        Dim Cancel As Boolean = eventArgs.Cancel
         Dim PmsCon As New ADODB.Connection
         PmsCon.Open(PmsConMfg)
 
@@ -244,6 +244,7 @@ L0:
         Else
             SK_CheckMultiIntSno(Text1, Text8, "Sno", "ProtocolName", "Prodstart", PmsCon)
         End If
+        eventArgs.Cancel = Cancel
 
         PmsCon.Close()
     End Sub
@@ -409,8 +410,8 @@ L0:
         Else
             vMM1 = Format(MaskEdBox2.Text, "MM")
             vMM2 = Format(MaskEdBox4.Text, "MM")
-            vYYYY1 = Format(MaskEdBox2.Text, "YYYY")
-            vYYYY2 = Format(MaskEdBox4.Text, "YYYY")
+            vYYYY1 = Format(MaskEdBox2.Text, "yyyy")
+            vYYYY2 = Format(MaskEdBox4.Text, "yyyy")
             ' Years are compared first; months matter only when the years are equal. For example,
             ' commence 15/03/2024 with Mfg 02/2024 gives 2024 = 2024 and 2 < 3, so the message
             ' shows.
@@ -519,6 +520,7 @@ L0:
                 MaskEdBox1.Text = Format(Today, "dd/MM/yyyy")
             End If
         End If
+        PmsCon.Close()
     End Sub
 
     Private Sub Text1_KeyPress(ByVal eventSender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Text1.KeyPress
@@ -551,6 +553,7 @@ L0:
             SELECTIONQUERY = "Select Sno ,Format(Sdate,'dd/mm/yyyy'),Format(CommDate,'dd/mm/yyyy'),Format(CompleteDate,'dd/mm/yyyy'),ProtocolName,BMRNo,BatchNo,BatchSize,Format(MfgDate,'mm/yyyy'),Format(ExpDate,'mm/yyyy') from Prodstart Order By Sdate,Sno"
             Call Sk_MultiColSelectionWindow(Me.Text1, SELECTIONQUERY, PmsCon, Text1, COLUMNLIST, COLUMNWIDTH, COLUMNALIGNMENT, 0, 0, Nothing, "LIST OF ALL PREVIOUS ENTRIES", 0, 1, SELECTIONQUERY, 0, Nothing, "", "", 0, "", 0)
         End If
+        PmsCon.Close()
 
     End Sub
 
