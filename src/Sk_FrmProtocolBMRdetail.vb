@@ -363,6 +363,7 @@ Friend Class Sk_FrmProtocolBMRdetail
             End If
         End If
         cn.Close()
+        e.Cancel = Cancel
 
     End Sub
 
@@ -426,6 +427,7 @@ Friend Class Sk_FrmProtocolBMRdetail
         If Not Sk_BMRStepPosValidate(Text10) Then
             Cancel = True
         End If
+        e.Cancel = Cancel
     End Sub
 
     Private Sub Text11_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Text11.TextChanged
@@ -464,6 +466,7 @@ Friend Class Sk_FrmProtocolBMRdetail
         Else
             Cancel = True
         End If
+        e.Cancel = Cancel
     End Sub
 
     Private Sub Text2_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Text2.TextChanged
@@ -544,6 +547,7 @@ Friend Class Sk_FrmProtocolBMRdetail
             End If
         End If
         cn.Close()
+        e.Cancel = Cancel
     End Sub
 
     Private Sub Text3_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Text3.TextChanged
@@ -629,6 +633,7 @@ Friend Class Sk_FrmProtocolBMRdetail
             Cancel = True
         End If
         cn.Close()
+        e.Cancel = Cancel
     End Sub
 
     Private Sub Text4_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Text4.TextChanged
@@ -683,6 +688,7 @@ Friend Class Sk_FrmProtocolBMRdetail
         If Not Sk_BMRStepTypeValidate(Text4) Then
             Cancel = True
         End If
+        e.Cancel = Cancel
     End Sub
 
     Private Sub Text5_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Text5.TextChanged
@@ -727,6 +733,7 @@ Friend Class Sk_FrmProtocolBMRdetail
         Else
             Cancel = True
         End If
+        e.Cancel = Cancel
     End Sub
 
 End Class
