@@ -37,19 +37,24 @@ Public Class Sk_FrmSample
         Dim Sqlstring As String = String.Empty
         scon = New OleDbConnection(PmsConMfg)
         scon.Open()
+        Dim sc As OleDbConnection = scon
+        Dim tr As OleDbTransaction = Nothing
         Dim cn As New ADODB.Connection
         cn.Open(PmsConMfg)
         ' frm is late-bound; every caller shown passes this form.
+        Try
         If frm.TxtSamNO.Text.Trim = "" Then
             MsgBox("Please Enter The Sample No ")
             frm.TxtSamNO.Focus()
         Else
+            tr = scon.BeginTransaction()
             Using CmdBMR As New OleDbCommand()
                 ' Saving replaces the whole set for the stage: every row whose Sno reads as the
                 ' same number is deleted first, then one row is inserted per grid line. Val makes
                 ' "012" and "12" match (both 12).
                 Sqlstring = "Delete *From SampleStage Where Val(Sno)=?"
                 CmdBMR.Connection = scon
+                CmdBMR.Transaction = tr
                 CmdBMR.CommandText = Sqlstring
                 CmdBMR.Parameters.AddWithValue("@Sno", Val(frm.TxtSamNO.Text))
                 CmdBMR.ExecuteNonQuery()
@@ -59,6 +64,7 @@ Public Class Sk_FrmSample
                 Sqlstring = "Insert Into SampleStage (Sno,Sname)Values (?,?)"
                 Using CmdBMR As New OleDbCommand()
                     CmdBMR.Connection = scon
+                    CmdBMR.Transaction = tr
                     CmdBMR.CommandText = Sqlstring
                     CmdBMR.Parameters.AddWithValue("@Sno", frm.TxtSamNO.Text)
                     ' Appending "" turns an empty cell into an empty string before it is sent.
@@ -66,6 +72,8 @@ Public Class Sk_FrmSample
                     CmdBMR.ExecuteNonQuery()
                 End Using
             Next
+            tr.Commit()
+            tr = Nothing
 
             ' ReadSample sets "&Modify" when rows exist. Only a new stage moves on to a fresh
             ' number; a modified stage keeps its number and returns focus to it.
@@ -76,7 +84,13 @@ Public Class Sk_FrmSample
                 frm.TxtSamNO.Focus()
             End If
         End If
-        scon.Close()
+        Catch ex As Exception
+            MsgBox(ex.Message)
+            If tr IsNot Nothing Then tr.Rollback()
+        Finally
+            sc.Close()
+            cn.Close()
+        End Try
     End Sub
     Private Sub BtnAccept_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAccept.Click
         On Error Resume Next
@@ -123,15 +137,19 @@ Public Class Sk_FrmSample
         DaStock.SelectCommand.Parameters.AddWithValue("@Sno", frm.TxtSamNO.Text)
         TBStock = New DataTable
         DaStock.Fill(TBStock)
+        scon.Close()
         If TBStock.Rows.Count > 0 Then
             frm.Cmddelete.Enabled = True
             frm.BtnAccept.Text = "&Modify"
             For Each Dr As DataRow In TBStock.Rows
                 frm.dg.Rows.Add()
                 Con = frm.dg.RowCount - 1
-                ' The box takes the stored form of the number. If that text differs from what was
-                ' typed, TextChanged fires and the grid is reloaded.
-                frm.TxtSamNo.Text = Dr.Item("Sno")
+                ' The box takes the stored form of the number from the first row. If that text
+                ' differs from what was typed, TextChanged fires, the grid is reloaded, and this pass stops.
+                If Con = 0 AndAlso frm.TxtSamNo.Text <> Dr.Item("Sno") & "" Then
+                    frm.TxtSamNo.Text = Dr.Item("Sno")
+                    Exit Function
+                End If
                 frm.dg(0, Con).Value = Dr.Item("Sname")
             Next
         Else
@@ -241,6 +259,7 @@ Public Class Sk_FrmSample
         cn.Open(PmsConMfg)
 
         JK_PrevMultiIntSno(e.KeyCode, TxtSamNO, "Sno", "Sname", "SampleStage", cn, Nothing, "", 0)
+        cn.Close()
     End Sub
 
     Private Sub TxtSamNO_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtSamNO.Validating
@@ -248,10 +267,11 @@ Public Class Sk_FrmSample
         Dim cn As New ADODB.Connection
         cn.Open(PmsConMfg)
 
-        ' m is shown as the holder of the number. Only a failed save cancels validation and keeps
-        ' focus in the box.
+        ' m is shown as the holder of the number. A number held elsewhere or a failed save cancels
+        ' validation and keeps focus in the box.
         If Not Sk_MultiIntNoCreatable(TxtSamNO, "Sno", "Sname", "SampleStage", cn, m) Then
             MsgBox("Please Try Other No !!!" & vbCr & "No Reserved By " & m & " ???", MsgBoxStyle.Information)
+            e.Cancel = True
         ElseIf Not SK_SavemultiIntSno(TxtSamNO, "Sno", "SampleStage", cn) Then
             e.Cancel = True
         Else
@@ -273,11 +293,11 @@ Public Class Sk_FrmSample
 
         ' Escape moves on to the sample name only when the number passes both calls below.
         If e.KeyCode = Keys.Escape Then
-            If Not SK_MultiIntNoCreatable(TxtSamNO, "Sno", "ProtocolName", "BMREq", cn, WorkStationid) Then
+            If Not SK_MultiIntNoCreatable(TxtSamNO, "Sno", "Sname", "SampleStage", cn, WorkStationid) Then
                 MsgBox("Please Try Other No !!!" & vbCr & "No Reserved By " & WorkStationid & " ???", MsgBoxStyle.Information)
                 TxtSamNO.Focus()
             Else
-                If SK_SavemultiIntSno(TxtSamNO, "Sno", "BMREq", cn) Then
+                If SK_SavemultiIntSno(TxtSamNO, "Sno", "SampleStage", cn) Then
                     If Check1.Checked Then
                         ReadSample(Me)
                         Check1.Checked = False
