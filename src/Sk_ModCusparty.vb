@@ -157,15 +157,16 @@ Module Sk_ModCusparty
                 End If
                 .MSHFlexGrid4.Location = New System.Drawing.Point(5, 26)
             ElseIf Val(lColumns) <= 3 And P_AutoResize > 0 Then ' If there is only three gettin disp,then autoresize it to full half size
-                ' When grids 1 and 2 are shown, both stretch to full height side by side. When
-                ' grids 1 and 3 are shown, both stretch to full width, one above the other.
-                If Val(P_SelType1) > 0 And Val(P_SelType2) > 0 Then
+                ' When grids 1 and 2 are shown without grid 3, both stretch to full height side by
+                ' side. When grids 1 and 3 are shown without grid 2, both stretch to full width,
+                ' one above the other.
+                If Val(P_SelType1) > 0 And Val(P_SelType2) > 0 And Val(P_SelType3) = 0 Then
                     .MSHFlexGrid1.Size = New System.Drawing.Size(265, 313)
                     .MSHFlexGrid1.Location = New System.Drawing.Point(5, 26)
                     .MSHFlexGrid2.Size = New System.Drawing.Size(265, 313)
                     .MSHFlexGrid2.Location = New System.Drawing.Point(273, 26)
                 End If
-                If Val(P_SelType1) > 0 And Val(P_SelType3) > 0 Then
+                If Val(P_SelType1) > 0 And Val(P_SelType3) > 0 And Val(P_SelType2) = 0 Then
                     .MSHFlexGrid1.Size = New System.Drawing.Size(533, 193)
                     .MSHFlexGrid1.Location = New System.Drawing.Point(5, 26)
                     .MSHFlexGrid3.Size = New System.Drawing.Size(533, 117)
@@ -281,10 +282,10 @@ ErrHandler:
         On Error GoTo ErrHandler
         Dim lRcount As Integer
         Dim lRst As New ADODB.Recordset
-        Dim vg1 As String 'Get gridcoldef1
-        Dim vg2 As String 'Get gridcoldef2
-        Dim vg3 As String 'Get gridcoldef3
-        Dim vg4 As String 'Get gridcoldef4
+        Dim vg1 As String = "" 'Get gridcoldef1
+        Dim vg2 As String = "" 'Get gridcoldef2
+        Dim vg3 As String = "" 'Get gridcoldef3
+        Dim vg4 As String = "" 'Get gridcoldef4
         Dim strQry As String = ""
         With SK_FrmCusparty
             lRcount = lRst.RecordCount
@@ -307,7 +308,6 @@ ErrHandler:
                 Else
                     vg1 = ""
                 End If
-            End If
             If Not IsDBNull(lRst.Fields("Grid2").Value) Then
                 If lRst.Fields("Grid2").Value.ToString <> "" Then
                     vg2 = lRst.Fields("Grid2").Value
@@ -335,6 +335,7 @@ ErrHandler:
             Else
                 vg4 = ""
             End If
+            End If
             If P_GetGrid1Def > 0 Then
                 Sk_GetGridCuspartyDef(.MSHFlexGrid1, vg1, P_SelType1)
             End If
@@ -357,14 +358,12 @@ ErrHandler:
                 Else
                     .Text1.Text = ""
                 End If
-                ' The check box setting is applied only when P_GetTextDef is also above 0, since
-                ' this test sits inside the text block.
-                If P_GetCheckDef > 0 Then
-                    If lRst.Fields("Checkbox").Value = True Then
-                        .Check1.Checked = True
-                    Else
-                        .Check1.Checked = False
-                    End If
+            End If
+            If P_GetCheckDef > 0 AndAlso lRcount > 0 Then
+                If lRst.Fields("Checkbox").Value = True Then
+                    .Check1.Checked = True
+                Else
+                    .Check1.Checked = False
                 End If
             End If
         End With
@@ -465,6 +464,7 @@ ErrHandler:
         Dim strQry As String = ""
         Dim strSelQry As String = ""
         With SK_FrmCusparty
+            G_Con.BeginTrans()
             strQry = "Delete * From Cusparty " & "Where ReportName = '" & Replace(P_ReportName, "'", "''") & "' And cuspartyno = (" & P_CuspartyNo & ")"
             lRst.Open(strQry, G_Con, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockPessimistic)
             strSelQry = "Select * From Cusparty " & "Where ReportName = '" & Replace(P_ReportName, "'", "''") & "' And cuspartyno = (" & P_CuspartyNo & ")"
@@ -509,6 +509,12 @@ ErrHandler:
                 lRst.Fields("Grid4").Value = vg4
             End If
             lRst.Update()
+            If lRst.EditMode <> ADODB.EditModeEnum.adEditNone Then
+                lRst.CancelUpdate()
+                G_Con.RollbackTrans()
+            Else
+                G_Con.CommitTrans()
+            End If
         End With
         If Not lRst Is Nothing Then
             lRst.Close()
@@ -778,7 +784,7 @@ ErrHandler:
             For L_I = 1 To I - 1
                 VSearchStr = P_Tx.Trim.Length
                 VStr = P_Tgt.get_TextMatrix(L_I, J)
-                VMatchStr = P_Tx
+                VMatchStr = P_Tx.Trim
                 VLeftStr = Left(VStr, VSearchStr)
                 If VMatchStr.ToUpper = VLeftStr.ToUpper Then
                     ' TopRow scrolls the match into view.
