@@ -241,6 +241,18 @@ Module Sk_ModMfgStock
             frm.Text8.Focus()
             '----------------------------------------------
         Else
+            Dim temp As String = CStr(frm.Command2.Text.Trim)
+            ' Mid$ from position 2 drops the leading "&" of the caption, so the message reads
+            ' "Accept !!!" or "Modify !!!". Nothing is saved before the answer.
+            Dim com1 = Space(4) & Mid$(temp, 2, temp.Length) & " !!! " & vbCr & "Are You Sure ?"
+            Dim Ask As MsgBoxResult
+            Ask = MsgBox(com1, MsgBoxStyle.Information + MsgBoxStyle.YesNo, "Production Ledger Entry")
+            If Ask = vbYes Then
+            Else
+                Sk_m.Close()
+                scon.Close()
+                Exit Sub
+            End If
 
             ' Saving rewrites the voucher's detail: every stored row for this serial is deleted
             ' and the whole grid is inserted again, so rows removed from the grid disappear from
@@ -340,16 +352,6 @@ Module Sk_ModMfgStock
                 frm.Text8.Focus()
             Else
                 frm.Text1.Focus()
-            End If
-            Dim temp As String = CStr(frm.Command2.Text.Trim)
-            ' Mid$ from position 2 drops the leading "&" of the caption, so the message reads
-            ' "Accept !!!" or "Modify !!!". The data is already saved when this question appears.
-            Dim com1 = Space(4) & Mid$(temp, 2, temp.Length) & " !!! " & vbCr & "Are You Sure ?"
-            Dim Ask As MsgBoxResult
-            Ask = MsgBox(com1, MsgBoxStyle.Information + MsgBoxStyle.YesNo, "Production Ledger Entry")
-            If Ask = vbYes Then
-            Else
-                Exit Sub
             End If
             '-------------------------------------------------------------------
         End If
@@ -498,6 +500,7 @@ Module Sk_ModMfgStock
         sk_rs.Close()
 
         Sk_m.Close()
+        scon.Close()
         '-----------------------------------------------------
     End Sub
     ''' <summary>
@@ -606,6 +609,8 @@ Module Sk_ModMfgStock
                 RowPos = 0
             Loop
         End If
+        rs.Close()
+        sk_rs.Close()
     End Sub
 
     ''' <summary>
@@ -627,7 +632,7 @@ Module Sk_ModMfgStock
     ''' </summary>
     Function Sk_DelPermission(ByVal frm As Object) As Boolean
         Sk_DelPermission = True
-        For I = 1 To frm.dg.RowCount - 1
+        For I = 0 To frm.dg.RowCount - 1
             If Val(frm.dg.Item(11, I).Value) > 0 Then
                 Sk_DelPermission = False
                 Exit For
