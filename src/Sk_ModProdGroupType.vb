@@ -129,11 +129,18 @@ Module Sk_ModProdGroupType
                 P_Nbox1.Focus()
                 Return False
             Else
-                ' A blank id means a new row is added at the end. Otherwise id holds the grid row
-                ' index of the entry being edited.
+                ' A blank id means the row with the same number is updated, or a new row is added
+                ' at the end if none has it. Otherwise id holds the grid row index of the entry
+                ' being edited.
                 If id.Text = "" Then
                     dataRow = P_Tgt.Rows.Count
-                    P_Tgt.Rows.Add()
+                    For Each Sk_GridRow As DataGridViewRow In P_Tgt.Rows
+                        If Not Sk_GridRow.IsNewRow AndAlso Val(Convert.ToString(Sk_GridRow.Cells(0).Value)) = SK_Gno Then
+                            dataRow = Sk_GridRow.Index
+                            Exit For
+                        End If
+                    Next
+                    If dataRow = P_Tgt.Rows.Count Then P_Tgt.Rows.Add()
                 Else
                     dataRow = Val(id.Text)
                 End If
@@ -232,7 +239,7 @@ Module Sk_ModProdGroupType
         On Error Resume Next
 
         ' Only the table row is deleted here. The grid row remains until the caller removes it.
-        Sk_RemoveProdGroupType(P_Nbox2.Text, P_Type)
+        Sk_RemoveProdGroupTypeGridItem = Sk_RemoveProdGroupType(P_Nbox2.Text, P_Type)
         P_Nbox1.Focus()
     End Function
     ''' <summary>
@@ -240,7 +247,8 @@ Module Sk_ModProdGroupType
     ''' one row was deleted.
     ''' </summary>
     Function Sk_RemoveProdGroupType(ByRef P_Gno, ByRef P_Type)
-        ' With Resume Next, a failing open or delete is skipped silently and nothing is logged.
+        ' With Resume Next, a failing open or delete is skipped, nothing is logged, a message is
+        ' shown and False is returned.
         On Error Resume Next
         Dim PmsConnection As New OleDbConnection
         Dim PmsCmd As New OleDbCommand
@@ -254,10 +262,16 @@ Module Sk_ModProdGroupType
         PmsCmd = New OleDbCommand(sSql, PmsConnection)
         PmsCmd.Parameters.AddWithValue("@Gno", Convert.ToString(P_Gno))
         PmsCmd.Parameters.AddWithValue("@Type", Convert.ToString(P_Type))
-        If PmsCmd.ExecuteNonQuery > 0 Then
+        Dim Sk_Deleted As Integer = -1
+        Sk_Deleted = PmsCmd.ExecuteNonQuery
+        If Sk_Deleted > 0 Then
             WriteUserlog("Product Group Delete", P_Gno, "MASTERCREATION", "", "", "", "", "", Nothing, 3, 0)
         End If
         PmsConnection.Close()
+        If Sk_Deleted < 0 Then
+            MsgBox("Product Group Type was not deleted.", vbExclamation)
+        End If
+        Sk_RemoveProdGroupType = (Sk_Deleted >= 0)
     End Function
     ''' <summary>
     ''' Returns True if the number exists under any of the types R, P or F. It stays False when none
