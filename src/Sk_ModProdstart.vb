@@ -176,11 +176,12 @@ Module Sk_ModProdstart
         DT = New DataTable
         DA = New OleDbDataAdapter(SqlText, scon)
         DA.Fill(DT)
-        If DT.Rows(0)("Sno").Value <> "" Then
-            FRM.Text9.Text = DT.Rows(0)("Sno").Value
+        If DT.Rows(0)("Sno").ToString() <> "" Then
+            FRM.Text9.Text = DT.Rows(0)("Sno").ToString()
         End If
         DT.Dispose()
         scon.Close()
+        M_con.Close()
     End Sub
 
     ''' <summary>
@@ -225,6 +226,7 @@ Module Sk_ModProdstart
             Next
         End If
         DT.Dispose()
+        scon.Close()
 
         Sk_GetProdstartComposition(FRM, P_Pno)
         Sk_GetProdstartProductdetail(FRM, P_Pno)
@@ -289,27 +291,27 @@ Module Sk_ModProdstart
             If M_DT.Rows.Count > 0 Then
 
                 ' Each label is set only when its field is non-empty; otherwise it stays cleared.
-                If M_DT.Rows(0)("GenericName") <> "" Then
+                If M_DT.Rows(0)("GenericName").ToString() <> "" Then
                     frm.Label7.Text = M_DT.Rows(0)("GenericName")
                 End If
 
-                If M_DT.Rows(0)("MfgLicNo") <> "" Then
+                If M_DT.Rows(0)("MfgLicNo").ToString() <> "" Then
                     frm.Label9.Text = M_DT.Rows(0)("MfgLicNo")
                 End If
 
-                If M_DT.Rows(0)("Validupto") <> "" Then
+                If M_DT.Rows(0)("Validupto").ToString() <> "" Then
                     frm.Label11.Text = M_DT.Rows(0)("Validupto")
                 End If
 
-                If M_DT.Rows(0)("ShelfLife") <> "" Then
+                If M_DT.Rows(0)("ShelfLife").ToString() <> "" Then
                     frm.Label13.Text = M_DT.Rows(0)("ShelfLife")
                 End If
 
-                If M_DT.Rows(0)("StoreCond") <> "" Then
+                If M_DT.Rows(0)("StoreCond").ToString() <> "" Then
                     frm.Label15.Text = M_DT.Rows(0)("StoreCond")
                 End If
 
-                If M_DT.Rows(0)("DWarning") <> "" Then
+                If M_DT.Rows(0)("DWarning").ToString() <> "" Then
                     frm.Label17.Text = M_DT.Rows(0)("DWarning")
                 End If
             End If
@@ -442,6 +444,7 @@ Module Sk_ModProdstart
         Con.Open(PmsConMfg)
         scon = New OleDbConnection(PmsConMfg)
         scon.Open()
+        Try
         ' Required fields are checked in screen order. The first blank one gets a message and the
         ' focus, and nothing is saved.
         If FRM.Text1.Text = "" Then
@@ -547,6 +550,10 @@ Module Sk_ModProdstart
                 FRM.Text1.Focus()
             End If
         End If
+        Finally
+            If scon.State = ConnectionState.Open Then scon.Close()
+            If Con.State = ADODB.ObjectStateEnum.adStateOpen Then Con.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -630,6 +637,7 @@ Module Sk_ModProdstart
 
         frm.dgReg.rows.clear
 
+        scon.Close()
         ' Requisitions are reloaded for every number, whether or not a Prodstart row exists.
         Sk_GetProdstartReqdetail(frm)
 
@@ -831,7 +839,7 @@ Module Sk_ModProdstart
                     & ".Prodno Where Val(" & P_Tbl & ".Pno1) = '0'"
         ' Product names are read through G_Con, not the manufacturing connection.
         M_RS.Open("Select * From Product Where Val(Pno1) In (" & Prdlist & ")", G_Con, ADODB.CursorTypeEnum.adOpenDynamic)
-        Do While Not M_RS.EOF
+        Do While M_RS.State = ADODB.ObjectStateEnum.adStateOpen AndAlso Not M_RS.EOF
             Pname = M_RS.Fields("Pname").Value
             Pno1 = M_RS.Fields("Pno1").Value
             Pno = M_RS.Fields("Groupname").Value
@@ -1049,6 +1057,7 @@ Module Sk_ModProdstart
                 End If
             End If
         End If
+        If Con.State = ADODB.ObjectStateEnum.adStateOpen Then Con.Close()
     End Function
     ''' <summary>
     ''' Deletes the Prodstart row for P_Prodno, but only when its CompleteDate is set. Errors are
