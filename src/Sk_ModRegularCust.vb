@@ -203,6 +203,10 @@ Module Sk_ModRegularCust
             Mytable1.Update()
             Mytable1.Close()
         Next
+        If Err.Number <> 0 Then
+            MsgBox("Dose Detail Not Saved ???" & Chr(13) & Err.Description, MsgBoxStyle.Critical)
+            Err.Clear()
+        End If
         Dim CmdHeaderClick As String = String.Empty
         CmdHeaderClick = "Select * From RegularCust Where Sno = (" & Val(FRM.Text1.Text) & ")"
         Mytable1.Open(CmdHeaderClick, G_Con, 3, 2)
@@ -579,6 +583,7 @@ Module Sk_ModRegularCust
 
         MYNT1 = ""
         MYNT1 = "Select * From PCopymaster Where Val(Pcopyno) In (" & total_pageno & ")"
+        Myset.Close()
         Myset.Open(MYNT1, Mytable, 3, -1)
 
         AAREA.SetDataSource(Mydst1)
