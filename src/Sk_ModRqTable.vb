@@ -18,6 +18,13 @@ Module Sk_ModRqTable
     End Function
 
     '==========================================================================================================
+    Private Function Sk_RqSnoNumber(ByVal P_Sno As Object, ByVal P_Prefix As Object) As Double
+    '==========================================================================================================
+        ' The numeric part after the prefix: prefix RQ and "RQ12" give 12.
+        Return Val(Mid(P_Sno.ToString().Trim(), Len(Trim(P_Prefix.ToString())) + 1))
+    End Function
+
+    '==========================================================================================================
     Private Function Sk_RqConnectionPart(ByVal P_ConnectionString As String, ByVal P_Key As String) As String
     '==========================================================================================================
         If IsNothing(P_ConnectionString) Then Return ""
@@ -214,6 +221,7 @@ Module Sk_ModRqTable
 
         End If
 
+        m_PmsCon.Close()
     End Sub
 
     '==========================================================================================================================
@@ -579,10 +587,11 @@ Module Sk_ModRqTable
             m_SearchFld = m_pre & "%"
             m_Rec = P_Size + 1
             m_dt.Dispose()
-            m_SqlStr = "Select * From " & P_Tbable & " Where " & P_NoFld & " = '" & Replace(CStr(P_No), "'", "''") & "'"
+            m_dt = New System.Data.DataTable
+            m_SqlStr = "Select Max(Val(Mid(" & P_NoFld & "," & m_Rec & "))) From " & P_Tbable & " Where " & P_NoFld & " Like '" & Replace(CStr(m_SearchFld), "'", "''") & "'"
             m_ado_Da.SelectCommand = New OleDb.OleDbCommand(m_SqlStr, m_ado_Con)
             m_ado_Da.Fill(m_dt)
-            If m_dt.Rows(0)(0) <> "" Then
+            If m_dt.Rows(0)(0).ToString() <> "" Then
                 m_RefNo = m_dt.Rows(0)(0)
             End If
             If Val(m_RefNo) = 0 Then
@@ -681,10 +690,11 @@ Module Sk_ModRqTable
                 If m_dx > 0 Then
                     If m_Rec > 0 Then
                         For m_dd = 0 To m_dt.Rows.Count - 1
-                            If m_dt.Rows(m_dd)("Sno").Value <> "" Then
-                                m_Sno = m_dt.Rows(m_dd)("Sno").Value
+                            If m_dt.Rows(m_dd)("Sno").ToString() <> "" AndAlso Sk_RqSnoNumber(m_dt.Rows(m_dd)("Sno"), frm.Text14.text) < Sk_RqSnoNumber(frm.Text1.text, frm.Text14.text) AndAlso (m_Sno = "" OrElse Sk_RqSnoNumber(m_dt.Rows(m_dd)("Sno"), frm.Text14.text) > Sk_RqSnoNumber(m_Sno, frm.Text14.text)) Then
+                                m_Sno = m_dt.Rows(m_dd)("Sno").ToString()
                             End If
                         Next m_dd
+                        If m_Sno <> "" Then frm.Text1.text = m_Sno
                     Else
                         ' When the current number is not in RqTable, Text1 moves to the first
                         ' matching Sno returned. With no Order By, the database decides which row
@@ -714,13 +724,14 @@ Module Sk_ModRqTable
                 If m_dx > 0 Then
                     If m_Rec > 0 Then
                         For m_dd = 0 To m_dt.Rows.Count - 1
-                            If m_dt.Rows(m_dd)("Sno") <> "" Then
-                                m_Sno = m_dt.Rows(m_dd)("Sno")
+                            If m_dt.Rows(m_dd)("Sno").ToString() <> "" AndAlso Sk_RqSnoNumber(m_dt.Rows(m_dd)("Sno"), frm.Text14.text) > Sk_RqSnoNumber(frm.Text1.text, frm.Text14.text) AndAlso (m_Sno = "" OrElse Sk_RqSnoNumber(m_dt.Rows(m_dd)("Sno"), frm.Text14.text) < Sk_RqSnoNumber(m_Sno, frm.Text14.text)) Then
+                                m_Sno = m_dt.Rows(m_dd)("Sno").ToString()
                             End If
                         Next m_dd
+                        If m_Sno <> "" Then frm.Text1.text = m_Sno
                     Else
-                        If m_dt.Rows(0)("Sno").Value <> "" Then
-                            frm.Text1.text = m_dt.Rows(0)("Sno").Value
+                        If m_dt.Rows(0)("Sno").ToString() <> "" Then
+                            frm.Text1.text = m_dt.Rows(0)("Sno").ToString()
                         End If
                     End If
                 End If
@@ -819,7 +830,7 @@ Module Sk_ModRqTable
         Dim m_Ito As Integer
         Dim m_Rco As Integer
         Dim m_Rno As String
-        Dim m_PrevRno As String
+        Static m_PrevRno As String
         Dim m_Cmd As New System.Data.OleDb.OleDbCommand
         Dim m_Da As New System.Data.OleDb.OleDbDataAdapter
         Dim m_Con As New System.Data.OleDb.OleDbConnection
@@ -906,7 +917,7 @@ Module Sk_ModRqTable
                 m_Refno = frm.Text1.Text
                 frm.Text1.Text = ""
                 frm.Text1.Text = SK_NewMultiSeriesNo(frm.Text14.Text, "Sno", "Rqtable", mycon1, frm.MaskEdBox1.Text, "Sdate", frm.Text13.Text)
-                frm.Text1.Text = m_Refno
+                If frm.Text1.Text = "" Then frm.Text1.Text = m_Refno
                 frm.Text1.Focus()
             End If
         Else
@@ -1197,6 +1208,17 @@ Module Sk_ModRqTable
                 m_remarks = ""
             End If
 
+            aMsg = frm.Command2.Text.Trim()
+            ' Mid from position 2 drops the leading '&' access-key marker of the button caption,
+            ' so "&Modify" shows as "    Modify !!! " followed by the question line.
+            aMsg = Space(4) & Mid(aMsg, 2, aMsg.Length) & " !!! " & Chr(13) & "Are You Sure ?"
+            m_Response = MsgBox(aMsg, MsgBoxStyle.Information + MsgBoxStyle.YesNo, " Requesition Slip")
+            If m_Response = MsgBoxResult.Yes Then
+            Else
+                mycon1.Close()
+                m_Con.Close()
+                Exit Sub
+            End If
             ' The slip is updated when Sno exists, otherwise inserted. Sdate is stored as the
             ' entered text, or "" when the mask is empty.
             If m_Rm > 0 Then
@@ -1216,15 +1238,6 @@ Module Sk_ModRqTable
                 frm.Text6.Focus()
             Else
                 frm.Text1.Focus()
-            End If
-            aMsg = frm.Command2.Text.Trim()
-            ' Mid from position 2 drops the leading '&' access-key marker of the button caption,
-            ' so "&Modify" shows as "    Modify !!! " followed by the question line.
-            aMsg = Space(4) & Mid(aMsg, 2, aMsg.Length) & " !!! " & Chr(13) & "Are You Sure ?"
-            m_Response = MsgBox(aMsg, MsgBoxStyle.Information + MsgBoxStyle.YesNo, " Requesition Slip")
-            If m_Response = MsgBoxResult.Yes Then
-            Else
-                Exit Sub
             End If
         End If
         mycon1.Close()
