@@ -36,6 +36,19 @@ Namespace ADODB
             _db = Nothing
         End Sub
 
+        ' A transaction on the SQLite file: what runs on the connection until Commit/RollbackTrans is kept or undone as one.
+        Public Sub BeginTrans()
+            Execute("BEGIN")
+        End Sub
+
+        Public Sub CommitTrans()
+            Execute("COMMIT")
+        End Sub
+
+        Public Sub RollbackTrans()
+            Execute("ROLLBACK")
+        End Sub
+
         Public Function Execute(CommandText As String, Optional ByRef RecordsAffected As Object = Nothing, Optional Options As Integer = -1) As Recordset
             Dim rs As New Recordset
             rs.Open(CommandText, Me)

@@ -24,6 +24,12 @@ Namespace ADODB
         adAffectAllChapters = 4
     End Enum
 
+    Public Enum EditModeEnum
+        adEditNone = 0
+        adEditInProgress = 1
+        adEditAdd = 2
+    End Enum
+
     Public Enum ObjectStateEnum
         adStateClosed = 0
         adStateOpen = 1

@@ -252,6 +252,13 @@ Namespace ADODB
             Commit()
         End Sub
 
+        ' A new row or edits not yet written.
+        Public ReadOnly Property EditMode As EditModeEnum
+            Get
+                Return If(_adding, EditModeEnum.adEditAdd, If(_pending.Count > 0, EditModeEnum.adEditInProgress, EditModeEnum.adEditNone))
+            End Get
+        End Property
+
         Public Sub CancelUpdate()
             If _adding Then
                 _view.RemoveAt(_view.Count - 1)

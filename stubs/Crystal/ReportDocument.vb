@@ -34,6 +34,13 @@ Namespace CrystalDecisions.CrystalReports.Engine
             Return sub1
         End Function
 
+        ' Nothing is held open to let go of.
+        Public Sub Close()
+        End Sub
+
+        Public Sub Dispose()
+        End Sub
+
         ' There is no stored layout to check the tables against.
         Public Sub VerifyDatabase()
         End Sub

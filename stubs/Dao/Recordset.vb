@@ -196,6 +196,19 @@ Namespace Microsoft.Office.Interop.Access.Dao
             Next
         End Sub
 
+        ' Finds the first row of the set that meets Criteria (a where clause on the set's table).
+        Public Sub FindFirst(Criteria As String)
+            Dim ids As New List(Of Long)
+            Using cmd As New SqliteCommand(AccessStore.Translate(conn, "select rowid from " & table & " where " & Criteria), conn), rd = cmd.ExecuteReader()
+                While rd.Read()
+                    ids.Add(rd.GetInt64(0))
+                End While
+            End Using
+            Dim r As Integer = rowIds.FindIndex(Function(id) ids.Contains(id))
+            _NoMatch = r < 0
+            If r >= 0 Then Move(r)
+        End Sub
+
         Public Sub Close()
             buffer = Nothing
         End Sub
