@@ -293,6 +293,7 @@ HandleError:
         ' same statement, and other errors skip to the next one.
         If Err.Description.Contains("currently locked") Or Err.Description.Contains("Could not update") Then
             My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\Operation\ErrorLog\ChequeIssueDetailSaveErr.txt", "  LN:  -" & LineNum & Err.Number.ToString & " -Run Time Ex:(" & Err.Description & ") Fun:" & FunName & vbCrLf, True)
+            If MsgBox(Err.Description, MsgBoxStyle.RetryCancel + MsgBoxStyle.Exclamation) = MsgBoxResult.Cancel Then Exit Sub
             Threading.Thread.Sleep(2000)
             Resume
         End If
@@ -591,6 +592,7 @@ HandleError:
         ' and skipped.
         If Err.Description.Contains("currently locked") Or Err.Description.Contains("Could not update") Then
             My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\Operation\ErrorLog\ChequeIssueDetailSaveErr.txt", "  LN:  -" & LineNum & Err.Number.ToString & " -Run Time Ex:(" & Err.Description & ") Fun:" & FunName & vbCrLf, True)
+            If MsgBox(Err.Description, MsgBoxStyle.RetryCancel + MsgBoxStyle.Exclamation) = MsgBoxResult.Cancel Then Exit Sub
             Threading.Thread.Sleep(2000)
             Resume
         End If
@@ -1298,7 +1300,7 @@ HandleError:
     End Sub
     Private Sub cmdDelete_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles cmdDelete.KeyPress
         On Error Resume Next
-        Dim KeyAscii As Integer
+        Dim KeyAscii As Integer = Asc(eventArgs.KeyChar)
         If KeyAscii = 27 Then
             txtNo.Focus()
         End If
