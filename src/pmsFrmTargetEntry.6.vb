@@ -593,7 +593,7 @@ err_Renamed:
          CurText = Mid(Trim(Me.lblMSHSearch.Text), 1, StrLen)
          Me.lblMSHSearch.Text = Trim(CurText)
       End If
-      Me.lblMSHSearch.Text = Me.lblMSHSearch.Text & UCase(e.KeyChar)
+      If e.KeyChar <> Chr(0) Then Me.lblMSHSearch.Text = Me.lblMSHSearch.Text & UCase(e.KeyChar)
       JKSearchInDataGrid(Me.dgproduct, Me.lblMSHSearch, Me.dgproduct.CurrentCell.ColumnIndex)
    End Sub
 End Class
