@@ -23,6 +23,11 @@ Public Class AccountScreenTests
         f.btnDelete.PerformClick()
         Settle()
         Assert.Equal(0, Rows(dir, "PMS10.accdb", "select * from Saletype").Rows.Count)
+
+        Type(f.txtname, "CREDIT SALE")
+        Answer = "No" : f.btnAccept.PerformClick() : Answer = "Yes"
+        Settle()
+        Assert.Equal(0, Rows(dir, "PMS10.accdb", "select * from Saletype").Rows.Count)
         f.Dispose()
     End Sub
 
@@ -202,6 +207,13 @@ Public Class AccountScreenTests
         Assert.Equal({9.0, 12.5}, {CDbl(r("pcode")), CDbl(r("rate"))})
         Assert.Equal({New Date(2024, 4, 1), New Date(2025, 3, 31)}, {CDate(r("fdate")), CDate(r("tdate"))})
         Assert.Equal("2", f.Text1.Text)
+
+        Type(f.Combo1, "STATE BANK") : Press(f.Combo1, Keys.Enter)
+        f.MaskEdBox1.Text = "15/03/2025" : f.MaskEdBox2.Text = "31/12/2025"
+        Type(f.Text2, "10")
+        f.Command1.PerformClick()
+        Settle()
+        Assert.Equal(1, Rows(dir, "PMS10.accdb", "select * from interestrate").Rows.Count)
         f.Dispose()
 
         Call New Main().pmsShowpmsFrmBankInterestrateMaster(G_Con)
@@ -288,12 +300,12 @@ Public Class AccountScreenTests
         f.btnaccept1.PerformClick()
         Settle()
         Dim sql As String = "select FIELDVALUE3, FiledUsedName from Parameter2 where FieldName1 = 'PACKSETTAB' and FieldValue1 = 1"
-        Assert.Equal("1,2,0,,,,,,, 36,37,35,35,35,35,35,35,35,35", String.Join(" ", Rows(dir, "PMS10.accdb", sql).Rows(0).ItemArray))
+        Assert.Equal("2,3,1,,,,,,, 37,38,36,35,35,35,35,35,35,35", String.Join(" ", Rows(dir, "PMS10.accdb", sql).Rows(0).ItemArray))
         f.Dispose()
 
         Call New Main().pmsShowpmsFrmPackPLanMaster(G_Con)
         f = OpenForm(Of Packplan)()
-        Assert.Equal({"1", "2", "0", ""}, {f.lblmrp1.Text, f.lblsalerate1.Text, f.lblquantity1.Text, f.lblgodown1.Text})
+        Assert.Equal({"2", "3", "1", ""}, {f.lblmrp1.Text, f.lblsalerate1.Text, f.lblquantity1.Text, f.lblgodown1.Text})
         f.btnsettab1.PerformClick()
         Settle()
         f.btnaccept1.PerformClick()
