@@ -337,6 +337,21 @@ Public Class KAndCompScreenTests
         f.BtnDelete.PerformClick()
         Settle()
         Assert.Equal(0, Rows(dir, "PMS10.accdb", "select * from EProduct where Sub_Name <> ''").Rows.Count)
+
+        ' A picture browsed into the first slot turns its button to REMOVE, which takes it out again.
+        Dim picture As String = IO.Path.Combine(dir, "saree.png")
+        Using b As New Drawing.Bitmap(4, 4) : b.Save(picture, Drawing.Imaging.ImageFormat.Png) : End Using
+        WhenIdle(Sub()
+                     Dim dialog As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(x) x.GetType().Name = "DialogForm")
+                     f.Ofiledailog.FileName = picture
+                     dialog.Close()
+                 End Sub)
+        f.btnbrowser1.PerformClick()
+        Assert.Equal(picture, f.txtPImagepath1.Text)
+        Assert.Equal("REMOVE", f.btnbrowser1.Text)
+        f.btnbrowser1.PerformClick()
+        Assert.Equal("", f.txtPImagepath1.Text)
+        Assert.Equal("BROWSE", f.btnbrowser1.Text)
         f.Close()
     End Sub
 
