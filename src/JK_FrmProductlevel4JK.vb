@@ -59,7 +59,8 @@ HandlerErr:
         ' Lock errors ("currently locked", "Could not update") are retried. The error is logged,
         ' the thread sleeps 2000 ms, and Resume re-runs the statement that failed, with no limit
         ' on attempts. Any other error is logged, and Resume Next carries on with the statement
-        ' after the one that failed. Every handler in this form follows the same pattern.
+        ' after the one that failed. Every handler in this form follows the same pattern, but those
+        ' of the save and the delete ask Retry or Cancel before each retry.
         If Err.Description.Contains("currently locked") Or Err.Description.Contains("Could not update") Then
             My.Computer.FileSystem.WriteAllText(Application.StartupPath + "\Operation\ErrorLog\ProdLevel4SaveErr.txt", "  LN: -" + LineNumber + Err.Number.ToString + " -Run Time Ex:(" + Err.Description + ") Fun:" + FunctionName + vbCrLf, True)
             System.Threading.Thread.Sleep(2000)
@@ -164,7 +165,7 @@ ErrHandler:
         On Error Resume Next
         Dim dd As String
         ' The MsgBox result is kept as a string and compared numerically with vbYes.
-        dd = MsgBox("Close ???" + Chr(13) + "Are You Sure ?", MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton3 + MsgBoxStyle.Question)
+        dd = MsgBox("Close ???" + Chr(13) + "Are You Sure ?", MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2 + MsgBoxStyle.Question)
         If CDbl(dd) = vbYes Then
             ' Disabling AutoValidate stops the Validating handlers of Txtno and txtlevel3 from
             ' cancelling the close. Command3 also has CausesValidation off.
@@ -669,6 +670,7 @@ HandlerErr:
         ' Update or Open, not the whole save.
         If Err.Description.Contains("currently locked") Or Err.Description.Contains("Could not update") Then
             My.Computer.FileSystem.WriteAllText(Application.StartupPath + "\Operation\ErrorLog\ProdLevel4SaveErr.txt", "  LN: -" + LineNumber + Err.Number.ToString + " -Run Time Ex:(" + Err.Description + ") Fun:" + FunctionName + vbCrLf, True)
+            If MsgBox(Err.Description, MsgBoxStyle.RetryCancel + MsgBoxStyle.Exclamation) = MsgBoxResult.Cancel Then Exit Sub
             System.Threading.Thread.Sleep(2000)
             Resume
         End If
@@ -974,6 +976,7 @@ HandlerErr:
         Next
         If Err.Description.Contains("currently locked") Or Err.Description.Contains("Could not update") Then
             My.Computer.FileSystem.WriteAllText(Application.StartupPath + "\Operation\ErrorLog\ProdLevel4SaveErr.txt", "  LN: -" + LineNumber + Err.Number.ToString + " -Run Time Ex:(" + Err.Description + ") Fun:" + FunctionName + vbCrLf, True)
+            If MsgBox(Err.Description, MsgBoxStyle.RetryCancel + MsgBoxStyle.Exclamation) = MsgBoxResult.Cancel Then Exit Sub
             System.Threading.Thread.Sleep(2000)
             Resume
         End If
@@ -1018,18 +1021,18 @@ HandlerErr:
         With cd1Open
             .InitialDirectory = WArea
             .Filter = "Pictures (*.bmp;*.jpg;*.jpeg;*.gif;*.png;*.tiff;*.tif;*.webp;*.jfif;*.svg)|*.bmp;*.jpg;*.jpeg;*.gif;*.png;*.tiff;*.tif;*.webp;*.jfif;*.svg" '18/01/2023
-            .ShowDialog()
+            If .ShowDialog() <> System.Windows.Forms.DialogResult.OK Then .FileName = ""
             If cd1Open.FileName <> "" Then
                 target.Tag = cd1Open.FileName
                 m = target.Tag
-                ' Image.FromFile keeps the chosen file open while these images exist.
-                target.Image = System.Drawing.Image.FromFile(.FileName)
-                Image3.Image = System.Drawing.Image.FromFile(.FileName)
+                ' The images are made from an in-memory copy, so the chosen file is not held open.
+                target.Image = System.Drawing.Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(.FileName)))
+                Image3.Image = System.Drawing.Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(.FileName)))
                 txtPImagepath.Text = ""
                 txtPImagepath.Text = m
                 BrowText = "BROWSE"
                 Remowe = "REMOVE"
-                If IsNothing(Picture1.BackgroundImage) Then
+                If IsNothing(Picture1.BackgroundImage) AndAlso IsNothing(Image3.Image) Then
                     Command17.Text = BrowText
                 Else
                     Command17.Text = Remowe
@@ -1129,6 +1132,7 @@ HandlerErr:
                         End If
                     End If
                 End If
+                If Rsimg.State = 1 Then Rsimg.Close()
                 fso3 = Nothing
             End If
         End If
@@ -1176,6 +1180,7 @@ HandlerErr:
                 End If
             End If
         End If
+        If rsImage.State = 1 Then rsImage.Close()
         fso = Nothing : DirName = Nothing : finalimgpath = Nothing : rsImage = Nothing : ID = Nothing : Str = Nothing
         Exit Sub
 HandlerErr:
@@ -1226,13 +1231,14 @@ HandlerErr:
                 ' WArea\ProductPhotograph\imgL4000012.jpg. A missing file raises an error that is
                 ' logged, and the lines after it still run.
                 DirPath = WArea + "\ProductPhotograph\imgL4" + Format(Val(str), "000000") + "." + ext
-                ' Image.FromFile keeps the file open for as long as the image lives, so the stored
-                ' file stays in use while it is shown.
-                Image3.Image = System.Drawing.Image.FromFile(DirPath)
+                ' Each box gets its own image built from a copy of the file's bytes in memory, so
+                ' the stored file is not held open and can later be deleted or overwritten.
+                Image3.Image = System.Drawing.Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(DirPath)))
                 Picture1.BackgroundImageLayout = 0
-                Picture1.BackgroundImage = System.Drawing.Image.FromFile(DirPath)
+                Picture1.BackgroundImage = System.Drawing.Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(DirPath)))
             End If
         End If
+        If rsimg.State = 1 Then rsimg.Close()
         Dim BrowText As String = "BROWSE"
         Dim Remowe As String = "REMOVE"
         If IsNothing(Picture1.BackgroundImage) Then
