@@ -88,6 +88,43 @@ Public Class ProductionEntryTests
         f.Close()
     End Sub
 
+    <Fact>
+    Public Sub RecipeLinesScaleWithAFractionalQuantity()
+        Dim dir As String = NewDatabases()
+        G_Con.Execute("insert into batchtable (Sno, BatchTableName, ProductNo) values (1, 'BATH SOAP', 5)")
+        G_Con.Execute("insert into batchtabledetail1 (Sno, Pno, Quantity) values (1, 6, 2)")
+        G_Con.Execute("insert into batchtabledetail2 (Sno, Pno1, Quantity) values (1, 5, 10)")
+        Mytable328 = New Microsoft.Office.Interop.Access.Dao.DBEngine().Workspaces(0).OpenDatabase(dir & "\PMS10.accdb").OpenRecordset("parameter")
+        Dim f As New JK_FrmProductionEntryJK
+        f.Show()
+        Settle()
+        ' 2 of the recipe's 10 for a quantity of 2.5.
+        f.TxtQty.Text = "2.5"
+        f.TxtProductPno1.Text = "5"
+        Assert.Equal(0.5, CDbl(f.DataGridView1(2, 0).Value))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub DeleteGivesBackEachLinesOwnQuantityAndTakesALineWithoutOne()
+        Dim dir As String = NewDatabases()
+        G_Con.Execute("insert into processing (Sno, Prodno) values (1, 5)")
+        G_Con.Execute("insert into processingindetail (Sno, inpno1, inpno1qty, Batchno) values (1, 6, 2, 'P1'), (1, 6, 0, 'P2')")
+        G_Con.Execute("insert into processingoutdetail (Sno, outpno1, outpno1qty, Batchno) values (1, 5, 3, 'B5'), (1, 5, NULL, 'B6')")
+        G_Con.Execute("insert into stock (Pno1, Batchno, Quantity) values (6, 'P1', 10), (6, 'P2', 10), (5, 'B5', 4), (5, 'B6', 4)")
+        Mytable328 = New Microsoft.Office.Interop.Access.Dao.DBEngine().Workspaces(0).OpenDatabase(dir & "\PMS10.accdb").OpenRecordset("parameter")
+        Dim table As Func(Of String, String) = Function(sql) String.Join("; ", Rows(dir, "PMS10.accdb", sql).Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray)))
+        Dim f As New JK_FrmProductionEntryJK
+        f.Show()
+        Settle()
+        f.Txtsno.Text = "1"
+        f.BtnDelete.PerformClick()
+        Settle()
+        Assert.Equal("6 P1 12; 6 P2 10; 5 B5 1; 5 B6 4", table("select Pno1, Batchno, Quantity from stock order by Pno1 desc, Batchno"))
+        Assert.Equal("", table("select * from processingoutdetail"))
+        f.Close()
+    End Sub
+
     ' Works on the window of that kind once it shows: one key may open one window after another.
     Private Sub WhenShown(Of T As Form)(work As Action(Of T))
         WhenIdle(Sub()
