@@ -80,5 +80,7 @@ Module cmnFunctions
         F2.Sk_CViewer.ReportSource = Sk_rp
         F2.Sk_CViewer.Zoom(75)
         F2.ShowDialog()
+        Sk_rp.Close()
+        Sk_rp.Dispose()
     End Sub
 End Module
