@@ -388,7 +388,7 @@ Friend Class Sk_FrmISlipProdGroup
 		Text1.Focus()
 		' This must run before the cells are blanked on the next line. After that, column 0 holds
 		' "" and the removal would get no number.
-		Call Sk_RemoveProdGroupType(dg1.Item(0, Row).Value, "R")
+		If Not Sk_RemoveProdGroupType(dg1.Item(0, Row).Value, "R") Then Exit Sub
 		dg1.Item(0, Row).Value = "" : dg1.Item(1, Row).Value = ""
 		' This records the index of the row just emptied. The OK buttons pass id into
 		' Sk_FillProdGroupTypeGrid.
@@ -409,7 +409,7 @@ Friend Class Sk_FrmISlipProdGroup
 			Text2.Text = CStr(dg2.Item(1, Row).Value)
 		End If
 		Text2.Focus()
-		Call Sk_RemoveProdGroupType(dg2.Item(0, Row).Value, "P")
+		If Not Sk_RemoveProdGroupType(dg2.Item(0, Row).Value, "P") Then Exit Sub
 		dg2.Item(0, Row).Value = "" : dg2.Item(1, Row).Value = ""
 		id.Text = CStr(Row)
 		Row = 0
@@ -429,7 +429,7 @@ Friend Class Sk_FrmISlipProdGroup
 			Text3.Text = CStr(dg3.Item(1, Row).Value)
 		End If
 		Text3.Focus()
-		Call Sk_RemoveProdGroupType(dg3.Item(0, Row).Value, "F")
+		If Not Sk_RemoveProdGroupType(dg3.Item(0, Row).Value, "F") Then Exit Sub
 		dg3.Item(0, Row).Value = "" : dg3.Item(1, Row).Value = ""
 		id.Text = CStr(Row)
 		Row = 0
