@@ -256,6 +256,7 @@ Err_Handler:
 
         If (Err.Description.Contains("currently locked")) Or (Err.Description.Contains("Could not update")) Then
             My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\Operation\ErrorLog\RecipeMasterSaveErr.txt", "  LN: -" & mline & Err.Number.ToString & " -Run Time Ex:(" & Err.Description & ")" & " Fun:" & mfunction & vbCrLf, False)
+            If MsgBox(Err.Description, MsgBoxStyle.RetryCancel + MsgBoxStyle.Exclamation) = MsgBoxResult.Cancel Then Exit Sub
             Threading.Thread.Sleep(2000)
             Resume
         Else
