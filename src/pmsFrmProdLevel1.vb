@@ -59,7 +59,8 @@ Err_Handel:
         ' and Resume runs the failing statement again with no limit, so the form does not respond
         ' while the lock lasts. Any other error is logged, and Resume Next carries on at the
         ' statement after the one that failed. Every handler in this class follows the same
-        ' pattern and writes to the same log file.
+        ' pattern and writes to the same log file, but those of the save and the deletes ask
+        ' Retry or Cancel before each retry.
         If Err.Description.Contains("currently locked") Or Err.Description.Contains("Could not update") Then
             My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\Operation\ErrorLog\ProdLevel1SaveErr.txt", "  LN: -" & m1 & Err.Number.ToString & " -Run Time Ex:(" & Err.Description & ") Fun:" & m & vbCrLf, True)
             System.Threading.Thread.Sleep(2000)
@@ -420,6 +421,7 @@ Err_Handel:
         Next
         If Err.Description.Contains("currently locked") Or Err.Description.Contains("Could not update") Then
             My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\Operation\ErrorLog\ProdLevel1SaveErr.txt", "  LN: -" & m1 & Err.Number.ToString & " -Run Time Ex:(" & Err.Description & ") Fun:" & m & vbCrLf, True)
+            If MsgBox(Err.Description, MsgBoxStyle.RetryCancel + MsgBoxStyle.Exclamation) = MsgBoxResult.Cancel Then Exit Sub
             System.Threading.Thread.Sleep(2000)
             Resume
         End If
@@ -590,6 +592,7 @@ Err_Handel:
         ' after it, including the log entry and the number change, still run.
         If Err.Description.Contains("currently locked") Or Err.Description.Contains("Could not update") Then
             My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\Operation\ErrorLog\ProdLevel1SaveErr.txt", "  LN: -" & m1 & Err.Number.ToString & " -Run Time Ex:(" & Err.Description & ") Fun:" & m & vbCrLf, True)
+            If MsgBox(Err.Description, MsgBoxStyle.RetryCancel + MsgBoxStyle.Exclamation) = MsgBoxResult.Cancel Then Exit Sub
             System.Threading.Thread.Sleep(2000)
             Resume
         End If
@@ -649,6 +652,7 @@ Err_Handel:
         Next
         If Err.Description.Contains("currently locked") Or Err.Description.Contains("Could not update") Then
             My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\Operation\ErrorLog\ProdLevel1SaveErr.txt", "  LN: -" & m1 & Err.Number.ToString & " -Run Time Ex:(" & Err.Description & ") Fun:" & m & vbCrLf, True)
+            If MsgBox(Err.Description, MsgBoxStyle.RetryCancel + MsgBoxStyle.Exclamation) = MsgBoxResult.Cancel Then Exit Sub
             System.Threading.Thread.Sleep(2000)
             Resume
         End If
