@@ -405,6 +405,7 @@ L0:
         If Err.Description.Contains("currently locked") Or Err.Description.Contains("Could not update") = True Then
 
             My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\Operation\ErrorLog\ProdLevel2SaveErr.txt", "  LN: -" & ThisLineNumber & Err.Number.ToString & " -Run Time Ex:(" & Err.Description & ") Fun:" & strFunName & vbNewLine, True)
+            If MsgBox(Err.Description, MsgBoxStyle.RetryCancel + MsgBoxStyle.Exclamation) = MsgBoxResult.Cancel Then Exit Sub
             System.Threading.Thread.Sleep(2000)
             Resume
         Else
@@ -638,6 +639,7 @@ L0:
         If Err.Description.Contains("currently locked") Or Err.Description.Contains("Could not update") = True Then
 
             My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\Operation\ErrorLog\ProdLevel2SaveErr.txt", "  LN: -" & ThisLineNumber & Err.Number.ToString & " -Run Time Ex:(" & Err.Description & ") Fun:" & strFunName & vbNewLine, True)
+            If MsgBox(Err.Description, MsgBoxStyle.RetryCancel + MsgBoxStyle.Exclamation) = MsgBoxResult.Cancel Then Exit Sub
             System.Threading.Thread.Sleep(2000)
             Resume
         Else
@@ -1458,6 +1460,7 @@ L0:
         If Err.Description.Contains("currently locked") Or Err.Description.Contains("Could not update") = True Then
 
             My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\Operation\ErrorLog\ProdLevel2SaveErr.txt", "  LN: -" & ThisLineNumber & Err.Number.ToString & " -Run Time Ex:(" & Err.Description & ") Fun:" & strFunName & vbNewLine, True)
+            If MsgBox(Err.Description, MsgBoxStyle.RetryCancel + MsgBoxStyle.Exclamation) = MsgBoxResult.Cancel Then Exit Sub
             System.Threading.Thread.Sleep(2000)
             Resume
         Else
