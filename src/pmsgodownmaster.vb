@@ -472,10 +472,11 @@ M_Err:
         createErrorLogDir()
         If Err.Description.Contains("currently locked") Or Err.Description.Contains("Could not update") Then
             My.Computer.FileSystem.WriteAllText((Application.StartupPath) & "\Operation\ErrorLog\pmsGodownMasterSaveErr.txt", "  LN:  -" & st & Err.Number.ToString & " -Run Time Ex:(" & Err.Description & ") Fun:" & method & vbNewLine, True)
+            If MsgBox(Err.Description, MsgBoxStyle.RetryCancel + MsgBoxStyle.Exclamation) = MsgBoxResult.Cancel Then Exit Sub
             Threading.Thread.Sleep(2000)
             ' Lock and update-conflict errors retry the failing statement after a two-second
-            ' pause, again each time the same error recurs; every other error is appended to the
-            ' log and execution resumes at the next statement.
+            ' pause, again each time the same error recurs and Retry is chosen; every other
+            ' error is appended to the log and execution resumes at the next statement.
             Resume
         Else
             My.Computer.FileSystem.WriteAllText((Application.StartupPath) & "\Operation\ErrorLog\pmsGodownMasterSaveErr.txt", "  LN: -" & st & Err.Number.ToString & " -Run Time Ex:(" & Err.Description & ") Fun:" & method & vbNewLine, True)
@@ -562,6 +563,7 @@ M_Err:
         createErrorLogDir()
         If Err.Description.Contains("currently locked") Or Err.Description.Contains("Could not update") Then
             My.Computer.FileSystem.WriteAllText((Application.StartupPath) & "\Operation\ErrorLog\pmsGodownMasterSaveErr.txt", "  LN: -" & st & Err.Number.ToString & " -Run Time Ex:(" & Err.Description & ") Fun:" & method & vbNewLine, True)
+            If MsgBox(Err.Description, MsgBoxStyle.RetryCancel + MsgBoxStyle.Exclamation) = MsgBoxResult.Cancel Then Exit Sub
             Threading.Thread.Sleep(2000)
             Resume
         Else
