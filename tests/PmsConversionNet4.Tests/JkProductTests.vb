@@ -81,6 +81,11 @@ Public Class JkProductTests
         f.Command2.PerformClick()
         Settle()
         Assert.Equal(0, Rows(dir, "PMS10.accdb", "select * from ProdLevel3").Rows.Count)
+
+        ' Insert reserves the next number, stamped with the time of day.
+        Press(f.Txtno, Keys.Insert)
+        Dim stamped As Date = CDate(Rows(dir, "PMS10.accdb", "select [Time] from XXX where Name = 'Prodlevel3'").Rows(0)(0))
+        Assert.InRange(Math.Abs((stamped.TimeOfDay - Now.TimeOfDay).TotalMinutes), 0, 2)
         f.Close()
     End Sub
 
