@@ -118,10 +118,11 @@ Partial Friend Class Dm_FrmProblemMaster
     End Sub
 
 
-    Private Sub Dm_FrmProblemMaster_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+    Private Sub Dm_FrmProblemMaster_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         Dim Cancel As Boolean
         If Not SK_UnloadForm(Check1, "Reject ???") Then
             Cancel = True
+            eventArgs.Cancel = Cancel
         Else
             ' SK_CheckMultiIntSno runs only when SK_UnloadForm returns True.
             Call SK_CheckMultiIntSno(Text1, Text3, "Sno", "Sname", "ProblemMaster", G_Con)
@@ -279,7 +280,7 @@ Partial Friend Class Dm_FrmProblemMaster
         Text2.BackColor = System.Drawing.Color.White
     End Sub
     ''' <summary>
-    ''' A second FormClosed handler; both run when the form closes.
+    ''' Runs after the closing handler above, once the close is not cancelled.
     ''' </summary>
     Private Sub JK_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
         Dim jkMC As New jkMemoryCleaner()
