@@ -109,6 +109,7 @@ Public Class pmsvehiclemaster
         If Val(dgparty.Item(0, rKRowIndex).Value) = 0 Then
             Exit Sub
         End If
+        If txtcindexparty.Text <> "" Then Exit Sub
         txtcindexparty.Text = ""
         txtcindexparty.Text = rKRowIndex
         If Not IsDBNull(dgparty.Item(0, rKRowIndex).Value) Then
@@ -474,7 +475,7 @@ Public Class pmsvehiclemaster
             txtvehiclename.Focus()
             Exit Sub
         End If
-        If txtvehiclename.Text.Length = "50" Then
+        If txtvehiclename.Text.Length > 50 Then
             MsgBox("Vehicle Reg No. Cannot Be More Than 50 Characters !!!", MsgBoxStyle.Information)
             txtvehiclename.Focus()
             Exit Sub
