@@ -291,7 +291,7 @@ Public Class pmscompositionmaster
             MsgBox("Please Enter Comp Name !!!", vbInformation)
             txtcopositionname.Focus()
 
-        ElseIf txtcopositionname.Text.Length = "50" Then
+        ElseIf txtcopositionname.Text.Length > 50 Then
             MsgBox("Comp Name Cannot Be More Than 50 Characters ???", vbInformation)
             txtcopositionname.Focus()
 
