@@ -176,6 +176,8 @@ Public Class AnalysisScreenTests
 
         Assert.Equal("1", f.Text1.Text)
         Type(f.Text2, "GRANULATION")
+        Answer = "No" : f.Command2.PerformClick() : Answer = "Yes"
+        Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select * from BMRSteps").Rows.Count)
         f.Command2.PerformClick()
         Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from BMRSteps where Sno = 1 and Sname = 'GRANULATION'").Rows.Count)
         Assert.Equal({"2", "", "GRANULATION"}, {f.Text1.Text, f.Text2.Text, CStr(f.dgF2(1, 0).Value)})

@@ -186,6 +186,13 @@ Public Class MasterScreenTests
         Assert.Equal("NORTH", f.txtSturctureName.Text)
         Assert.Equal(2, f.dgGodown.Rows.Count)
         Assert.Equal("SHOP", CStr(f.dgGodown(1, 1).Value))
+        ' A second row cannot be taken out while the first is still out.
+        f.dgGodown.CurrentCell = f.dgGodown(0, 0) : Press(f.dgGodown, Keys.Enter)
+        f.dgGodown.CurrentCell = f.dgGodown(0, 1) : Press(f.dgGodown, Keys.Enter)
+        Assert.Equal("MAIN STORE", f.txtGodownName.Text)
+        f.BtnGodown.PerformClick() : f.BtnAccept.PerformClick()
+        Settle()
+        Assert.Equal(2, Rows(dir, "PMS10.accdb", "select * from godownstructure where structurename = 'NORTH'").Rows.Count)
         f.BtnDelete.PerformClick()
         Settle()
         Assert.Equal(0, Rows(dir, "PMS10.accdb", "select * from godownstructure").Rows.Count)
@@ -263,6 +270,8 @@ Public Class MasterScreenTests
         Assert.Equal({"ASPIRIN", "BRUFEN"}, f.dg.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(0).Value)).ToArray())
         f.dg(1, 0).Value = "12.5"
         f.dg(1, 1).Value = "7"
+        Answer = "No" : f.btnAccept.PerformClick() : Answer = "Yes"
+        Assert.Equal({1.0, 2.0}, Rows(dir, "PMS10.accdb", "select msrrate from product order by pno1").Rows.Cast(Of DataRow)().Select(Function(r) CDbl(r(0))).ToArray())
         f.btnAccept.PerformClick()
         Settle()
         Dim rates As DataTable = Rows(dir, "PMS10.accdb", "select msrrate from product order by pno1")
