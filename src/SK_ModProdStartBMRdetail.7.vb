@@ -141,6 +141,10 @@ Partial Module SK_ModProdStartBMRdetail
             da2.SelectCommand.Parameters.AddWithValue("@Sno" & n, frm.Text1.Text)
         Next
         da2.Fill(dt)
+        ' Slno is compared by its length first, so remark 10 follows remark 9 instead of remark 1.
+        dt.Columns.Add("SlnoLen", GetType(Integer), "Len(Convert(Slno, 'System.String'))")
+        dt.DefaultView.Sort = "Type,SlnoLen,Slno"
+        dt = dt.DefaultView.ToTable()
 
         sr = dt.Rows.Count
         frm.dg1.Rows.Clear()
