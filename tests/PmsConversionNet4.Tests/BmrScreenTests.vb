@@ -146,6 +146,9 @@ Public Class BmrScreenTests
         Assert.Equal(materials, req())
         ' Read back and saved again, the step and its procedure lines stay in place.
         Assert.Equal({"MIXING", "STIR", "add water", "HEAT", "warm to 40"}, Enumerable.Range(0, f.dg3.RowCount).Select(Function(r) CStr(f.dg3(0, r).Value)).ToArray())
+        ' Answered No, the save writes nothing.
+        f.dg1(2, 1).Value = "SITA" : Answer = "No" : f.Command2.PerformClick() : Answer = "Yes"
+        Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from ProdBMREqdetail where Sno = 1 and Operator = 'RAVI'").Rows.Count)
         f.Command2.PerformClick()
         Assert.Equal(3, Rows(dir, "pmsM1.Accdb", "select * from ProdBMRMfgdetail where Stepno = 4 and ([Procedure] in (2, 3) or Particulars = 'add water' and Qty = '2')").Rows.Count)
         Assert.Equal(2, Rows(dir, "pmsM1.Accdb", Saved).Rows.Count)
@@ -194,6 +197,9 @@ Public Class BmrScreenTests
         f.Text1.Text = "1"
         Assert.Equal({"SYRUP", "MIXING", "NEW PAGE", "&Modify"}, {f.Text2.Text, CStr(f.dg(0, 0).Value), CStr(f.dg(2, 0).Value), f.Command2.Text})
         Assert.True(f.Option2.Checked)
+        ' Answered No, the save writes nothing.
+        f.Option3.Checked = True : Answer = "No" : f.Command2.PerformClick() : Answer = "Yes"
+        Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from BMR where Sno = 1 and Rqtype = 'R'").Rows.Count)
         f.Command1.PerformClick()
         Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select Sno from BMR union all select Sno from BMRdetail").Rows.Count)
         f.Close()
