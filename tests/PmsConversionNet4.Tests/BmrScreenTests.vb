@@ -97,7 +97,7 @@ Public Class BmrScreenTests
         mfg.Execute("insert into batchtabledetail2 (Sno, BatchTableName, Pno) values (1, 'SYRUP', 5)")
         mfg.Execute("insert into ProdStart (Sno, Sdate, ProtocolName, Batchno, BatchSize) values (1, '2024-03-01', 'SYRUP', 'S1', 500)")
         mfg.Execute("insert into Eqmaster (Sno, Name) values (3, 'MIXER')")
-        mfg.Execute("insert into BMREq (Sno, ProtocolName, Remarks) values (1, 'SYRUP', 'CLEAN FIRST')")
+        mfg.Execute("insert into BMREq (Sno, ProtocolName, Remarks, Remarks1, Remarks9) values (1, 'SYRUP', 'CLEAN FIRST', 'DRY', 'SEAL')")
         mfg.Execute("insert into BMREqdetail (Sno, Slno, Equipment) values (1, 1, 3)")
         mfg.Execute("insert into BMRSteps (Sno, Sname) values (4, 'MIXING')")
         mfg.Execute("insert into BMRProcedure (Sno, Sname) values (2, 'STIR')")
@@ -123,6 +123,9 @@ Public Class BmrScreenTests
         WhenIdle(Sub() Press(Grid(Of SK_FrmMulticolSelectionJK)(), Keys.Enter))
         Press(f.Text3, Keys.Enter)
         Assert.Equal({"ASPIRIN", "1", "SYRUP", "S1", "MIXER"}, {f.Text3.Text, f.Text14.Text, f.Text6.Text, f.Text15.Text, CStr(f.dg1(1, 1).Value)})
+        ' The protocol's remarks 1, 2 and 10 follow the equipment in their order.
+        Dim remarks As Func(Of String()) = Function() Enumerable.Range(f.dg1.RowCount - 3, 3).Select(Function(r) CStr(f.dg1(1, r).Value)).ToArray()
+        Assert.Equal({"CLEAN FIRST", "DRY", "SEAL"}, remarks())
         ' The manufacturing procedure: the step, then each procedure with its particulars and quantity.
         Assert.Equal({"MIXING", "STIR", "add water", "HEAT", "warm to 40"}, Enumerable.Range(0, f.dg3.RowCount).Select(Function(r) CStr(f.dg3(0, r).Value)).ToArray())
         Assert.Equal({"2", "1"}, {CStr(f.dg3(1, 2).Value), CStr(f.dg3(1, 4).Value)})
@@ -143,6 +146,7 @@ Public Class BmrScreenTests
 
         f.Text1.Text = "1"
         Assert.Equal({"ASPIRIN", "SYRUP", "MOHAN", "RAVI", "&Modify"}, {f.Text3.Text, f.Text6.Text, f.Text7.Text, CStr(f.dg1(2, 1).Value), f.Command2.Text})
+        Assert.Equal({"CLEAN FIRST", "DRY", "SEAL"}, remarks())
         Assert.Equal(materials, req())
         ' Read back and saved again, the step and its procedure lines stay in place.
         Assert.Equal({"MIXING", "STIR", "add water", "HEAT", "warm to 40"}, Enumerable.Range(0, f.dg3.RowCount).Select(Function(r) CStr(f.dg3(0, r).Value)).ToArray())
