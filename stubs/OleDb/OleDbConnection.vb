@@ -73,7 +73,7 @@ Namespace Global.System.Data.OleDb
         End Sub
 
         Protected Overrides Function BeginDbTransaction(isolationLevel As IsolationLevel) As DbTransaction
-            Return Inner.BeginTransaction(isolationLevel)
+            Return New OleDbTransaction(Me, Inner.BeginTransaction(isolationLevel))
         End Function
 
         Protected Overrides Function CreateDbCommand() As DbCommand
