@@ -161,8 +161,14 @@ Public Class AnalysisScreenTests
         Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from MfgStock where Sno = 1 and Sdate like '2024-03-15%' and noofitem = 1").Rows.Count)
         Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from MfgStockdetail where Sno = 1 and Pno1 = 5 and [Type] = 'I' and [Date] like '2024-03-15%' and Protocol = 'SYRUP' and ProtocolSno = 1 and Qty = 10 and Batchno = 'B77' and Rate = 2.5 and Amount = 25").Rows.Count)
 
+        ' Once its one line is converted, the voucher is not deleted.
+        mfg.Open(PmsConMfg) : mfg.Execute("update MfgStockdetail set ConvQty = 4") : mfg.Close()
         f.Text1.Text = "1"
         Assert.Equal({"IN", "ASPIRIN", "SYRUP", "B77", "15/03/2024", "&Modify"}, {CStr(f.dg(0, 0).Value), CStr(f.dg(1, 0).Value), CStr(f.dg(3, 0).Value), CStr(f.dg(5, 0).Value), f.MaskEdBox1.Text, f.Command2.Text})
+        f.Command1.PerformClick()
+        Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from MfgStockdetail").Rows.Count)
+        mfg.Open(PmsConMfg) : mfg.Execute("update MfgStockdetail set ConvQty = 0") : mfg.Close()
+        f.Text1.Text = "" : f.Text1.Text = "1"
         f.Command1.PerformClick()
         Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select Sno from MfgStock union all select Sno from MfgStockdetail").Rows.Count)
         f.Close()

@@ -85,6 +85,9 @@ Public Class SlipScreenTests
         Type(f.Text20, "B77") : Type(f.Text5, "10") : Type(f.Text7, "BAG")
         f.Command5.PerformClick()
         Assert.Equal("1", CStr(Rows(dir, "pmsM1.Accdb", "select nitems from RqTable where Sno = 'RQ1'").Rows(0)(0)))
+        ' Answered No, Accept leaves the slip on its number.
+        Answer = "No" : f.Command2.PerformClick() : Answer = "Yes"
+        Assert.Equal("RQ1", f.Text1.Text)
         f.Command2.PerformClick()
         Assert.Equal("RQ2", f.Text1.Text)
         f.Close()
@@ -133,6 +136,11 @@ Public Class SlipScreenTests
         f.Text1.Text = "RR1"
         ' Saved without a date, it reads back with an empty date box, not the date the box showed.
         Assert.Equal({"ASPIRIN", "B77", "  /  /    ", "&Modify"}, {CStr(f.dg(1, 0).Value), CStr(f.dg(2, 0).Value), f.MaskEdBox1.Text, f.Command2.Text})
+        ' A second line is stored beside the first, not over it.
+        f.Text4.Text = "ASPIRIN" : f.Text11.Text = "5"
+        Type(f.Text20, "B88") : Type(f.Text7, "2") : Type(f.Text5, "2")
+        f.Command5.PerformClick()
+        Assert.Equal(2, Rows(dir, "pmsM1.Accdb", "select * from RqReturndetail where Sno = 'RR1'").Rows.Count)
         f.Command1.PerformClick()
         Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select Sno from RqReturn union all select Sno from RqReturndetail").Rows.Count)
         f.Close()
