@@ -38,6 +38,7 @@ Module SK_ModCompContraInd
             Exit Sub
         End If
 
+        Err.Clear()
         rs.Open(CompContraIndCommand("Select Sno , Sname from CompContraInd Where Sno = ?", ADODB.DataTypeEnum.adInteger, Val(FRM.Text1.Text)), , ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockPessimistic)
         cnt = rs.RecordCount
         If cnt = 0 Then
@@ -46,6 +47,12 @@ Module SK_ModCompContraInd
         End If
         rs.Fields("Sname").Value = Trim(FRM.Text2.Text)
         rs.Update()
+        If Err.Number <> 0 Then
+            MsgBox("Not Saved !!!" & Chr(13) & Err.Description, MsgBoxStyle.Critical)
+            rs.CancelUpdate()
+            rs.Close()
+            Exit Sub
+        End If
         rs.Close()
 
         Call ShowCompContraIndnogrid(FRM)
