@@ -16,8 +16,8 @@ Partial Public Class pmsFrmTargetEntry
 
     ''' <summary>
     ''' Moves the current cell to rows whose value in column CurCol starts with the label's text.
-    ''' Option Compare Text makes the match case-insensitive. The loop never stops early, so the
-    ''' last matching row ends up current.
+    ''' Option Compare Text makes the match case-insensitive. The loop stops at the first matching
+    ''' row, which ends up current.
     ''' </summary>
     Public Sub JKSearchInDataGrid(ByVal DGView As DataGridView, ByVal SrchText As Label, ByVal CurCol As Integer)
         On Error Resume Next
@@ -36,12 +36,14 @@ Partial Public Class pmsFrmTargetEntry
             C1 = UCase(SrchText.Text)
             C2 = .CurrentCell.Value
             For RNo = 0 To .Rows.Count - 1
+                AdvOrRev = ""
                 If Not IsDBNull(.Rows(RNo).Cells(CurCol).Value) Then AdvOrRev = Trim(.Rows(RNo).Cells(CurCol).Value)
                 If IsDBNull(AdvOrRev) Then Continue For
                 C3 = Strings.Left(AdvOrRev, Len(C1))
                 If C3 = C1 Then
                     .CurrentCell = .Rows(RNo).Cells(CurCol)
                     .CurrentCell.Selected = True
+                    Exit For
                 End If
             Next
         End With
