@@ -111,7 +111,7 @@ Module Sk_ModSelection
                 ' does not.
                 Z = TX.Trim.Length
                 a = Tgt.get_TextMatrix(X, J)
-                c = TX
+                c = TX.Trim
                 b = Left(a, Z)
                 If c.ToUpper = b.ToUpper Then
                     Tgt.TopRow = X
