@@ -47,4 +47,24 @@ Public Class SharedModuleTests
         Assert.Equal(1, list.Items.Count)
     End Sub
 
+    ' The user-log file named from a main file whose extension is written in mixed case, as the manufacturing one's is.
+    <Fact>
+    Public Sub UserLogFileIsNamedFromAMainFileWithAMixedCaseExtension()
+        Dim dir As String = NewDatabases()
+        G_Con = New ADODB.Connection With {.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & dir & "\PMS10.Accdb;Persist Security Info=False"}
+        Assert.Contains("\pmsur10.accdb;", ResolveUserLogConnectionString())
+    End Sub
+
+    ' A series with a letter prefix: the gap left among the slips of the date is given before the next number.
+    <Fact>
+    Public Sub SeriesNumberWithALetterPrefixFillsTheGapOfItsDate()
+        NewDatabases()
+        Dim mfg As New ADODB.Connection
+        mfg.Open(PmsConMfg)
+        mfg.Execute("insert into Rorder (Sno, Sdate) values ('R1', #12/17/2026#), ('R3', #12/17/2026#)")
+        Assert.Equal("R2", CStr(SK_NewMultiSeriesNo("R", "Sno", "Rorder", mfg, "17/12/2026", "Sdate")))
+        Assert.Equal("R4", CStr(SK_NewMultiSeriesNo("R", "Sno", "Rorder", mfg, "17/12/2026", "Sdate")))
+        mfg.Close()
+    End Sub
+
 End Class
