@@ -274,6 +274,8 @@ Public Class MfgMasterScreenTests
         Call New Main().pmsShowFrmISlipProdGroup(G_Con)
         f = OpenForm(Of Sk_FrmISlipProdGroup)()
         Assert.Equal({"TABLETS", "LABELS", "0"}, {CStr(f.dg1.Item(1, 0).Value), CStr(f.dg2.Item(1, 0).Value), CStr(f.dg3.Rows.Count)})
+        Type(f.Text2, "LABELS") : f.Command2.PerformClick()
+        Assert.Equal(1, f.dg2.Rows.Count)
         Press(f.dg2, Keys.Enter)
         Assert.Equal({"LABELS", "4"}, {f.Text2.Text, f.Text5.Text})
         Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from ProdGroupType").Rows.Count)
