@@ -94,6 +94,10 @@ Module common
         SetParent(Hwnd_Child, 0)
     End Sub
 
+    ' An image made from a copy of the file's bytes in memory, so the file is not held open while the image lives.
+    Public Function ImageFromFileCopy(ByVal path As String) As System.Drawing.Image
+        Return System.Drawing.Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(path)))
+    End Function
     Public Sub createErrorLogDir()
         If Not Directory.Exists(Application.StartupPath & "\Operation\ErrorLog") Then
             ' CreateDirectory also creates the missing "Operation" folder.

@@ -258,10 +258,9 @@ Partial Public Class ECommerceProduct
                 ' error is checked and the path box is left as it was. The images are made from
                 ' an in-memory copy of the file, so the file itself is not held open.
                 Err.Clear()
-                Dim ProductImageBytes As Byte() = System.IO.File.ReadAllBytes(.FileName)
-                target.Image = Image.FromStream(New System.IO.MemoryStream(ProductImageBytes))
+                target.Image = ImageFromFileCopy(.FileName)
 
-                Image3.Image = Image.FromStream(New System.IO.MemoryStream(ProductImageBytes))
+                Image3.Image = ImageFromFileCopy(.FileName)
                 If Err.Number <> 0 Then Exit Sub
 
 
@@ -446,9 +445,8 @@ Partial Public Class ECommerceProduct
                 Dim ProductImageLibrary As String = target.Tag
 
                 Err.Clear()
-                Dim ProductImageBytes As Byte() = System.IO.File.ReadAllBytes(.FileName)
-                target.Image = Image.FromStream(New System.IO.MemoryStream(ProductImageBytes))
-                Image1.Image = Image.FromStream(New System.IO.MemoryStream(ProductImageBytes))
+                target.Image = ImageFromFileCopy(.FileName)
+                Image1.Image = ImageFromFileCopy(.FileName)
                 If Err.Number <> 0 Then Exit Sub
                 txtPImagepath1.Text = ""
                 txtPImagepath1.Text = ProductImageLibrary
@@ -591,9 +589,8 @@ Partial Public Class ECommerceProduct
                 Dim ProductImageLibrary As String = target.Tag
 
                 Err.Clear()
-                Dim ProductImageBytes As Byte() = System.IO.File.ReadAllBytes(.FileName)
-                target.Image = Image.FromStream(New System.IO.MemoryStream(ProductImageBytes))
-                Image2.Image = Image.FromStream(New System.IO.MemoryStream(ProductImageBytes))
+                target.Image = ImageFromFileCopy(.FileName)
+                Image2.Image = ImageFromFileCopy(.FileName)
                 If Err.Number <> 0 Then Exit Sub
                 txtPImagepath2.Text = ""
                 txtPImagepath2.Text = ProductImageLibrary
@@ -731,9 +728,8 @@ Partial Public Class ECommerceProduct
                 Dim ProductImageLibrary As String = target.Tag
 
                 Err.Clear()
-                Dim ProductImageBytes As Byte() = System.IO.File.ReadAllBytes(.FileName)
-                target.Image = Image.FromStream(New System.IO.MemoryStream(ProductImageBytes))
-                Image4.Image = Image.FromStream(New System.IO.MemoryStream(ProductImageBytes))
+                target.Image = ImageFromFileCopy(.FileName)
+                Image4.Image = ImageFromFileCopy(.FileName)
                 If Err.Number <> 0 Then Exit Sub
 
                 txtPImagepath4.Text = ""

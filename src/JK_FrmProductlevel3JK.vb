@@ -931,8 +931,8 @@ L0:
             Else
                 target.Tag = .FileName
                 Dim strCurrentfil As String = target.Tag
-                target.Image = System.Drawing.Bitmap.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(.FileName)))
-                Image3.Image = System.Drawing.Bitmap.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(.FileName)))
+                target.Image = ImageFromFileCopy(.FileName)
+                Image3.Image = ImageFromFileCopy(.FileName)
 
                 txtPImagepath.Text = ""
                 txtPImagepath.Text = strCurrentfil
@@ -1199,9 +1199,9 @@ L0:
                             & "imgL3" & Format(Val(Str), "000000") & "." & extinfo
                 ' Each box gets its own image built from a copy of the file's bytes in memory, so
                 ' the file itself is not held open and can later be deleted or overwritten.
-                Image3.Image = System.Drawing.Image.FromStream(New MemoryStream(System.IO.File.ReadAllBytes(Sfilename)))
+                Image3.Image = ImageFromFileCopy(Sfilename)
                 Picture1.BackgroundImageLayout = ImageLayout.None
-                Picture1.BackgroundImage = System.Drawing.Image.FromStream(New MemoryStream(System.IO.File.ReadAllBytes(Sfilename)))
+                Picture1.BackgroundImage = ImageFromFileCopy(Sfilename)
             End If
         End If
         If rs.State = 1 Then rs.Close()

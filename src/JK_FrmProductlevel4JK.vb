@@ -1026,8 +1026,8 @@ HandlerErr:
                 target.Tag = cd1Open.FileName
                 m = target.Tag
                 ' The images are made from an in-memory copy, so the chosen file is not held open.
-                target.Image = System.Drawing.Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(.FileName)))
-                Image3.Image = System.Drawing.Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(.FileName)))
+                target.Image = ImageFromFileCopy(.FileName)
+                Image3.Image = ImageFromFileCopy(.FileName)
                 txtPImagepath.Text = ""
                 txtPImagepath.Text = m
                 BrowText = "BROWSE"
@@ -1233,9 +1233,9 @@ HandlerErr:
                 DirPath = WArea + "\ProductPhotograph\imgL4" + Format(Val(str), "000000") + "." + ext
                 ' Each box gets its own image built from a copy of the file's bytes in memory, so
                 ' the stored file is not held open and can later be deleted or overwritten.
-                Image3.Image = System.Drawing.Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(DirPath)))
+                Image3.Image = ImageFromFileCopy(DirPath)
                 Picture1.BackgroundImageLayout = 0
-                Picture1.BackgroundImage = System.Drawing.Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(DirPath)))
+                Picture1.BackgroundImage = ImageFromFileCopy(DirPath)
             End If
         End If
         If rsimg.State = 1 Then rsimg.Close()
