@@ -369,9 +369,7 @@ SaveError:
                     PcBProductImageshow.Image = Nothing
                     Dim fStream As FileStream = IO.File.Open(pictureFilePath1, FileMode.Open)
 
-                    Dim srcImage As System.Drawing.Image = System.Drawing.Image.FromStream(fStream)
-                    PcBProductImageshow.Image = New System.Drawing.Bitmap(srcImage)
-                    srcImage.Dispose()
+                    PcBProductImageshow.Image = CopyImageFromStream(fStream)
                     fStream.Flush()
                     fStream.Close()
                     ' The main label is shown in brown and the four other labels in blue, with
