@@ -181,7 +181,12 @@ Module Sk_ModSelection
         Fmload.MSHFlexGrid1.Rows = 2
         Fmload.MSHFlexGrid1.FixedRows = 1
         Fmload.MSHFlexGrid1.FixedCols = 0
+        Err.Clear()
         htl.Open(P_SQL, P_Con, ADODB.CursorTypeEnum.adOpenDynamic)
+        If Err.Number <> 0 Then
+            MsgBox(Err.Description)
+            Err.Clear()
+        End If
         ' Binds only when there is at least one record. EOF straight after Open means an empty
         ' result.
         If htl.EOF = False Then Fmload.MSHFlexGrid1.Recordset = htl
@@ -422,7 +427,9 @@ Module Sk_ModSelection
 
             SK_FrmMulticolSelection.Label11.Text = NBSQL
             Dim HTL As New ADODB.Recordset
+            Err.Clear()
             HTL.Open(P_Sql, P_Con, ADODB.CursorTypeEnum.adOpenDynamic)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
             If HTL.EOF = False Then .MSHFlexGrid1.Recordset = HTL
             ' Reapplies the saved filter. The filtered rows are exported as tab/CR text and loaded
             ' through Clip, which fills the whole selected range starting at row 1, column 0. That
@@ -774,34 +781,6 @@ EL:     MsgBox(Err.Description)
             Dim HTL As New ADODB.Recordset
             HTL.Open(P_Sql, P_Con, ADODB.CursorTypeEnum.adOpenDynamic)
             If HTL.EOF = False Then .MSHFlexGrid1.Recordset = HTL
-
-            ' For each data row, the Val of the cell at DRoom_GetIndex is appended after a space
-            ' to DRoom_Sql. If DRoom_Sql ends in "=" and the cell holds "42", the query ends "=
-            ' 42"; a blank or non-numeric cell gives 0. The first field of every result row is
-            ' joined with " , ", so 101 and 102 become "101 , 102". Rows with no result keep their
-            ' cell.
-            If DRoom_Sql <> "" And .MSHFlexGrid1.Rows > 1 Then
-                Dim HTL2 As New ADODB.Recordset
-                Dim RoomNo As String = ""
-                For st As Integer = 1 To .MSHFlexGrid1.Rows - 1
-                    RoomNo = ""
-                    ' A static cursor is used so RecordCount returns a real count; ADO reports -1
-                    ' for dynamic cursors.
-                    HTL2.Open(DRoom_Sql & " " & Val(.MSHFlexGrid1.get_TextMatrix(st, DRoom_GetIndex)), P_Con, ADODB.CursorTypeEnum.adOpenStatic)
-                    If HTL2.RecordCount > 0 Then
-                        Do While HTL2.EOF = False
-                            If RoomNo = "" Then
-                                RoomNo = HTL2.Fields(0).Value
-                            Else
-                                RoomNo = RoomNo & " , " & HTL2.Fields(0).Value
-                            End If
-                            HTL2.MoveNext()
-                        Loop
-                        .MSHFlexGrid1.set_TextMatrix(st, DRoom_SetIndex, RoomNo)
-                    End If
-                    If Not HTL2 Is Nothing Then HTL2.Close()
-                Next
-            End If
           
             If NBFLT.Trim <> "" Then
                 SK_FrmMulticolSelection.Label11.Text = SK_FrmMulticolSelection.Label11.Text & "[::]" & NBFLT
@@ -830,6 +809,34 @@ EL:     MsgBox(Err.Description)
                 .MSHFlexGrid1.Col = 0
                 .MSHFlexGrid1.CellBackColor = .MSHFlexGrid1.BackColor
 
+            End If
+
+            ' For each data row, the Val of the cell at DRoom_GetIndex is appended after a space
+            ' to DRoom_Sql. If DRoom_Sql ends in "=" and the cell holds "42", the query ends "=
+            ' 42"; a blank or non-numeric cell gives 0. The first field of every result row is
+            ' joined with " , ", so 101 and 102 become "101 , 102". Rows with no result keep their
+            ' cell.
+            If DRoom_Sql <> "" And .MSHFlexGrid1.Rows > 1 Then
+                Dim HTL2 As New ADODB.Recordset
+                Dim RoomNo As String = ""
+                For st As Integer = 1 To .MSHFlexGrid1.Rows - 1
+                    RoomNo = ""
+                    ' A static cursor is used so RecordCount returns a real count; ADO reports -1
+                    ' for dynamic cursors.
+                    HTL2.Open(DRoom_Sql & " " & Val(.MSHFlexGrid1.get_TextMatrix(st, DRoom_GetIndex)), P_Con, ADODB.CursorTypeEnum.adOpenStatic)
+                    If HTL2.RecordCount > 0 Then
+                        Do While HTL2.EOF = False
+                            If RoomNo = "" Then
+                                RoomNo = HTL2.Fields(0).Value
+                            Else
+                                RoomNo = RoomNo & " , " & HTL2.Fields(0).Value
+                            End If
+                            HTL2.MoveNext()
+                        Loop
+                        .MSHFlexGrid1.set_TextMatrix(st, DRoom_SetIndex, RoomNo)
+                    End If
+                    If Not HTL2 Is Nothing Then HTL2.Close()
+                Next
             End If
             If Not HTL Is Nothing Then HTL.Close()
             Dim Colcount As Integer = .MSHFlexGrid1.Cols
@@ -1509,6 +1516,7 @@ EL:     MsgBox(Err.Description, vbInformation)
 
                     HTL3.Open(SQLTEXT, P_SelWndCon, ADODB.CursorTypeEnum.adOpenDynamic)
                     If HTL3.EOF = False Then P_Tgt.Recordset = HTL3
+                    HTL3.Close()
 
                     For cnt As Integer = 0 To P_Tgt.Cols - 1
                         P_Tgt.Col = cnt
@@ -1953,7 +1961,7 @@ EL:     MsgBox(Err.Description, vbInformation)
         If KeyCode = Keys.F2 Then
 
             Lc = 0
-            Rcol = CInt(P_Tgt.Text)
+            Rcol = P_Tgt.Text
             P_Col = P_Tgt.Col
             Sqtext = P_Tgt.Tag
             j = P_Tgt.Cols
@@ -1988,7 +1996,7 @@ EL:     MsgBox(Err.Description, vbInformation)
                         SQL_FLT = "[Comp].[Compname]"
                     Else
                         If P_Tgt.Col = 2 Then
-                            SQL_FLT = "a.Pno1"
+                            SQL_FLT = "product.Pno1"
                         End If
                         If P_Tgt.Col = 3 Then
                             SQL_FLT = "product.pname"
@@ -2026,14 +2034,14 @@ EL:     MsgBox(Err.Description, vbInformation)
 
 
                         If P_Tgt.get_ColData(P_Col) = Val("120") Then
-                            PSQL_Comp = "Select Count(ProdCompdetail.Compno)  From ProdCompdetail INNER JOIN [Comp] On ProdCompdetail.Compno = [Comp].Compno  Where ProdCompdetail.Pno = Product.Pno1" & " Having " & Mycriteria
+                            PSQL_Comp = "Select Count(ProdCompdetail.Compno)  From ProdCompdetail INNER JOIN [Comp] On ProdCompdetail.Compno = [Comp].Compno  Where ProdCompdetail.Pno = a.Pno1" & " And (" & Mycriteria & ")"
 
-                            CritCompStr = "COMPOSITION > 0 "
+                            CritCompStr = ""
                             PSQL = "SELECT a.Pno1,a.pname,a.Pno," & PACKSTR & ",b.pname" & _
                                " as companyname,a.groupname, u.unitname,a.purchasetax as Ptax,a.saletax as Stax,a.noofcase " & _
                             " FROM ((product as a left join party as b on a.company =b.pcode)  " & _
                             " left join unit as u on a.unit=u.unitno) " & _
-                            " Where " & Mycriteria & "  order by a.pname"
+                            " Where (" & PSQL_Comp & ") > 0  order by a.pname"
                         Else
                             PSQL_Comp = "Select Count(ProdCompdetail.Compno)  From ProdCompdetail INNER JOIN [Comp] On ProdCompdetail.Compno = [Comp].Compno  Where ProdCompdetail.Pno = Product.Pno1"
                             If InStr(Mycriteria, "a.noofcase", CompareMethod.Text) > 0 Then
@@ -2065,7 +2073,8 @@ EL:     MsgBox(Err.Description, vbInformation)
                         P_Tgt.Col = 0
                         P_Tgt.RowSel = P_Tgt.Rows - 1
                         P_Tgt.ColSel = 0
-                        P_Tgt.CellPicture = CheckBox.Image1.Picture
+                        CheckBox = P_Tgt.FindForm()
+                        P_Tgt.CellPicture = CheckBox.Image1.Image
                         P_Tgt.CellPictureAlignment = 4
                         P_Tgt.CellBackColor = P_Tgt.BackColorFixed
 
@@ -2211,7 +2220,6 @@ EL:     MsgBox(Err.Description, vbInformation)
                 "Ltrim(Rtrim(Str(Product.pack1))) + ' X ' + Ltrim(Rtrim(Str(Product.Pack2))) AS PACKING, " & _
                 "party.pname AS COMPANY, product.groupname AS [GROUP] FROM (product LEFT JOIN party ON product.company = party.pcode) " & _
                     "LEFT JOIN stock ON product.Pno1 = stock.pno1 " & _
-                    "Where  " & _
                 "GROUP BY product.Pno1, product.pname, product.Pno, Product.pack1 ,Product.Pack2, " & _
                 "party.pname, product.groupname order by product.pname "
 
