@@ -10,7 +10,7 @@ Public Class Sk_ModTargetPlan
         Dim TargetPercentage As Double = 0
         For r = 0 To P_Tgt.Rows.Count - 1
             If IsDBNull(P_Tgt.Item(P_Col, r).Value) Then
-                TargetPercentage = TargetPercentage
+                TargetPercentage = 0
             Else
                 TargetPercentage = Val(P_Tgt.Item(P_Col, r).Value)
             End If
