@@ -192,10 +192,10 @@ L0:
                 i += 1
                 G_rst.MoveNext()
             End While
-            If G_rst IsNot Nothing Then
-                G_rst.Close()
-            End If
             i = 0
+        End If
+        If G_rst IsNot Nothing Then
+            G_rst.Close()
         End If
         Label4.Text = dk.Sk_GetTgtPlanTotalPer(DataGridView2, 1)
         G_rst = Nothing
@@ -203,28 +203,32 @@ L0:
     End Sub
     ''' <summary>
     ''' Accept empties MonthtargetPer and ProductTargetPer, then re-inserts rows from the grids.
-    ''' Under On Error Resume Next a failing insert is skipped, and that row stays absent.
+    ''' If an insert fails, the changes are rolled back and the previous targets are kept.
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Acceptbtn.Click
         On Error Resume Next
         Dim Answer As Microsoft.VisualBasic.MsgBoxResult
         Answer = MsgBox("Accept ???" + Chr(13) + "Are You Sure ?", vbQuestion + vbYesNo)
         If Answer = vbYes Then
+            Dim saveFailed As Boolean = False
+            G_Con.BeginTrans()
             Dim tgtbrs As New ADODB.Recordset
             Dim S_Sql As String = ""
             ' Opening a Delete through a recordset runs it as an action query.
             S_Sql = "Delete * From MonthtargetPer"
             tgtbrs.Open(S_Sql, G_Con, 2, -1)
             For i As Integer = 0 To DataGridView1.Rows.Count - 1
-                If Val(DataGridView1.Item(1, i)) > 0 Then
+                If Val(DataGridView1.Item(1, i).Value) > 0 Then
                     Dim tgtsvStr As String = String.Empty
                     Dim tgtMonth As String = String.Empty
                     tgtMonth = DataGridView1.Item(2, i).Value
                     Dim tgtPer As Double = DataGridView1.Item(1, i).Value
                     If tgtPer <> "0.00" Or tgtPer <> 0.0 Then
                         tgtsvStr = "Insert Into MonthtargetPer(Targetmonth,[Percent])" & _
-                                         "values('" & tgtMonth & "','" & tgtPer & "')"
+                                         "values(#" & Date.ParseExact(tgtMonth, "dd/MM/yyyy", Globalization.CultureInfo.CurrentCulture).ToString("yyyy-MM-dd", Globalization.CultureInfo.InvariantCulture) & "#,'" & tgtPer & "')"
+                        Err.Clear()
                         G_Con.Execute(tgtsvStr)
+                        If Err.Number <> 0 Then saveFailed = True
                     End If
                     tgtsvStr = Nothing
                     tgtMonth = Nothing
@@ -233,7 +237,7 @@ L0:
             Next
             G_Con.Execute("Delete * From ProductTargetPer")
             For i As Integer = 0 To DataGridView2.Rows.Count - 1
-                If Val(DataGridView2.Item(0, i)) > 0 Then
+                If Val(DataGridView2.Item(1, i).Value) > 0 Then
                     Dim tgtsvStr As String = String.Empty
                     Dim tgtpno1 As String = String.Empty
                     tgtpno1 = DataGridView2.Item(2, i).Value
@@ -241,7 +245,9 @@ L0:
                     If tgtPer <> "0.00" Or tgtPer <> 0.0 Then
                         tgtsvStr = "Insert Into ProductTargetPer(Pno1,[Percent])" & _
                                          "values('" & tgtpno1 & "','" & tgtPer & "')"
+                        Err.Clear()
                         G_Con.Execute(tgtsvStr)
+                        If Err.Number <> 0 Then saveFailed = True
                     End If
 
                     tgtsvStr = Nothing
@@ -249,6 +255,13 @@ L0:
                     tgtPer = Nothing
                 End If
             Next
+
+            If saveFailed Then
+                G_Con.RollbackTrans()
+                MsgBox("Targets could not be saved. The previous targets were kept.")
+            Else
+                G_Con.CommitTrans()
+            End If
 
             If tgtbrs IsNot Nothing Then
                 tgtbrs.Close()
