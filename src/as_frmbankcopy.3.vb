@@ -20,7 +20,7 @@ Partial Public Class as_frmbankcopy
         ' Only ASCII 97–122 (a–z) are changed. For example, 'a' (97) becomes 'A' before it reaches
         ' the box, and digits and punctuation pass through untouched.
         If Asc(e.KeyChar) >= 97 And Asc(e.KeyChar) <= 122 Then e.KeyChar = UCase(e.KeyChar)
-        Dim KeyAscii As Integer
+        Dim KeyAscii As Integer = Asc(e.KeyChar)
         Select Case KeyAscii
             Case 13 : KeyF(e)
         End Select
@@ -206,7 +206,7 @@ Partial Public Class as_frmbankcopy
     Private Sub txtTotalItems_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtTotalItems.KeyPress
         On Error Resume Next
         If Asc(e.KeyChar) >= 97 And Asc(e.KeyChar) <= 122 Then e.KeyChar = e.KeyChar.ToString.ToUpper
-        Dim KeyAscii As Integer
+        Dim KeyAscii As Integer = Asc(e.KeyChar)
         Select Case KeyAscii
             Case 13 : KeyF(e)
         End Select
@@ -254,7 +254,7 @@ Partial Public Class as_frmbankcopy
     Private Sub txtTotalGross_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtTotalGross.KeyPress
         On Error Resume Next
         If Asc(e.KeyChar) >= 97 And Asc(e.KeyChar) <= 122 Then e.KeyChar = e.KeyChar.ToString.ToUpper
-        Dim KeyAscii As Integer
+        Dim KeyAscii As Integer = Asc(e.KeyChar)
         Select Case KeyAscii
             Case 13 : KeyF(e)
         End Select
@@ -526,7 +526,7 @@ Partial Public Class as_frmbankcopy
             If Sk_MskDateValidate(txtDate, 0) = True Then
                 e.Cancel = True
             End If
-            txtDate.Text = Format(Now, "dd/MM/yyyy")
+            txtDate.Text = Format(CDate(txtDate.Text), "dd/MM/yyyy")
         End If
         e.Cancel = mNewno
         mNewno = False
