@@ -4,8 +4,9 @@ Partial Public Class as_frmbankcopy
     Inherits System.Windows.Forms.Form
 
     Private Sub txtNo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtNo.KeyDown
-        ' Without this, one failing lookup or save would stop the handler before P_Cl is cleared.
-        On Error Resume Next
+        ' A failing lookup or save skips to the end, where P_Cl is cleared, instead of running on
+        ' into the steps for a reserved number.
+        On Error GoTo ClearCl
         If e.KeyCode = Windows.Forms.Keys.Escape Then
             
             If Not Sk_MultiIntNoCreatable(Me.txtNo, "sno", " ", "bankcopy", G_Con, P_Cl) Then
@@ -34,6 +35,7 @@ Partial Public Class as_frmbankcopy
             End If
 
         End If
+ClearCl:
         P_Cl = vbNullString
     End Sub
 
@@ -61,7 +63,7 @@ Partial Public Class as_frmbankcopy
             If M = 1 Then
                 e.Cancel = True
             End If
-            txtLRDate.Text = Format(Now(), "dd/MM/yyyy")
+            txtLRDate.Text = Format(CDate(txtLRDate.Text), "dd/MM/yyyy")
         End If
         M = 0
     End Sub
