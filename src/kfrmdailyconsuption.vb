@@ -66,7 +66,12 @@ Partial Friend Class kfrmdailyconsuption
         msg = Space(4) & Mid(Prompt, 2, Len(Prompt)) & " !!! " & Chr(13) & "Are You Sure ?"
         X = MsgBox(msg, Style)
         If X = MsgBoxResult.Yes Then
+            Err.Clear()
             Call K_EditAdd_DailyConsuptiondmwater(Me)
+            If Err.Number <> 0 Then
+                MsgBox(Err.Description, MsgBoxStyle.Critical)
+                Exit Sub
+            End If
             ' Reloading clears the window, fetches the next entry number and refills the washing
             ' list, ready for a new entry.
             Call kfrmdailyconsuption_Load(Me, New System.EventArgs())
@@ -211,7 +216,7 @@ Partial Friend Class kfrmdailyconsuption
                 Text1.Focus()
             Else
                 If SK_SavemultiIntSno(Text1, "Sno", "DailyConsuptiondmwater", Ksr) Then
-                    If CheckBox1.Checked = 1 Then
+                    If CheckBox1.Checked Then
                         Call K_Read_DailyConsuptiondmwater(Me, Me)
                         CheckBox1.Checked = False
                     End If
@@ -358,10 +363,15 @@ Partial Friend Class kfrmdailyconsuption
         ' again with Enter.
         Combo1.Text = dg.Item(0, pos).Value
         Text2.Text = dg.Item(1, pos).Value
-        ' The hidden Text5 is reduced by the quantity taken out. The Total Qty box is not
-        ' recalculated here.
+        ' The hidden Text5 is reduced by the quantity taken out. The Total Qty box is rebuilt
+        ' from the rows left.
         Text5.Text = Val(Text5.Text) - Val(Text2.Text)
         dg.Rows.RemoveAt(pos)
+        Dim TQ As Integer
+        For I As Integer = 0 To dg.RowCount - 1
+            TQ = TQ + Val(dg.Item(1, I).Value)
+        Next
+        Text3.Text = TQ
     End Sub
 
     Private Sub Text1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Text1.KeyUp
