@@ -52,7 +52,15 @@ Friend Class kfrmdept
 		Displaystring = Space(4) & Mid(msgTitle, 2, Len(msgTitle)) & " !!! " & Chr(13) & "Are You Sure ?"
 		reply = MsgBox(Displaystring, msgBoxStyle5)
 		If reply = MsgBoxResult.Yes Then
+            Err.Clear()
             K_EditAdd_Department(Me)
+            If Err.Number <> 0 Then
+                MsgBox("Record Not Saved" & Chr(13) & Err.Description, MsgBoxStyle.Critical)
+                Err.Clear()
+                Text2.Focus()
+                dbc.Close()
+                Exit Sub
+            End If
             ' Calls the Load handler directly to refresh the form after saving. This also hides
             ' the grid again.
             kfrmdept_Load(Me, New System.EventArgs())
