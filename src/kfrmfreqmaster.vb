@@ -17,14 +17,17 @@ Partial Friend Class kfrmfreqmaster
         If Val(Text1.Text) <= 0 Then
             MsgBox("Please Enter Valid S No.", MsgBoxStyle.Information)
             Text1.Focus()
+            K_Con.Close()
             Exit Sub
         ElseIf Text2.Text.Trim = "" Then
             MsgBox("Please Enter Valid Freq. Name", MsgBoxStyle.Information)
             Text2.Focus()
+            K_Con.Close()
             Exit Sub
         ElseIf SK_DplRecord("Sno", "Sname", "[freqmaster]", Text1.Text, Text2.Text.Trim, K_Con) = True Then
             MsgBox("Duplicate freqmaster Name Not Allowed ???", MsgBoxStyle.Information)
             Text2.Focus()
+            K_Con.Close()
             Exit Sub
         End If
         K_Amsg = MsgBoxStyle.YesNo Or MsgBoxStyle.Question
@@ -35,7 +38,14 @@ Partial Friend Class kfrmfreqmaster
         Msg = MsgBox(K_Msg, K_Amsg)
         ' 6 is the Yes result of MsgBox (MsgBoxResult.Yes).
         If Msg = 6 Then
+            Err.Clear()
             K_EditAdd_freqmaster(Me)
+            If Err.Number <> 0 Then
+                MsgBox("Record Not Saved" & Chr(13) & Err.Description, MsgBoxStyle.Critical)
+                Text2.Focus()
+                K_Con.Close()
+                Exit Sub
+            End If
             ' Reloading clears the fields, puts the next free serial number in Text1 and hides the
             ' grid, so the form is ready for the next entry.
             kfrmfreqmaster_Load(Me, New System.EventArgs())
@@ -86,7 +96,12 @@ Partial Friend Class kfrmfreqmaster
         Dim k_msg As Object
         k_msg = "Delete !!!" & Chr(13) & "Are You Sure ?"
         If MsgBox(k_msg, MsgBoxStyle.Question Or MsgBoxStyle.YesNo) = vbYes Then
+            Err.Clear()
             K_Delete_freqmaster(Me)
+            If Err.Number <> 0 Then
+                MsgBox("Record Not Deleted" & Chr(13) & Err.Description, MsgBoxStyle.Critical)
+                Exit Sub
+            End If
             kfrmfreqmaster_Load(Me, New System.EventArgs())
             Text2.Focus()
         End If
