@@ -108,7 +108,7 @@ Public Class kfrmpr
             ' The Down arrow acts as Tab and moves to the next control in tab order.
             SendKeys.Send(vbTab)
         End If
-        If e.KeyCode = System.Windows.Forms.Keys.A Or e.KeyCode = System.Windows.Forms.Keys.F9 Then
+        If (e.KeyCode = System.Windows.Forms.Keys.A And e.Control = True) Or e.KeyCode = System.Windows.Forms.Keys.F9 Then
             If DataGridView1.RowCount > 0 Then
                 DataGridView1.Focus()
             Else
@@ -265,6 +265,12 @@ Public Class kfrmpr
         Else
             R_Edit.UpdateBatch()
         End If
+        If Err.Number <> 0 Then
+            Str2 = Err.Description
+            R_Edit.Close()
+            On Error GoTo 0
+            Throw New Exception(Str2)
+        End If
         If R_Edit IsNot Nothing Then R_Edit.Close()
         ''''''''''''''''''User Log Entry
         Dim K_UserLogMode As Integer = IIf((BankReconciliationEditMode = True Or K_RecordCount > 0), 2, 1)
@@ -283,7 +289,7 @@ Public Class kfrmpr
         Dim R_Inc As Recordset = New Recordset
         Dim S_Select As String = String.Empty
         Dim K_RecordCount As Integer = 0
-        S_Select = "select * from bankrec"
+        S_Select = "select * from bankrec order by sno"
         R_Inc.Open(S_Select, G_Con, 3, 2)
         K_RecordCount = R_Inc.RecordCount
         If K_RecordCount > 0 Then
@@ -402,11 +408,11 @@ Public Class kfrmpr
             K_Pcode = Val(ComboTag.Text)
             If target2 Is Nothing Then
                 S_select = "select * from " & k_Mtable & " where mno='" & K_Mno & "' and pcode=" & K_Pcode
-                K_OutTable.Open(S_select, G_Con, 3, 2)
+                R_Date1.Open(S_select, G_Con, 3, 2)
                 If R_Date1.RecordCount > 0 Then
                     K_Pcode = R_Date1.Fields("pcode").Value
                     S_select = "select * from bankrec where pcode=" & K_Pcode & " order by bankmdate desc"
-                    K_OutTable.Open(S_select, G_Con, 3, 2)
+                    R_Date.Open(S_select, G_Con, 3, 2)
                     If R_Date.RecordCount > 0 Then
                         R_Date.MoveFirst()
                         If IsDBNull(R_Date.Fields("bankmdate").Value) = False Then
@@ -469,7 +475,12 @@ Public Class kfrmpr
                 MsgBox("Enter Positive Value", MsgBoxStyle.Information)
                 Text2.Focus()
             Else
-                K_EditAdd_PR()
+                Try
+                    K_EditAdd_PR()
+                Catch ex As Exception
+                    MsgBox(ex.Message, MsgBoxStyle.Information)
+                    Exit Sub
+                End Try
                 ' Clearing empties Text1 before the listing, so Val gives 0 and no saved row is
                 ' hidden. The new serial is assigned afterwards.
                 K_Clear_PR()
@@ -514,7 +525,7 @@ Public Class kfrmpr
         Else
             S = Sk_MskDateValidate(txtDate, 0)
             If S = 1 Then e.Cancel = True
-            txtDate.Text = Format(Now, "dd/MM/yyyy")
+            txtDate.Text = Format(CDate(txtDate.Text), "dd/MM/yyyy")
         End If
         S = 0
     End Sub
