@@ -23,7 +23,7 @@ Module kmdldept
 
     
     Public Sub K_EditAdd_Department(ByVal frm)
-        On Error Resume Next
+        On Error GoTo K_EditAdd_Failed
         
         Dim MG_update1 As Integer
         Dim MS_TMPSTR As String
@@ -63,7 +63,13 @@ Module kmdldept
                 MS_COMMAND.ExecuteNonQuery()
             End If
 
+        frm.K_RejNo = 0
         MG_CON.Close()
+        Exit Sub
+
+K_EditAdd_Failed:
+        MG_CON.Close()
+        Err.Raise(Err.Number, Err.Source, Err.Description)
     End Sub
 
 
@@ -121,7 +127,7 @@ Module kmdldept
         MS_CON.ConnectionString = PmsConMfg
         MS_CON.Open()
 
-        ' 45 is the Insert key code. Other keys open and leave the connection without proposing a
+        ' 45 is the Insert key code. Other keys open and close the connection without proposing a
         ' number.
         If K_Keycode = 45 Then
 
@@ -131,7 +137,7 @@ Module kmdldept
             MS_ADAPTER.Fill(MS_DATATABLE)
             MS_K = MS_DATATABLE.Rows.Count()
 
-            If MS_K > 0 Then
+            If MS_K > 0 AndAlso Not IsDBNull(MS_DATATABLE.Rows(0).Item("sno")) Then
                 frm.Text1.Text = MS_DATATABLE.Rows(0).Item("sno") + 1
             Else
                 frm.Text1.Text = 1
@@ -143,8 +149,8 @@ Module kmdldept
             MS_DATATABLE.Rows(0).Item("sno") = frm.K_RejNo
 
                 frm.Text2.Focus()
-                MS_CON.Close()
             End If
+            MS_CON.Close()
     End Sub
     
     Public Sub K_AddCombo_Department()
@@ -167,7 +173,7 @@ Module kmdldept
         MG_CON.ConnectionString = PmsConMfg
         MG_CON.Open()
 
-        MS_TMPSTR = "select * from [Department] where Sno = " & Val(frm.Text1.text)
+        MS_TMPSTR = "select * from [Department] where Sno = " & Val(frm.K_RejNo)
         MS_ADAPTER = New OleDb.OleDbDataAdapter("" & MS_TMPSTR & "", MG_CON)
         MS_ADAPTER.Fill(MS_DATATABLE)
         MS_K = MS_DATATABLE.Rows.Count()
@@ -178,7 +184,7 @@ Module kmdldept
 
             If MS_K > 0 Then
 
-                MS_TMPSTR = "delete from Department where sno=" & Val(frm.Text1.text) & ""
+                MS_TMPSTR = "delete from Department where sno=" & Val(frm.K_RejNo) & ""
                 MS_COMMAND = New OleDb.OleDbCommand(MS_TMPSTR, MG_CON)
                 MS_COMMAND.ExecuteNonQuery()
                 frm.K_RejNo = 0
@@ -284,6 +290,7 @@ Module kmdldept
         scn.Open(PmsConMfg)
 
 
+        Try
         Dim MS_TMPSTR As String = String.Empty
 
         scon = New OleDb.OleDbConnection(PmsConMfg)
@@ -306,8 +313,10 @@ Module kmdldept
         frm.Text1.Text = SK_NewMultiIntSNo("Sno", "Department", scn, "", "")
         frm.Text1.Text = n
         frm.Text1.Focus()
+        Finally
         scon.Close()
 
         scn.Close()
+        End Try
     End Sub
 End Module
