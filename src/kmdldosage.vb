@@ -88,7 +88,7 @@ Module kmdldosage
         End If
         frm.K_RejNo = Val(frm.Text1.Text)
         RsTemp.Close()
-        RsTemp.Open("dosage", G_Con, 3, -1)
+        RsTemp.Open("dosage", G_Con, 3, 3)
         RsTemp.AddNew()
         RsTemp.Fields("dosageno").Value = frm.K_RejNo
         RsTemp.Update()
@@ -222,8 +222,7 @@ Module kmdldosage
             .Open(S, ConKeralaLanguage, 3, -1)
             ' The font is changed only when the current-language setting is 1.
             If .RecordCount > 0 Then
-                obj.FontName = RsKeralaLanguage.Fields("asFontName")
-                obj.FontSize = "12"
+                obj.Font = New Font(CStr(RsKeralaLanguage.Fields("asFontName").Value), 12)
             End If
             .Close()
         End With
