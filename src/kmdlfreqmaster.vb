@@ -10,7 +10,7 @@ Module kmdlfreqmaster
 	End Sub
 
 	Public Sub K_EditAdd_freqmaster(ByVal frm As Object)
-		On Error Resume Next
+		Try
 
 		Dim kcno As Integer
 		Dim kdt As New DataTable
@@ -18,7 +18,7 @@ Module kmdlfreqmaster
 		Dim kda As New OleDb.OleDbDataAdapter
 		Dim kst As String
 
-		scon.ConnectionString = PmsConMfg
+		scon = New OleDb.OleDbConnection(PmsConMfg)
 		scon.Open()
 		' Val reads leading digits only, so "12abc" looks up 12, and text with no leading digits
 		' looks up 0.
@@ -42,7 +42,9 @@ Module kmdlfreqmaster
 			kcmd.Parameters.AddWithValue("@sname", frm.Text2.Text)
 			kcmd.ExecuteNonQuery()
 		End If
-		scon.Close()
+		Finally
+			scon.Close()
+		End Try
 	End Sub
 
 	Public Sub K_Increament_freqmaster(ByVal frm As Object)
@@ -216,7 +218,6 @@ Module kmdlfreqmaster
 	End Sub
 
 	Public Sub K_Delete_freqmaster(ByVal frm As Object)
-		On Error Resume Next
 
 		Dim kcon As New OleDb.OleDbConnection
 		Dim kdt As New DataTable
@@ -225,6 +226,7 @@ Module kmdlfreqmaster
 		Dim kst As String
 		Dim kcno As Integer
 
+		Try
 		kcon.ConnectionString = PmsConMfg
 		kcon.Open()
 		kst = "select * from [freqmaster] where Sno = " & Val(frm.Text1.Text) & ""
@@ -240,6 +242,8 @@ Module kmdlfreqmaster
 			kcmd = New OleDb.OleDbCommand(kst, kcon)
 			kcmd.ExecuteNonQuery()
 		End If
-		kcon.Close()
+		Finally
+			kcon.Close()
+		End Try
 	End Sub
 End Module
