@@ -64,6 +64,7 @@ Module kmdlwatermfg
             frm.K_RejNo = 0
         End If
         cndmg.Close()
+        conDataBase.Close()
 
 	End Sub
 	
@@ -119,9 +120,9 @@ Module kmdlwatermfg
             damfg.Fill(tblmfg)
             itemp = tblmfg.Rows.Count
 
-            ' An aggregate query always returns exactly one row, so this test does not detect an
-            ' empty table.
-            If itemp > 0 Then
+            ' An aggregate query always returns exactly one row; on an empty table its max is
+            ' null, so numbering starts at 1.
+            If itemp > 0 AndAlso Not IsDBNull(tblmfg.Rows(0).Item("sno")) Then
                 frm.Text1.Text = tblmfg.Rows(0).Item("sno") + 1
             Else
                 frm.Text1.Text = 1
