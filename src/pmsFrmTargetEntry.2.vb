@@ -38,7 +38,7 @@ Partial Public Class pmsFrmTargetEntry
             For RNo = 0 To .Rows.Count - 1
                 AdvOrRev = ""
                 If Not IsDBNull(.Rows(RNo).Cells(CurCol).Value) Then AdvOrRev = Trim(.Rows(RNo).Cells(CurCol).Value)
-                If IsDBNull(AdvOrRev) Then Continue For
+                If IsDBNull(.Rows(RNo).Cells(CurCol).Value) Then Continue For
                 C3 = Strings.Left(AdvOrRev, Len(C1))
                 If C3 = C1 Then
                     .CurrentCell = .Rows(RNo).Cells(CurCol)
@@ -66,6 +66,7 @@ Partial Public Class pmsFrmTargetEntry
             If Sk_MultiIntNoCreatable(txtno, "targetno", " ", "Target", G_Con, BlockedName) = False Then
                 MsgBox("Please Try Other No !!!" & vbCr & "No Reserved By " & BlockedName & " ???", MsgBoxStyle.Information)
                 txtno.Focus()
+                Exit Sub
             Else
                 If SK_SavemultiIntSno(txtno, "targetno", "Target", G_Con) = True Then
                     ' txtno1 holds a Boolean as text. Resetting it to False stops rkSTargetAdd
@@ -77,7 +78,7 @@ Partial Public Class pmsFrmTargetEntry
                     Maskedtxttargetmonth.Focus()
                 End If
             End If
-            ' Focus moves to the month field on every Escape, including after the reserved-number
+            ' Focus moves to the month field on every Escape, except after the reserved-number
             ' message.
             Maskedtxttargetmonth.Focus()
         End If
@@ -227,10 +228,15 @@ err_Renamed:
                 ' Val turns non-numeric text into 0, so the SQL is built from a number and not the
                 ' raw text.
                 trgno = Val(txtno.Text)
-                ' The header row is deleted before its detail rows. Under On Error Resume Next, a
-                ' failure here does not stop the detail delete.
+                ' The header row is deleted before its detail rows. If the header delete fails,
+                ' the detail rows are left in place.
                 s3 = "delete * from target where targetno = " & trgno & ""
+                Err.Clear()
                 G_Con.Execute(s3)
+                If Err.Number <> 0 Then
+                    MsgBox("Could Not Delete The Target !!!" & vbCr & Err.Description, MsgBoxStyle.Information)
+                    Exit Sub
+                End If
                 s3 = "delete  * from targetdetail where targetno = " & trgno & ""
                 G_Con.Execute(s3)
                 btnaccept.Text = "&Accept"
