@@ -64,7 +64,7 @@ Partial Public Class pmsFrmTargetEntry
         If dgproduct.Rows.Count > 0 Then
             Dim nRec As Boolean = False
             For cntr = 0 To dgproduct.Rows.Count - 1 Step 1
-                If (dgproduct(0, cntr).Value.ToString <> "" Or dgproduct(1, cntr).Value.ToString <> "") Then
+                If (Convert.ToString(dgproduct(0, cntr).Value) <> "" Or Convert.ToString(dgproduct(1, cntr).Value) <> "") Then
                     nRec = True
                     Exit For
                 End If
@@ -89,6 +89,7 @@ Partial Public Class pmsFrmTargetEntry
             Dim nRecordCount As Integer
             Dim rststockinit As New ADODB.Recordset
             Dim TableQuery As String = String.Empty
+            Err.Clear()
             ' CDate reads the month text in the current culture. It is then written as an
             ' MM/dd/yyyy literal between # marks, so the query text does not change with regional
             ' settings.
@@ -97,16 +98,24 @@ Partial Public Class pmsFrmTargetEntry
             ' reports -1.
             rststockinit.Open(TableQuery, G_Con, 3, 2)
             nRecordCount = rststockinit.RecordCount
+            If Err.Number <> 0 Then
+                rststockinit.Close()
+                MsgBox("Target Month Could Not Be Checked!", MsgBoxStyle.Information)
+                Maskedtxttargetmonth.Focus()
+                Exit Sub
+            End If
             If nRecordCount > 0 Then
                 ' Only month and year are compared here, as MM/yyyy text.
                 TargetDateExist = Format(CDate(rststockinit.Fields("targetmonth").Value), "MM/yyyy")
                 TargetDate = Format(CDate(Maskedtxttargetmonth.Text), "MM/yyyy")
                 If TargetDate = TargetDateExist Then
+                    rststockinit.Close()
                     MsgBox("Duplicate Target For Same Month Not allowed")
                     Maskedtxttargetmonth.Focus()
                     Exit Sub
                 End If
             End If
+            rststockinit.Close()
         End If
 
         MsgStyle = MsgBoxStyle.Question
@@ -225,7 +234,7 @@ Partial Public Class pmsFrmTargetEntry
         If Asc(e.KeyChar) = 13 Then
             ' On Enter, a blank name or one that fails validation opens the picker; a name that
             ' passes goes on through KeyF.
-            If txtmsrname.Text.Trim = "" Or SK_Strvalidate(txtmsrname, txtmsrno, "msrno", "msrname", "msr", G_Con, "") = False Then
+            If txtmsrname.Text.Trim = "" Or If(ChkPartyWise.Checked, SK_Strvalidate(txtmsrname, txtmsrno, "PCODE", "PNAME", "PARTY", G_Con, ""), SK_Strvalidate(txtmsrname, txtmsrno, "msrno", "msrname", "msr", G_Con, "")) = False Then
                 Dim strselectquery As String = String.Empty
                 Sk_FrmSelection = New Sk_FrmSelectionJK
                 If ChkPartyWise.Checked Then
@@ -276,8 +285,7 @@ Partial Public Class pmsFrmTargetEntry
             If e.KeyCode = Keys.Escape Then
                 Txtgroup.Focus()
             End If
-        End If
-        If e.KeyCode = Keys.Escape Then
+        ElseIf e.KeyCode = Keys.Escape Then
             txtparticulars.Focus()
         End If
         Keyb(e)
