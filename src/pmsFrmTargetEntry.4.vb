@@ -29,7 +29,7 @@ Partial Public Class pmsFrmTargetEntry
             MsgBox("Duplicate Group Name Not Allowed !!!", MsgBoxStyle.Information)
             Txtgroup.Focus()
             Exit Sub
-        ElseIf txtparticulars.Text.Trim <> "" And RKDuplicateProdroductNo1(txtno, txtno, "pno", "targetdetails", G_Con) = True And ChkPartyWise.Checked = False Then
+        ElseIf txtparticulars.Text.Trim <> "" And RKDuplicateProdroductNo1(txtpno, txtno, "pno", "targetdetails", G_Con) = True And ChkPartyWise.Checked = False Then
             MsgBox("Duplicate Product Name Not Allowed Because Used in Any Target No !!!", MsgBoxStyle.Information)
             txtparticulars.Focus()
             Exit Sub
@@ -568,9 +568,9 @@ Partial Public Class pmsFrmTargetEntry
             If IsValid = False Then
                 e.Cancel = True
             End If
-            ' After a valid date passes Sk_MskDateValidate, the field is set to today's date in
-            ' dd/MM/yyyy form, so the typed date is replaced.
-            MaskTargetDate.Text = Format(Now, "dd/MM/yyyy")
+            ' After a valid date passes Sk_MskDateValidate, the typed date is rewritten in
+            ' dd/MM/yyyy form.
+            MaskTargetDate.Text = Format(CDate(MaskTargetDate.Text), "dd/MM/yyyy")
 
 
         End If
