@@ -402,10 +402,10 @@ Partial Public Class pmsFrmTargetEntry
                     End If
                 End If
             End While
-            If RsTarget Is Nothing = False Then RsTarget.Close()
 
 
         End If
+        If RsTarget Is Nothing = False Then RsTarget.Close()
        
         ReccountDP = dgproduct.Rows.Count
         ' The item counter restarts from the loaded row count, so lines added later continue from
