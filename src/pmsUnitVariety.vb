@@ -142,6 +142,7 @@ Public Class pmsUnitVariety
         End If
         P_rs.Open(P_str, G_Con, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockPessimistic)
         P_Res = P_rs.RecordCount
+        P_rs.Close()
         If P_Res > 0 Then
             MessageBox.Show("Can not accept duplicate Unit Variety! " & vbCr & "Unit Variety [" & txtSname.Text & "] already exist.")
             txtSname.Focus()
@@ -256,6 +257,7 @@ Public Class pmsUnitVariety
 
         P_rs.Open(P_str, G_Con, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockPessimistic)
         P_Res = P_rs.RecordCount
+        P_rs.Close()
         If P_Res > 0 Then
             MessageBox.Show("Can Not Delete! " & vbCr & "Unit Variety already in use.")
             Exit Sub
@@ -353,7 +355,7 @@ Public Class pmsUnitVariety
             MsgBox("Please Enter Unit Name.", MsgBoxStyle.Information) : txtSname.Focus() : Exit Sub
         End If
 
-        If txtSname.Text.Length = "50" Then
+        If txtSname.Text.Length > 50 Then
             MsgBox("Unit Variety Cannot Be More Than 50 Characters.", MsgBoxStyle.Information) : txtSname.Focus() : Exit Sub
         End If
 
