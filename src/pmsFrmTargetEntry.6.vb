@@ -82,9 +82,9 @@ Partial Public Class pmsFrmTargetEntry
                End If
             End If
          End While
-         If Not lqrydisplay Is Nothing Then
-            lqrydisplay.Close()
-         End If
+      End If
+      If Not lqrydisplay Is Nothing Then
+         lqrydisplay.Close()
       End If
       Dim maxno As Long
       maxno = Me.dgproduct.Rows.Count
@@ -206,12 +206,12 @@ err_Renamed:
    End Sub
 
    ''' <summary>
-   ''' Writes the header and then replaces all detail lines for txtno. On Error Resume Next lets any
-   ''' failing step pass without notice.
+   ''' Writes the header and then replaces all detail lines for txtno in one transaction. A failing
+   ''' step rolls the save back and is reported to the user.
    ''' </summary>
    Sub rkSTargetAdd()        ' add in data base
 
-      On Error Resume Next
+      On Error GoTo err_Renamed
       Dim lqrysale As ADODB.Recordset
       Dim lstr As String = String.Empty
       Dim Lblread As Integer
@@ -236,6 +236,7 @@ err_Renamed:
       Tempno = 0
       Tempno = Val(Me.txtno.Text) ' for saving
       lstr = "Select * from target where targetno = " & Tempno & ""
+      G_Con.BeginTrans()
       lqrysale = New ADODB.Recordset
       ' 3 and 2 are adOpenStatic and adLockPessimistic. A count of 0 means a new header is added;
       ' otherwise the existing one is overwritten.
@@ -314,6 +315,8 @@ err_Renamed:
       If Not lqrysale Is Nothing Then
          lqrysale.Close()
       End If
+      G_Con.CommitTrans()
+      On Error Resume Next
       ' Only in "&Accept" mode is the form cleared for the next entry under a fresh number.
       ' Otherwise focus returns to the number box.
       If Me.btnaccept.Text = "&Accept" Then
@@ -342,6 +345,17 @@ err_Renamed:
       lstr1 = Nothing
       lPartyno = Nothing
       Lblread1 = Nothing
+      Exit Sub
+
+err_Renamed:
+      MsgBox("The target could not be saved. " & Err.Description, MsgBoxStyle.Critical)
+      Resume err_Rollback
+err_Rollback:
+      On Error Resume Next
+      lqrysale.CancelUpdate()
+      lqrysale.Close()
+      G_Con.RollbackTrans()
+      lqrysale = Nothing
 
    End Sub
 
@@ -393,10 +407,10 @@ err_Renamed:
          e.KeyChar = CChar(e.KeyChar.ToString.ToUpper)
       End If
       Call KeyValidateSpecialChar(e)
-      ' Enter opens the group list unless the box is blank and the name validates. Only in that
+      ' Enter opens the group list unless the box holds a name that validates. Only in that
       ' case does KeyF handle the key.
       If Asc(e.KeyChar) = 13 Then
-         If Not (Txtgroup.Text.Trim = "") Or Not (SK_SNamevalidate(Txtgroup, "groupname", "group", G_Con)) Then
+         If (Txtgroup.Text.Trim = "") Or Not (SK_SNamevalidate(Txtgroup, "groupname", "group", G_Con)) Then
             Dim lQrystr As String = String.Empty
             Sk_FrmSelection = New Sk_FrmSelectionJK
             lQrystr = "Select p.groupname from [group] as p Order By p.groupname asc"
