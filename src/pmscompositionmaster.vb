@@ -604,7 +604,9 @@ Public Class pmscompositionmaster
         Frm.Mytable328JK = Mytable328
         ' The chemical master opens centred (type 1), so new chemicals can be added before they
         ' are picked here.
-        SK_MasterForm(Btnchemical, New SK_FrmCompChemical, 1)
+        Dim ChemFrm As New SK_FrmCompChemical
+        SK_MasterForm(Btnchemical, ChemFrm, 1)
+        ChemFrm.Dispose()
     End Sub
     Private Sub TxtChemiclname_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtChemiclname.Validating
         If Not SK_Strvalidate(TxtChemiclname, Textbox1, "Sno", "Chemicalname", "CompChemical", G_Con, "") Then e.Cancel = True
