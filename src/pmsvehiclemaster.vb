@@ -70,7 +70,7 @@ Public Class pmsvehiclemaster
     Public Sub rKAddNewpartyGrid()
 
         On Error Resume Next
-        txtnoofitems.Text = Val(txtnoofitems.Text) + 1
+        If txtcindexparty.Text = "" Then txtnoofitems.Text = Val(txtnoofitems.Text) + 1
         Dim rKRowIndex As Integer
         ' txtcindexparty holds the grid row being edited, as set by rKEditPartyNameRecordGrid.
         ' When it is empty, a new row is appended; it is cleared once the row is written.
@@ -409,10 +409,11 @@ Public Class pmsvehiclemaster
             ' instead of allocating a new one.
             txtpcodeparty.Text = RsRec.Fields("PCODE").Value
 
-            ' Only a true value changes the box. A record with accountstatus false leaves Chkparty
-            ' as it already was.
+            ' A true value ticks the box. A record with accountstatus false clears Chkparty.
             If RsRec.Fields("accountstatus").Value = True Then
                 Me.Chkparty.Checked = True
+            Else
+                Me.Chkparty.Checked = False
             End If
             BtnAccept.Text = "&Modify"
         Else
@@ -442,8 +443,8 @@ Public Class pmsvehiclemaster
 
                 End If
             Loop
-            If Not RsRec Is Nothing Then RsRec.Close()
         End If
+        If Not RsRec Is Nothing Then RsRec.Close()
         Rk2RowIndex1 = dgparty.Rows.Count
 
         ' txtnoofitems mirrors the grid row count. F9 in the party box only enters the grid when
@@ -537,6 +538,7 @@ Public Class pmsvehiclemaster
         RsMaster.Fields("PCODE").Value = RkAutoImportInPartyFromVmaster(txtpcodeparty.Text)
         If Chkparty.Checked Then
             RsMaster.Fields("accountstatus").Value = True
+            txtpcodeparty.Text = RsMaster.Fields("PCODE").Value
         Else
             RsMaster.Fields("accountstatus").Value = False
         End If
