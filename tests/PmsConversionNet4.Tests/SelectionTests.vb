@@ -100,6 +100,59 @@ Public Class SelectionTests
     End Sub
 
     <Fact>
+    Public Sub ProductTickListNarrowsByNameAndByNumberWithF2()
+        NewDatabases()
+        G_Con.Execute("insert into ProdLevel3 (Sno, Sname, Level2no) values (1, 'COCONUT', 1)")
+        G_Con.Execute("insert into product (Pno1, Pno, Pname, Pack1, Pack2) values (5, 'P5', 'PURE COCONUT OIL', 1, 100), (6, 'P6', 'ALMOND OIL', 1, 50), (7, 'P7', 'COCONUT HAIR OIL', 1, 200)")
+        Call New Main().ShowProdLevel4(G_Con)
+        Dim f As JK_FrmProductlevel4JK = OpenForm(Of JK_FrmProductlevel4JK)()
+        Type(f.txtSname, "100 ML") : Type(f.txtlevel3, "COCONUT")
+        Press(f.txtlevel3, Keys.Enter)
+        Dim prefill As String = Nothing, byName As String() = Nothing, byNumber As String() = Nothing
+        Dim tick As System.Drawing.Image = Nothing
+
+        ' F2 on the product level's tick list: the criteria box starts with the cell's text, the name column and the
+        ' number column each narrow the list, and the tick column is painted again after each reload.
+        WhenIdle(Sub()
+                     Dim w As SK_FrmMulticolMultiSelectionjk = OpenForm(Of SK_FrmMulticolMultiSelectionjk)()
+                     Dim g As AxMSHFlexGrid = w.MSHFlexGrid1
+                     ' The unticked picture, which the program's own resources hold and the placeholders here lack.
+                     w.Image1.Image = New System.Drawing.Bitmap(12, 10)
+                     g.Row = Enumerable.Range(1, g.Rows - 1).First(Function(i) g.get_TextMatrix(i, 3) = "ALMOND OIL")
+                     g.Col = 3
+                     WhenIdle(Sub()
+                                  Dim c As Sk_FrmcreteriaJK = OpenForm(Of Sk_FrmcreteriaJK)()
+                                  prefill = c.Text1.Text
+                                  c.Text1.Text = "COCONUT"
+                                  Press(c.Text1, Keys.Enter)
+                              End Sub)
+                     Press(g, Keys.F2)
+                     byName = Enumerable.Range(1, g.Rows - 1).Select(Function(i) g.get_TextMatrix(i, 3)).ToArray()
+                     g.Row = 1 : g.Col = 0
+                     tick = g.CellPicture
+
+                     g.Col = 2
+                     WhenIdle(Sub()
+                                  Dim c As Sk_FrmcreteriaJK = OpenForm(Of Sk_FrmcreteriaJK)()
+                                  c.Text1.Text = "6"
+                                  Press(c.Text1, Keys.Enter)
+                              End Sub)
+                     Press(g, Keys.F2)
+                     byNumber = Enumerable.Range(1, g.Rows - 1).Select(Function(i) g.get_TextMatrix(i, 3)).ToArray()
+                     g.Row = 1
+                     Press(g, Keys.Space)
+                     Press(g, Keys.Enter)
+                 End Sub)
+        f.Command12.PerformClick()
+        Assert.Equal("ALMOND OIL", prefill)
+        Assert.Equal({"COCONUT HAIR OIL"}, byName)
+        Assert.NotNull(tick)
+        Assert.Equal({"ALMOND OIL"}, byNumber)
+        Assert.Equal("ALMOND OIL", f.MSHFlexGrid1.get_TextMatrix(1, 0))
+        f.Close()
+    End Sub
+
+    <Fact>
     Public Sub NarrationMasterFromTheMenuEditsAPhrase()
         Dim dir As String = NewDatabases()
         G_Con.Execute("insert into NMaster (Sno, FName, LName, Ndetail) values (1, '', '', 'RECIEVED'), (2, '', '', 'PAID')")
