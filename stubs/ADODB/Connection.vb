@@ -38,15 +38,15 @@ Namespace ADODB
 
         ' A transaction on the SQLite file: what runs on the connection until Commit/RollbackTrans is kept or undone as one.
         Public Sub BeginTrans()
-            Execute("BEGIN")
+            Execute("BEGIN TRANSACTION")
         End Sub
 
         Public Sub CommitTrans()
-            Execute("COMMIT")
+            Execute("COMMIT TRANSACTION")
         End Sub
 
         Public Sub RollbackTrans()
-            Execute("ROLLBACK")
+            Execute("ROLLBACK TRANSACTION")
         End Sub
 
         Public Function Execute(CommandText As String, Optional ByRef RecordsAffected As Object = Nothing, Optional Options As Integer = -1) As Recordset
