@@ -382,6 +382,30 @@ Public Class AccountScreenTests
         f.Dispose()
     End Sub
 
+    <Fact>
+    Public Sub TargetEntryKeepsTheTargetDateTypedWhenTheFieldIsLeft()
+        NewDatabases()
+        Call New Main().pmsShowpmsFrmTargetEntryMaster(G_Con)
+        Dim f As pmsFrmTargetEntry = OpenForm(Of pmsFrmTargetEntry)()
+        f.MaskTargetDate.Text = "02/04/2024"
+        GetType(Control).GetMethod("OnValidating", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f.MaskTargetDate, {New System.ComponentModel.CancelEventArgs()})
+        Assert.Equal("02/04/2024", f.MaskTargetDate.Text)
+        f.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub TargetEntryForAPartyTakesThePartysCodeWhereAnMsrHasTheSameName()
+        NewDatabases()
+        G_Con.Execute("insert into msr (msrno, msrname) values (4, 'AMIT')")
+        G_Con.Execute("insert into party (pcode, pname, accounttype) values (9, 'AMIT', 1)")
+        Call New Main().pmsShowpmsFrmTargetEntryMaster(G_Con)
+        Dim f As pmsFrmTargetEntry = OpenForm(Of pmsFrmTargetEntry)()
+        f.ChkPartyWise.Checked = True
+        Type(f.txtmsrname, "AMIT") : Press(f.txtmsrname, Keys.Enter)
+        Assert.Equal("9", f.txtmsrno.Text)
+        f.Dispose()
+    End Sub
+
     Private Sub DoubleClick(target As Control)
         GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(target, {EventArgs.Empty})
     End Sub
