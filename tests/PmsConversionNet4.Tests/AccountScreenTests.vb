@@ -192,6 +192,52 @@ Public Class AccountScreenTests
     End Sub
 
     <Fact>
+    Public Sub BankReconciliationOffersANewSerialAfterAnEarlierEntryIsTakenBackAndSaved()
+        Dim dir As String = NewDatabases()
+        G_Con.Execute("insert into party (pcode, pname, accounttype) values (9, 'STATE BANK', 17)")
+        Call New Main().pmsShowpmsFrmBankReconcilationMaster(G_Con)
+        Dim f As kfrmpr = OpenForm(Of kfrmpr)()
+        For Each amount In {"5000", "7000"}
+            Type(f.Combo1, "STATE BANK") : Press(f.Combo1, Keys.Enter)
+            f.txtDate.Text = "03/04/2024"
+            Type(f.Text2, amount)
+            f.Command1.PerformClick()
+            Settle()
+        Next
+        f.DataGridView1.CurrentCell = f.DataGridView1.Item(0, 0)
+        Press(f.DataGridView1, Keys.Enter)
+        Assert.Equal("1", f.Text1.Text)
+        f.Command1.PerformClick()
+        Settle()
+        Assert.Equal("3", f.Text1.Text)
+
+        Type(f.Combo1, "STATE BANK") : Press(f.Combo1, Keys.Enter)
+        f.txtDate.Text = "05/04/2024"
+        Type(f.Text2, "9000")
+        f.Command1.PerformClick()
+        Settle()
+        Assert.Equal({"1:5000", "2:7000", "3:9000"}, Rows(dir, "PMS10.accdb", "select sno || ':' || amount from bankrec order by sno").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
+        f.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub BankReconciliationKeepsTheDateTypedWhenTheDateBoxIsLeft()
+        Dim dir As String = NewDatabases()
+        G_Con.Execute("insert into party (pcode, pname, accounttype) values (9, 'STATE BANK', 17)")
+        Call New Main().pmsShowpmsFrmBankReconcilationMaster(G_Con)
+        Dim f As kfrmpr = OpenForm(Of kfrmpr)()
+        Type(f.Combo1, "STATE BANK") : Press(f.Combo1, Keys.Enter)
+        f.txtDate.Text = "03/04/2024"
+        Validate(f.txtDate)
+        Assert.Equal("03/04/2024", f.txtDate.Text)
+        Type(f.Text2, "5000")
+        f.Command1.PerformClick()
+        Settle()
+        Assert.Equal(New Date(2024, 4, 3), CDate(Rows(dir, "PMS10.accdb", "select bankmdate from bankrec where sno = 1").Rows(0)(0)))
+        f.Dispose()
+    End Sub
+
+    <Fact>
     Public Sub PartyInterestRateIsSavedListedOnReopeningAndDeletedFromTheList()
         Dim dir As String = NewDatabases()
         G_Con.Execute("insert into party (pcode, pname, accounttype) values (9, 'STATE BANK', 17)")
@@ -388,7 +434,7 @@ Public Class AccountScreenTests
         Call New Main().pmsShowpmsFrmTargetEntryMaster(G_Con)
         Dim f As pmsFrmTargetEntry = OpenForm(Of pmsFrmTargetEntry)()
         f.MaskTargetDate.Text = "02/04/2024"
-        GetType(Control).GetMethod("OnValidating", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f.MaskTargetDate, {New System.ComponentModel.CancelEventArgs()})
+        Validate(f.MaskTargetDate)
         Assert.Equal("02/04/2024", f.MaskTargetDate.Text)
         f.Dispose()
     End Sub
@@ -404,6 +450,11 @@ Public Class AccountScreenTests
         Type(f.txtmsrname, "AMIT") : Press(f.txtmsrname, Keys.Enter)
         Assert.Equal("9", f.txtmsrno.Text)
         f.Dispose()
+    End Sub
+
+    ' Raises the control's Validating as leaving it does.
+    Private Sub Validate(target As Control)
+        GetType(Control).GetMethod("OnValidating", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(target, {New System.ComponentModel.CancelEventArgs()})
     End Sub
 
     Private Sub DoubleClick(target As Control)

@@ -30,4 +30,21 @@ Public Class DepartmentTests
         f.Close()
     End Sub
 
+    <Fact>
+    Public Sub ADepartmentLookedAtAfterInsertProposedANumberIsKeptOnClosing()
+        Dim dir As String = NewDatabases()
+        Call New Main().pmsShowpmsFrmkfrmdept(G_Con)
+        Dim f As kfrmdept = OpenForm(Of kfrmdept)()
+        f.Text1.Text = "1" : f.Text2.Text = "Stores"
+        f.Command1.PerformClick()
+        Settle()
+
+        Press(f.Text1, Keys.Insert)
+        Assert.Equal("2", f.Text1.Text)
+        f.Text1.Text = "1"
+        Assert.Equal("Stores", f.Text2.Text)
+        f.Close()
+        Assert.Equal("Stores", CStr(Rows(dir, "pmsM1.Accdb", "select sname from Department where sno = 1").Rows(0)(0)))
+    End Sub
+
 End Class

@@ -87,6 +87,29 @@ Public Class KAndCompScreenTests
     End Sub
 
     <Fact>
+    Public Sub DailyConsumptionLineTakenBackFromTheGridLeavesTheTotalOfTheOthers()
+        Dim dir As String = NewDatabases()
+        Mfg("insert into Washing (Sno, Washingname) values (1, 'BOTTLES'), (2, 'VESSELS')")
+        Call New Main().pmsShowFrmmdailyconsuption(G_Con)
+        Dim f As kfrmdailyconsuption = OpenForm(Of kfrmdailyconsuption)()
+        f.MaskEdBox1.Text = "05/03/2024"
+        For Each line In {({"VESSELS", "12"}), ({"BOTTLES", "8"})}
+            f.Combo1.Text = line(0) : f.Combo1.SelectedIndex = f.Combo1.FindStringExact(line(0))
+            Type(f.Text2, line(1))
+            Press(f.Text2, Keys.Enter)
+        Next
+        f.dg.CurrentCell = f.dg(0, 1)
+        DoubleClick(f.dg)
+        Assert.Equal({"BOTTLES", "8"}, {f.Combo1.Text, f.Text2.Text})
+        Assert.Equal("12", f.Text3.Text)
+        f.Command1.PerformClick()
+        Settle()
+        Assert.Equal("12", CStr(Rows(dir, "pmsM1.Accdb", "select total from DailyConsuptiondmwater where sno = 1").Rows(0)(0)))
+        Assert.Equal({"2:12"}, Rows(dir, "pmsM1.Accdb", "select Washingfor || ':' || Quantity from DailyConsuptiondmwaterdetail where sno = 1").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
+        f.Close()
+    End Sub
+
+    <Fact>
     Public Sub WashingIsSavedAndPickedBackFromTheF2List()
         Dim dir As String = NewDatabases()
         Call New Main().pmsShowFrmkfrmwasting(G_Con)
