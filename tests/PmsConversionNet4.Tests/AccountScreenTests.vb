@@ -162,6 +162,26 @@ Public Class AccountScreenTests
     End Sub
 
     <Fact>
+    Public Sub BankCopyKeepsTheDatesTypedIntoItsDateBoxesWhenTheyAreLeftAndSaved()
+        Dim dir As String = NewDatabases()
+        G_Con.Execute("insert into party (pcode, pname, accounttype) values (5, 'RAM TRADERS', 1), (9, 'STATE BANK', 17)")
+        G_Con.Execute("insert into bankcopy (sno, sdate, bcode, pcode, lrdate, type) values (1, #04/02/2024#, 9, 5, #04/01/2024#, 0)")
+        G_Con.Execute("insert into bankcopydetail (sno, slno, invno, gross, pcode) values (1, 1, 'S1', 1200, 5)")
+        Call New Main().pmsShowpmsFrmBankcopyMaster(G_Con)
+        Dim f As as_frmbankcopy = OpenForm(Of as_frmbankcopy)()
+        f.txtNo.Text = "1"
+        f.txtDate.Focus() : f.txtDate.Text = "15/01/2024"
+        f.txtLRDate.Focus() : f.txtLRDate.Text = "12/01/2024"
+        f.txtRemarks.Focus()
+        Assert.Equal({"15/01/2024", "12/01/2024"}, {f.txtDate.Text, f.txtLRDate.Text})
+        f.cmdAccept.PerformClick()
+        Settle()
+        Dim r As DataRow = Rows(dir, "PMS10.accdb", "select sdate, lrdate from bankcopy where sno = 1").Rows(0)
+        Assert.Equal({New Date(2024, 1, 15), New Date(2024, 1, 12)}, {CDate(r("sdate")), CDate(r("lrdate"))})
+        f.Dispose()
+    End Sub
+
+    <Fact>
     Public Sub BankReconciliationIsSavedListedTakenBackAndDeletedFromTheList()
         Dim dir As String = NewDatabases()
         G_Con.Execute("insert into party (pcode, pname, accounttype) values (9, 'STATE BANK', 17)")

@@ -78,6 +78,45 @@ Public Class MasterScreenTests
     End Sub
 
     <Fact>
+    Public Sub VehicleLoadedAfterOneWithItsOwnPartyIsSavedWithoutAPartyOfItsOwn()
+        Dim dir As String = NewDatabases()
+        G_Con.Execute("insert into parameter2 (FieldName1, FieldValue1) values ('VIRTUALPRDWORK', 1)")
+        G_Con.Execute("insert into party (pcode, pname, accounttype) values (20, 'WB 01 1234', 10)")
+        G_Con.Execute("insert into VehicleMaster (sno, vehiclename, pcode, accountstatus) values (1, 'WB 01 1234', 20, True), (2, 'WB 02 5678', 0, False)")
+        Call New Main().pmsShowVehicleMaster(G_Con)
+        Dim f As pmsvehiclemaster = OpenForm(Of pmsvehiclemaster)()
+        f.txtSno.Text = "1"
+        Assert.True(f.Chkparty.Checked)
+        f.txtSno.Text = "2"
+        Assert.False(f.Chkparty.Checked)
+        f.BtnAccept.PerformClick()
+        Settle()
+        Assert.Equal(1, Rows(dir, "PMS10.accdb", "select * from party").Rows.Count)
+        Assert.Equal(0, CInt(Rows(dir, "PMS10.accdb", "select pcode from VehicleMaster where sno = 2").Rows(0)(0)))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub VehicleGivenItsOwnPartyKeepsThatOnePartyOverRepeatedSaves()
+        Dim dir As String = NewDatabases()
+        G_Con.Execute("insert into parameter2 (FieldName1, FieldValue1) values ('VIRTUALPRDWORK', 1)")
+        G_Con.Execute("insert into VehicleMaster (sno, vehiclename, pcode, accountstatus) values (1, 'WB 01 1234', 0, False)")
+        Call New Main().pmsShowVehicleMaster(G_Con)
+        Dim f As pmsvehiclemaster = OpenForm(Of pmsvehiclemaster)()
+        f.txtSno.Text = "1"
+        f.Chkparty.Checked = True
+        f.BtnAccept.PerformClick()
+        Settle()
+        f.BtnAccept.PerformClick()
+        Settle()
+        Dim parties As DataTable = Rows(dir, "PMS10.accdb", "select pcode, pname from party")
+        Assert.Equal(1, parties.Rows.Count)
+        Assert.Equal("WB 01 1234", CStr(parties.Rows(0)("pname")))
+        Assert.Equal(CInt(parties.Rows(0)("pcode")), CInt(Rows(dir, "PMS10.accdb", "select pcode from VehicleMaster where sno = 1").Rows(0)(0)))
+        f.Close()
+    End Sub
+
+    <Fact>
     Public Sub CompositionWithItsChemicalIsSavedListedReadBackAndDeleted()
         Dim dir As String = NewDatabases()
         G_Con.Execute("insert into CompChemical (sno, chemicalname) values (4, 'PARACETAMOL')")
