@@ -424,13 +424,7 @@ Public Class JK_FrmProdGroupTypeJK
             JK_RemoveFinishedMeterialsGroupGridItem(Me)
         End If
     End Sub
-    Private Sub AxMSHFlexGrid2_LeaveCell(ByVal sender As Object, ByVal e As System.EventArgs) Handles AxMSHFlexGrid2.LeaveCell
-        On Error Resume Next
-        If AxMSHFlexGrid2.Row > 0 Then
-            AxMSHFlexGrid2.CellBackColor = AxMSHFlexGrid2.BackColor
-        End If
-    End Sub
-    Private Sub AxMSHFlexGrid2_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles AxMSHFlexGrid2.LostFocus
+    Private Sub AxMSHFlexGrid2_LeaveCell(ByVal sender As Object, ByVal e As System.EventArgs) Handles AxMSHFlexGrid2.LeaveCell, AxMSHFlexGrid2.LostFocus
         On Error Resume Next
         If AxMSHFlexGrid2.Row > 0 Then
             AxMSHFlexGrid2.CellBackColor = AxMSHFlexGrid2.BackColor
