@@ -63,7 +63,7 @@ Partial Class JK_FrmProductionEntryJK
         SK_ModGlobal.Keyb(e)
     End Sub
 
-    Private Sub Button3_Click(sender As Object, e As System.EventArgs) Handles BtnPrint.Click
+    Private Sub BtnPrint_Click(sender As Object, e As System.EventArgs) Handles BtnPrint.Click
         On Error Resume Next
         ' Val gives 0 for empty or non-numeric text, so preview needs a positive entry number.
         If Val(Txtsno.Text) > 0 Then
@@ -78,7 +78,7 @@ Partial Class JK_FrmProductionEntryJK
         Txtsno.Focus()
     End Sub
 
-    Private Sub Button3_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles BtnPrint.KeyDown
+    Private Sub BtnPrint_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles BtnPrint.KeyDown
         On Error Resume Next
         If e.KeyCode = System.Windows.Forms.Keys.Escape Then
             If Txtproduct.Text.Trim <> "" Then

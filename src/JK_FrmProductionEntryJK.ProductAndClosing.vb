@@ -89,7 +89,7 @@ Partial Public Class JK_FrmProductionEntryJK
         Txtproduct.BackColor = Color.Lime
     End Sub
 
-    Private Sub TextBox2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Txtproduct.KeyDown
+    Private Sub Txtproduct_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Txtproduct.KeyDown
         On Error Resume Next
         ' Escape moves focus back to TxtInProduct. Keyb still runs afterwards for every key.
         If e.KeyCode = Keys.Escape Then
@@ -196,7 +196,7 @@ Partial Public Class JK_FrmProductionEntryJK
         TxtProductLoss.BackColor = Bkcolor
     End Sub
 
-    Private Sub TextBox7_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtProductLoss.TextChanged
+    Private Sub TxtProductLoss_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtProductLoss.TextChanged
 
     End Sub
 
