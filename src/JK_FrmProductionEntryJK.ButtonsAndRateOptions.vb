@@ -38,13 +38,13 @@ Partial Class JK_FrmProductionEntryJK
     Private Sub BtnAccept_Click(sender As Object, e As System.EventArgs) Handles BtnAccept.Click
         On Error Resume Next
 
-        Dim u8 As New List(Of common.UserLogModel)
+        Dim userLogProduct As New List(Of common.UserLogModel)
         ' The accept call gets the empty list first and the log gets it afterwards. Action code 1
         ' marks an accept, under the same form code 2101 that delete uses.
         ' The number is kept before the accept moves Txtsno on to the next entry.
         Dim sno As String = Txtsno.Text
-        JK_ModProductionEntry.JK_AcceptProductionEntryno(Me, u8)
-        common.WriteUserlog_Thread("PRODUCT CONVERSION", sno, "PURCHASE", "", "", "", "", "", u8, 1, 2101)
+        JK_ModProductionEntry.JK_AcceptProductionEntryno(Me, userLogProduct)
+        common.WriteUserlog_Thread("PRODUCT CONVERSION", sno, "PURCHASE", "", "", "", "", "", userLogProduct, 1, 2101)
         ' The entry date is reset to the current time after every accept, whether or not it
         ' succeeded.
         MTxtdate.Text = DateTime.Now
@@ -93,7 +93,7 @@ Partial Class JK_FrmProductionEntryJK
     Private Sub BtnDelete_Click(sender As Object, e As System.EventArgs) Handles BtnDelete.Click
         On Error Resume Next
 
-        Dim u8 As New List(Of common.UserLogModel)
+        Dim userLogProduct As New List(Of common.UserLogModel)
         ' The journal check only runs when a journal number is shown. A False result stops the
         ' delete, and nothing is logged.
         If Val(lblJRLNo.Text) > 0 Then
@@ -106,8 +106,8 @@ Partial Class JK_FrmProductionEntryJK
         End If
         ' The same list goes to the log after the delete, so whatever the delete adds to it is
         ' written with action code 3.
-        JK_ModProductionEntry.JK_DeleteProductionEntry(Me, u8)
-        common.WriteUserlog_Thread("PRODUCT CONVERSION", Txtsno.Text, "", "", "", "", "", "", u8, 3, 2101)
+        JK_ModProductionEntry.JK_DeleteProductionEntry(Me, userLogProduct)
+        common.WriteUserlog_Thread("PRODUCT CONVERSION", Txtsno.Text, "", "", "", "", "", "", userLogProduct, 3, 2101)
 
     End Sub
 
@@ -349,11 +349,11 @@ Partial Class JK_FrmProductionEntryJK
     Private Sub Txtsno_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles Txtsno.Validating
         On Error Resume Next
 
-        Dim u1 As String = ""
-        ' The number must be free for this date before it is reserved. On refusal, u1 receives
-        ' whoever holds it and focus stays here.
-        If SK_ModGlobal.Sk_MultiIntNoCreatable(Txtsno, "sno", "dateofprocessing", "processing", common.G_Con, u1) = False Then
-            MsgBox("Please Try Other No !!!" + Chr(13) + "No Reserved By " + u1 + " ???", MsgBoxStyle.Information)
+        Dim reservedBy As String = ""
+        ' The number must be free for this date before it is reserved. On refusal, reservedBy
+        ' receives whoever holds it and focus stays here.
+        If SK_ModGlobal.Sk_MultiIntNoCreatable(Txtsno, "sno", "dateofprocessing", "processing", common.G_Con, reservedBy) = False Then
+            MsgBox("Please Try Other No !!!" + Chr(13) + "No Reserved By " + reservedBy + " ???", MsgBoxStyle.Information)
             e.Cancel = True
             Txtsno.Focus()
 
@@ -371,7 +371,7 @@ Partial Class JK_FrmProductionEntryJK
                 End If
             End If
         End If
-        u1 = Nothing
+        reservedBy = Nothing
 
     End Sub
     Private Sub Txtproduct_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles Txtproduct.Validating
@@ -399,17 +399,17 @@ Partial Class JK_FrmProductionEntryJK
     Private Sub TxtOutProBatchNo_DoubleClick(sender As Object, e As System.EventArgs) Handles TxtOutProBatchNo.DoubleClick
         On Error Resume Next
 
-        Dim u1 As String = ""
-        Dim u2 As String = "BATCH NO,NET RATE, QTY,EXP DATE"
-        Dim u3 As String = "1500,1000,1000,2000"
-        Dim u4 As String = "1,7,7,1"
+        Dim BatchRate As String = ""
+        Dim ColNames As String = "BATCH NO,NET RATE, QTY,EXP DATE"
+        Dim ColWidths As String = "1500,1000,1000,2000"
+        Dim ColAlignments As String = "1,7,7,1"
         ' Only the numeric value of TxtOutPno1 reaches the query. Empty or non-numeric text
         ' becomes pno1 = (0).
-        Dim u5 As String = "SELECT stock.batchno,Format( stock.purchaserate,'########0.00') as netrate , Format(stock.quantity,'##0.000') as qty ,stock.expdate FROM stock WHERE stock.pno1 = (" & Val(TxtOutPno1.Text) & ")"
+        Dim query As String = "SELECT stock.batchno,Format( stock.purchaserate,'########0.00') as netrate , Format(stock.quantity,'##0.000') as qty ,stock.expdate FROM stock WHERE stock.pno1 = (" & Val(TxtOutPno1.Text) & ")"
         ' The three comma lists each hold one entry per query column, four in all, in the same
-        ' order as the SELECT. The batch's rate comes back through u1.
-        JK_ModProductionEntry.jk_AdittionalItemSelectionWindow1(TxtOutProBatchNo, u5, common.G_Con, TxtOutQty, u2, u3, u4, Nothing, Nothing, Nothing, "BATCH LIST", 1, 1, u5, Nothing, Nothing, "", "", Nothing, "", Nothing, u1, "", 0, "", "")
-        TxtOutproRate.Text = Val(u1)
+        ' order as the SELECT. The batch's rate comes back through BatchRate.
+        JK_ModProductionEntry.jk_AdittionalItemSelectionWindow1(TxtOutProBatchNo, query, common.G_Con, TxtOutQty, ColNames, ColWidths, ColAlignments, Nothing, Nothing, Nothing, "BATCH LIST", 1, 1, query, Nothing, Nothing, "", "", Nothing, "", Nothing, BatchRate, "", 0, "", "")
+        TxtOutproRate.Text = Val(BatchRate)
         ' When the output product matches the input product by both name and number, rate and
         ' quantity are derived from the input line instead of the chosen batch. Net 500 over
         ' quantity 20 gives a rate of 25.00. Quantity 20 with 5% loss gives 20 − 20*5/100 = 19.
@@ -421,11 +421,11 @@ Partial Class JK_FrmProductionEntryJK
         ' A new selection form is created after each lookup, so the next lookup starts from a
         ' fresh instance.
         common.SK_FrmMulticolSelection = New SK_FrmMulticolSelectionJK()
-        u2 = Nothing
-        u3 = Nothing
-        u4 = Nothing
-        u5 = Nothing
-        u1 = Nothing
+        ColNames = Nothing
+        ColWidths = Nothing
+        ColAlignments = Nothing
+        query = Nothing
+        BatchRate = Nothing
 
     End Sub
 
@@ -454,7 +454,7 @@ Partial Class JK_FrmProductionEntryJK
     Private Sub TxtOutProBatchNo_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles TxtOutProBatchNo.KeyPress
         On Error Resume Next
 
-        Dim u1 As String = ""
+        Dim BatchRate As String = ""
         With common.SK_FrmMulticolSelection
             ' Lower-case a to z (codes 97 to 122) are turned into capitals, so batch numbers are
             ' typed in upper case.
@@ -470,20 +470,20 @@ Partial Class JK_FrmProductionEntryJK
             If Asc(e.KeyChar) = 13 Then
                 If TxtOutProBatchNo.Text.Trim = "" Then
                     TxtOutProBatchNo.Text = ""
-                    Dim u2 As String = "BATCH NO,NET RATE,QTY,EXP DATE"
-                    Dim u3 As String = "1500,1000,1000,2000"
-                    Dim u4 As String = "1,7,7,1"
-                    Dim u5 As String = "SELECT stock.batchno,Format( stock.purchaserate,'########0.00') as netrate , Format(stock.quantity,'##0.000') as qty ,stock.expdate FROM stock WHERE stock.pno1 = (" & Val(TxtOutPno1.Text) & ")"
-                    JK_ModProductionEntry.jk_AdittionalItemSelectionWindow1(TxtOutProBatchNo, u5, common.G_Con, TxtOutQty, u2, u3, u4, Nothing, Nothing, Nothing, "BATCH LIST", 1, 1, u5, Nothing, Nothing, "", "", Nothing, "", Nothing, u1, "", 0, "", "")
-                    TxtOutproRate.Text = Val(u1)
+                    Dim ColNames As String = "BATCH NO,NET RATE,QTY,EXP DATE"
+                    Dim ColWidths As String = "1500,1000,1000,2000"
+                    Dim ColAlignments As String = "1,7,7,1"
+                    Dim query As String = "SELECT stock.batchno,Format( stock.purchaserate,'########0.00') as netrate , Format(stock.quantity,'##0.000') as qty ,stock.expdate FROM stock WHERE stock.pno1 = (" & Val(TxtOutPno1.Text) & ")"
+                    JK_ModProductionEntry.jk_AdittionalItemSelectionWindow1(TxtOutProBatchNo, query, common.G_Con, TxtOutQty, ColNames, ColWidths, ColAlignments, Nothing, Nothing, Nothing, "BATCH LIST", 1, 1, query, Nothing, Nothing, "", "", Nothing, "", Nothing, BatchRate, "", 0, "", "")
+                    TxtOutproRate.Text = Val(BatchRate)
                     If Txtproduct.Text.Trim = TxtOutproduct.Text.Trim And TextBox2.Text.Trim = TxtOutPno1.Text.Trim Then
                         TxtOutproRate.Text = Format(Val(TxtNetRate.Text) / Val(TxtQty.Text), "###0.00#")
                         TxtOutQty.Text = Val(TxtQty.Text) - (Val(TxtQty.Text) * Val(TxtProductLoss.Text) / 100)
                     End If
-                    u2 = Nothing
-                    u3 = Nothing
-                    u4 = Nothing
-                    u5 = Nothing
+                    ColNames = Nothing
+                    ColWidths = Nothing
+                    ColAlignments = Nothing
+                    query = Nothing
 
                 Else
 
@@ -674,16 +674,16 @@ Partial Class JK_FrmProductionEntryJK
         ' converted value.
         MTxtmfgdate.Text = kmdldailyconsuption.Sk_MaskDateConversion(MTxtmfgdate.Text)
 
-        Dim u8 As Date
-        u8 = Nothing
+        Dim earliestMfgDate As Date
+        earliestMfgDate = Nothing
         ' A date left blank, with only the mask slashes remaining, is accepted without the range
         ' check.
         If MTxtmfgdate.Text.Replace("/", "").Trim = "" Then Return
         ' The earliest accepted manufacture date is ten years before the "yearfrom" value of
         ' Mytable1000. A year start in year N allows dates from the same day and month of year
         ' N−10 onward.
-        u8 = Convert.ToDateTime(JK_RModFunctions.Mytable1000.Fields("yearfrom").Value).AddYears(-10)
-        If MTxtmfgdate.Text < u8 Then
+        earliestMfgDate = Convert.ToDateTime(JK_RModFunctions.Mytable1000.Fields("yearfrom").Value).AddYears(-10)
+        If MTxtmfgdate.Text < earliestMfgDate Then
             MsgBox("Can Be Made Ten Year Behind The FinanCial Only MFG Date")
             e.Cancel = True
             MTxtmfgdate.Focus()
