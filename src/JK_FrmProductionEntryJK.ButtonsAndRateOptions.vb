@@ -67,11 +67,11 @@ Partial Class JK_FrmProductionEntryJK
         On Error Resume Next
         ' Val gives 0 for empty or non-numeric text, so preview needs a positive entry number.
         If Val(Txtsno.Text) > 0 Then
-            Dim aa As MsgBoxResult
+            Dim MsgAns As MsgBoxResult
 
-            aa = MsgBox("Print Preview !!!" + vbCr + "Are You Sure ?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Product Conversion")
+            MsgAns = MsgBox("Print Preview !!!" + vbCr + "Are You Sure ?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Product Conversion")
             ' MsgBoxResult.Yes has the value 6, so this branch runs only on Yes.
-            If aa = "6" Then
+            If MsgAns = "6" Then
                 JK_ModProductionEntry.RG_ProductConversionPreview(Val(Txtsno.Text))
             End If
         End If
@@ -97,9 +97,9 @@ Partial Class JK_FrmProductionEntryJK
         ' The journal check only runs when a journal number is shown. A False result stops the
         ' delete, and nothing is logged.
         If Val(lblJRLNo.Text) > 0 Then
-            Dim obj As Boolean = True
-            obj = JK_ModProductionEntry.JournalReceiptProdConversionFormDelete(Me)
-            If obj = False Then
+            Dim journalDeleted As Boolean = True
+            journalDeleted = JK_ModProductionEntry.JournalReceiptProdConversionFormDelete(Me)
+            If journalDeleted = False Then
                 MsgBox("Product Conversion Have Journal No: " + lblJRLNo.Text.Trim + " And It Has Been Found Adjusted." + Chr(13) + Chr(10) + "Please Delete The Adjustment First Then Delete Product Conversion.", MsgBoxStyle.Information, "Product Conversion")
                 Return
             End If
