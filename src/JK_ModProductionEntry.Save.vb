@@ -361,12 +361,12 @@ Partial Module JK_ModProductionEntry
             ConRs.Open(StrTmp2, common.G_Con, 3, 2)
             ' A count of 0 means a new header, so a row is added and sno is set. Otherwise the
             ' existing header is edited in place and keeps its sno.
-            Dim lastName As Integer = ConRs.RecordCount
-            If lastName = 0 Then
+            Dim headerCount As Integer = ConRs.RecordCount
+            If headerCount = 0 Then
                 ConRs.AddNew()
             End If
 
-            If lastName = 0 Then
+            If headerCount = 0 Then
                 ConRs.Fields.Item("sno").Value = Val(.Txtsno.Text)
             End If
             ConRs.Fields.Item("processingname").Value = Val(.Txtsno.Text)
@@ -411,12 +411,12 @@ Partial Module JK_ModProductionEntry
                 StrWMJOURNAL = JournalReceiptProdConversionFormAdd(JK_FrmProductionEntry)
             End If
             ConRs.Fields.Item("WMJRLNo").Value = StrWMJOURNAL.Trim
-            If lastName = 0 Then
+            If headerCount = 0 Then
                 ConRs.Update()
             Else
                 ConRs.UpdateBatch()
             End If
-            If lastName = 0 Then
+            If headerCount = 0 Then
                 ConRs.Update()
             Else
                 ConRs.UpdateBatch()
