@@ -7,7 +7,7 @@ Partial Module SK_ModProdStartBMRdetail
     Public Sub Sk_GetProdBMREqdetail(ByVal frm)
         Dim SqlConStr As String
 
-        Dim MybahchQty As String
+        Dim MyRowType As String
 
         Dim MyTempStr As String = ""
         Dim i As Integer
@@ -110,11 +110,11 @@ Partial Module SK_ModProdStartBMRdetail
             frm.dg1(5, k).Value = "STEP 1"
 
             For i = 0 To MyDatatableNew.Rows.Count - 1
-                MybahchQty = MyDatatableNew.Rows(i).Item("Type").ToString
+                MyRowType = MyDatatableNew.Rows(i).Item("Type").ToString
                 ' A blank separator row is added only when Type changes and a previous group
                 ' exists. This gives header, equipment, blank row, remarks, with no blank row
                 ' before the first group.
-                If MybahchQty <> MyTempStr Then
+                If MyRowType <> MyTempStr Then
                     If MyTempStr <> "" Then
 
                         frm.dg1.Rows.Add()
