@@ -107,7 +107,7 @@ Namespace AxMSHierarchicalFlexGridLib
         Inherits Control
         Implements System.ComponentModel.ISupportInitialize
 
-        Private Const Twips As Integer = 15
+        Private Const TwipsPerPixel As Integer = 15
 
         Private Class Cell
             Public Text As String = ""
@@ -367,13 +367,13 @@ Namespace AxMSHierarchicalFlexGridLib
 
         Public ReadOnly Property CellLeft As Integer
             Get
-                Return CellX(mCol) * Twips
+                Return CellX(mCol) * TwipsPerPixel
             End Get
         End Property
 
         Public ReadOnly Property CellTop As Integer
             Get
-                Return CellY(mRow) * Twips
+                Return CellY(mRow) * TwipsPerPixel
             End Get
         End Property
 
@@ -493,7 +493,7 @@ Namespace AxMSHierarchicalFlexGridLib
 
         ''' <summary>Until set, a row is as high as the font needs.</summary>
         Public Function get_RowHeight(ByVal index As Integer) As Integer
-            Return If(gridRows(index).Height < 0, (Font.Height + 4) * Twips, gridRows(index).Height)
+            Return If(gridRows(index).Height < 0, (Font.Height + 4) * TwipsPerPixel, gridRows(index).Height)
         End Function
 
         Public Sub set_RowHeight(ByVal index As Integer, ByVal value As Integer)
@@ -652,11 +652,11 @@ Namespace AxMSHierarchicalFlexGridLib
 
         ' Pixels a column or row takes, its grid line included.
         Private Function ColPx(ByVal c As Integer) As Integer
-            Return gridCols(c).Width \ Twips + If(GridLines, 1, 0)
+            Return gridCols(c).Width \ TwipsPerPixel + If(GridLines, 1, 0)
         End Function
 
         Private Function RowPx(ByVal r As Integer) As Integer
-            Return get_RowHeight(r) \ Twips + If(GridLines, 1, 0)
+            Return get_RowHeight(r) \ TwipsPerPixel + If(GridLines, 1, 0)
         End Function
 
         ' Left pixel of column c as the grid shows now: fixed columns first, then from LeftCol.
@@ -845,7 +845,7 @@ Namespace AxMSHierarchicalFlexGridLib
             Dim r, c As Integer
             If HitTest(e.X, e.Y, r, c) Then mMouseRow = r : mMouseCol = c
             Dim button = If(e.Button = MouseButtons.Left, 1, 0) Or If(e.Button = MouseButtons.Right, 2, 0) Or If(e.Button = MouseButtons.Middle, 4, 0)
-            RaiseEvent MouseMoveEvent(Me, New DMSHFlexGridEvents_MouseMoveEvent(CShort(button), ShiftMask(ModifierKeys), e.X * Twips, e.Y * Twips))
+            RaiseEvent MouseMoveEvent(Me, New DMSHFlexGridEvents_MouseMoveEvent(CShort(button), ShiftMask(ModifierKeys), e.X * TwipsPerPixel, e.Y * TwipsPerPixel))
             If dragging AndAlso r >= 0 AndAlso c >= 0 Then MoveTo(r, c, True)
         End Sub
 
