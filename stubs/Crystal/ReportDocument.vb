@@ -28,10 +28,10 @@ Namespace CrystalDecisions.CrystalReports.Engine
             For Each s As KeyValuePair(Of String, ReportDocument) In Subreports
                 If String.Equals(s.Key, subreportName, StringComparison.OrdinalIgnoreCase) Then Return s.Value
             Next
-            Dim sub1 As New ReportDocument
-            sub1.mFileName = subreportName
-            Subreports.Add(New KeyValuePair(Of String, ReportDocument)(subreportName, sub1))
-            Return sub1
+            Dim subreport As New ReportDocument
+            subreport.mFileName = subreportName
+            Subreports.Add(New KeyValuePair(Of String, ReportDocument)(subreportName, subreport))
+            Return subreport
         End Function
 
         ' Nothing is held open to let go of.
