@@ -925,7 +925,7 @@ Namespace AxMSHierarchicalFlexGridLib
         Private Function AlignmentAt(ByVal r As Integer, ByVal c As Integer) As Integer
             Dim a = gridRows(r).Cells(c).Alignment
             If a < 0 Then a = If(r < mFixedRows, get_ColAlignmentFixed(c), gridCols(c).Alignment)
-            If a > 8 Then a = If(IsNumeric(gridRows(r).Cells(c).Text), AlignmentSettings.flexAlignRightCenter, AlignmentSettings.flexAlignLeftCenter)
+            If a > AlignmentSettings.flexAlignRightBottom Then a = If(IsNumeric(gridRows(r).Cells(c).Text), AlignmentSettings.flexAlignRightCenter, AlignmentSettings.flexAlignLeftCenter)
             Return a
         End Function
 
@@ -942,7 +942,7 @@ Namespace AxMSHierarchicalFlexGridLib
         End Sub
 
         Private Shared Sub DrawPicture(ByVal g As Graphics, ByVal picture As Image, ByVal a As Integer, ByVal rect As Rectangle)
-            If a < 0 OrElse a > 8 Then
+            If a < 0 OrElse a > AlignmentSettings.flexAlignRightBottom Then
                 g.DrawImage(picture, rect)
             Else
                 Dim x = rect.X + (rect.Width - picture.Width) * (a \ 3) \ 2
