@@ -24,7 +24,7 @@ Namespace ADODB
             End Get
         End Property
 
-        Public Sub Open(Optional ConnectionString As String = "", Optional UserID As String = "", Optional Password As String = "", Optional Options As Integer = -1)
+        Public Sub Open(Optional ConnectionString As String = "", Optional UserID As String = "", Optional Password As String = "", Optional Options As Integer = ConnectOptionEnum.adConnectUnspecified)
             If _db IsNot Nothing Then Throw New InvalidOperationException("Operation is not allowed when the object is open.")
             If Not String.IsNullOrEmpty(ConnectionString) Then Me.ConnectionString = ConnectionString
             _db = AccessSqlite.AccessStore.OpenDatabase(Me.ConnectionString)
