@@ -5,7 +5,7 @@ Imports PmsConversionNet4
 Public Class AnalysisScreenTests
     Inherits JobTest
 
-    Private Function C(f As Form, name As String) As Control
+    Private Function Box(f As Form, name As String) As Control
         Return f.Controls.Find(name, True).First()
     End Function
 
@@ -37,29 +37,29 @@ Public Class AnalysisScreenTests
                          Tuple.Create("FrmFinProdAnalysis", "FinProdAnalysis", "IS3")}
             CallByName(New Main(), job.Item1, CallType.Method, G_Con, Nothing)
             Dim f As Form = Application.OpenForms.Cast(Of Form)().Last(Function(x) x.Visible AndAlso x.Name.EndsWith(job.Item2))
-            Dim dg As DataGridView = C(f, "dg")
+            Dim dg As DataGridView = Box(f, "dg")
             WhenIdle(Sub() Press(OpenForm(Of SK_FrmMulticolSelectionJK)().Controls.Find("MSHFlexGrid1", True).First(), Keys.Enter))
-            Press(C(f, "Text3"), Keys.Enter)
+            Press(Box(f, "Text3"), Keys.Enter)
             Dim first As Integer = If(job.Item2 = "FinProdAnalysis", 2, 1)
-            Assert.Equal({job.Item3, "ASPIRIN", "B77", If(first = 2, "ASSAY", "PH"), "TDS"}, {C(f, "Text3").Text, C(f, "Label6").Text, C(f, "Label8").Text, CStr(dg(0, 0).Value), CStr(dg(0, 1).Value)})
-            Type(C(f, "Text2"), "PACK TEST") : Type(C(f, "Text4"), "AR7") : Type(C(f, "Text5"), "PASSES")
-            C(f, "MaskEdBox2").Text = "20/03/2024"
+            Assert.Equal({job.Item3, "ASPIRIN", "B77", If(first = 2, "ASSAY", "PH"), "TDS"}, {Box(f, "Text3").Text, Box(f, "Label6").Text, Box(f, "Label8").Text, CStr(dg(0, 0).Value), CStr(dg(0, 1).Value)})
+            Type(Box(f, "Text2"), "PACK TEST") : Type(Box(f, "Text4"), "AR7") : Type(Box(f, "Text5"), "PASSES")
+            Box(f, "MaskEdBox2").Text = "20/03/2024"
             dg(1, 0).Value = "6.8" : dg(1, 1).Value = "12"
             If job.Item2 <> "PackProdAnalysis" Then
-                Type(C(f, "Text11"), "PARACETAMOL") : Press(C(f, "Text11"), Keys.Enter)
-                Type(C(f, "Text9"), "500MG") : Type(C(f, "Text8"), "498MG") : Type(C(f, "Text10"), "IP")
-                CType(C(f, "Command5"), Button).PerformClick()
+                Type(Box(f, "Text11"), "PARACETAMOL") : Press(Box(f, "Text11"), Keys.Enter)
+                Type(Box(f, "Text9"), "500MG") : Type(Box(f, "Text8"), "498MG") : Type(Box(f, "Text10"), "IP")
+                CType(Box(f, "Command5"), Button).PerformClick()
             End If
-            CType(C(f, "Command2"), Button).PerformClick()
+            CType(Box(f, "Command2"), Button).PerformClick()
             Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from " & job.Item2 & " where Sno = 1 and Refno = '" & job.Item3 & "' and ARno = 'AR7' and Ardate like '2024-03-20%' and Result = 'PASSES'").Rows.Count)
             Assert.Equal(2, Rows(dir, "pmsM1.Accdb", "select * from " & job.Item2 & "detail where Sno = 1 and (Analysis = " & first & " and ItemPos = 1 and Result = '6.8' or Analysis = 3 and ItemPos = 2 and Result = '12')").Rows.Count)
-            Assert.Equal({"2", "1"}, {C(f, "Text1").Text, CStr(Rows(dir, "pmsM1.Accdb", "select count(*) from ISlip where Sno = '" & job.Item3 & "' and Tested <> 0").Rows(0)(0))})
+            Assert.Equal({"2", "1"}, {Box(f, "Text1").Text, CStr(Rows(dir, "pmsM1.Accdb", "select count(*) from ISlip where Sno = '" & job.Item3 & "' and Tested <> 0").Rows(0)(0))})
             If job.Item2 <> "PackProdAnalysis" Then Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from " & job.Item2.Replace("Analysis", "Compositiondetail") & " where Sno = 1 and Compno = 1 and claim = '500MG' and found = '498MG' and ref = 'IP'").Rows.Count)
 
-            C(f, "Text1").Text = "1"
-            Assert.Equal({job.Item3, "PACK TEST", "AR7", "20/03/2024", "6.8", "TDS", "12", "&Modify"}, {C(f, "Text3").Text, C(f, "Text2").Text, C(f, "Text4").Text, C(f, "MaskEdBox2").Text, CStr(dg(1, 0).Value), CStr(dg(0, 1).Value), CStr(dg(1, 1).Value), C(f, "Command2").Text})
-            If job.Item2 <> "PackProdAnalysis" Then Assert.Equal("PARACETAMOL", CStr(CType(C(f, "dg1"), DataGridView)(If(job.Item2 = "FinProdAnalysis", 1, 0), 0).Value))
-            CType(C(f, "Command1"), Button).PerformClick()
+            Box(f, "Text1").Text = "1"
+            Assert.Equal({job.Item3, "PACK TEST", "AR7", "20/03/2024", "6.8", "TDS", "12", "&Modify"}, {Box(f, "Text3").Text, Box(f, "Text2").Text, Box(f, "Text4").Text, Box(f, "MaskEdBox2").Text, CStr(dg(1, 0).Value), CStr(dg(0, 1).Value), CStr(dg(1, 1).Value), Box(f, "Command2").Text})
+            If job.Item2 <> "PackProdAnalysis" Then Assert.Equal("PARACETAMOL", CStr(CType(Box(f, "dg1"), DataGridView)(If(job.Item2 = "FinProdAnalysis", 1, 0), 0).Value))
+            CType(Box(f, "Command1"), Button).PerformClick()
             Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select Sno from " & job.Item2 & " union all select Sno from " & job.Item2 & "detail union all select Sno from FinProdCompositiondetail union all select Sno from WaterProdCompositiondetail union all select Sno from ISlip where Tested <> 0").Rows.Count)
             f.Close()
         Next
@@ -94,8 +94,8 @@ Public Class AnalysisScreenTests
             If job.Item2 <> "PackProdAnalysis" Then mfg.Execute("insert into " & job.Item2.Replace("Analysis", "Compositiondetail") & " (Sno, Compno, claim) values (1, 1, '500MG')")
             CallByName(New Main(), job.Item1, CallType.Method, G_Con, Nothing)
             Dim f As Form = Application.OpenForms.Cast(Of Form)().Last(Function(x) x.Visible AndAlso x.Name.EndsWith(job.Item2))
-            C(f, "Text1").Text = "1"
-            Dim shown As String = Preview(CType(C(f, "Command4"), Button))
+            Box(f, "Text1").Text = "1"
+            Dim shown As String = Preview(CType(Box(f, "Command4"), Button))
             Assert.Contains(job.Item2 & ".rpt", shown)
             Assert.All({job.Item3, "AR7", "ASPIRIN", "B77", "PH", "6.8"}, Sub(v) Assert.Contains(v, shown))
             Assert.Equal(job.Item2 <> "PackProdAnalysis", shown.Contains("PARACETAMOL"))
