@@ -5,7 +5,7 @@ Imports PmsConversionNet4
 Public Class NumberingTests
     Inherits JobTest
 
-    Private ReadOnly Me_ As String = SystemInformation.ComputerName
+    Private ReadOnly ThisComputer As String = SystemInformation.ComputerName
 
     <Fact>
     Public Sub NewNumberFillsAGapThenTakesTheNextAndReservesItForThisComputer()
@@ -15,9 +15,9 @@ Public Class NumberingTests
         Assert.Equal(3, CInt(SK_NewMultiIntSNo("dosageno", "dosage", G_Con)))
         Assert.Equal(5, CInt(SK_NewMultiIntSNo("dosageno", "dosage", G_Con)))
 
-        Dim xxx As DataTable = Rows(dir, "PMS10.accdb", "select Sno, CL from XXX order by Sno")
-        Assert.Equal({"dosage3", "dosage5"}, xxx.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Sno"))).ToArray())
-        Assert.All(xxx.Rows.Cast(Of DataRow), Sub(r) Assert.Equal(Me_, CStr(r("CL"))))
+        Dim reservations As DataTable = Rows(dir, "PMS10.accdb", "select Sno, CL from XXX order by Sno")
+        Assert.Equal({"dosage3", "dosage5"}, reservations.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Sno"))).ToArray())
+        Assert.All(reservations.Rows.Cast(Of DataRow), Sub(r) Assert.Equal(ThisComputer, CStr(r("CL"))))
     End Sub
 
     <Fact>
@@ -30,7 +30,7 @@ Public Class NumberingTests
         box.Text = "8"
         Assert.True(Sk_MultiIntNoCreatable(box, "dosageno", "", "dosage", G_Con, ""))
         Assert.True(SK_SavemultiIntSno(box, "dosageno", "dosage", G_Con))
-        Assert.Equal(1, Rows(dir, "PMS10.accdb", "select * from XXX where Sno = 'dosage8' and CL = '" & Me_ & "'").Rows.Count)
+        Assert.Equal(1, Rows(dir, "PMS10.accdb", "select * from XXX where Sno = 'dosage8' and CL = '" & ThisComputer & "'").Rows.Count)
 
         ' Moving on from number 8 to 9 gives back this computer's hold on 8, never another's.
         Dim shown As New TextBox With {.Text = "9"}
