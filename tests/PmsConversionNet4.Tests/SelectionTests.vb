@@ -160,8 +160,7 @@ Public Class SelectionTests
         f.Show()
         Settle()
         Dim g As AxMSHFlexGrid = f.MSHFlexGrid1
-        Dim r As Integer = Enumerable.Range(1, g.Rows - 1).First(Function(i) g.get_TextMatrix(i, 0) = "RECIEVED")
-        g.Row = r
+        g.Row = Enumerable.Range(1, g.Rows - 1).First(Function(i) g.get_TextMatrix(i, 0) = "RECIEVED")
         Press(g, Keys.F2)
         Assert.True(f.Text2.Visible)
         f.Text2.Text = "RECEIVED"
