@@ -14,8 +14,8 @@ Public Module Ui
         Invoke(target, "OnKeyDown", e)
         If Not e.SuppressKeyPress Then
             Select Case key
-                Case Keys.Enter : Invoke(target, "OnKeyPress", New KeyPressEventArgs(ChrW(13)))
-                Case Keys.Escape : Invoke(target, "OnKeyPress", New KeyPressEventArgs(ChrW(27)))
+                Case Keys.Enter : Invoke(target, "OnKeyPress", New KeyPressEventArgs(ChrW(Keys.Enter)))
+                Case Keys.Escape : Invoke(target, "OnKeyPress", New KeyPressEventArgs(ChrW(Keys.Escape)))
             End Select
         End If
         Invoke(target, "OnKeyUp", New KeyEventArgs(key))
