@@ -21,7 +21,7 @@ Public Class StartTests
         Dim cn As New ADODB.Connection
         cn.Open(PmsConMfg)
         Dim rs As New ADODB.Recordset
-        rs.Open("select pname from product where pno1 = 5", cn, 3, -1)
+        rs.Open("select pname from product where pno1 = 5", cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockUnspecified)
         Assert.Equal("Aspirin", CStr(rs.Fields("pname").Value))
         rs.Close()
         cn.Close()
