@@ -321,7 +321,7 @@ Public Class AccountScreenTests
     End Sub
 
     <Fact>
-    Public Sub TargetPlanSavesMonthAndProductShares()
+    Public Sub TargetPlanMonthAndProductSharesAreSavedShownOnReopeningAndDeleted()
         Dim dir As String = NewDatabases()
         G_Con.Execute("update Company set yearfrom = #04/01/2024#, yearto = #03/31/2025#")
         G_Con.Execute("insert into product (pno1, pname) values (5, 'ASPIRIN'), (6, 'BALM')")

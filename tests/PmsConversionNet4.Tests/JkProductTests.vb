@@ -158,7 +158,7 @@ Public Class JkProductTests
     End Sub
 
     <Fact>
-    Public Sub RecipeMasterSavesTheOutProductAndItsInputs()
+    Public Sub RecipeMasterOutProductAndItsInputsAreSavedReadBackAndDeleted()
         Allow("Object reference not set", "Jk_AdittionalItemSelectionWindow")
         Dim dir As String = NewDatabases()
         G_Con.Execute("insert into ProdGroupType (Gno, Groupname, [Type]) values (1, 'SOAPS', 'F'), (2, 'OILS', 'R')")
