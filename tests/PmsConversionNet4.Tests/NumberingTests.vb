@@ -1,7 +1,7 @@
 Imports PmsConversionNet4
 
-' The numbering of the masters (SK_ModGlobal) over the XXX reservation table: the data stand-in's recordsets
-' and its Access SQL (Max(Val()), Val(col) = '7', Like, Mid, delete *) as the program runs them.
+' The numbering of the masters (SK_ModGlobal) over the XXX reservation table: the ADODB recordsets
+' and their Access SQL (Max(Val()), Val(col) = '7', Like, Mid, delete *) as the program runs them.
 Public Class NumberingTests
     Inherits JobTest
 
