@@ -1,8 +1,8 @@
 Imports AxMSHierarchicalFlexGridLib
 Imports PmsConversionNet4
 
-' The product masters and the recipe and production screens: product levels 1-4, product group type, the
-' recipe (conversion) master and the production entry; each entered, saved, read back and deleted.
+' The product masters and the recipe screen: product levels 1-4, product group type and the recipe (conversion)
+' master; each entered, saved, read back and deleted.
 Public Class JkProductTests
     Inherits JobTest
 

@@ -1,8 +1,8 @@
 Imports AxMSHierarchicalFlexGridLib
 Imports PmsConversionNet4
 
-' The manufacturing slips and batch records: intimation slip (+ sample stages), requisition slip and return, release
-' order, mfg stock, the analyses, production start and its BMR screens, step master and product composition.
+' The manufacturing slips: intimation slip, requisition slip and return, and release order; each entered, saved,
+' read back and deleted.
 Public Class SlipScreenTests
     Inherits JobTest
 
