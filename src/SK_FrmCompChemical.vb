@@ -1,4 +1,4 @@
-' Chemical master over CompChemical (Sno, Chemicalname); worked out from pmscompositionmaster.vb (Btnchemical opens it, TxtChemiclname reads the table) and the sibling SK_FrmCompIndication.
+' Chemical master over CompChemical (Sno, Chemicalname), opened by Btnchemical of pmscompositionmaster, whose TxtChemiclname reads the table.
 Option Compare Text
 Option Strict Off
 Option Explicit On

@@ -1,4 +1,4 @@
-' Dosage master over CompDosage (Sno, Sname), a table named for it: only the name and Main.pmsShowFrmCompDosage exist, so it is the plain Sno + name master of the sibling SK_FrmCompIndication.
+' Dosage master over CompDosage (Sno, Sname): a number and a name, like SK_FrmCompIndication.
 Option Compare Text
 Option Strict Off
 Option Explicit On

@@ -1,4 +1,4 @@
-' Drug group master over CompDrugGroup (Sno, Sname), a table named for it: only the name and Main.pmsShowFrmCompDrugGroup exist, so it is the plain Sno + name master of the sibling SK_FrmCompIndication.
+' Drug group master over CompDrugGroup (Sno, Sname): a number and a name, like SK_FrmCompIndication.
 Option Compare Text
 Option Strict Off
 Option Explicit On

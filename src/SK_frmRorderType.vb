@@ -1,4 +1,4 @@
-' Release order type master over Rordertype (Sno, Sname, Type, Startno, Prefix, Reportfilename); worked out from Sk_ModRorder (Sk_GetRorderTypedetail reads these columns, Type "RAW MATERIAL" or "FINISHED") and the sibling SK_frmRqReturnType.
+' Release order type master over Rordertype (Sno, Sname, Type, Startno, Prefix, Reportfilename), the columns Sk_ModRorder.Sk_GetRorderTypedetail reads; Type is "RAW MATERIAL" or "FINISHED".
 Option Compare Text
 Option Strict Off
 Option Explicit On

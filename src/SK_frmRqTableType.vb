@@ -1,4 +1,4 @@
-' Requisition slip type master over Rqtabletype (Sno, Sname, Type, Startno, Prefix, reportfilename); worked out from Sk_ModRqTable.Sk_GetRqTableTypedetail and SK_FrmRqTable (which read the table and open this form) and the sibling SK_frmRqReturnType.
+' Requisition slip type master over Rqtabletype (Sno, Sname, Type, Startno, Prefix, reportfilename), the table Sk_ModRqTable.Sk_GetRqTableTypedetail reads; SK_FrmRqTable opens this form.
 Option Compare Text
 Option Strict Off
 Option Explicit On

@@ -1,4 +1,4 @@
-' BMR manufacturing record master over BatchMfgrecord (Sno, ProtocolName, Stepno) and BatchMfgrecorddetail (Sno, Slno, Procedure, Particulars, Qty); worked out from SK_ModProdStartBMRdetail.Sk_GetProdBMRMFGdetail (which reads them with BMRSteps and BMRProcedure by protocol name) and the sibling Sk_FrmBMREqdetail.
+' BMR manufacturing record master over BatchMfgrecord (Sno, ProtocolName, Stepno) and BatchMfgrecorddetail (Sno, Slno, Procedure, Particulars, Qty), which SK_ModProdStartBMRdetail.Sk_GetProdBMRMFGdetail reads with BMRSteps and BMRProcedure by protocol name.
 Option Compare Text
 Option Strict Off
 Option Explicit On

@@ -1,4 +1,4 @@
-' Raw material analysis result entry over RawProdAnalysis (Sno, Sdate, Refno, ARno, Ardate, Result) and RawProdAnalysisdetail (Sno, ItemPos, Analysis, Result), tables named for it after the Pack/Water ones; worked out from Main.pmsShowpmsSkFrmRawProdAnalysis, the raw-material analyses of ProdAnalysismaster (ForRaw) and the sibling analysis screens (SK_ModPackProdAnalysis, Sk_ModWaterProdAnalysis).
+' Raw material analysis result entry over RawProdAnalysis (Sno, Sdate, Refno, ARno, Ardate, Result) and RawProdAnalysisdetail (Sno, ItemPos, Analysis, Result), for the raw-material analyses of ProdAnalysismaster (ForRaw).
 Option Compare Text
 Option Strict Off
 Option Explicit On

@@ -1,4 +1,4 @@
-' Patient master over Patient (Sno, Sname) in the manufacturing file, a table named for it: only the name and Main.pmsShowkfrmpatient exist, so it is the plain Sno + name master of the K masters (kfrmdept).
+' Patient master over Patient (Sno, Sname) in the manufacturing file: a number and a name, like the other K masters (kfrmdept).
 Option Compare Text
 Option Strict Off
 Option Explicit On

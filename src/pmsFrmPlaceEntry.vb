@@ -1,4 +1,4 @@
-' Place master over Place (Sno, Placename), a table named for it: only the name, Main.pmsShowpmsFrmlaceEntryMaster and the MDIParent1 menu "Place Entry" exist, so it is the plain Sno + name master of the siblings (pmsvehiclemaster, SK_FrmCompIndication).
+' Place master over Place (Sno, Placename): a number and a name, like pmsvehiclemaster and SK_FrmCompIndication.
 Option Compare Text
 Option Strict Off
 Option Explicit On

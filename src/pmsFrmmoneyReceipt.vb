@@ -1,4 +1,4 @@
-' Money receipt entry over MoneyReceipt (Sno, Sdate, Receivedfrom, Amount, Remarks), a table named for it: only the name, Main.ShowMoneyReceiptIssue and the MDIParent1 menu "Frm Money Receipt" exist, so it is the plainest receipt (number, date, from whom, amount, remarks) in the pattern of the sibling masters.
+' Money receipt entry over MoneyReceipt (Sno, Sdate, Receivedfrom, Amount, Remarks): number, date, from whom, amount and remarks.
 Option Compare Text
 Option Strict Off
 Option Explicit On
