@@ -1,5 +1,5 @@
 ''' <summary>
-''' The print preview of the production entry: JK_ModProductionEntry hands Sk_CViewer the report and shows the form.
+''' The print preview: JK_ModProductionEntry and Sk_ReportPreview hand Sk_CViewer the report and show the form.
 ''' </summary>
 Public Class JK_FrmReport
     Inherits System.Windows.Forms.Form
