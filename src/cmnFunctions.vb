@@ -58,11 +58,11 @@ Module cmnFunctions
     End Function
 
     ''' <summary>
-    ''' The print preview of one record: each statement's rows, read on P_Con with the record's
+    ''' The print preview of one record: each statement's rows, read on P_ConnectionString with the record's
     ''' number P_Sno for every ?, are the next table of the report WArea\P_Report.rpt, shown
     ''' modally in JK_FrmReport as the production entry's preview is.
     ''' </summary>
-    Public Sub Sk_ReportPreview(ByVal P_Con As String, ByVal P_Report As String, ByVal P_Sno As Object, ByVal ParamArray P_Sql() As String)
+    Public Sub Sk_ReportPreview(ByVal P_ConnectionString As String, ByVal P_Report As String, ByVal P_Sno As Object, ByVal ParamArray P_Sql() As String)
         Dim Sk_rp As New CrystalDecisions.CrystalReports.Engine.ReportDocument
         Sk_rp.FileName = WArea & "\" & P_Report & ".rpt"
         For i As Integer = 0 To UBound(P_Sql)
@@ -72,7 +72,7 @@ Module cmnFunctions
                 Cmd.Parameters.Append(Cmd.CreateParameter("Sno" & j, ADODB.DataTypeEnum.adVarChar, ADODB.ParameterDirectionEnum.adParamInput, 50, P_Sno))
             Next
             Dim Rs As New ADODB.Recordset
-            Rs.Open(Cmd, P_Con, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockReadOnly)
+            Rs.Open(Cmd, P_ConnectionString, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockReadOnly)
             Sk_rp.Database.Tables(i).SetDataSource(Rs)
         Next
         Dim F2 As New JK_FrmReport
