@@ -38,7 +38,7 @@ Module AS_ModBankCopy
         If P_Type = "N" Then
             Rs.Open(AS_BankCopy_Command(P_Con, "Select " & P_Field & " From " & P_Table & " Where Val(" & P_KeyField & ") = ?", Val(P_Key & "")), , ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockReadOnly)
         Else
-            Rs.Open(AS_BankCopy_Command(P_Con, "Select " & P_Field & " From " & P_Table & " Where " & P_KeyField & " = ?", CStr(P_Key & "")), , ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockReadOnly)
+            Rs.Open(AS_BankCopy_Command(P_Con, "Select " & P_Field & " From " & P_Table & " Where " & P_KeyField & " = ?", P_Key & ""), , ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockReadOnly)
         End If
         If Rs.RecordCount > 0 Then
             If Not IsDBNull(Rs.Fields(0).Value) Then mValue = Rs.Fields(0).Value.ToString

@@ -154,7 +154,7 @@ Module ECommerceProductModel
                 .AddWithValue("?", EProductId(frm.TxtColorId.Text))
                 .AddWithValue("?", EProductId(frm.txtdecriptiobid.Text))
                 .AddWithValue("?", EProductId(frm.txtDisplayUnit2Id.Text))
-                .AddWithValue("?", CBool(frm.cbIsOffered.Checked))
+                .AddWithValue("?", frm.cbIsOffered.Checked)
                 .AddWithValue("?", frm.txtPImagepath1.Text)
                 .AddWithValue("?", frm.txtPImagepath2.Text)
                 .AddWithValue("?", frm.txtPImagepath3.Text)

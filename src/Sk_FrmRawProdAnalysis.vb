@@ -41,7 +41,7 @@ Friend Class Sk_FrmRawProdAnalysis
             cmd.Parameters.AddWithValue("?", Val(Text1.Text))
             cmd.Parameters.AddWithValue("?", k + 1)
             cmd.Parameters.AddWithValue("?", Val(dg(2, k).Value))
-            cmd.Parameters.AddWithValue("?", CStr(dg(1, k).Value & ""))
+            cmd.Parameters.AddWithValue("?", dg(1, k).Value & "")
             cmd.ExecuteNonQuery()
         Next
         cn.Close()
