@@ -12,8 +12,7 @@ Module Sk_ModISlip
     Private Function Sk_ISlipMainDbRef() As String
     '==========================================================================================================
         ' The main file's external-database prefix, as the requisition return builds it.
-        Dim m_Con As New System.Data.OleDb.OleDbConnection(PmsConMfg)
-        Sk_ISlipMainDbRef = Sk_RqReturnMainDbRef(m_Con)
+        Sk_ISlipMainDbRef = Sk_RqReturnMainDbRef(New System.Data.OleDb.OleDbConnection(PmsConMfg))
     End Function
 
     '==========================================================================================================
