@@ -19,7 +19,7 @@ Partial Class SK_FrmMultiSelectionjk
 
     Private Sub MSHFlexGrid1_KeyDownEvent(ByVal eventSender As System.Object, ByVal eventArgs As AxMSHierarchicalFlexGridLib.DMSHFlexGridEvents_KeyDownEvent) Handles MSHFlexGrid1.KeyDownEvent
         On Error Resume Next
-        If eventArgs.keyCode = 27 Then
+        If eventArgs.keyCode = System.Windows.Forms.Keys.Escape Then
             Text2.Text = "5"
             Close()
         Else

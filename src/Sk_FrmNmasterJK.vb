@@ -43,11 +43,11 @@ Partial Class Sk_FrmNmasterJK
         On Error Resume Next
         If Check1.Checked Then Exit Sub
         Select Case eventArgs.keyCode
-            Case 113
+            Case Keys.F2
                 Call EditNmasterNDetail()
-            Case 46
+            Case Keys.Delete
                 Call DeleteNmasterNDetail()
-            Case 90
+            Case Keys.Z
                 If eventArgs.shift = 2 Then Call SK_NM_UndoNmasteredit()
         End Select
     End Sub
