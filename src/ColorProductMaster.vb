@@ -70,20 +70,20 @@ Public Class ColorProductMaster
             frm.BtnDelete.Enabled = True
             frm.BtnAccept.Text = "&Modify"
 
-            If RdColorName.Text = True Then
+            If RdColorName.Checked = True Then
 
                 If DtMast.Rows(0).Item("MText").ToString <> "" Then
                     frm.TxtColorName.Text = DtMast.Rows(0).Item("MText")
                 End If
-            ElseIf RdShortable.Text = True Then
+            ElseIf RdShortable.Checked = True Then
 
                 If DtMast.Rows(0).Item("MText").ToString <> "" Then
-                    frm.RdColorName.Text = DtMast.Rows(0).Item("[MText]")
+                    frm.TxtColorName.Text = DtMast.Rows(0).Item("MText")
                 End If
-            ElseIf RdDescription.Text = True Then
+            ElseIf RdDescription.Checked = True Then
 
                 If DtMast.Rows(0).Item("MText").ToString <> "" Then
-                    frm.RdColorName.Text = DtMast.Rows(0).Item("[MText]")
+                    frm.TxtColorName.Text = DtMast.Rows(0).Item("MText")
                 End If
 
             End If
