@@ -314,7 +314,7 @@ Public Class ColorProductMaster
 
         KeyCodeSt = e.KeyCode
 
-        JK_PrevMultiIntSno(e.KeyCode, txtsno, "Sno", "", "[EProduct]", G_Con, Date.MinValue, "", 0)
+        JK_PrevMultiIntSno(e.KeyCode, txtsno, "Sno", "", "[EProductMaster]", G_Con, Date.MinValue, "", 0)
         Dim ListStr As String = String.Empty
         Dim LisWid As String = String.Empty
         Dim SelStr As String = String.Empty

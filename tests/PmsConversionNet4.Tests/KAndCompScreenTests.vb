@@ -321,6 +321,9 @@ Public Class KAndCompScreenTests
         Settle()
         Assert.Equal({"1:RED:Color", "2:WEDDING:Shortable"}, Rows(dir, "PMS10.accdb", "select Sno || ':' || MText || ':' || [Group] from EProductMaster where MText <> '' order by Sno").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
 
+        ' The Up key steps back to the entry saved last.
+        Press(f.txtsno, Keys.Up)
+        Assert.Equal("2", f.txtsno.Text)
         f.txtsno.Text = "2"
         Assert.Equal("WEDDING", f.TxtColorName.Text)
         Assert.Equal("&Modify", f.BtnAccept.Text)
