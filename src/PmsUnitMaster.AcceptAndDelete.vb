@@ -244,7 +244,8 @@ Partial Public Class PmsUnitMaster
         RsUnit.Fields("subhead3").Value = txtSubheading3.Text.Trim
         RsUnit.Fields("subhead4").Value = txtSubheading4.Text.Trim
         RsUnit.Fields("subhead5").Value = txtSubheading5.Text.Trim
-        RsUnit.Fields("trade").Value = varPrimary
+        ' No box on the form shows trade, so only a new row gets it; an edit keeps the stored value.
+        If Y = 0 Then RsUnit.Fields("trade").Value = varPrimary
 
         If Y = 0 Then RsUnit.Update() Else RsUnit.UpdateBatch(ADODB.AffectEnum.adAffectCurrent)
         If Y = 0 Then RsUnit.Update() Else RsUnit.UpdateBatch(ADODB.AffectEnum.adAffectCurrent)

@@ -170,6 +170,13 @@ Public Class MasterScreenTests
         f.txtSno.Text = "1"
         Assert.Equal("STRIP", f.txtSname.Text)
         Assert.Equal("10 X 10", f.txtSubheading1.Text)
+        ' An edit keeps the trade value stored with the unit.
+        G_Con.Execute("update Unit set trade = '1' where unitno = 1")
+        f.txtSubheading1.Text = "1 X 10"
+        f.BtnAccept.PerformClick()
+        Settle()
+        row = Rows(dir, "PMS10.accdb", "select subhead1, trade from Unit where unitno = 1").Rows(0)
+        Assert.Equal({"1 X 10", "1"}, {CStr(row(0)), CStr(row(1))})
         f.BtnDelete.PerformClick()
         Settle()
         Assert.Equal(0, Rows(dir, "PMS10.accdb", "select * from Unit").Rows.Count)
