@@ -1036,8 +1036,9 @@ M_Err:
     End Sub
 
     ''' <summary>
-    ''' A shop godown carries no bill series: checking Shop disables and empties the series box.
-    ''' Unchecking enables it again, whatever godown count was found on load.
+    ''' A shop godown carries no bill series: checking Shop disables and empties the series box and
+    ''' the hidden series number. Unchecking enables it again, whatever godown count was found on
+    ''' load.
     ''' </summary>
     Private Sub Check3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Check3.CheckedChanged
         On Error Resume Next
@@ -1046,6 +1047,15 @@ M_Err:
         Else
             txtBillSeries.Enabled = False
             txtBillSeries.Text = ""
+        End If
+    End Sub
+
+    Private Sub txtBillSeries_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBillSeries.TextChanged
+        On Error Resume Next
+        ' Clearing the series name also clears the hidden series number, which the save would
+        ' otherwise write.
+        If txtBillSeries.Text.Trim = "" Then
+            TextBox2.Text = ""
         End If
     End Sub
 

@@ -187,7 +187,7 @@ Public Class MasterScreenTests
     Public Sub GodownIsSavedListedReadBackAndDeleted()
         Dim dir As String = NewDatabases()
         G_Con.Execute("insert into BillSeries (serialno, SeriesName) values (1, 'SERIES A')")
-        G_Con.Execute("insert into Godown (godownno, godownname, billseriesno) values (1, 'TOWN STORE', 1)")
+        G_Con.Execute("insert into Godown (godownno, godownname, billseriesno, lbpcode) values (1, 'TOWN STORE', 1, 0)")
         Call New Main().pmsShowGodownMaster(G_Con)
         Dim f As pmsgodownmaster = OpenForm(Of pmsgodownmaster)()
         Assert.Equal("2", f.txtSno.Text)
@@ -208,6 +208,28 @@ Public Class MasterScreenTests
         f.BtnDelete.PerformClick()
         Settle()
         Assert.Equal(0, Rows(dir, "PMS10.accdb", "select * from Godown where godownno = 2").Rows.Count)
+
+        ' A godown viewed with its bill series passes none on to a new number.
+        f.txtSno.Text = "1"
+        Assert.Equal("SERIES A", f.txtBillSeries.Text)
+        f.txtSno.Text = "3"
+        Type(f.txtGodownname, "NEW STORE")
+        f.BtnAccept.PerformClick()
+        Settle()
+        Assert.Equal({"1:1", "3:0"}, Rows(dir, "PMS10.accdb", "select godownno || ':' || billseriesno from Godown order by godownno").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
+        ' Its series box emptied, or made a shop, a godown gives up its bill series.
+        f.txtSno.Text = "1"
+        f.txtBillSeries.Text = ""
+        f.BtnAccept.PerformClick()
+        Settle()
+        Assert.Equal("0", CStr(Rows(dir, "PMS10.accdb", "select billseriesno from Godown where godownno = 1").Rows(0)(0)))
+        G_Con.Execute("update Godown set billseriesno = 1 where godownno = 1")
+        f.txtSno.Text = "3"
+        f.txtSno.Text = "1"
+        f.Check3.Checked = True
+        f.BtnAccept.PerformClick()
+        Settle()
+        Assert.Equal("0", CStr(Rows(dir, "PMS10.accdb", "select billseriesno from Godown where godownno = 1").Rows(0)(0)))
         f.Close()
     End Sub
 
