@@ -220,6 +220,16 @@ Module SK_ModPackProdAnalysis
             MsgBox("Please Enter Analysis Date ???", MsgBoxStyle.Information)
             frm.MaskEdBox2.Focus()
         Else
+            ' Asked before anything is written: No leaves the record and the screen as they were.
+            ' Mid from position 2 drops the leading "&" accelerator, so "&Accept" becomes
+            ' "Accept".
+            messg = Space(4) & Mid(frm.Command2.Text.Trim, 2, frm.Command2.Text.Trim.Length) & " !!! " + vbCr + "Are You Sure ?"
+            If MsgBox(messg, vbYesNo + vbInformation, "Product Analysis Report(Pack Material)") = vbYes Then
+            Else
+                con.Close()
+                scn.Close()
+                Exit Sub
+            End If
             ' Sno is matched through Val, so a stored "0012" matches an entered "12"; the same
             ' applies to every Val(Sno) lookup in this module.
             sSqlstr = "Select * from [PackProdAnalysisdetail] where Val(Sno) = ?"
@@ -342,13 +352,6 @@ Module SK_ModPackProdAnalysis
                 frm.Text3.Focus()
             Else
                 frm.Text1.Focus()
-            End If
-            ' Mid from position 2 drops the leading "&" accelerator, so "&Accept" becomes
-            ' "Accept".
-            messg = Space(4) & Mid(frm.Command2.Text.Trim, 2, frm.Command2.Text.Trim.Length) & " !!! " + vbCr + "Are You Sure ?"
-            If MsgBox(messg, vbYesNo + vbInformation, "Product Analysis Report(Pack Material)") = vbYes Then
-            Else
-                Exit Sub
             End If
         End If
         con.Close()

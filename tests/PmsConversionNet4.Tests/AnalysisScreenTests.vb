@@ -50,6 +50,12 @@ Public Class AnalysisScreenTests
                 Type(Box(f, "Text9"), "500MG") : Type(Box(f, "Text8"), "498MG") : Type(Box(f, "Text10"), "IP")
                 CType(Box(f, "Command5"), Button).PerformClick()
             End If
+            If job.Item2 = "PackProdAnalysis" Then
+                ' Accept answered No writes nothing and leaves the screen as it was.
+                Answer = "No" : CType(Box(f, "Command2"), Button).PerformClick() : Answer = "Yes"
+                Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select Sno from " & job.Item2 & " union all select Sno from " & job.Item2 & "detail union all select Sno from ISlip where Tested <> 0").Rows.Count)
+                Assert.Equal({"1", job.Item3, "AR7", "12"}, {Box(f, "Text1").Text, Box(f, "Text3").Text, Box(f, "Text4").Text, CStr(dg(1, 1).Value)})
+            End If
             CType(Box(f, "Command2"), Button).PerformClick()
             Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from " & job.Item2 & " where Sno = 1 and Refno = '" & job.Item3 & "' and ARno = 'AR7' and Ardate like '2024-03-20%' and Result = 'PASSES'").Rows.Count)
             Assert.Equal(2, Rows(dir, "pmsM1.Accdb", "select * from " & job.Item2 & "detail where Sno = 1 and (Analysis = " & first & " and ItemPos = 1 and Result = '6.8' or Analysis = 3 and ItemPos = 2 and Result = '12')").Rows.Count)
