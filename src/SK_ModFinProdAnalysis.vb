@@ -435,8 +435,6 @@ Module SK_ModFinProdAnalysis
         ' column 0, or from column 1 when that cell converts to a number.
         For SK_GridCount = 0 To frm.dg1.Rows.Count - 1
 
-            ' SK_Compnence, SK_Aval, SK_Dev and SK_Ref are not reset per row, so a blank cell
-            ' saves the value from the row before it.
             If Not IsDBNull(frm.dg1(0, SK_GridCount).Value) Then
                 If frm.dg1(0, SK_GridCount).Value <> "" Then
                     SK_Compnence = frm.dg1(0, SK_GridCount).Value
@@ -476,6 +474,11 @@ Module SK_ModFinProdAnalysis
             SK_PCmd.Parameters.AddWithValue("?", SK_Ref)
             SK_PCmd.Parameters.AddWithValue("?", CStr(SK_Compnence))
             SK_PCmd.ExecuteNonQuery()
+            ' Cleared per row so a blank cell never repeats the previous row's value.
+            SK_Compnence = 0
+            SK_Aval = ""
+            SK_Dev = ""
+            SK_Ref = ""
         Next
 
         SK_PCmdtext = "Select * from [FinProdAnalysisdetail] where Val(Sno) = ?"

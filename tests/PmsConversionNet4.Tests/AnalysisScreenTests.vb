@@ -26,7 +26,7 @@ Public Class AnalysisScreenTests
     <Fact>
     Public Sub PackWaterAndFinishedAnalysesTakeTheirSlipFromTheListAreReadBackAndDeleted()
         Dim dir As String = SlipsToTest()
-        G_Con.Execute("insert into Comp (Compno, Compname) values (1, 'PARACETAMOL')")
+        G_Con.Execute("insert into Comp (Compno, Compname) values (1, 'PARACETAMOL'), (2, 'CAFFEINE')")
         ' Masters numbered out of grid order: TDS (Sno 3) is the second test of each list, and the finished list is its own.
         Dim mfg As New ADODB.Connection
         mfg.Open(PmsConMfg)
@@ -49,6 +49,12 @@ Public Class AnalysisScreenTests
                 Type(Box(f, "Text11"), "PARACETAMOL") : Press(Box(f, "Text11"), Keys.Enter)
                 Type(Box(f, "Text9"), "500MG") : Type(Box(f, "Text8"), "498MG") : Type(Box(f, "Text10"), "IP")
                 CType(Box(f, "Command5"), Button).PerformClick()
+                If job.Item2 = "FinProdAnalysis" Then
+                    ' A second composition with its claim and ref left blank.
+                    Type(Box(f, "Text11"), "CAFFEINE") : Press(Box(f, "Text11"), Keys.Enter)
+                    Type(Box(f, "Text8"), "30MG")
+                    CType(Box(f, "Command5"), Button).PerformClick()
+                End If
             End If
             If job.Item2 = "PackProdAnalysis" Then
                 ' Accept answered No writes nothing and leaves the screen as it was.
@@ -61,6 +67,7 @@ Public Class AnalysisScreenTests
             Assert.Equal(2, Rows(dir, "pmsM1.Accdb", "select * from " & job.Item2 & "detail where Sno = 1 and (Analysis = " & first & " and ItemPos = 1 and Result = '6.8' or Analysis = 3 and ItemPos = 2 and Result = '12')").Rows.Count)
             Assert.Equal({"2", "1"}, {Box(f, "Text1").Text, CStr(Rows(dir, "pmsM1.Accdb", "select count(*) from ISlip where Sno = '" & job.Item3 & "' and Tested <> 0").Rows(0)(0))})
             If job.Item2 <> "PackProdAnalysis" Then Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from " & job.Item2.Replace("Analysis", "Compositiondetail") & " where Sno = 1 and Compno = 1 and claim = '500MG' and found = '498MG' and ref = 'IP'").Rows.Count)
+            If job.Item2 = "FinProdAnalysis" Then Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from FinProdCompositiondetail where Sno = 1 and Compno = 2 and claim = '' and found = '30MG' and ref = ''").Rows.Count)
 
             Box(f, "Text1").Text = "1"
             Assert.Equal({job.Item3, "PACK TEST", "AR7", "20/03/2024", "6.8", "TDS", "12", "&Modify"}, {Box(f, "Text3").Text, Box(f, "Text2").Text, Box(f, "Text4").Text, Box(f, "MaskEdBox2").Text, CStr(dg(1, 0).Value), CStr(dg(0, 1).Value), CStr(dg(1, 1).Value), Box(f, "Command2").Text})
