@@ -410,6 +410,16 @@ Module SK_ModFinProdAnalysis
         End If
 
         SK_Ans = Nothing
+        ' A new record is asked for before anything is written: No leaves the record and the
+        ' screen as they were.
+        If frm.Command2.Text = "&Accept" Then
+            SK_Ans = MsgBox("Accept ???" & Chr(13) & "Are You Sure ?", vbQuestion + vbYesNo)
+            If SK_Ans <> vbYes Then
+                SK_Pacon.Close()
+                SK_PCon.Close()
+                Exit Sub
+            End If
+        End If
 
         ' Val(Sno) compares numerically, so stored Sno text like 0012 matches serial 12.
         SK_PCmdtext = "Select * from [FinProdCompositiondetail] where Val(Sno) = ?"
@@ -598,9 +608,6 @@ Module SK_ModFinProdAnalysis
         ' Only a new record gets the next serial after saving. A modified record keeps its serial,
         ' and focus goes back to Text1.
         If frm.Command2.Text = "&Accept" Then
-            SK_Ans = MsgBox("Accept ???" & Chr(13) & "Are You Sure ?", vbQuestion + vbYesNo)
-            If SK_Ans = vbYes Then
-            End If
             frm.Text1.Text = SK_NewMultiIntSNo("Sno", "FinProdAnalysis", SK_Pacon, frm.MaskEdBox1.text, "Sdate")
             frm.Text3.Focus()
         Else

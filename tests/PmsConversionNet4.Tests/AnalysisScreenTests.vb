@@ -56,10 +56,10 @@ Public Class AnalysisScreenTests
                     CType(Box(f, "Command5"), Button).PerformClick()
                 End If
             End If
-            If job.Item2 = "PackProdAnalysis" Then
+            If job.Item2 <> "WaterProdAnalysis" Then
                 ' Accept answered No writes nothing and leaves the screen as it was.
                 Answer = "No" : CType(Box(f, "Command2"), Button).PerformClick() : Answer = "Yes"
-                Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select Sno from " & job.Item2 & " union all select Sno from " & job.Item2 & "detail union all select Sno from ISlip where Tested <> 0").Rows.Count)
+                Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select Sno from " & job.Item2 & " union all select Sno from " & job.Item2 & "detail union all select Sno from FinProdCompositiondetail union all select Sno from ISlip where Tested <> 0").Rows.Count)
                 Assert.Equal({"1", job.Item3, "AR7", "12"}, {Box(f, "Text1").Text, Box(f, "Text3").Text, Box(f, "Text4").Text, CStr(dg(1, 1).Value)})
             End If
             CType(Box(f, "Command2"), Button).PerformClick()
