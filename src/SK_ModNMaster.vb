@@ -366,12 +366,11 @@ Module Sk_ModNMaster
             If .Text2.Text = "" Then
                 Rc = MsgBox("Would You Like To Delete ???" & Chr(13) & "Ndetail : " & Pdetail & Chr(13) & "Are You Sure ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo)
                 If Rc = MsgBoxResult.Yes Then
-                    ' Matches only on trimmed text, not on FName or LName, so when several records
-                    ' share the text only the first one fetched is deleted.
-                    Qry = "Select * From NMaster Where ltrim(rtrim(NDetail)) = '" & Replace(Pdetail.ToString.Trim, "'", "''") & "'"                       'Query To Deleting Sno From NMaster
+                    ' The record of this list's form and control goes first, so a phrase that
+                    ' other controls share is deleted from this list only.
                     ' 3 is adOpenStatic and 2 is adLockPessimistic. A static cursor lets
                     ' RecordCount give the real count.
-                    Rs.Open(Qry, G_Con, 3, 2)
+                    Rs.Open(SK_NM_NdetailCommand(Pdetail.ToString.Trim), , 3, 2)
                     Rb = Rs.RecordCount
                     If Rb > 0 Then
                         Rs.Delete()
@@ -408,8 +407,7 @@ Module Sk_ModNMaster
                     MsgBox("Ndetail Cannot be more than 80 Characters" & vbCrLf & "No. Of Characters Entered : " & Lg)
                     .Text2.Focus()
                 Else
-                    Hd = "Select * From NMaster Where ltrim(rtrim(NDetail)) = '" & Replace(Pdetail.ToString.Trim, "'", "''") & "'"   'Query To Updating NDetail From NMaster
-                    Rs.Open(Hd, G_Con, adOpenStatic, adLockPessimistic)
+                    Rs.Open(SK_NM_NdetailCommand(Pdetail.ToString.Trim), , adOpenStatic, adLockPessimistic)
                     Rb = Rs.RecordCount
                     If Rb > 0 Then
                         If Not IsDBNull(Rs.Fields("Fname").Value) Then
@@ -556,8 +554,7 @@ Module Sk_ModNMaster
             Dim Rb, LD As Integer
 
             Dim Rs As New Recordset
-            Qry = "Select * From NMaster Where ltrim(rtrim(NDetail)) = '" & Replace(PX.Trim, "'", "''") & "'"
-            Rs.Open(Qry, G_Con, adOpenStatic)
+            Rs.Open(SK_NM_NdetailCommand(PX.Trim), , adOpenStatic)
             Rb = Rs.RecordCount
             If Rb > 0 Then
 
@@ -602,8 +599,7 @@ Module Sk_ModNMaster
 
                     Iq = .MSHFlexGrid1.TextMatrix(Rw, 0)
 
-                    DelQry = "Select * From NMaster Where ltrim(rtrim(NDetail)) = '" & Replace(Iq.Trim, "'", "''") & "'"                       'Query To Deleting Sno From NMaster
-                    Rs.Open(DelQry, G_Con, 3, 2)
+                    Rs.Open(SK_NM_NdetailCommand(Iq.Trim), , 3, 2)
                     Rb = Rs.RecordCount
                     If Rb > 0 Then
                         Rs.Delete()
@@ -655,8 +651,7 @@ Module Sk_ModNMaster
             PX = .MSHFlexGrid1.TextMatrix(Mrow, Mcol)
 
             Dim Rs As New Recordset
-            Qry = "Select * From NMaster Where ltrim(rtrim(NDetail)) = '" & Replace(PX.Trim, "'", "''") & "'"
-            Rs.Open(Qry, G_Con, adOpenStatic)
+            Rs.Open(SK_NM_NdetailCommand(PX.Trim), , adOpenStatic)
             Rb = Rs.RecordCount
 
             If Rb > 0 Then
@@ -712,6 +707,21 @@ Module Sk_ModNMaster
             Rs = Nothing
         End With
     End Sub
+
+    ''' <summary>
+    ''' A command for the NMaster records whose trimmed NDetail is P_Ndetail. Those saved for the
+    ''' form and control the list was opened for (Label11, Label12) come first, then the form's, so
+    ''' a phrase that several controls share is found as this list's own record.
+    ''' </summary>
+    Private Function SK_NM_NdetailCommand(ByVal P_Ndetail As String) As ADODB.Command
+        Dim Cmd As New ADODB.Command
+        Cmd.ActiveConnection = G_Con
+        Cmd.CommandText = "Select * From NMaster Where ltrim(rtrim(NDetail)) = ? Order By IIf(FName = ?, 0, 2) + IIf(LName = ?, 0, 1)"
+        Cmd.Parameters.Append(Cmd.CreateParameter("NDetail", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, P_Ndetail))
+        Cmd.Parameters.Append(Cmd.CreateParameter("FName", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, Sk_FrmNmaster.Label11.Text))
+        Cmd.Parameters.Append(Cmd.CreateParameter("LName", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, Sk_FrmNmaster.Label12.Text))
+        Return Cmd
+    End Function
 
     Public Function SK_GetNarration(ByVal P_Tbl As String, ByVal P_Fld As String, ByVal P_Cnn As Connection, Optional ByVal P_Sql As String = "") As Long
         On Error Resume Next

@@ -168,6 +168,29 @@ Public Class SelectionTests
 
         Assert.Equal({"PAID", "RECEIVED"}, Rows(dir, "PMS10.accdb", "select Ndetail from NMaster order by Ndetail").Rows.Cast(Of DataRow).Select(Function(x) CStr(x(0))).ToArray())
         f.Close()
+
+        ' Opened with F2 from a field, the list is that field's: phrases that another field shares are edited and
+        ' deleted in this field's records only.
+        G_Con.Execute("insert into NMaster (Sno, FName, LName, Ndetail) values (3, 'Entry', 'Text1', 'CASH'), (4, 'Entry', 'Text2', 'CASH'), (5, 'Entry', 'Text1', 'BANK'), (6, 'Entry', 'Text2', 'BANK')")
+        Dim box As New TextBox With {.Name = "Text2"}
+        Dim entry As Form = Screen(box)
+        entry.Name = "Entry"
+        Sk_FrmNmaster = New Sk_FrmNmasterJK
+        Dim pick As Func(Of String, AxMSHFlexGrid) = Function(text)
+                                                         Dim pg As AxMSHFlexGrid = Grid(Of Sk_FrmNmasterJK)()
+                                                         pg.Row = Enumerable.Range(1, pg.Rows - 1).First(Function(i) pg.get_TextMatrix(i, 0) = text)
+                                                         Return pg
+                                                     End Function
+        WhenIdle(Sub()
+                     Press(pick("CASH"), Keys.F2)
+                     Sk_FrmNmaster.Text2.Text = "CASH IN HAND"
+                     Press(Sk_FrmNmaster.Text2, Keys.Enter)
+                 End Sub,
+                 Sub() Press(pick("BANK"), Keys.Delete),
+                 Sub() Press(Grid(Of Sk_FrmNmasterJK)(), Keys.Escape))
+        NMasterCall(New KeyEventArgs(Keys.F2), entry, box, G_Con)
+        Assert.Equal({"3 CASH", "4 CASH IN HAND", "5 BANK"}, Rows(dir, "PMS10.accdb", "select Sno || ' ' || Ndetail from NMaster where Sno > 2 order by Sno").Rows.Cast(Of DataRow).Select(Function(x) CStr(x(0))).ToArray())
+        entry.Close()
     End Sub
 
 End Class
