@@ -189,7 +189,7 @@ Public Class MDIParent1
     End Sub
 
     Private Sub UpdateLinkToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles UpdateLinkToolStripMenuItem.Click
-        ' Errors escaping the relink are suppressed, so the user gets no message if it fails.
+        ' Errors escaping the relink are suppressed; a link that cannot be re-created is reported inside it.
         On Error Resume Next
         JK_CreateLinkTableForMFG()
     End Sub
@@ -198,7 +198,7 @@ Public Class MDIParent1
     ''' Creates link tables inside the database opened by PmsConMfg, each pointing at the same-named
     ''' table in Newfile &amp; ".accdb". A table whose link already points there is left alone; any
     ''' other table in the list is dropped and re-created as a link. Errors on one table are
-    ''' swallowed and the next is tried.
+    ''' swallowed, a failed re-link is reported, and the next is tried.
     ''' </summary>
     Public Sub JK_CreateLinkTableForMFG()
         Dim LocalAttached As Boolean = False
@@ -290,7 +290,7 @@ Public Class MDIParent1
                     tbl.Properties("jet OLEDB:Remote Table Name").Value = tblname
                     ' Append fails when a table of that name already exists, so the old one is
                     ' removed first. Delete errors are ignored so a missing table is fine. If
-                    ' Append then fails, the table stays absent.
+                    ' Append then fails, the table stays absent and a message names it.
                     Try
                         cat.Tables.Delete(tblname)
                     Catch ex As Exception
@@ -298,6 +298,7 @@ Public Class MDIParent1
                     Try
                         cat.Tables.Append(tbl)
                     Catch ex As Exception
+                        MsgBox("Link Not Updated : " & tblname & Chr(13) & ex.Message, MsgBoxStyle.Critical)
                     End Try
                     cat.Tables.Refresh()
                     cat = Nothing
