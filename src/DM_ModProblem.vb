@@ -50,7 +50,7 @@ LastLevelCls:
             End If
             If String.IsNullOrEmpty(.Text1.Text) Then Exit Sub
             If String.IsNullOrEmpty(.Text2.Text) Then Exit Sub
-            rs = cmnFunctions.GetRecordset("SELECT * from ProblemMaster WHERE Sno='" + Replace(.Text1.Text, "'", "''") + "'")
+            rs = cmnFunctions.GetRecordset("SELECT * from ProblemMaster WHERE Sno='" + Replace(Trim(.Text1.Text), "'", "''") + "'")
             If rs.RecordCount <= 0 Then
                 Dim Str As String
                 ' Names are stored in upper case, so "fever" is saved as FEVER.
@@ -58,7 +58,7 @@ LastLevelCls:
                 cmnFunctions.ExecuteNonQuery(Str)
             Else
                 Dim Str As String
-                Str = "Update ProblemMaster set Sname='" & Replace(UCase(.Text2.Text), "'", "''") & "'WHERE Sno='" + Replace(.Text1.Text, "'", "''") + "'"
+                Str = "Update ProblemMaster set Sname='" & Replace(UCase(.Text2.Text), "'", "''") & "'WHERE Sno='" + Replace(Trim(.Text1.Text), "'", "''") + "'"
                 cmnFunctions.ExecuteNonQuery(Str)
             End If
             ' The grid is refreshed before SK_NewMultiIntSNo is called, so it already shows the
@@ -121,7 +121,7 @@ LastLevelCls:
             End If
             If String.IsNullOrEmpty(.Text1.Text) Then Exit Sub
             If String.IsNullOrEmpty(.Text2.Text) Then Exit Sub
-            rs = cmnFunctions.GetRecordset("SELECT * from ProblemMaster WHERE Sno='" + Replace(.Text1.Text, "'", "''") + "'")
+            rs = cmnFunctions.GetRecordset("SELECT * from ProblemMaster WHERE Sno='" + Replace(Trim(.Text1.Text), "'", "''") + "'")
             If rs.RecordCount > 0 Then
                 cmnFunctions.ExecuteNonQuery("DELETE From ProblemMaster WHERE Sno='" & (Replace(Trim(.Text1.Text), "'", "''") & "'"))
                 ShowProblemInGrid(frm)
