@@ -183,7 +183,6 @@ Module kmdldailyconsuption
         Dim strSql, increamentsql As String
         Dim SRec As New DataTable
         Dim Scmd As OleDbCommand
-        Dim New_Rejno As kfrmdailyconsuption
         Dim Sdad As New OleDbDataAdapter
         Dim Sbuild As New OleDbCommandBuilder
 
@@ -193,7 +192,7 @@ Module kmdldailyconsuption
 
         ' 45 is the Insert key code.
         If K_Keycode = 45 Then
-            strSql = "delete from DailyConsuptiondmwater where sno=" & New_Rejno.K_RejNo & ""
+            strSql = "delete from DailyConsuptiondmwater where sno=" & frm.K_RejNo & ""
             Scmd = New OleDbCommand(strSql, scon)
             Scmd.ExecuteNonQuery()
 

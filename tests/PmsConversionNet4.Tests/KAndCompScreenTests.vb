@@ -83,6 +83,12 @@ Public Class KAndCompScreenTests
         f.Command3.PerformClick()
         Settle()
         Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select * from DailyConsuptiondmwater").Rows.Count + Rows(dir, "pmsM1.Accdb", "select * from DailyConsuptiondmwaterdetail").Rows.Count)
+
+        ' The module's Insert-key routine drops the form's pending entry and offers the number after the highest left.
+        Mfg("insert into DailyConsuptiondmwater (sno) values (4), (7)")
+        f.K_RejNo = 7
+        K_Increament_DailyConsuptiondmwater_Insert(f, Keys.Insert)
+        Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select * from DailyConsuptiondmwater where sno = 7").Rows.Count)
         f.Close()
     End Sub
 
