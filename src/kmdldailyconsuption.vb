@@ -199,8 +199,8 @@ Module kmdldailyconsuption
             increamentsql = "Select max(sno) from DailyConsuptiondmwater"
             Sdad = New OleDbDataAdapter(increamentsql, scon)
             Sdad.Fill(SRec)
-            If IsDBNull(SRec.Rows(0).Item("sno").Value) = True Then
-                frm.Text1.Text = SRec.Rows(0).Item("sno").Value + 1
+            If IsDBNull(SRec.Rows(0).Item(0)) = False Then
+                frm.Text1.Text = SRec.Rows(0).Item(0) + 1
             Else
                 frm.Text1.Text = 1
             End If

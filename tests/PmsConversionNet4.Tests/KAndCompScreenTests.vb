@@ -89,6 +89,7 @@ Public Class KAndCompScreenTests
         f.K_RejNo = 7
         K_Increament_DailyConsuptiondmwater_Insert(f, Keys.Insert)
         Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select * from DailyConsuptiondmwater where sno = 7").Rows.Count)
+        Assert.Equal("5", f.Text1.Text)
         f.Close()
     End Sub
 
