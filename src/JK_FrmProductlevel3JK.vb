@@ -597,9 +597,17 @@ L0:
         Dim rs As ADODB.Recordset
         Dim strsql As String
         Dim BackupDir As String
-        ' In this form Command1.Text is only ever &Accept or &Modify, so the image step always
-        ' runs.
+        ' In this form Command1.Text is only ever &Accept or &Modify, so the prompt and the image
+        ' step always run.
         If Command1.Text = "&Accept" Or Command1.Text = "&Modify" Then
+            ' Asked before anything is written, so No leaves the row, the image files and the
+            ' screen as they were. Mid from position 2 drops the leading "&" of the caption.
+            ' "&Accept" gives "    Accept !!! ", then a line break, then "Are You Sure ?".
+            buts2 = MsgBoxStyle.YesNo + MsgBoxStyle.Question
+            msg2 = Command1.Text.Trim
+            title2 = Space(4) & Mid(msg2, 2, msg2.Length) & " !!! " & Chr(13) & "Are You Sure ?"
+            response2 = MsgBox(title2, buts2, "Product Conversion")
+            If response2 = MsgBoxResult.No Then Exit Sub
 
             BackupDir = ""
             ' This must run before the row is written. It turns a picked full path into the
@@ -647,16 +655,6 @@ L0:
         ' The second-to-last argument is 1 for a new row and 2 for an edit; the delete passes 3.
         WriteUserlog_Thread(IIf(i = 0, "Product Level 3 Entry", "Product Level 3 Edit"), Txtno.Text.Trim, "MASTERCREATION", "", "", "", "", "", Nothing, IIf(i = 0, 1, 2), 0)
         If Command1.Text = "&Accept" Then
-            buts2 = MsgBoxStyle.YesNo + MsgBoxStyle.Question
-            msg2 = Command1.Text.Trim
-            ' Mid from position 2 drops the leading "&" of the caption. "&Accept" gives "
-            ' Accept !!! ", then a line break, then "Are You Sure ?".
-            title2 = Space(4) & Mid(msg2, 2, msg2.Length) & " !!! " & Chr(13) & "Are You Sure ?"
-            response2 = MsgBox(title2, buts2, "Product Conversion")
-            If response2 = MsgBoxResult.Yes Then    ' User chose Yes.
-            Else    ' User chose No.
-            End If
-
             ' Setting Txtno.Text raises TextChanged, which reloads through rKGetProdLavel3. With
             ' no row under the new number, the fields and image are cleared and the button reads
             ' &Accept.
@@ -668,13 +666,6 @@ L0:
             txtlevel2.Text = ""
 
         ElseIf Command1.Text = "&Modify" Then
-            buts2 = MsgBoxStyle.YesNo + MsgBoxStyle.Question
-            msg2 = Command1.Text.Trim
-            title2 = Space(4) & Mid(msg2, 2, msg2.Length) & " !!! " & Chr(13) & "Are You Sure ?"
-            response2 = MsgBox(title2, buts2, "Product Conversion")
-            If response2 = MsgBoxResult.Yes Then    ' User chose Yes.
-            Else    ' User chose No.
-            End If
             Dim ImpExclass As New PMS_IEAUTO4.ClsAutoImportFile
             ImpExclass.dmDelModifiedCodeFrom_XMLList(Me.Txtno.Text, "Prodlevel3")
             ImpExclass = Nothing

@@ -67,6 +67,10 @@ Public Class JkProductTests
         Type(f.txtSname, "COCONUT") : Type(f.txtlevel2, "HAIR OIL")
         Press(f.txtlevel2, Keys.Enter)
         Assert.Equal("1", f.txtlevel2No.Text)
+        ' Answered No, Accept writes nothing and leaves the entry on the screen.
+        Answer = "No" : f.Command1.PerformClick() : Answer = "Yes"
+        Assert.Equal(0, Rows(dir, "PMS10.accdb", "select * from ProdLevel3").Rows.Count)
+        Assert.Equal({"1", "COCONUT", "HAIR OIL"}, {f.Txtno.Text, f.txtSname.Text, f.txtlevel2.Text})
         f.Command1.PerformClick()
         Settle()
         Dim row As DataRow = Rows(dir, "PMS10.accdb", "select Sname, Level2no from ProdLevel3 where Sno = 1").Rows(0)
@@ -78,6 +82,9 @@ Public Class JkProductTests
         Assert.Equal("1", f.Txtno.Text)
         Assert.Equal("COCONUT", f.txtSname.Text)
         Assert.Equal("HAIR OIL", f.txtlevel2.Text)
+        ' Answered No, Modify leaves the stored name as it was.
+        f.txtSname.Text = "COCONUT OIL" : Answer = "No" : f.Command1.PerformClick() : Answer = "Yes"
+        Assert.Equal("COCONUT", CStr(Rows(dir, "PMS10.accdb", "select Sname from ProdLevel3 where Sno = 1").Rows(0)(0)))
         f.Command2.PerformClick()
         Settle()
         Assert.Equal(0, Rows(dir, "PMS10.accdb", "select * from ProdLevel3").Rows.Count)
