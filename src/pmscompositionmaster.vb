@@ -299,6 +299,13 @@ Public Class pmscompositionmaster
             MsgBox("Duplicate Comp Name Not Allowed ???", vbInformation)
             txtcopositionname.Focus()
         Else
+            ' Asked before anything is written, so No leaves the row and the screen as they were.
+            ' Mid from position 2 drops the access-key ampersand: "&Accept" gives "Accept".
+            TypeXX = MsgBoxStyle.YesNo + MsgBoxStyle.Question
+            CaptionYY = BtnAccept.Text.Trim()
+            MsgYY = Space(4) & Mid(CaptionYY, 2, CaptionYY.Length) & " !!! " & vbCr & "Are You Sure ?"
+            AnswerKK = MsgBox(MsgYY, TypeXX)
+            If AnswerKK = MsgBoxResult.No Then Exit Sub
 
             Dim Rs As New Recordset
             ' Val turns the text into a number, so "12A" becomes 12, and only a number is placed
@@ -333,25 +340,10 @@ Public Class pmscompositionmaster
             ' branch runs. After a new entry the next free number is proposed; after a modify,
             ' focus returns to the number.
             If BtnAccept.Text = "&Accept" Then
-                TypeXX = MsgBoxStyle.YesNo + MsgBoxStyle.Question
-                CaptionYY = BtnAccept.Text.Trim()
-                ' Mid from position 2 drops the access-key ampersand: "&Accept" gives "Accept".
-                MsgYY = Space(4) & Mid(CaptionYY, 2, CaptionYY.Length) & " !!! " & vbCr & "Are You Sure ?"
-                AnswerKK = MsgBox(MsgYY, TypeXX)
-                If AnswerKK = MsgBoxResult.Yes Then
-                End If
-
                 txtSno.Text = SK_NewMultiIntSNo("Compno", "[Comp]", G_Con, "", "")
                 txtcopositionname.Focus()
             Else
                 If BtnAccept.Text = "&Modify" Then
-                    TypeXX = MsgBoxStyle.YesNo + MsgBoxStyle.Question
-                    CaptionYY = BtnAccept.Text.Trim()
-                    MsgYY = Space(4) & Mid(CaptionYY, 2, CaptionYY.Length) & " !!! " & vbCr & "Are You Sure ?"
-                    AnswerKK = MsgBox(MsgYY, TypeXX)
-                    If AnswerKK = MsgBoxResult.Yes Then
-                    End If
-
                     txtSno.Focus()
                 End If
             End If

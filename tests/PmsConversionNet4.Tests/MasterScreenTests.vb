@@ -126,6 +126,10 @@ Public Class MasterScreenTests
         Type(f.txtcopositionname, "PARA 500")
         PickOne("PARA") : Press(f.TxtChemiclname, Keys.Enter)
         Assert.Equal("PARACETAMOL", f.TxtChemiclname.Text)
+        ' Answered No, Accept writes nothing and leaves the entry on the screen.
+        Answer = "No" : f.BtnAccept.PerformClick() : Answer = "Yes"
+        Assert.Equal(0, Rows(dir, "PMS10.accdb", "select * from Comp").Rows.Count)
+        Assert.Equal({"1", "PARA 500"}, {f.txtSno.Text, f.txtcopositionname.Text})
         f.BtnAccept.PerformClick()
         Settle()
         Dim row As DataRow = Rows(dir, "PMS10.accdb", "select compname, compchno from Comp where compno = 1").Rows(0)
@@ -136,6 +140,9 @@ Public Class MasterScreenTests
         f.txtSno.Text = "1"
         Assert.Equal("PARA 500", f.txtcopositionname.Text)
         Assert.Equal("PARACETAMOL", f.TxtChemiclname.Text)
+        ' Answered No, Modify leaves the stored name as it was.
+        f.txtcopositionname.Text = "PARA 650" : Answer = "No" : f.BtnAccept.PerformClick() : Answer = "Yes"
+        Assert.Equal("PARA 500", CStr(Rows(dir, "PMS10.accdb", "select compname from Comp where compno = 1").Rows(0)(0)))
         f.BtnDelete.PerformClick()
         Settle()
         Assert.Equal(0, Rows(dir, "PMS10.accdb", "select * from Comp").Rows.Count)
