@@ -199,7 +199,7 @@ Module JK_ModProdGroupType
                 MsgBox("Please Enter Finished Meterials Group ???", MsgBoxStyle.Information)
                 .txtDetailName3.Focus()
             Else
-                If JK_DuplicatePackMeterialsGroup(JK_FrmProdGroupTypeJK) = True Then
+                If JK_DuplicateFinishedMeterialsGroup(JK_FrmProdGroupTypeJK) = True Then
                     MsgBox("Duplicate Group Name Not Allowed ???", MsgBoxStyle.Exclamation)
                     .txtDetailName3.Focus()
                     Exit Sub
