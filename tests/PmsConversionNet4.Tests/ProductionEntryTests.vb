@@ -16,6 +16,8 @@ Public Class ProductionEntryTests
             Settle()
             Assert.Equal(godown, f.TxtIngodown.Enabled)
             Assert.Equal(godown, f.TxtOutgodown.Enabled)
+            ' The output grid's godown column is headed, and shown only with godowns.
+            Assert.Equal({"Godown", If(godown, "1000", "1")}, {f.MSHFlexGrid2.get_TextMatrix(0, 5), CStr(f.MSHFlexGrid2.get_ColWidth(5))})
             f.Close()
         Next
     End Sub
