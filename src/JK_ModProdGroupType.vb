@@ -558,7 +558,7 @@ L0:
 
     ''' <summary>
     ''' Loads the stored categorisation into the three grids. It sets the Accept or Modify caption
-    ''' and the Delete button from whether raw rows exist.
+    ''' and the Delete button from whether any row is stored.
     ''' </summary>
     Sub JK_GetProdGroupTypeSno(ByVal JK_FrmProdGroupTypeJK As JK_FrmProdGroupTypeJK)
         On Error Resume Next
@@ -581,10 +581,10 @@ L0:
             StrProdGroupType = "SELECT [Group].gno As gno,[Group].groupname as groupname, ProdGroupType.* FROM (ProdGroupType LEFT JOIN [Group] ON ProdGroupType.Gno = [Group].gno) Where ProdGroupType.Type = 'R'"
             RSTProducGroup.Open(StrProdGroupType, G_Con, 3, -1)
             Cnt = RSTProducGroup.RecordCount
-            ' Pack and finished rows load, and the form switches to Modify, only when the raw
-            ' query returns rows. With no 'R' rows, the other two grids stay empty even if 'P' or
-            ' 'F' rows are stored, and the form stays in Accept mode with Delete disabled.
-            If Cnt > 0 Then
+            ' Pack and finished rows load, and the form switches to Modify, whenever any row is
+            ' stored, also with no 'R' rows, so a save (a full replace) keeps them. With an empty
+            ' table the form stays in Accept mode with Delete disabled.
+            If Cnt > 0 OrElse Not G_Con.Execute("Select * From ProdGroupType").EOF Then
                 If Cnt > 0 Then
                     Do While Not RSTProducGroup.EOF()
                         Row = .MSHFlexGrid1.Rows

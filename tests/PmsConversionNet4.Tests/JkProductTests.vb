@@ -161,6 +161,19 @@ Public Class JkProductTests
         f.BtnDelete.PerformClick()
         Settle()
         Assert.Equal(0, Rows(dir, "PMS10.accdb", "select * from ProdGroupType").Rows.Count)
+
+        ' Saved without a raw group, the pack group still shows on reopening.
+        Type(f.txtDetailName2, "BOTTLES")
+        Press(f.txtDetailName2, Keys.Enter)
+        f.Command2.PerformClick()
+        f.BtnAccept.PerformClick()
+        Settle()
+        Assert.Equal("BOTTLES P", CStr(Rows(dir, "PMS10.accdb", "select Groupname || ' ' || [Type] from ProdGroupType").Rows(0)(0)))
+        f.Close()
+        Call New Main().ShowProdGroupType(G_Con)
+        f = OpenForm(Of JK_FrmProdGroupTypeJK)()
+        Assert.Equal({"2", "&Modify"}, {CStr(f.AxMSHFlexGrid1.Rows), f.BtnAccept.Text})
+        Assert.Equal("BOTTLES", f.AxMSHFlexGrid1.get_TextMatrix(1, 1))
         f.Close()
     End Sub
 
