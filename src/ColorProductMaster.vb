@@ -180,6 +180,13 @@ Public Class ColorProductMaster
                     .ExecuteNonQuery()
                 End With
             End Using
+            ' A failed insert or update, e.g. a number already held by another kind, is shown and
+            ' nothing is logged or proposed.
+            If Err.Number <> 0 Then
+                MsgBox(Err.Description, MsgBoxStyle.Exclamation)
+                G_OleCon.Close()
+                Exit Sub
+            End If
 
             MsgStr = IIf(VarAdd = True, "Color Suitable For Description Entry", "Color Suitable For Description Edit")
             ' Action code 1 is logged for an add and 2 for an edit; the delete logs 3. All three

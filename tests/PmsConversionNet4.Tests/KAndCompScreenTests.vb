@@ -339,6 +339,16 @@ Public Class KAndCompScreenTests
         f.RdColorName.Checked = True
         f.txtsno.Text = "1"
         Assert.Equal("RED", f.TxtColorName.Text)
+        ' Number 1 is the colour's, so as a Suitable For entry it can't be added: the failed insert is shown and the
+        ' number is kept.
+        f.RdShortable.Checked = True
+        Assert.Equal("&Accept", f.BtnAccept.Text)
+        Type(f.TxtColorName, "PARTY")
+        Messages.Clear()
+        f.BtnAccept.PerformClick()
+        Settle()
+        Assert.Equal("1", f.txtsno.Text)
+        Assert.Equal(1, Messages.Count)
         f.Close()
         Assert.Equal({"RED"}, Rows(dir, "PMS10.accdb", "select MText from EProductMaster").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
     End Sub
