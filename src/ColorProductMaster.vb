@@ -231,6 +231,11 @@ Public Class ColorProductMaster
                 .ExecuteNonQuery()
             End With
         End Using
+        If Err.Number <> 0 Then
+            MsgBox(Err.Description, MsgBoxStyle.Exclamation)
+            G_OleCon.Close()
+            Exit Sub
+        End If
 
         SNO = CInt(txtsno.Text)
 
