@@ -73,7 +73,7 @@ err_handler:
         createErrorLogDir()
         ' Append is False, so the file keeps only the most recent error. The loader writes to the
         ' same file.
-        My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\operation\errorlog\MsrrateSaveErr.txt", " " & "LN: " & "-" & error_line & Err.Number.ToString, False)
+        My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\Operation\ErrorLog\MsrrateSaveErr.txt", " " & "LN: " & "-" & error_line & Err.Number.ToString, False)
         If Not mRs Is Nothing AndAlso mRs.State = ADODB.ObjectStateEnum.adStateOpen Then
             If mRs.EditMode <> ADODB.EditModeEnum.adEditNone Then mRs.CancelUpdate()
             mRs.Close()
@@ -141,7 +141,7 @@ err_handler:
         Dim st As New StackTrace(Err.GetException, True)
         Dim error_line As String = st.ToString
         createErrorLogDir()
-        My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\operation\errorlog\MsrrateSaveErr.txt", " " & "LN: " & "-" & error_line & Err.Number.ToString, False)
+        My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\Operation\ErrorLog\MsrrateSaveErr.txt", " " & "LN: " & "-" & error_line & Err.Number.ToString, False)
         If Not mRs Is Nothing AndAlso mRs.State = ADODB.ObjectStateEnum.adStateOpen Then
             mRs.Close()
         End If
