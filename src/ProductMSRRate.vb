@@ -31,7 +31,7 @@ Public Class ProductMSRRate
     ''' Rates are written back by position. Both this query and the loader sort by pname ascending,
     ''' so grid row cnt lines up with record cnt only while the product list is unchanged since
     ''' loading. If there are more records than grid rows, dg.Item throws and the error handler
-    ''' runs.
+    ''' undoes the save and shows the error.
     ''' </summary>
     Private Sub btnAccept_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAccept.Click
         On Error GoTo err_handler
@@ -47,17 +47,19 @@ Public Class ProductMSRRate
         ' Mid from position 2 drops the mnemonic ampersand, e.g. "&Accept" becomes "Accept".
         i = MsgBox(Space(4) & Mid(Title, 2, Title.Length) & " !!! " & Chr(13) & "Are You Sure ?", MsgType)
         If i = MsgBoxResult.Yes Then
+            G_Con.BeginTrans()
             ' A static cursor makes RecordCount return the real count rather than -1.
             mRs.Open(ssql, G_Con, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockPessimistic)
             iRecCount = mRs.RecordCount
             For cnt = 0 To iRecCount - 1
                 mRs.Fields("msrrate").Value = dg.Item(1, cnt).Value
-                ' Each record is saved as it is visited, so an error partway leaves the earlier rows
-                ' already written.
+                ' Each record is saved as it is visited, inside the transaction, so an error partway
+                ' undoes the rows written before it as well.
                 mRs.Update()
                 mRs.MoveNext()
             Next
             If Not mRs Is Nothing Then mRs.Close()
+            G_Con.CommitTrans()
         End If
         mRs = Nothing
         iRecCount = Nothing
@@ -78,6 +80,8 @@ err_handler:
             If mRs.EditMode <> ADODB.EditModeEnum.adEditNone Then mRs.CancelUpdate()
             mRs.Close()
         End If
+        G_Con.RollbackTrans()
+        MsgBox(Err.Description, MsgBoxStyle.Critical, "Product Conversion")
 
     End Sub
 

@@ -357,6 +357,18 @@ Public Class MasterScreenTests
         f = OpenForm(Of ProductMSRRate)()
         Assert.Equal("12.50", CStr(f.dg(1, 0).Value))
         Assert.Equal("7.00", CStr(f.dg(1, 1).Value))
+        ' A product added since the screen opened has no row in the grid: the save stops there, is undone whole and
+        ' says so (and logs it).
+        G_Con.Execute("insert into product (pno1, pname, msrrate) values (7, 'Calpol', 3)")
+        f.dg(1, 0).Value = "20"
+        Messages.Clear()
+        f.btnAccept.PerformClick()
+        Settle()
+        rates = Rows(dir, "PMS10.accdb", "select msrrate from product order by pno1")
+        Assert.Equal({12.5, 7.0, 3.0}, rates.Rows.Cast(Of DataRow)().Select(Function(r) CDbl(r(0))).ToArray())
+        Assert.Equal(2, Messages.Count)
+        Assert.Contains("Product Conversion", Messages(1))
+        IO.File.Delete(IO.Path.Combine(ErrorLog, "MsrrateSaveErr.txt"))
         f.Close()
     End Sub
 
