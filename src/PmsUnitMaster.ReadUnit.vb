@@ -11,8 +11,8 @@ Partial Public Class PmsUnitMaster
     ''' unit leaves them empty.
     ''' </summary>
     Public Sub SK_GetPrevunitno_G05082020()
-        ' Any failing statement from here on is skipped without a message, so a half-filled form
-        ' is possible and no error reaches the caller.
+        ' Any failing statement from here on but the unit's read is skipped without a message, so
+        ' a half-filled form is possible and no error reaches the caller.
         On Error Resume Next
         Dim SkSql As String = ""
         Dim SKG_RecCount As Integer = 0
@@ -35,7 +35,13 @@ Partial Public Class PmsUnitMaster
         SkSql = "Select * from [unit] where unitno = " & Val(txtSno.Text) & ""
         ' A static cursor is needed because RecordCount, read next, gives the real row count;
         ' forward-only cursors report -1 there.
+        Err.Clear()
         rs.Open(SkSql, G_Con, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockPessimistic)
+        ' A failed read is shown, and the form is not set up for a new unit.
+        If Err.Number <> 0 Then
+            MsgBox(Err.Description, MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
         SKG_RecCount = rs.RecordCount
         ' A found unit puts the form in modify mode with Delete enabled. Otherwise the number is
         ' treated as new, and Accept adds it.
@@ -310,7 +316,13 @@ Partial Public Class PmsUnitMaster
         Dim sk As New DataTable
         Dim rs As New ADODB.Recordset
         SkSql = "Select * from [unit] where unitno = " & Val(txtSno.Text) & ""
+        Err.Clear()
         rs.Open(SkSql, G_Con, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockPessimistic)
+        ' A failed read is shown, and the form is not set up for a new unit.
+        If Err.Number <> 0 Then
+            MsgBox(Err.Description, MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
         SKG_RecCount = rs.RecordCount
         If SKG_RecCount > 0 Then
             BtnDelete.Enabled = True
