@@ -28,10 +28,9 @@ Public Class ProductMSRRate
 
 
     ''' <summary>
-    ''' Rates are written back by position. Both this query and the loader sort by pname ascending,
-    ''' so grid row cnt lines up with record cnt only while the product list is unchanged since
-    ''' loading. If there are more records than grid rows, dg.Item throws and the error handler
-    ''' undoes the save and shows the error.
+    ''' Each product's rate is taken from the grid row with its name, so a grid sorted by a click on
+    ''' a heading still saves each rate to its own product, and a product added since loading, which
+    ''' has no row, keeps its rate.
     ''' </summary>
     Private Sub btnAccept_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAccept.Click
         On Error GoTo err_handler
@@ -52,7 +51,9 @@ Public Class ProductMSRRate
             mRs.Open(ssql, G_Con, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockPessimistic)
             iRecCount = mRs.RecordCount
             For cnt = 0 To iRecCount - 1
-                mRs.Fields("msrrate").Value = dg.Item(1, cnt).Value
+                For Each r As DataGridViewRow In dg.Rows
+                    If r.Cells(0).Value = mRs.Fields("pname").Value.ToString().ToUpper Then mRs.Fields("msrrate").Value = r.Cells(1).Value
+                Next
                 ' Each record is saved as it is visited, inside the transaction, so an error partway
                 ' undoes the rows written before it as well.
                 mRs.Update()

@@ -357,18 +357,24 @@ Public Class MasterScreenTests
         f = OpenForm(Of ProductMSRRate)()
         Assert.Equal("12.50", CStr(f.dg(1, 0).Value))
         Assert.Equal("7.00", CStr(f.dg(1, 1).Value))
-        ' A product added since the screen opened has no row in the grid: the save stops there, is undone whole and
-        ' says so (and logs it).
+        ' A product added since the screen opened has no row in the grid and keeps its rate.
         G_Con.Execute("insert into product (pno1, pname, msrrate) values (7, 'Calpol', 3)")
         f.dg(1, 0).Value = "20"
-        Messages.Clear()
         f.btnAccept.PerformClick()
         Settle()
         rates = Rows(dir, "PMS10.accdb", "select msrrate from product order by pno1")
-        Assert.Equal({12.5, 7.0, 3.0}, rates.Rows.Cast(Of DataRow)().Select(Function(r) CDbl(r(0))).ToArray())
-        Assert.Equal(2, Messages.Count)
-        Assert.Contains("Product Conversion", Messages(1))
-        IO.File.Delete(IO.Path.Combine(ErrorLog, "MsrrateSaveErr.txt"))
+        Assert.Equal({20.0, 7.0, 3.0}, rates.Rows.Cast(Of DataRow)().Select(Function(r) CDbl(r(0))).ToArray())
+        f.Close()
+
+        ' Sorted by a click on a heading, each rate still goes to the product of its row.
+        Call New Main().pmsShowpmsFrmProductMSRRate(G_Con)
+        f = OpenForm(Of ProductMSRRate)()
+        f.dg.Sort(f.dg.Columns(0), System.ComponentModel.ListSortDirection.Descending)
+        f.dg(1, 2).Value = "9"
+        f.btnAccept.PerformClick()
+        Settle()
+        rates = Rows(dir, "PMS10.accdb", "select msrrate from product order by pno1")
+        Assert.Equal({9.0, 7.0, 3.0}, rates.Rows.Cast(Of DataRow)().Select(Function(r) CDbl(r(0))).ToArray())
         f.Close()
     End Sub
 
