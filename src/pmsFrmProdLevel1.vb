@@ -489,6 +489,15 @@ Err_Handel:
             Exit Sub
         End If
 
+        ' Asked before anything is written, so No leaves the row, the image files and the screen
+        ' as they were. Mid from position 2 drops the leading "&". "&Accept" becomes
+        ' "    Accept !!! " with "Are You Sure ?" on the next line.
+        next_proccm = vbYesNo + MsgBoxStyle.Question
+        proText = btnaccept.Text.Trim
+        proMsg = Space(4) & Mid(proText, 2, proText.Length) & " !!! " & Chr(13) & "Are You Sure ?"
+        bu = MsgBox(proMsg, next_proccm)
+        If bu = vbNo Then Exit Sub
+
         ' This must run before imgpath is written below. It copies the chosen picture into the
         ' photo folder and replaces the full path in txtPImagepath with the bare file name that
         ' gets stored.
@@ -542,14 +551,6 @@ Err_Handel:
         ' no row, "&Modify" for one that exists. Changing either caption means changing both
         ' places.
         If btnaccept.Text = "&Accept" Then
-            next_proccm = vbYesNo + MsgBoxStyle.Question
-            proText = btnaccept.Text.Trim
-            ' Mid from position 2 drops the leading "&". "&Accept" becomes "    Accept !!! " with
-            ' "Are You Sure ?" on the next line.
-            proMsg = Space(4) & Mid(proText, 2, proText.Length) & " !!! " & Chr(13) & "Are You Sure ?"
-            bu = MsgBox(proMsg, next_proccm)
-            If bu = vbYes Then
-            End If
             ' Assigning the number raises TextChanged, which reloads the form for that number
             ' before the name and description are blanked below.
             txtno.Text = SK_NewMultiIntSNo("Sno", "[ProdLevel1]", G_Con, "", "")
@@ -557,13 +558,6 @@ Err_Handel:
             txtdesc.Text = ""
             txtname.Focus()
         ElseIf btnaccept.Text = "&Modify" Then
-            next_proccm = vbYesNo + MsgBoxStyle.Question
-            proText = btnaccept.Text.Trim
-            proMsg = Space(4) & Mid(proText, 2, proText.Length) & " !!! " & Chr(13) & "Are You Sure ?"
-            bu = MsgBox(proMsg, next_proccm)
-            If bu = vbYes Then
-            End If
-
             ''''Delete from  Xml
             Dim RkModifiedXmlFilesUserWise As New PMS_IEAUTO4.ClsAutoImportFile
             RkModifiedXmlFilesUserWise.dmDelModifiedCodeFrom_XMLList(txtno.Text, "ProdLevel1")

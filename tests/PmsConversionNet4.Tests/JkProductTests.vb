@@ -17,6 +17,10 @@ Public Class JkProductTests
         Dim f As pmsFrmProdLevel1 = OpenForm(Of pmsFrmProdLevel1)()
         Assert.Equal("1", f.txtno.Text)
         Type(f.txtname, "SOAPS") : Type(f.txtdesc, "BATH SOAPS")
+        ' Answered No, Accept writes nothing and leaves the entry on the screen.
+        Answer = "No" : f.btnaccept.PerformClick() : Answer = "Yes"
+        Assert.Equal(0, Rows(dir, "PMS10.accdb", "select * from ProdLevel1").Rows.Count)
+        Assert.Equal({"1", "SOAPS", "BATH SOAPS"}, {f.txtno.Text, f.txtname.Text, f.txtdesc.Text})
         f.btnaccept.PerformClick()
         Settle()
         Dim row As DataRow = Rows(dir, "PMS10.accdb", "select Sname, leveldesc from ProdLevel1 where Sno = 1").Rows(0)
@@ -26,6 +30,9 @@ Public Class JkProductTests
         f.txtno.Text = "1"
         Assert.Equal("SOAPS", f.txtname.Text)
         Assert.Equal("BATH SOAPS", f.txtdesc.Text)
+        ' Answered No, Modify leaves the stored name as it was.
+        f.txtname.Text = "BAR SOAPS" : Answer = "No" : f.btnaccept.PerformClick() : Answer = "Yes"
+        Assert.Equal("SOAPS", CStr(Rows(dir, "PMS10.accdb", "select Sname from ProdLevel1 where Sno = 1").Rows(0)(0)))
         f.btndelete.PerformClick()
         Settle()
         Assert.Equal(0, Rows(dir, "PMS10.accdb", "select * from ProdLevel1").Rows.Count)
