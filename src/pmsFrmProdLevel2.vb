@@ -1360,6 +1360,15 @@ L0:
         End If
 
 
+        ' Asked before anything is written, so No leaves the row, the image files and the screen
+        ' as they were. Mid from position 2 drops the leading ampersand, so "&Accept" gives a
+        ' prompt of "    Accept !!!" followed by "Are You Sure ?".
+        TypeMaster = MsgBoxStyle.Question + MsgBoxStyle.YesNo
+        MsgTitle = btnaccept.Text.Trim
+        resp = Space(4) & Mid(MsgTitle, 2, MsgTitle.Length) & " !!! " & Chr(13) & "Are You Sure ?"
+        check = MsgBox(resp, TypeMaster)
+        If check = MsgBoxResult.No Then Exit Sub
+
         ' CODING TO CHECK FOLDER
         Call RkCreatFolderForPrdlevelGroupImage()
 
@@ -1410,28 +1419,12 @@ L0:
             rsSave.Close()
         End If
 
-        ' The row is already written before this prompt is shown.
         If btnaccept.Text = "&Accept" Then
-            TypeMaster = MsgBoxStyle.Question + MsgBoxStyle.YesNo
-            MsgTitle = btnaccept.Text.Trim
-            ' Mid from position 2 drops the leading ampersand, so "&Accept" gives a prompt of "
-            ' Accept !!!" followed by "Are You Sure ?".
-            resp = Space(4) & Mid(MsgTitle, 2, MsgTitle.Length) & " !!! " & Chr(13) & "Are You Sure ?"
-            check = MsgBox(resp, TypeMaster)
-            If check = MsgBoxResult.Yes Then
-
-            End If
             ' The new number raises TextChanged, which clears the form for the next entry.
             Txtno.Text = SK_NewMultiIntSNo("Sno", "ProdLevel2", G_Con, "", "")
             txtname.Text = ""
             txtname.Focus()
         ElseIf btnaccept.Text = "&Modify" Then
-            TypeMaster = MsgBoxStyle.Question + MsgBoxStyle.YesNo
-            MsgTitle = btnaccept.Text.Trim
-            resp = Space(4) & Mid(MsgTitle, 2, MsgTitle.Length) & " !!! " & Chr(13) & "Are You Sure ?"
-            check = MsgBox(resp, TypeMaster)
-            If check = MsgBoxResult.Yes Then
-            End If
             Dim autoimp As PMS_IEAUTO4.ClsAutoImportFile
             autoimp = New PMS_IEAUTO4.ClsAutoImportFile
             autoimp.dmDelModifiedCodeFrom_XMLList(Txtno.Text, "ProdLevel2")

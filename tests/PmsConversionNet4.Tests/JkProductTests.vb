@@ -50,6 +50,10 @@ Public Class JkProductTests
         WhenIdle(Sub() Press(Grid(Of Sk_FrmSelectionJK)(), Keys.Enter))
         Press(f.txtlevel1, Keys.Enter)
         Assert.Equal("OILS", f.txtlevel1.Text)
+        ' Answered No, Accept writes nothing and leaves the entry on the screen.
+        Answer = "No" : f.btnaccept.PerformClick() : Answer = "Yes"
+        Assert.Equal(0, Rows(dir, "PMS10.accdb", "select * from ProdLevel2").Rows.Count)
+        Assert.Equal({"1", "HAIR OIL", "OILS"}, {f.Txtno.Text, f.txtname.Text, f.txtlevel1.Text})
         f.btnaccept.PerformClick()
         Settle()
         Dim row As DataRow = Rows(dir, "PMS10.accdb", "select Sname, Level1no from ProdLevel2 where Sno = 1").Rows(0)
@@ -59,6 +63,9 @@ Public Class JkProductTests
         f.Txtno.Text = "1"
         Assert.Equal("HAIR OIL", f.txtname.Text)
         Assert.Equal("OILS", f.txtlevel1.Text)
+        ' Answered No, Modify leaves the stored name as it was.
+        f.txtname.Text = "COCONUT OIL" : Answer = "No" : f.btnaccept.PerformClick() : Answer = "Yes"
+        Assert.Equal("HAIR OIL", CStr(Rows(dir, "PMS10.accdb", "select Sname from ProdLevel2 where Sno = 1").Rows(0)(0)))
         f.btndelete.PerformClick()
         Settle()
         Assert.Equal(0, Rows(dir, "PMS10.accdb", "select * from ProdLevel2").Rows.Count)
