@@ -582,8 +582,9 @@ Err_Handel:
         For Each frame As StackFrame In st.GetFrames
             m = frame.GetMethod.Name & ControlChars.NewLine
         Next
-        ' Under Resume Next, a failed Open or field write does not stop this method. The steps
-        ' after it, including the log entry and the number change, still run.
+        ' A lock is retried for as long as the user chooses Retry. Any other error, such as a
+        ' failed Open or field write, is shown and the save stops: no log entry of the save and
+        ' no number change follow.
         If Err.Description.Contains("currently locked") Or Err.Description.Contains("Could not update") Then
             My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\Operation\ErrorLog\ProdLevel1SaveErr.txt", "  LN: -" & m1 & Err.Number.ToString & " -Run Time Ex:(" & Err.Description & ") Fun:" & m & vbCrLf, True)
             If MsgBox(Err.Description, MsgBoxStyle.RetryCancel + MsgBoxStyle.Exclamation) = MsgBoxResult.Cancel Then Exit Sub
@@ -591,7 +592,7 @@ Err_Handel:
             Resume
         End If
         My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\Operation\ErrorLog\ProdLevel1SaveErr.txt", "  LN: -" & m1 & Err.Number.ToString & " -Run Time Ex:(" & Err.Description & ") Fun:" & m & vbCrLf, True)
-        Resume Next
+        MsgBox(Err.Description, MsgBoxStyle.Critical, "Product Conversion")
 
     End Sub
 

@@ -402,6 +402,8 @@ L0:
         For Each stkFrm As StackFrame In stkFrame
             strFunName = (stkFrm.GetMethod.Name) & vbNewLine
         Next
+        ' A lock is retried for as long as the user chooses Retry. Any other error is shown and
+        ' the save stops, so the form does not move on as if the row were written.
         If Err.Description.Contains("currently locked") Or Err.Description.Contains("Could not update") = True Then
 
             My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\Operation\ErrorLog\ProdLevel2SaveErr.txt", "  LN: -" & ThisLineNumber & Err.Number.ToString & " -Run Time Ex:(" & Err.Description & ") Fun:" & strFunName & vbNewLine, True)
@@ -410,8 +412,8 @@ L0:
             Resume
         Else
             My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\Operation\ErrorLog\ProdLevel2SaveErr.txt", "  LN: -" & ThisLineNumber & Err.Number.ToString & " -Run Time Ex:(" & Err.Description & ") Fun:" & strFunName & vbNewLine, True)
+            MsgBox(Err.Description, MsgBoxStyle.Critical, "Product Conversion")
         End If
-        Resume Next
     End Sub
 
 
@@ -1450,6 +1452,8 @@ L0:
         For Each stkFrm As StackFrame In stkFrame
             strFunName = (stkFrm.GetMethod.Name) & vbNewLine
         Next
+        ' A lock is retried for as long as the user chooses Retry. Any other error is shown and
+        ' the save stops, so the form does not move on as if the row were written.
         If Err.Description.Contains("currently locked") Or Err.Description.Contains("Could not update") = True Then
 
             My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\Operation\ErrorLog\ProdLevel2SaveErr.txt", "  LN: -" & ThisLineNumber & Err.Number.ToString & " -Run Time Ex:(" & Err.Description & ") Fun:" & strFunName & vbNewLine, True)
@@ -1458,8 +1462,8 @@ L0:
             Resume
         Else
             My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\Operation\ErrorLog\ProdLevel2SaveErr.txt", "  LN: -" & ThisLineNumber & Err.Number.ToString & " -Run Time Ex:(" & Err.Description & ") Fun:" & strFunName & vbNewLine, True)
+            MsgBox(Err.Description, MsgBoxStyle.Critical, "Product Conversion")
         End If
-        Resume Next
     End Sub
 
 
