@@ -1336,6 +1336,7 @@ L0:
         ElseIf Txtno.Text = "0" Then
             MsgBox("Serial No. Cannot Be Zero !!!", MsgBoxStyle.Information)
             Txtno.Focus()
+            Exit Sub
         End If
 
 
@@ -1347,6 +1348,7 @@ L0:
         ElseIf txtname.Text = "0" Then
             MsgBox("Donot Blank Name !!!", MsgBoxStyle.Information)
             txtname.Focus()
+            Exit Sub
         End If
 
         ' A blank Level1 stops the save. The parent number written below comes only from

@@ -69,6 +69,10 @@ Public Class JkProductTests
         f.btndelete.PerformClick()
         Settle()
         Assert.Equal(0, Rows(dir, "PMS10.accdb", "select * from ProdLevel2").Rows.Count)
+        ' Number 0 is refused, and nothing is written under it.
+        f.Txtno.Text = "0" : f.txtname.Text = "HAIR OIL" : f.txtlevel1.Text = "OILS" : f.txtlevel1No.Text = "2"
+        f.btnaccept.PerformClick()
+        Assert.Equal(0, Rows(dir, "PMS10.accdb", "select * from ProdLevel2").Rows.Count)
         f.Close()
     End Sub
 
