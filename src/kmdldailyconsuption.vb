@@ -37,6 +37,7 @@ Module kmdldailyconsuption
         Dim Count As Integer = SRec.Rows.Count
         ' No header row for this sno means a new entry, so it is inserted. An existing row is
         ' updated in place.
+        Err.Clear()
         If Count = 0 Then
 
             strSql = "INSERT INTO DailyConsuptiondmwater (sno,dateofuse,total) Values(" & Val(frm.Text1.Text) & ",?," & Val(frm.Text3.Text).ToString & ")"
@@ -56,6 +57,9 @@ Module kmdldailyconsuption
             Scmd.Dispose()
 
         End If
+        ' A header that is not written leaves the detail lines as they are; the error stays in Err
+        ' for the caller to show.
+        If Err.Number <> 0 Then Exit Sub
 
         ' The detail lines are replaced, not merged: every old line for this sno is deleted and
         ' the grid is written back in full. Without this delete, each save would add a second copy
@@ -67,8 +71,8 @@ Module kmdldailyconsuption
         For i As Integer = 0 To frm.dg.rowcount - 1
             ' Grid column 2 holds the Washing sno, stored as Washingfor, and column 1 holds the
             ' quantity. This matches how K_Read_DailyConsuptiondmwater fills the grid. Val turns
-            ' blank or non-numeric cells into 0.
-            strSql = "INSERT INTO DailyConsuptiondmwaterdetail (sno,Washingfor,quantity) Values(" & Val(frm.Text1.Text) & "," & Val(frm.dg(2, i).value.ToString).ToString & "," & Val(frm.dg(1, i).value.ToString).ToString & ")"
+            ' blank, empty (Nothing) or non-numeric cells into 0.
+            strSql = "INSERT INTO DailyConsuptiondmwaterdetail (sno,Washingfor,quantity) Values(" & Val(frm.Text1.Text) & "," & Val(frm.dg(2, i).value & "").ToString & "," & Val(frm.dg(1, i).value.ToString).ToString & ")"
             Scmd = New OleDbCommand(strSql, scon)
             Scmd.ExecuteNonQuery()
 

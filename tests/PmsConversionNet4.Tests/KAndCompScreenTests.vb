@@ -90,6 +90,18 @@ Public Class KAndCompScreenTests
         K_Increament_DailyConsuptiondmwater_Insert(f, Keys.Insert)
         Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select * from DailyConsuptiondmwater where sno = 7").Rows.Count)
         Assert.Equal("5", f.Text1.Text)
+
+        ' With no washing in the list the names are typed, so the lines have no code: each is saved, once, under 0.
+        Mfg("delete from Washing")
+        K_AddCombo_DailyConsuptiondmwater(f)
+        For Each line In {({"SOAP", "5"}), ({"BRUSH", "3"})}
+            f.Combo1.Text = line(0)
+            Type(f.Text2, line(1))
+            Press(f.Text2, Keys.Enter)
+        Next
+        f.Command1.PerformClick()
+        Settle()
+        Assert.Equal({"0:3", "0:5"}, Rows(dir, "pmsM1.Accdb", "select Washingfor || ':' || Quantity from DailyConsuptiondmwaterdetail where sno = 5 order by Quantity").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
         f.Close()
     End Sub
 
@@ -113,6 +125,20 @@ Public Class KAndCompScreenTests
         Settle()
         Assert.Equal("12", CStr(Rows(dir, "pmsM1.Accdb", "select total from DailyConsuptiondmwater where sno = 1").Rows(0)(0)))
         Assert.Equal({"2:12"}, Rows(dir, "pmsM1.Accdb", "select Washingfor || ':' || Quantity from DailyConsuptiondmwaterdetail where sno = 1").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
+
+        ' A date field takes no blank date (the trigger refuses it as Access does): a Modify with the date box emptied
+        ' writes no header, keeps the saved lines, tells the user and leaves the entry on the screen.
+        Mfg("create trigger DateOfUseIsADate before update on DailyConsuptiondmwater when trim(new.dateofuse, ' /') = '' begin select raise(abort, 'Data type mismatch in criteria expression.'); end")
+        f.Text1.Text = "1"
+        f.MaskEdBox1.Text = ""
+        f.Combo1.Text = "BOTTLES" : f.Combo1.SelectedIndex = f.Combo1.FindStringExact("BOTTLES")
+        Type(f.Text2, "8")
+        Press(f.Text2, Keys.Enter)
+        f.Command1.PerformClick()
+        Settle()
+        Assert.StartsWith("OK ", Messages.Last())
+        Assert.Equal({"2:12"}, Rows(dir, "pmsM1.Accdb", "select Washingfor || ':' || Quantity from DailyConsuptiondmwaterdetail where sno = 1").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
+        Assert.Equal(2, f.dg.Rows.Count)
         f.Close()
     End Sub
 
