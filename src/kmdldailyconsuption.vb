@@ -453,8 +453,8 @@ Module kmdldailyconsuption
         On Error Resume Next
         Dim l_Sno As Integer
         Dim strsql As String = ""
-        Dim M_Ret_Name As Object
-        Dim K_Base As Database = M_Ret_Name
+        Dim K_Con As New OleDbConnection(PmsConMfg)
+        Dim K_Base As Database = New DBEngine().Workspaces(0).OpenDatabase(K_Con.DataSource, False, False, ";pwd=" & makeMainFile(K_Con)("PWD"))
         Dim K_Recordset As Recordset
 
         If K_Keycode = Keys.PageUp Or K_Keycode = Keys.PageDown Then
@@ -509,6 +509,7 @@ Module kmdldailyconsuption
         If TypeOf Form.ActiveForm.ActiveControl Is TextBox Then
             Form.ActiveForm.ActiveControl.Text = K_PageUp_PageDownDailyConsuptiondmwater
         End If
+        K_Base.Close()
         Exit Function
 
     End Function

@@ -102,6 +102,8 @@ Public Class KAndCompScreenTests
         f.Command1.PerformClick()
         Settle()
         Assert.Equal({"0:3", "0:5"}, Rows(dir, "pmsM1.Accdb", "select Washingfor || ':' || Quantity from DailyConsuptiondmwaterdetail where sno = 5 order by Quantity").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
+        ' The DAO paging routine pages the entries of the manufacturing file: from 5 PageUp gives 4.
+        Assert.Equal(4, CInt(K_PageUp_PageDownDailyConsuptiondmwater("DailyConsuptiondmwater", "sno", 5, Keys.PageUp)))
         f.Close()
     End Sub
 
