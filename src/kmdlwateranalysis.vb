@@ -134,6 +134,8 @@ Module kmdlwateranalysis
             PmsCommand.ExecuteNonQuery()
             PmsCommand.Dispose()
         Next
+        ' The number is saved, so it is no longer a pending one for a read or a reject to delete.
+        frm.K_RejNo = 0
         ' Under the error handler this Close is reached even when a statement above failed.
         PmsConn.Close()
     End Sub
@@ -180,10 +182,10 @@ Module kmdlwateranalysis
             PmsAdapter.SelectCommand = New OleDbCommand(Strsql, scon)
             PmsCommandBuilder = New OleDbCommandBuilder(PmsAdapter)
             PmsAdapter.Fill(PmsRecordSet)
-            If IsDBNull(PmsRecordSet.Rows(0)(0).Value) Then
+            If IsDBNull(PmsRecordSet.Rows(0)(0)) Then
                 frm.Text1.Text = 1
             Else
-                frm.Text1.Text = PmsRecordSet.Rows(0)(0).Value + 1
+                frm.Text1.Text = PmsRecordSet.Rows(0)(0) + 1
             End If
             PmsRecordSet.Dispose()
 
@@ -266,6 +268,7 @@ Module kmdlwateranalysis
         frm.MaskEdBox2.Text = "  /  /    "
         Strsql = "delete from DmWaterAnalysis where sno=" & frm.K_RejNo
         Dim PmsCommand As New OleDbCommand(Strsql, scon)
+        PmsCommand.ExecuteNonQuery()
         frm.K_RejNo = 0
 
         PmsSqlString = "select DmWaterAnalysis.* from DmWaterAnalysis where sno=" & Val(Kno)

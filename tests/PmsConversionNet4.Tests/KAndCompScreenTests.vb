@@ -279,6 +279,19 @@ Public Class KAndCompScreenTests
         Settle()
         Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select * from DmWaterAnalysis").Rows.Count)
         Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select * from DmWaterAnalysisdetail").Rows.Count)
+
+        ' A pending number (K_RejNo) not saved is dropped when another number is read. The Insert routine proposes the
+        ' number after the highest, and once that is saved it is no longer pending.
+        Mfg("insert into DmWaterAnalysis (Sno) values (4), (5)")
+        f.K_RejNo = 5
+        f.Text1.Text = "4"
+        Assert.Equal(0, Rows(dir, "pmsM1.Accdb", "select * from DmWaterAnalysis where Sno = 5").Rows.Count)
+        K_Increament_DmWaterAnalysis_Insert(f, Keys.Insert)
+        Assert.Equal("5", f.Text1.Text)
+        f.MaskEdBox2.Text = "08/03/2024"
+        f.Command1.PerformClick()
+        Settle()
+        Assert.Equal(1, Rows(dir, "pmsM1.Accdb", "select * from DmWaterAnalysis where Sno = 5").Rows.Count)
         f.Close()
     End Sub
 
