@@ -117,6 +117,8 @@ Module kmdlwateranalysis
             PmsCommand.ExecuteNonQuery()
             PmsCommand.Dispose()
         End If
+        ' A record that is not written keeps its lines; the user is told.
+        If Err.Number <> 0 Then MsgBox(Err.Description, MsgBoxStyle.Exclamation) : PmsConn.Close() : Exit Sub
 
         ' Either way the record's lines are replaced by the grid's.
         vmaxsno = Val(frm.Text1.Text.Trim)
@@ -136,7 +138,7 @@ Module kmdlwateranalysis
         Next
         ' The number is saved, so it is no longer a pending one for a read or a reject to delete.
         frm.K_RejNo = 0
-        ' Under the error handler this Close is reached even when a statement above failed.
+        ' Under the error handler this Close is reached even when a line's insert above failed.
         PmsConn.Close()
     End Sub
     Public Sub K_Increament_DmWaterAnalysis(ByVal frm)

@@ -274,6 +274,18 @@ Public Class KAndCompScreenTests
         Assert.Equal({"12", "105"}, Rows(dir, "pmsM1.Accdb", "select totalarabicSpc, totalarabicres from DmWaterAnalysis where Sno = 1").Rows(0).ItemArray.Select(Function(x) CStr(x)).ToArray())
         Assert.Equal({"1 4 6.9 1", "1 6 2.5 2"}, lines())
 
+        ' A number field takes no blank text (the trigger refuses it as Access does): a Modify with the Mfg No box emptied
+        ' writes no record, keeps its lines and tells the user.
+        Mfg("create trigger MfgNoIsANumber before update on DmWaterAnalysis when new.dmmfgsno = '' begin select raise(abort, 'Data type mismatch in criteria expression.'); end")
+        f.Text1.Text = "1"
+        f.Combo1.Text = ""
+        cell(1, "3.5")
+        Messages.Clear()
+        f.Command1.PerformClick()
+        Settle()
+        Assert.StartsWith("OK ", Messages.Last())
+        Assert.Equal({"1 4 6.9 1", "1 6 2.5 2"}, lines())
+
         f.Text1.Text = "1"
         f.Command3.PerformClick()
         Settle()
