@@ -799,18 +799,21 @@ Module kmdlwateranalysis
 
         Strsql = "SELECT company.name, (address1 & Chr(32) & address2 & Chr(32) & city) AS Address, (state  & Chr(32) & phone1 & Chr(32) & Chr(32) & phone2) AS Phone From company WHERE sno=2"
         MyCommand = New OleDbCommand(Strsql, scon)
-        MyCommand.ExecuteNonQuery()
+        Call New OleDbDataAdapter(MyCommand).Fill(mydataTable)
         MyCommand.Dispose()
         Strsql = "select * from DmWaterAnalysis where sno=" & Val(K_sno)
         MyCommand = New OleDbCommand(Strsql, scon)
-        MyCommand.ExecuteNonQuery()
+        Call New OleDbDataAdapter(MyCommand).Fill(mydata2Table)
         MyCommand.Dispose()
         If mydata2Table.Rows.Count <= 0 Then
             MsgBox("NO Record")
             Exit Sub
         End If
 
-        Strsql = "select DmWaterAnalysisdetail.*, ProdAnalysismaster.sname from DmWaterAnalysisdetail,ProdAnalysismaster where ProdAnalysismaster.sno=DmWaterAnalysisdetail.protocol order by DmWaterAnalysisdetail.porder"
+        Strsql = "select DmWaterAnalysisdetail.*, ProdAnalysismaster.sname from DmWaterAnalysisdetail,ProdAnalysismaster where DmWaterAnalysisdetail.sno=? and ProdAnalysismaster.sno=DmWaterAnalysisdetail.protocol order by DmWaterAnalysisdetail.porder"
+        MyCommand = New OleDbCommand(Strsql, scon)
+        MyCommand.Parameters.AddWithValue("?", Val(K_sno))
+        Call New OleDbDataAdapter(MyCommand).Fill(mydata1Table)
 
         rptdocument = Nothing
         rptdocument = rptdocument.OpenReport(str, 1)
