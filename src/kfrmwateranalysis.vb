@@ -33,7 +33,11 @@ Friend Class kfrmwateranalysis
 		Prompt = Command1.Text.Trim
 		' Mid from position 2 drops the leading "&" of the caption.
 		If MsgBox(Space(4) & Mid(Prompt, 2, Len(Prompt)) & " !!! " & Chr(13) & "Are You Sure ?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
+			Err.Clear()
 			K_EditAdd_DmWaterAnalysis(Me)
+			' A record the file refused (the routine has said why) leaves the manufacture entry and
+			' the screen as they were.
+			If Err.Number <> 0 Then Exit Sub
 			' The report number and date go onto the manufacture entry tested.
 			K_Update_ReportNo(Combo1.Text, Text3.Text, MaskEdBox2.Text)
 			' Reloading clears the boxes and proposes the next number.

@@ -285,6 +285,7 @@ Public Class KAndCompScreenTests
         Settle()
         Assert.StartsWith("OK ", Messages.Last())
         Assert.Equal({"1 4 6.9 1", "1 6 2.5 2"}, lines())
+        Assert.Equal("1", f.Text1.Text)
 
         f.Text1.Text = "1"
         f.Command3.PerformClick()
