@@ -476,11 +476,13 @@ M_Err:
             Threading.Thread.Sleep(2000)
             ' Lock and update-conflict errors retry the failing statement after a two-second
             ' pause, again each time the same error recurs and Retry is chosen; every other
-            ' error is appended to the log and execution resumes at the next statement.
+            ' error is appended to the log and shown, and the save stops there: no user log
+            ' line, no new number.
             Resume
         Else
             My.Computer.FileSystem.WriteAllText((Application.StartupPath) & "\Operation\ErrorLog\pmsGodownMasterSaveErr.txt", "  LN: -" & st & Err.Number.ToString & " -Run Time Ex:(" & Err.Description & ") Fun:" & method & vbNewLine, True)
-            Resume Next
+            MsgBox(Err.Description, MsgBoxStyle.Exclamation)
+            Exit Sub
         End If
     End Sub
     ''' <summary>
