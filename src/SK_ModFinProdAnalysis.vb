@@ -426,6 +426,10 @@ Module SK_ModFinProdAnalysis
         SK_PAdapt = New OleDb.OleDbDataAdapter(SK_PCmdtext, SK_PCon)
         SK_PAdapt.SelectCommand.Parameters.AddWithValue("?", frm.Text1.Text)
         SK_PAdapt.Fill(SK_PDt)
+        ' The detail rows are deleted and written again and the header written in one
+        ' transaction, kept only when every step has gone through.
+        Err.Clear()
+        Dim SK_Tr As OleDb.OleDbTransaction = SK_PCon.BeginTransaction()
         SK_GridCount = SK_PDt.Rows.Count
         If SK_GridCount > 0 Then
 
@@ -434,6 +438,7 @@ Module SK_ModFinProdAnalysis
             For SK_Count2 = 0 To SK_PDt.Rows.Count - 1
                 SK_PCmdtext = "delete * from [FinProdCompositiondetail] where Val(Sno) = ?"
                 SK_PCmd = New OleDb.OleDbCommand(SK_PCmdtext, SK_PCon)
+                SK_PCmd.Transaction = SK_Tr
                 SK_PCmd.Parameters.AddWithValue("?", frm.Text1.Text)
                 SK_PCmd.ExecuteNonQuery()
             Next
@@ -444,6 +449,9 @@ Module SK_ModFinProdAnalysis
         ' written back in full. Columns 2, 3 and 4 go to claim, found and ref. Compno comes from
         ' column 0, or from column 1 when that cell converts to a number.
         For SK_GridCount = 0 To frm.dg1.Rows.Count - 1
+            ' A failed step stops the rewrite; the cell reads below may raise and are cleared
+            ' before the insert.
+            If Err.Number <> 0 Then Exit For
 
             If Not IsDBNull(frm.dg1(0, SK_GridCount).Value) Then
                 If frm.dg1(0, SK_GridCount).Value <> "" Then
@@ -476,8 +484,10 @@ Module SK_ModFinProdAnalysis
                 End If
             End If
 
+            Err.Clear()
             SK_PCmdtext = "insert into [FinProdCompositiondetail] (sno,[claim],[found],[ref],Compno) values(?,?,?,?,?)"
             SK_PCmd = New OleDb.OleDbCommand(SK_PCmdtext, SK_PCon)
+            SK_PCmd.Transaction = SK_Tr
             SK_PCmd.Parameters.AddWithValue("?", frm.Text1.Text)
             SK_PCmd.Parameters.AddWithValue("?", SK_Aval)
             SK_PCmd.Parameters.AddWithValue("?", SK_Dev)
@@ -493,6 +503,7 @@ Module SK_ModFinProdAnalysis
 
         SK_PCmdtext = "Select * from [FinProdAnalysisdetail] where Val(Sno) = ?"
         SK_PAdapt = New OleDb.OleDbDataAdapter(SK_PCmdtext, SK_PCon)
+        SK_PAdapt.SelectCommand.Transaction = SK_Tr
         SK_PAdapt.SelectCommand.Parameters.AddWithValue("?", frm.Text1.Text)
         SK_PAdapt.Fill(SK_PDt1)
         SK_GridCount = SK_PDt1.Rows.Count
@@ -501,6 +512,7 @@ Module SK_ModFinProdAnalysis
             For SK_Count2 = 0 To SK_PDt1.Rows.Count - 1
                 SK_PCmdtext = "delete * from [FinProdAnalysisdetail] where Val(Sno) = ?"
                 SK_PCmd = New OleDb.OleDbCommand(SK_PCmdtext, SK_PCon)
+                SK_PCmd.Transaction = SK_Tr
                 SK_PCmd.Parameters.AddWithValue("?", frm.Text1.Text)
                 SK_PCmd.ExecuteNonQuery()
             Next
@@ -526,6 +538,7 @@ Module SK_ModFinProdAnalysis
 
             SK_PCmdtext = "insert into FinProdAnalysisdetail (Sno,Analysis,Result,ItemPos) values (?,?,?,?)"
             SK_PCmd = New OleDb.OleDbCommand(SK_PCmdtext, SK_PCon)
+            SK_PCmd.Transaction = SK_Tr
             SK_PCmd.Parameters.AddWithValue("?", frm.Text1.Text)
             SK_PCmd.Parameters.AddWithValue("?", SK_GridCount2)
             SK_PCmd.Parameters.AddWithValue("?", SK_Yld)
@@ -537,6 +550,7 @@ Module SK_ModFinProdAnalysis
 
         SK_PCmdtext = "Select * from [FinProdAnalysis] where Val(Sno) = ?"
         SK_PAdapt1 = New OleDb.OleDbDataAdapter(SK_PCmdtext, SK_PCon)
+        SK_PAdapt1.SelectCommand.Transaction = SK_Tr
         SK_PAdapt1.SelectCommand.Parameters.AddWithValue("?", frm.Text1.Text)
         SK_PAdapt1.Fill(SK_PDt2)
 
@@ -583,6 +597,7 @@ Module SK_ModFinProdAnalysis
             ' the ? marks, and the names given are ignored.
             SK_PCmdtext = "update  FinProdAnalysis set Sdate = ? ,Testname =?,  Refno = ? , Arno = ?, Ardate = ?, Result = ?  where Val(Sno) = ?"
             SK_PCmd = New OleDb.OleDbCommand(SK_PCmdtext, SK_PCon)
+            SK_PCmd.Transaction = SK_Tr
             SK_PCmd.Parameters.AddWithValue("?", SK_ARDate)
             SK_PCmd.Parameters.AddWithValue("?", SK_Testname)
             SK_PCmd.Parameters.AddWithValue("?", SK_RefNo)
@@ -594,6 +609,7 @@ Module SK_ModFinProdAnalysis
         Else
             SK_PCmdtext = "insert into FinProdAnalysis (Sno,Sdate,Testname,Refno,Arno,Ardate,Result) values (?,?,?,?,?,?,?)"
             SK_PCmd = New OleDb.OleDbCommand(SK_PCmdtext, SK_PCon)
+            SK_PCmd.Transaction = SK_Tr
             SK_PCmd.Parameters.AddWithValue("?", frm.Text1.Text)
             SK_PCmd.Parameters.AddWithValue("?", SK_ARDate)
             SK_PCmd.Parameters.AddWithValue("?", SK_Testname)
@@ -603,6 +619,16 @@ Module SK_ModFinProdAnalysis
             SK_PCmd.Parameters.AddWithValue("?", SK_AResult)
             SK_PCmd.ExecuteNonQuery()
         End If
+        ' A step that failed undoes the whole save and says so; the record and the screen stay
+        ' as they were.
+        If Err.Number <> 0 Then
+            SK_Tr.Rollback()
+            MsgBox(Err.Description, MsgBoxStyle.Exclamation)
+            SK_Pacon.Close()
+            SK_PCon.Close()
+            Exit Sub
+        End If
+        SK_Tr.Commit()
         Sk_ISlipTestedMark(SK_RefNo, True)
 
         ' Only a new record gets the next serial after saving. A modified record keeps its serial,
