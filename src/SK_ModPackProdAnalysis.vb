@@ -236,6 +236,10 @@ Module SK_ModPackProdAnalysis
             sadp.SelectCommand = New OleDb.OleDbCommand(sSqlstr, scn)
             sadp.SelectCommand.Parameters.AddWithValue("?", frm.Text1.Text)
             sadp.Fill(dsAtten1)
+            ' The detail rows are deleted and written again and the header written in one
+            ' transaction, kept only when every step has gone through.
+            Err.Clear()
+            Dim tr As OleDb.OleDbTransaction = scn.BeginTransaction()
             col = dsAtten1.Rows.Count
             If col > 0 Then
                 ' Each pass deletes every detail row for this Sno, so after the first pass no rows
@@ -243,6 +247,7 @@ Module SK_ModPackProdAnalysis
                 For cc = 0 To dsAtten1.Rows.Count - 1
                     sSqlstr = "delete * from [PackProdAnalysisdetail] where Val(Sno) = ?"
                     scom = New OleDb.OleDbCommand(sSqlstr, scn)
+                    scom.Transaction = tr
                     scom.Parameters.AddWithValue("?", frm.Text1.Text)
                     scom.ExecuteNonQuery()
                 Next cc
@@ -269,6 +274,7 @@ Module SK_ModPackProdAnalysis
                 sSqlstr = "insert into PackProdAnalysisdetail (Sno,Analysis,ItemPos,Result) values " _
                 & "(?,?,?,?)"
                 scom = New OleDb.OleDbCommand(sSqlstr, scn)
+                scom.Transaction = tr
                 scom.Parameters.AddWithValue("?", frm.Text1.Text)
                 scom.Parameters.AddWithValue("?", Testcode)
                 scom.Parameters.AddWithValue("?", serialno)
@@ -282,6 +288,7 @@ Module SK_ModPackProdAnalysis
             Dim dsVcno1 As New DataTable
             sSqlstr = "Select * from [PackProdAnalysis] where Val(Sno) = ?"
             sadp.SelectCommand = New OleDb.OleDbCommand(sSqlstr, scn)
+            sadp.SelectCommand.Transaction = tr
             sadp.SelectCommand.Parameters.AddWithValue("?", frm.Text1.Text)
             sadp.Fill(dsVcno1)
             col = dsVcno1.Rows.Count
@@ -322,6 +329,7 @@ Module SK_ModPackProdAnalysis
                 sSqlstr = "update PackProdAnalysis set Sdate = ? ,Testname = ? ,Refno = ? ,Arno = ?, Ardate = ? ,Result = ?  where Val(Sno) = ?"
 
                 scom = New OleDb.OleDbCommand(sSqlstr, scn)
+                scom.Transaction = tr
                 scom.Parameters.AddWithValue("?", Sdate)
                 scom.Parameters.AddWithValue("?", Testname)
                 scom.Parameters.AddWithValue("?", Snos)
@@ -334,6 +342,7 @@ Module SK_ModPackProdAnalysis
                 sSqlstr = "insert into PackProdAnalysis (Sno,Sdate,Testname,Refno,Arno,Ardate,Result) values " _
                 & "(?,?,?,?,?,?,?)"
                 scom = New OleDb.OleDbCommand(sSqlstr, scn)
+                scom.Transaction = tr
                 scom.Parameters.AddWithValue("?", frm.Text1.Text)
                 scom.Parameters.AddWithValue("?", Sdate)
                 scom.Parameters.AddWithValue("?", Testname)
@@ -344,6 +353,16 @@ Module SK_ModPackProdAnalysis
                 scom.ExecuteNonQuery()
             End If
             dsVcno1.Dispose()
+            ' A step that failed undoes the whole save and says so; the record and the screen
+            ' stay as they were.
+            If Err.Number <> 0 Then
+                tr.Rollback()
+                MsgBox(Err.Description, MsgBoxStyle.Exclamation)
+                con.Close()
+                scn.Close()
+                Exit Sub
+            End If
+            tr.Commit()
             SK_ModWaterProdAnalysis.Sk_ISlipTestedMark(Snos, True)
             ' The caption set by Sk_GetPackProdARno decides this. A new record ("&Accept") moves
             ' Text1 on to the next serial, and a loaded one ("&Modify") keeps it.
