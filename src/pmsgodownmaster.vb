@@ -569,8 +569,10 @@ M_Err:
             Threading.Thread.Sleep(2000)
             Resume
         Else
+            ' Any other error is shown and the delete stops: no user log line of a delete.
             My.Computer.FileSystem.WriteAllText((Application.StartupPath) & "\Operation\ErrorLog\pmsGodownMasterSaveErr.txt", "  LN: -" & st & Err.Number.ToString & " -Run Time Ex:(" & Err.Description & ") Fun:" & method & vbNewLine, True)
-            Resume Next
+            MsgBox(Err.Description, MsgBoxStyle.Exclamation)
+            Exit Sub
         End If
     End Sub
 
