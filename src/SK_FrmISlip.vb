@@ -656,9 +656,13 @@ Partial Friend Class SK_FrmISlip
     Private Sub Text5_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Text5.Validating
         Dim Cancel As Boolean
 
-        If Sk_ModProdstart.SK_Prodstartvalidate(Text22, Text19, Text5) = False Then
+        ' Only text with no run behind it is refused. A run picked from the double-click list or
+        ' read back with a saved slip shows its protocol name, which SK_Prodstartvalidate rejects
+        ' although Text22 holds the run's number.
+        If Sk_ModProdstart.SK_Prodstartvalidate(Text22, Text19, Text5) = False And Val(Text22.Text) = 0 Then
             Cancel = True
         End If
+        e.Cancel = Cancel
     End Sub
     Private Sub Text6_DoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles Text6.DoubleClick
         Dim Msg As String

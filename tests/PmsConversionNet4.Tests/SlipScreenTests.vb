@@ -23,14 +23,29 @@ Public Class SlipScreenTests
         mfg.Execute("insert into Rordertype (Sno, Sname, [Type], Startno, Prefix) values (1, 'RAW RELEASE', 'RAW MATERIAL', 1, 'RO')")
         mfg.Execute("insert into SampleStage (Sno, Sname) values (1, 'INITIAL')")
         mfg.Execute("insert into ProdGroupType (Gno, Groupname, [Type]) values (1, 'CHEMICALS', 'R')")
+        mfg.Execute("insert into ProdStart (Sno, Sdate, ProtocolName, Batchno) values (1, '2024-03-01', 'SYRUP', 'S1')")
+        mfg.Execute("insert into batchtabledetail2 (Sno, BatchTableName, Pno) values (1, 'SYRUP', 5)")
         mfg.Close()
         LinkMainTables()
         Call New Main().pmsShowFrmISlip(G_Con)
         Dim f As SK_FrmISlip = OpenForm(Of SK_FrmISlip)()
+        Dim leaves As Func(Of Boolean) = Function()
+                                             Dim e As New System.ComponentModel.CancelEventArgs
+                                             GetType(Control).GetMethod("OnValidating", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f.Text5, {e})
+                                             Return Not e.Cancel
+                                         End Function
 
         Type(f.Text20, "RAW SLIP") : Press(f.Text20, Keys.Escape)
         Assert.Equal("IS1", f.Text1.Text)
         Type(f.Text9, "INITIAL") : Press(f.Text9, Keys.Enter)
+        ' The sample-for box can't be left holding a run that is not on its list, but can with a run picked from it.
+        Type(f.Text5, "9")
+        Assert.False(leaves())
+        f.Text5.Text = ""
+        WhenIdle(Sub() Press(Grid(Of SK_FrmMulticolSelectionJK)(), Keys.Enter))
+        f.Text5.GetType().GetMethod("OnDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f.Text5, {EventArgs.Empty})
+        Assert.Equal({"SYRUP", "1"}, {f.Text5.Text, f.Text22.Text})
+        Assert.True(leaves())
         WhenIdle(Sub() Press(Grid(Of SK_FrmMulticolSelectionJK)(), Keys.Enter))
         Press(f.Text6, Keys.Enter)
         Assert.Equal({"ASPIRIN", "5", "P1", "B77", "INV9"}, {f.Text6.Text, f.Text4.Text, f.Label24.Text, f.Label8.Text, f.Label28.Text})
@@ -56,6 +71,7 @@ Public Class SlipScreenTests
 
         f.Text1.Text = "IS1"
         Assert.Equal({"ASPIRIN", "INITIAL", "ASSAY", "&Modify"}, {f.Text6.Text, f.Text9.Text, f.Text11.Text, f.Command2.Text})
+        Assert.True(leaves())
         Dim shown As String = Preview(f.Command4)
         Assert.True({"ISlip.rpt", "IS1", "B77", "RAW SLIP", "INITIAL", "ASPIRIN"}.All(Function(x) shown.Contains(x)), shown)
         f.Command1.PerformClick()
