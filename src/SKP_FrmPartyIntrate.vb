@@ -650,8 +650,8 @@ fillGridErr:
 
     Private Sub Combo1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Combo1.KeyDown
         On Error Resume Next
-        ' A (65) or F9 (120) moves to the grid, but only when it has rows.
-        If e.KeyCode = 65 Or e.KeyCode = 120 Then
+        ' Ctrl+A (65) or F9 (120) moves to the grid, but only when it has rows. A plain A is typed.
+        If (e.Control And e.KeyCode = 65) Or e.KeyCode = 120 Then
             If DataGridView1.RowCount > 0 Then DataGridView1.Focus()
         End If
         ' Text1 is left out of the tab order at load and is put back in on the first key pressed

@@ -274,7 +274,10 @@ Public Class AccountScreenTests
         Assert.Equal({New Date(2024, 4, 1), New Date(2025, 3, 31)}, {CDate(r("fdate")), CDate(r("tdate"))})
         Assert.Equal("2", f.Text1.Text)
 
-        Type(f.Combo1, "STATE BANK") : Press(f.Combo1, Keys.Enter)
+        ' A plain A in the party box is typed there; only Ctrl+A moves to the grid.
+        Type(f.Combo1, "STATE BANK") : Press(f.Combo1, Keys.A)
+        Assert.Same(f.Combo1, f.ActiveControl)
+        Press(f.Combo1, Keys.Enter)
         f.MaskEdBox1.Text = "15/03/2025" : f.MaskEdBox2.Text = "31/12/2025"
         Type(f.Text2, "10")
         f.Command1.PerformClick()
