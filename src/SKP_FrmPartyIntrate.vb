@@ -81,8 +81,10 @@ Public Class SKP_FrmPartyIntrate
         End If
 
         Dim I As Integer
-        ' The record is written to the table before the grid row is filled.
+        ' The record is written to the table before the grid row is filled. A record the table
+        ' refused is shown and stays in the boxes and out of the grid.
         Sk_SavePartyInterestSno()
+        If Err.Number <> 0 Then MsgBox(Err.Description, MsgBoxStyle.Critical, "Product Conversion") : Exit Sub
         ' An empty Gridindex means a new row is appended. Otherwise it holds the index of the row
         ' loaded for editing, and that row is refilled in place.
         If Gridindex.Text = "" Then
@@ -269,6 +271,8 @@ fillGridErr:
         Else
             Rs1.UpdateBatch(AffectEnum.adAffectCurrent)
         End If
+        ' A failed open, field write or update is not logged; its error goes back to the caller.
+        If Err.Number <> 0 Then Exit Sub
 
         If Not Rs1 Is Nothing Then Rs1.Close()
         ' Activity log action 1 is an entry and 2 is an edit. Deletion logs 3.
