@@ -815,7 +815,8 @@ Module kmdlwateranalysis
         MyCommand.Parameters.AddWithValue("?", Val(K_sno))
         Call New OleDbDataAdapter(MyCommand).Fill(mydata1Table)
 
-        rptdocument = Nothing
+        ' The report engine opens the file and hands back the report.
+        rptdocument = CreateObject("CrystalRuntime.Application")
         rptdocument = rptdocument.OpenReport(str, 1)
         rptdocument.Database.Tables(1).SetDataSource(mydataTable)
         rptdocument.Database.Tables(1).Location = ""
