@@ -876,14 +876,16 @@ Module kmdlwateranalysis
                 sql = "select * from prodanalysismaster where forother=-1 and sno not in(" & rows & ")"
             End If
 
+            PmsAdapter = New OleDbDataAdapter(sql, PmsConn)
+            PmsAdapter.Fill(PmsRecordSet)
             rows = PmsRecordSet.Rows.Count
-            If Val(rows) > 0 Then
+            For Each drow As DataRow In PmsRecordSet.Rows
 
-                .List1.AddItem((PmsRecordSet.Rows(0)("sname").Value))
-                .List1.ItemData(.List1.NewIndex) = Val(PmsRecordSet.Rows(0)("sno").Value)
+                .List1.AddItem(drow.Item("sname"))
+                .List1.ItemData(.List1.NewIndex) = Val(drow.Item("sno"))
                 .List2.AddItem("")
-                .List2.ItemData(.List2.NewIndex) = Val(PmsRecordSet.Rows(0)("sno").Value)
-            End If
+                .List2.ItemData(.List2.NewIndex) = Val(drow.Item("sno"))
+            Next
 
 
             ' Show(1) opens the picklist modally, so this returns only after it closes.
