@@ -333,7 +333,10 @@ fillGridErr:
             Else
                 rt = 0
             End If
+            Err.Clear()
             Sk_RemovePartyInterestSno(rt)
+            ' A delete the table refused is shown, and neither logged nor taken out of the list.
+            If Err.Number <> 0 Then MsgBox(Err.Description, MsgBoxStyle.Critical, "Product Conversion") : Exit Function
             WriteUserlog_Thread("Bank Interest Rate Delete", rt.ToString, "MASTERCREATION", "", "", "", "", "", Nothing, 3, 0)
             SK_GetAllInterestPartyDetail()
             Combo1.Focus()
